@@ -1,0 +1,252 @@
+using System;
+using System.Runtime.InteropServices;
+
+namespace HL7SDK.Cda
+{
+	/// <summary>
+	/// No DispIds are given, so vtable slots and dispatch ids follow declaration order. New methods
+	/// go after the last one, and none may be removed or reordered.
+	/// </summary>
+	[Guid("3695B267-E65A-449F-A63A-473524DBD7EB")]
+	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
+	[ComVisible(true)]
+	public interface IFactory
+	{
+		/// <summary>
+		/// Each method returns its own interface type, giving early-bound clients typed access
+		/// without casting. Once clients compile against a return type, it must not change.
+		/// </summary>
+		IAD CreateAD();
+		IADXP CreateADXP();
+		/// <summary>
+		/// Late-bound clients resolve these methods by name. Renaming one, lowercase part included,
+		/// breaks scripts even when the vtable stays the same.
+		/// </summary>
+		IadxpadditionalLocator CreateadxpadditionalLocator();
+		IadxpbuildingNumberSuffix CreateadxpbuildingNumberSuffix();
+		IadxpcareOf CreateadxpcareOf();
+		IadxpcensusTract CreateadxpcensusTract();
+		Iadxpcity Createadxpcity();
+		Iadxpcountry Createadxpcountry();
+		Iadxpcounty Createadxpcounty();
+		Iadxpdelimiter Createadxpdelimiter();
+		IadxpdeliveryAddressLine CreateadxpdeliveryAddressLine();
+		IadxpdeliveryInstallationArea CreateadxpdeliveryInstallationArea();
+		IadxpdeliveryInstallationQualifier CreateadxpdeliveryInstallationQualifier();
+		IadxpdeliveryInstallationType CreateadxpdeliveryInstallationType();
+		IadxpdeliveryMode CreateadxpdeliveryMode();
+		IadxpdeliveryModeIdentifier CreateadxpdeliveryModeIdentifier();
+		Iadxpdirection Createadxpdirection();
+		IadxphouseNumber CreateadxphouseNumber();
+		IadxphouseNumberNumeric CreateadxphouseNumberNumeric();
+		IadxppostalCode CreateadxppostalCode();
+		IadxppostBox CreateadxppostBox();
+		Iadxpprecinct Createadxpprecinct();
+		Iadxpstate Createadxpstate();
+		IadxpstreetAddressLine CreateadxpstreetAddressLine();
+		IadxpstreetName CreateadxpstreetName();
+		IadxpstreetNameBase CreateadxpstreetNameBase();
+		IadxpstreetNameType CreateadxpstreetNameType();
+		IadxpunitID CreateadxpunitID();
+		IadxpunitType CreateadxpunitType();
+		IANYNonNull CreateANYNonNull();
+		IBL CreateBL();
+		IBN CreateBN();
+		IBXIT_CD CreateBXIT_CD();
+		IBXIT_IVL_PQ CreateBXIT_IVL_PQ();
+		ICD CreateCD();
+		ICE CreateCE();
+		ICO CreateCO();
+		ICR CreateCR();
+		ICS CreateCS();
+		ICV CreateCV();
+		IED CreateED();
+		IEIVL_PPD_TS CreateEIVL_PPD_TS();
+		IEIVL_TS CreateEIVL_TS();
+		IEIVLevent CreateEIVLevent();
+		IEN CreateEN();
+		/// <summary>
+		/// Type library names are case-insensitive, so a new method must not differ from an
+		/// existing one by case alone.
+		/// </summary>
+		Iendelimiter Createendelimiter();
+		Ienfamily Createenfamily();
+		Iengiven Createengiven();
+		Ienprefix Createenprefix();
+		Iensuffix Createensuffix();
+		IENXP CreateENXP();
+		IGLIST_PQ CreateGLIST_PQ();
+		IGLIST_TS CreateGLIST_TS();
+		IHXIT_CE CreateHXIT_CE();
+		IHXIT_PQ CreateHXIT_PQ();
+		III CreateII();
+		IINT CreateINT();
+		IIVL_INT CreateIVL_INT();
+		IIVL_MO CreateIVL_MO();
+		IIVL_PPD_PQ CreateIVL_PPD_PQ();
+		IIVL_PPD_TS CreateIVL_PPD_TS();
+		IIVL_PQ CreateIVL_PQ();
+		IIVL_REAL CreateIVL_REAL();
+		IIVL_TS CreateIVL_TS();
+		IIVXB_INT CreateIVXB_INT();
+		IIVXB_MO CreateIVXB_MO();
+		IIVXB_PPD_PQ CreateIVXB_PPD_PQ();
+		IIVXB_PPD_TS CreateIVXB_PPD_TS();
+		IIVXB_PQ CreateIVXB_PQ();
+		IIVXB_REAL CreateIVXB_REAL();
+		IIVXB_TS CreateIVXB_TS();
+		IMO CreateMO();
+		ION CreateON();
+		IPIVL_PPD_TS CreatePIVL_PPD_TS();
+		IPIVL_TS CreatePIVL_TS();
+		IPN CreatePN();
+		IAct CreateAct();
+		IAssignedAuthor CreateAssignedAuthor();
+		IAssignedCustodian CreateAssignedCustodian();
+		IAssignedEntity CreateAssignedEntity();
+		IAssociatedEntity CreateAssociatedEntity();
+		IAuthenticator CreateAuthenticator();
+		IAuthor CreateAuthor();
+		IAuthoringDevice CreateAuthoringDevice();
+		IAuthorization CreateAuthorization();
+		IBirthplace CreateBirthplace();
+		IClinicalDocument CreateClinicalDocument();
+		/// <summary>
+		/// The numbered variants are separate types returning separate interfaces; none can stand
+		/// in for another.
+		/// </summary>
+		IComponent1 CreateComponent1();
+		IComponent2 CreateComponent2();
+		IComponent3 CreateComponent3();
+		IComponent4 CreateComponent4();
+		IComponent5 CreateComponent5();
+		IConsent CreateConsent();
+		IConsumable CreateConsumable();
+		ICriterion CreateCriterion();
+		ICustodian CreateCustodian();
+		ICustodianOrganization CreateCustodianOrganization();
+		IDataEnterer CreateDataEnterer();
+		IDevice CreateDevice();
+		IDocumentationOf CreateDocumentationOf();
+		IEncompassingEncounter CreateEncompassingEncounter();
+		IEncounter CreateEncounter();
+		IEncounterParticipant CreateEncounterParticipant();
+		IEntity CreateEntity();
+		IEntry CreateEntry();
+		IEntryRelationship CreateEntryRelationship();
+		IExternalAct CreateExternalAct();
+		IExternalDocument CreateExternalDocument();
+		IExternalObservation CreateExternalObservation();
+		IExternalProcedure CreateExternalProcedure();
+		IGuardian CreateGuardian();
+		IHealthCareFacility CreateHealthCareFacility();
+		IInformant12 CreateInformant12();
+		IInformationRecipient CreateInformationRecipient();
+		IInfrastructureRoottypeId CreateInfrastructureRoottypeId();
+		IInFulfillmentOf CreateInFulfillmentOf();
+		IIntendedRecipient CreateIntendedRecipient();
+		ILabeledDrug CreateLabeledDrug();
+		ILanguageCommunication CreateLanguageCommunication();
+		ILegalAuthenticator CreateLegalAuthenticator();
+		ILocation CreateLocation();
+		IMaintainedEntity CreateMaintainedEntity();
+		IManufacturedProduct CreateManufacturedProduct();
+		IMaterial CreateMaterial();
+		INonXMLBody CreateNonXMLBody();
+		IObservation CreateObservation();
+		IObservationMedia CreateObservationMedia();
+		IObservationRange CreateObservationRange();
+		IOrder CreateOrder();
+		IOrganization CreateOrganization();
+		IOrganizationPartOf CreateOrganizationPartOf();
+		IOrganizer CreateOrganizer();
+		IParentDocument CreateParentDocument();
+		IParticipant1 CreateParticipant1();
+		IParticipant2 CreateParticipant2();
+		IParticipantRole CreateParticipantRole();
+		IPatient CreatePatient();
+		IPatientRole CreatePatientRole();
+		IPerformer1 CreatePerformer1();
+		IPerformer2 CreatePerformer2();
+		IPerson CreatePerson();
+		IPlace CreatePlace();
+		IPlayingEntity CreatePlayingEntity();
+		IPrecondition CreatePrecondition();
+		IProcedure CreateProcedure();
+		IProduct CreateProduct();
+		IRecordTarget CreateRecordTarget();
+		IReference CreateReference();
+		IReferenceRange CreateReferenceRange();
+		IRegionOfInterest CreateRegionOfInterest();
+		IRegionOfInterestvalue CreateRegionOfInterestvalue();
+		IRelatedDocument CreateRelatedDocument();
+		IRelatedEntity CreateRelatedEntity();
+		IRelatedSubject CreateRelatedSubject();
+		IResponsibleParty CreateResponsibleParty();
+		ISection CreateSection();
+		IServiceEvent CreateServiceEvent();
+		ISpecimen CreateSpecimen();
+		ISpecimenRole CreateSpecimenRole();
+		IStructuredBody CreateStructuredBody();
+		ISubject CreateSubject();
+		ISubjectPerson CreateSubjectPerson();
+		ISubstanceAdministration CreateSubstanceAdministration();
+		ISupply CreateSupply();
+		IPPD_PQ CreatePPD_PQ();
+		IPPD_TS CreatePPD_TS();
+		IPQ CreatePQ();
+		IPQR CreatePQR();
+		IREAL CreateREAL();
+		IRTO CreateRTO();
+		IRTO_MO_PQ CreateRTO_MO_PQ();
+		IRTO_PQ_PQ CreateRTO_PQ_PQ();
+		IRTO_QTY_QTY CreateRTO_QTY_QTY();
+		ISC CreateSC();
+		ISLIST_PQ CreateSLIST_PQ();
+		ISLIST_TS CreateSLIST_TS();
+		IST CreateST();
+		/// <summary>
+		/// The StrucDoc creators build CDA narrative block markup for section text, from paragraphs
+		/// to tables and footnotes.
+		/// </summary>
+		IStrucDocBr CreateStrucDocBr();
+		IStrucDocCaption CreateStrucDocCaption();
+		IStrucDocCol CreateStrucDocCol();
+		IStrucDocColgroup CreateStrucDocColgroup();
+		IStrucDocContent CreateStrucDocContent();
+		IStrucDocFootnote CreateStrucDocFootnote();
+		IStrucDocFootnoteRef CreateStrucDocFootnoteRef();
+		IStrucDocItem CreateStrucDocItem();
+		IStrucDocLinkHtml CreateStrucDocLinkHtml();
+		IStrucDocList CreateStrucDocList();
+		IStrucDocParagraph CreateStrucDocParagraph();
+		IStrucDocRenderMultiMedia CreateStrucDocRenderMultiMedia();
+		IStrucDocSub CreateStrucDocSub();
+		IStrucDocSup CreateStrucDocSup();
+		IStrucDocTable CreateStrucDocTable();
+		IStrucDocTbody CreateStrucDocTbody();
+		IStrucDocTd CreateStrucDocTd();
+		IStrucDocText CreateStrucDocText();
+		IStrucDocTfoot CreateStrucDocTfoot();
+		IStrucDocTh CreateStrucDocTh();
+		IStrucDocThead CreateStrucDocThead();
+		IStrucDocTr CreateStrucDocTr();
+		ISXCM_CD CreateSXCM_CD();
+		ISXCM_INT CreateSXCM_INT();
+		ISXCM_MO CreateSXCM_MO();
+		ISXCM_PPD_PQ CreateSXCM_PPD_PQ();
+		ISXCM_PPD_TS CreateSXCM_PPD_TS();
+		ISXCM_PQ CreateSXCM_PQ();
+		ISXCM_REAL CreateSXCM_REAL();
+		ISXCM_TS CreateSXCM_TS();
+		ISXPR_TS CreateSXPR_TS();
+		ITEL CreateTEL();
+		Ithumbnail Createthumbnail();
+		ITN CreateTN();
+		ITS CreateTS();
+		/// <summary>
+		/// Add new creators below this one to keep existing slots and dispatch ids intact.
+		/// </summary>
+		IUVP_TS CreateUVP_TS();
+	}
+}

@@ -1,0 +1,74 @@
+Partial Public Class frmUpgrade
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnTabelle As System.Windows.Forms.Button
+
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdConn As System.Windows.Forms.Button
+    Friend WithEvents cmdEsci As System.Windows.Forms.Button
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblStat As System.Windows.Forms.Label
+    Friend WithEvents lblPrVer As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblProgDisp As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmdInfo As System.Windows.Forms.Button
+    Friend WithEvents cmdProg As System.Windows.Forms.Button
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents lblScad As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents lstFatture As System.Windows.Forms.ListView
+    Friend WithEvents NumAnno As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Data As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Prezzo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Stato As System.Windows.Forms.ColumnHeader
+    Friend WithEvents PBScarico As System.Windows.Forms.ProgressBar
+    Friend WithEvents WebBNews As System.Windows.Forms.WebBrowser
+    Friend WithEvents lblFarmDisp As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lblFarm As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents chkKloud As System.Windows.Forms.CheckBox
+    Friend WithEvents txtKloud As System.Windows.Forms.TextBox
+    Friend WithEvents lblAttesa As System.Windows.Forms.Label
+    Friend WithEvents btnDatiFatturazione As System.Windows.Forms.Button
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnNetMedica As System.Windows.Forms.Button
+    Friend WithEvents rbtNetMedicaSchedeGI As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtNetMedicaArruolati As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtNetMedicaTutto As System.Windows.Forms.RadioButton
+    Friend WithEvents pbNetMedica As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblNetMedica As System.Windows.Forms.Label
+    Friend WithEvents lblDataUltimoInvioArsan As System.Windows.Forms.Label
+    Friend WithEvents lblDataUltimoInvioKloud As System.Windows.Forms.Label
+    Friend WithEvents cmdContratto As System.Windows.Forms.Button
+    Friend WithEvents grpRecuperoVersione As System.Windows.Forms.GroupBox
+    Friend WithEvents btnRecupera As System.Windows.Forms.Button
+    Friend WithEvents btnAnnulla As System.Windows.Forms.Button
+    Friend WithEvents txtPWDRecupera As System.Windows.Forms.TextBox
+    Friend WithEvents lblBackup As System.Windows.Forms.Label
+    Friend WithEvents cmdPrivacy As System.Windows.Forms.Button
+    Friend WithEvents cmdContrattoPrivacy As System.Windows.Forms.Button
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents rdbTutto As System.Windows.Forms.RadioButton
+    Friend WithEvents lblAvviso As System.Windows.Forms.Label
+    Friend WithEvents gbProntuarioParziale As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdFarmComp As System.Windows.Forms.Button
+    Friend WithEvents btnKloud As System.Windows.Forms.Button
+    Friend WithEvents rdbParziale As System.Windows.Forms.RadioButton
+    Friend WithEvents rbPrestazioni As System.Windows.Forms.RadioButton
+    Friend WithEvents rbParafarmaci As System.Windows.Forms.RadioButton
+    Friend WithEvents rbFarmaci As System.Windows.Forms.RadioButton
+    Friend WithEvents rbAltre As System.Windows.Forms.RadioButton
+
+    Public Event DownloadFileCompleted As System.ComponentModel.AsyncCompletedEventHandler
+    Public Event DownloadFileCompletedFST As System.ComponentModel.AsyncCompletedEventHandler
+End Class

@@ -1,0 +1,66 @@
+Imports System.Data.OleDb
+Imports System.Runtime.InteropServices
+Imports System.Math
+Imports Microsoft.Win32
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmUpgrade
+    Inherits System.Windows.Forms.Form
+
+#Region " Codice generato da Progettazione Windows Form "
+
+    'Richiesto da Progettazione Windows Form
+    Private components As System.ComponentModel.IContainer
+
+#End Region
+
+    Dim fname As String
+    Dim aggstr As String
+    ''' <summary>
+    ''' Flag values for the dwflags argument of InternetAutodial. FORCE_UNATTENDED dials without
+    ''' prompting the user.
+    ''' </summary>
+    Private Const INTERNET_AUTODIAL_FORCE_ONLINE As Integer = 1
+    Private Const INTERNET_AUTODIAL_FORCE_UNATTENDED As Integer = 2
+    Dim stat As Integer
+    Dim impman As clsImpostazioni
+    Dim fileDownload As String
+    Dim DataServer As Date
+
+    ''' <summary>
+    ''' Hangs up a connection opened by InternetAutodial. dwReserved, here and in InternetAutodial,
+    ''' must be zero.
+    ''' </summary>
+    Private Declare Function InternetAutodialHangup Lib "wininet.dll" (ByVal dwReserved As Long) As Long
+    Private Declare Function InternetAutodial Lib "wininet.dll" (ByVal dwflags As Long, ByVal dwReserved As Long) As Long
+    ''' <summary>
+    ''' dwflags is ByRef because the function writes the connection-type flags into it. A zero
+    ''' return means no connection is present.
+    ''' </summary>
+    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef dwflags As Long, ByVal dwReserved As Long) As Long
+    ''' <summary>
+    ''' The String goes ByVal as an ANSI buffer the function writes into, so lpBuffer must already
+    ''' hold at least nSize characters. The return is the count written, the size needed when nSize
+    ''' is too small, or 0 on failure, and the text should be cut to that count.
+    ''' </summary>
+    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
+
+    'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            ' Components are disposed only on an explicit Dispose call, not from the finalizer,
+            ' where they may already have been collected.
+            If disposing Then
+                If Not (components Is Nothing) Then
+                    components.Dispose()
+                End If
+            End If
+        Finally
+            ' Kept in Finally so the base form is still released when disposing a component
+            ' throws.
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmPedCurveCrescita
+    Inherits System.Windows.Forms.Form
+
+End Class

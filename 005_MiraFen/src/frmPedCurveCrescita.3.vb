@@ -1,0 +1,539 @@
+Imports System.Data.SqlClient
+Partial Public Class frmPedCurveCrescita
+    Inherits System.Windows.Forms.Form
+
+    Private Sub VediValori(ByVal Standard As String)
+        Dim Sulla As Double
+        Dim UUU As Integer
+        Dim OraP As ListViewItem
+
+        Dim Anni As Integer
+        Dim Mesi As Integer
+        Dim Giorni As Integer
+        Dim Peso As String
+
+        Dim Pelvi As String
+
+        Dim Lungh As String
+
+        Dim Test As String
+        Dim PA As String
+        Dim Cranica As String
+
+        Dim Torace As String
+
+        Dim Tronco As String
+        Dim Gamba As String
+        Dim Addome As String
+        Dim TesO As Integer
+        Dim LungO As Integer
+        Dim CranicaO As Integer
+        Dim BMIO As Integer
+        Dim GambaO As Integer
+
+        Dim PelviO As Integer
+        Dim ToracicaO As Integer
+        Dim TroncoO As Integer
+        Dim AddomeO As Integer
+        Dim GambaA As Integer
+        Dim TesA As Integer
+        Dim PolmS As Integer
+        Dim PolmI As Integer
+
+        Dim ECranicaO As Integer
+        Dim EPelviO As Integer
+        Dim EToracicaO As Integer
+        Dim ETroncoO As Integer
+        Dim EAddomeO As Integer
+
+        Dim EAddomeA As Integer
+        Dim ETroncoA As Integer
+        Dim EToracicaA As Integer
+        Dim EPelviA As Integer
+        Dim EGambaA As Integer
+        Dim EPolmS As Integer
+        Dim EPolmI As Integer
+        Dim ETesA As Integer
+
+        Dim BBBB As Boolean
+        Dim Perc As Double
+        Dim Perc1 As Double
+
+        Dim sqlcmd As SqlCommand
+        Dim dbRead As SqlDataReader
+        Try
+
+            Select Case Standard
+                Case "CDC"
+                    ' Any sex other than "M", including an empty label, selects the second set of
+                    ' charts. For CDC, WHO and ALTRI the "M" code is even and the other is the
+                    ' next odd number.
+                    If MDIMenuold.lblSesso.Text = "M" Then
+                        TesO = 500
+                        CranicaO = 502
+                        BMIO = 506
+                        LungO = 504
+                        GambaO = 510
+                    Else
+                        TesO = 501
+                        CranicaO = 503
+                        BMIO = 507
+                        LungO = 505
+                        GambaO = 511
+                    End If
+                    ' The E values go in the last argument of CalcoloPercentile. The standard
+                    ' branch uses ETroncoO for weight, EPelviO for length, ECranicaO for head,
+                    ' EToracicaO for BMI and EAddomeO for weight-for-height.
+                    EPelviO = 11
+                    ETroncoO = 11
+                    ECranicaO = 9
+                    EToracicaO = 11
+                    EAddomeO = 11
+                Case "WHO"
+                    If MDIMenuold.lblSesso.Text = "M" Then
+                        TesO = 400
+                        CranicaO = 402
+                        BMIO = 406
+                        LungO = 404
+                        GambaO = 410
+                    Else
+                        TesO = 401
+                        CranicaO = 403
+                        BMIO = 407
+                        LungO = 405
+                        GambaO = 411
+                    End If
+                    EPelviO = 11
+                    ETroncoO = 11
+                    ECranicaO = 9
+                    EToracicaO = 11
+                    EAddomeO = 11
+                ' Only this case sets AddomeO through TesA and the E...A values, which the second
+                ' display branch reads. A standard that reaches that branch without passing here
+                ' uses 0 for those codes.
+                Case "ALTRI"
+
+                    If MDIMenuold.lblSesso.Text = "M" Then
+                        AddomeO = 608
+                        TroncoO = 604
+                        ToracicaO = 606
+                        PelviO = 610
+                        GambaA = 602
+                        PolmS = 810
+                        PolmI = 812
+                        TesA = 814
+
+                    Else
+                        AddomeO = 609
+                        TroncoO = 605
+                        ToracicaO = 607
+                        PelviO = 611
+                        GambaA = 603
+                        PolmS = 811
+                        PolmI = 813
+                        TesA = 815
+                    End If
+                    EAddomeA = 9
+                    ETroncoA = 9
+                    EToracicaA = 7
+                    EPelviA = 7
+                    EGambaA = 7
+                    EPolmS = 9
+                    EPolmI = 9
+                    ETesA = 5
+                Case Else
+                    ' Here the two sexes differ by 100 instead of 1, and GambaO takes the same
+                    ' codes as WHO.
+                    If MDIMenuold.lblSesso.Text = "M" Then
+                        TesO = 705
+                        CranicaO = 706
+                        BMIO = 707
+                        LungO = 708
+                        GambaO = 410
+                    Else
+
+                        TesO = 805
+                        CranicaO = 806
+                        BMIO = 807
+                        LungO = 808
+                        GambaO = 411
+                    End If
+                    EPelviO = 9
+                    ETroncoO = 9
+                    ECranicaO = 9
+                    EToracicaO = 9
+                    EAddomeO = 11
+
+            End Select
+            ' Clear removes both items and columns, so the columns are rebuilt on every call
+            ' without duplicates.
+            lstDatiCurve.Clear()
+
+            ' Columns follow the order in which subitems are added below. Each measurement has a
+            ' value column and a percentile column; weight and length also have an age-at-50th
+            ' column, and P/A has only one column.
+            lstDatiCurve.Columns.Add("Data", 115, HorizontalAlignment.Left)
+            lstDatiCurve.Columns.Add("Età", 115, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Peso", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-P", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Età 50° E-P", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Altezza", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-L", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Età 50° E-L", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Cranica", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-C", 100, HorizontalAlignment.Center)
+
+            lstDatiCurve.Columns.Add("BMI", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-B", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("P/A", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Addome", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-A", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Tronco", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-T", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("Gamba", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-G", 100, HorizontalAlignment.Center)
+
+            lstDatiCurve.Columns.Add("Torace", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-T", 100, HorizontalAlignment.Center)
+
+            lstDatiCurve.Columns.Add("Pelvi", 100, HorizontalAlignment.Center)
+            lstDatiCurve.Columns.Add("E-P", 100, HorizontalAlignment.Center)
+
+            Me.Controls.Add(songsDataGridView)
+
+            songsDataGridView.ColumnCount = 5
+
+            ' Set the column header style.
+            With songsDataGridView.ColumnHeadersDefaultCellStyle
+                .BackColor = Color.Navy
+                .ForeColor = Color.White
+            End With
+
+            With songsDataGridView
+
+                .ColumnHeadersBorderStyle = DataGridViewHeaderBorderStyle.Single
+                .CellBorderStyle = DataGridViewCellBorderStyle.Single
+                .GridColor = Color.Black
+                ' Set RowHeadersVisible to false to hide the row headers.
+                .RowHeadersVisible = False
+
+                ' Set the names of the columns.
+                .Columns(0).Name = "Release Date"
+                .Columns(1).Name = "Track"
+                .Columns(2).Name = "Title"
+                .Columns(3).Name = "Artist"
+                .Columns(4).Name = "Album"
+
+                ' Set property values appropriate for display only and to  
+                ' limited interactivity when populating the control.
+                .SelectionMode = DataGridViewSelectionMode.FullRowSelect
+                .MultiSelect = False
+
+
+                ' Set property values appropriate for the control to take up
+                ' the entire form.
+                .Dock = DockStyle.Fill
+
+            End With
+
+            ' Populate the control.
+
+            Dim row0 As String() = {"11/22/1968", "29", _
+                "Revolution 9", "Beatles", "The Beatles [White Album]"}
+            Dim row1 As String() = {"1960", "6", "Fools Rush In", _
+                "Frank Sinatra", "Nice 'N' Easy"}
+            Dim row2 As String() = {"11/11/1971", "1", _
+                "One of These Days", "Pink Floyd", "Meddle"}
+            Dim row3 As String() = {"1988", "7", "Where Is My Mind?", _
+                "Pixies", "Surfer Rosa"}
+            Dim row4 As String() = {"5/1981", "9", "Can't Find My Mind", _
+                "Cramps", "Psychedelic Jungle"}
+            Dim row5 As String() = {"6/10/2003", "13", _
+                "Scatterbrain. (As Dead As Leaves.)", "Radiohead", _
+                "Hail to the Thief"}
+            Dim row6 As String() = {"6/30/1992", "3", "Dress", _
+                "P J Harvey", "Dry"}
+
+            With songsDataGridView.Rows
+                .Add(row0)
+                .Add(row1)
+                .Add(row2)
+                .Add(row3)
+                .Add(row4)
+                .Add(row5)
+                .Add(row6)
+            End With
+
+            Application.DoEvents()
+
+            ' Rows come newest visit first.
+            sqlcmd = New SqlCommand("SELECT * From PedCurveGrafici Where codice= @codice" & _
+                    " Order by Data desc", sqlconnDB)
+            sqlcmd.Parameters.AddWithValue("@codice", MyID)
+
+            dbRead = sqlcmd.ExecuteReader
+            Do While dbRead.Read
+
+                ' The first column and the item Tag both hold the visit date as dd/MM/yyyy.
+                OraP = lstDatiCurve.Items.Add(Trim(Format(dbRead("Data"), "dd/MM/yyyy")))
+
+                ' Fills Anni, Mesi and Giorni from the birth date to this visit; Giorni is later
+                ' passed on to Calcola50Perc.
+                GestioneEtaPediatri(MDIMenuold.lblDataNascita.Text, dbRead("Data"), Anni, Mesi, Giorni)
+                ' Prematuro is True only while CalcoloPercentileEta runs; the percentile lookups
+                ' later in the row see it False.
+                Prematuro = True
+                ' UUU is the age index passed to every CalcoloPercentile call in this row except
+                ' weight-for-height. The visit date goes in as text with apostrophes removed.
+                UUU = CalcoloPercentileEta(Replace(CStr(CDate(dbRead("Data"))), "'", ""), MyID, 0)
+                Prematuro = False
+                OraP.SubItems.Add(Anni & "a," & Mesi & "m," & Giorni & "g")
+                ' Every branch must add the same subitems in the order the columns were built
+                ' above. The standard branch fills Peso through P/A (11 subitems). The other
+                ' branch pads those 11 with blanks before Addome, so each value lands under its
+                ' own header.
+                Select Case Standard
+                    Case "TANNER", "WHO", "CDC"
+                        If Not IsDBNull(dbRead("Peso")) Then
+                            ' A stored empty string shows as 0; any other value shows with two
+                            ' decimals.
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Peso")) = "", 0, Format(dbRead("Peso"), "##,#0.00")))
+                            ' Reset before each lookup because the variable lives across rows. An
+                            ' empty result must show as a blank, not as the previous row's
+                            ' percentile.
+                            Peso = ""
+                            ' Chart variables pair with measurements by position, not by name:
+                            ' weight uses CranicaO, length TesO, head BMIO, BMI LungO and
+                            ' weight-for-height GambaO.
+                            Call CalcoloPercentile(CranicaO, Format(dbRead("Peso"), "##,#0.00"), Peso, UUU, BBBB, Perc, Perc1, ETroncoO)
+
+                            If Peso <> "" Then
+                                OraP.SubItems.Add(Peso)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+                        If Not IsDBNull(dbRead("Peso")) Then
+                            ' Calcola50Perc takes the percentile text just written to Peso, so it
+                            ' must stay after the weight lookup.
+                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), CInt(CranicaO), "Peso", Peso, CInt(Giorni) + 2))
+                        Else
+                            OraP.SubItems.Add("")
+                        End If
+                        '****************LUNGHEZZA
+                        If Not IsDBNull(dbRead("Lunghezza")) Then
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Lunghezza")) = "", 0, Format(dbRead("Lunghezza"), "##,#0.00")))
+                            Lungh = ""
+                            Call CalcoloPercentile(TesO, Format(dbRead("Lunghezza"), "##,#0.00"), Lungh, UUU, BBBB, Perc, Perc1, EPelviO)
+
+                            If Lungh <> "" Then
+                                OraP.SubItems.Add(Lungh)
+
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+                        If Not IsDBNull(dbRead("Lunghezza")) Then
+                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), CInt(TesO), "Lunghezza", Lungh, CInt(Giorni) + 2))
+                        Else
+                            OraP.SubItems.Add("")
+                        End If
+
+                        '****************Cranica
+                        If Not IsDBNull(dbRead("Cranica")) Then
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Cranica")) = "", 0, Format(dbRead("Cranica"), "##,#0.00")))
+                            Cranica = ""
+                            Call CalcoloPercentile(BMIO, Format(dbRead("Cranica"), "##,#0.00"), Cranica, UUU, BBBB, Perc, Perc1, ECranicaO)
+                            If Cranica <> "" Then
+                                OraP.SubItems.Add(Cranica)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+                        '****************BMI
+                        If Not IsDBNull(dbRead("Peso")) And Not IsDBNull(dbRead("Lunghezza")) Then
+                            ' BMI is weight over length squared, with length divided by 100 so
+                            ' centimetres become metres. For example, 12 and 85 give 12 / (0.85 ×
+                            ' 0.85) = 16.61 after rounding to two decimals. It runs only when both
+                            ' weight and length are present.
+                            Sulla = CDbl(Format(CDbl(dbRead("Peso")) / ((CDbl(dbRead("Lunghezza")) / 100) * (CDbl(dbRead("Lunghezza")) / 100)), "##,#0.00"))
+                            Sulla = IIf(CStr(Sulla) = "", "Null", Sulla)
+                            OraP.SubItems.Add(Sulla)
+                            Test = ""
+                            Call CalcoloPercentile(LungO, Format(Sulla, "##,#0.00"), Test, UUU, BBBB, Perc, Perc1, EToracicaO)
+                            If Test <> "" Then
+                                OraP.SubItems.Add(Test)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+                        '****************P/A
+                        If Not IsDBNull(dbRead("Peso")) And Not IsDBNull(dbRead("Lunghezza")) Then
+                            PA = ""
+                            ' Weight-for-height is looked up only above a minimum size. For GambaO
+                            ' 510 or 511, weight must exceed 8 and length 77; otherwise weight
+                            ' must exceed 5 and length 65. Below that, PA stays empty and the
+                            ' column gets a blank.
+                            Select Case GambaO
+                                Case 510, 511
+                                    If (Format(CDbl(dbRead("Peso")), "##,#0.00") > 8) And (Format(CDbl(dbRead("Lunghezza")), "##,#0.00") > 77) Then
+
+                                        ' The fourth argument here is the length, not the age
+                                        ' index UUU, so this lookup is keyed on length.
+                                        Call CalcoloPercentile(GambaO, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, EAddomeO)
+
+                                    End If
+                                Case Else
+                                    If (Format(CDbl(dbRead("Peso")), "##,#0.00") > 5) And (Format(CDbl(dbRead("Lunghezza")), "##,#0.00") > 65) Then
+
+                                        Call CalcoloPercentile(GambaO, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, EAddomeO)
+
+                                    End If
+                            End Select
+                            If PA <> "" Then
+                                OraP.SubItems.Add(PA)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                        End If
+
+
+                    ' Standards other than TANNER, WHO and CDC leave the first 11 measurement
+                    ' columns blank so that Addome lines up under its header.
+                    Case Else
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+                        OraP.SubItems.Add("")
+
+                        '****************AddomeO
+
+                        If Not IsDBNull(dbRead("Addome")) Then
+                            ' Each of these measurements adds two subitems, value and percentile,
+                            ' even when the stored value is null.
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Addome")) = "", 0, Format(dbRead("Addome"), "##,#0.00")))
+                            Addome = ""
+                            Call CalcoloPercentile(AddomeO, Format(dbRead("Addome"), "##,#0.00"), Addome, UUU, BBBB, Perc, Perc1, EAddomeA)
+                            If Addome <> "" Then
+                                OraP.SubItems.Add(Addome)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+
+
+                        '****************TroncoO
+
+                        If Not IsDBNull(dbRead("Tronco")) Then
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Tronco")) = "", 0, Format(dbRead("Tronco"), "##,#0.00")))
+                            Tronco = ""
+                            Call CalcoloPercentile(TroncoO, Format(dbRead("Tronco"), "##,#0.00"), Tronco, UUU, BBBB, Perc, Perc1, ETroncoA)
+
+                            If Tronco <> "" Then
+                                OraP.SubItems.Add(Tronco)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+                        '****************Gamba
+
+                        If Not IsDBNull(dbRead("Gamba")) Then
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Gamba")) = "", 0, Format(dbRead("Gamba"), "##,#0.00")))
+                            Gamba = ""
+                            Call CalcoloPercentile(GambaA, Format(dbRead("Gamba"), "##,#0.00"), Gamba, UUU, BBBB, Perc, Perc1, EGambaA)
+                            If Gamba <> "" Then
+                                OraP.SubItems.Add(Gamba)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+
+                        '****************ToracicaO
+                        If Not IsDBNull(dbRead("Torace")) Then
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Torace")) = "", 0, Format(dbRead("Torace"), "##,#0.00")))
+                            Torace = ""
+
+                            Call CalcoloPercentile(ToracicaO, Format(dbRead("Torace"), "##,#0.00"), Torace, UUU, BBBB, Perc, Perc1, EToracicaA)
+                            If Torace <> "" Then
+                                OraP.SubItems.Add(Torace)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+
+                        '****************PelviO
+                        If Not IsDBNull(dbRead("Pelvi")) Then
+                            OraP.SubItems.Add(IIf(CStr(dbRead("Pelvi")) = "", 0, Format(dbRead("Pelvi"), "##,#0.00")))
+                            Pelvi = ""
+                            Call CalcoloPercentile(PelviO, Format(dbRead("Pelvi"), "##,#0.00"), Pelvi, UUU, BBBB, Perc, Perc1, EPelviA)
+                            If Pelvi <> "" Then
+                                OraP.SubItems.Add(Pelvi)
+
+                            Else
+                                OraP.SubItems.Add("")
+                            End If
+                        Else
+                            OraP.SubItems.Add("")
+                            OraP.SubItems.Add("")
+                        End If
+
+                End Select
+                OraP.Tag = Trim(Format(dbRead("Data"), "dd/MM/yyyy"))
+                ' Lets the form repaint between rows while the reader stays open.
+                Application.DoEvents()
+            Loop
+            dbRead.Close()
+
+            dbRead = Nothing
+        Catch ex As Exception
+            ' Any failure, including a database error, shows the message and then End stops the
+            ' whole application.
+            MsgBox(ex.Message)
+            End
+        End Try
+
+    End Sub
+
+End Class

@@ -1,0 +1,42 @@
+using System.Collections.Generic;
+using System.Data.SqlClient;
+/// <summary>
+/// Forwards to SchedaDiabeticaNA5Base. revanno comes before codice, and both are strings, so
+/// swapped arguments still compile. getList filters by codice only.
+/// </summary>
+public class SchedaDiabeticaNA5 : SchedaDiabeticaNA5Base
+{
+    public bool elimina(string revanno, string codice)
+    {
+        return base_elimina(revanno, codice);
+    }
+ 
+    public dati_SchedaDiabeticaNA5 getItem(string revanno, string codice)
+    {
+        return base_getItem(revanno, codice);
+    }
+    public List<dati_SchedaDiabeticaNA5> getList(string codice)
+    {
+        return base_getList(codice);
+    }
+    /// <summary>
+    /// Salva l'elemento
+    /// </summary>
+    /// <param name="item"></param>
+    /// <returns></returns>
+    public bool Salva(dati_SchedaDiabeticaNA5 item)
+    {
+        return base_Salva(item);
+    }
+}
+public class dati_SchedaDiabeticaNA5 : dati_SchedaDiabeticaNA5Base
+{
+    /// <summary>
+    /// Restituisce se il dato è valido o no
+    /// </summary>
+    /// <returns></returns>
+    public bool IsValid()
+    {
+        return base_IsValid();
+    }
+}

@@ -1,0 +1,51 @@
+using System;
+
+/// <summary>
+/// Field set of one diabetes care record. Except for the strings, all members are value types, so
+/// after loading, a NULL column cannot be told apart from false, 0 or DateTime.MinValue.
+/// </summary>
+public abstract class dati_SchedaDiabeticaBase
+{
+
+	public virtual string revanno { get; set; }
+	public virtual string codice { get; set; }
+	public virtual bool fumo { get; set; }
+	public virtual byte tipodiabete { get; set; }
+	public virtual byte gestione { get; set; }
+	public virtual byte terapia { get; set; }
+	public virtual byte ipoglicemizzanti { get; set; }
+	public virtual byte ipertensione { get; set; }
+	public virtual byte dislipidemie { get; set; }
+	public virtual byte cardiopatia { get; set; }
+	public virtual byte vasculopatia { get; set; }
+	public virtual byte arteriopatia { get; set; }
+	public virtual byte retinopatia { get; set; }
+	public virtual byte nefropatia { get; set; }
+	public virtual byte neuropatia { get; set; }
+	public virtual byte piedediabetico { get; set; }
+	public virtual byte distrofie { get; set; }
+	public virtual byte statine { get; set; }
+	public virtual byte antipertensivi { get; set; }
+	public virtual byte antiaggreganti { get; set; }
+	public virtual string altro { get; set; }
+	public virtual int dosaggiohb { get; set; }
+	public virtual int bmi { get; set; }
+	public virtual DateTime datapiano { get; set; }
+	public virtual DateTime datarevisione { get; set; }
+	public virtual DateTime datahb { get; set; }
+	public virtual DateTime databmi { get; set; }
+
+	/// <summary>
+	/// Only the key fields are checked: both must be non-null and non-empty. Whitespace-only values
+	/// pass, and no other field is examined.
+	/// </summary>
+	protected bool base_IsValid()
+	{
+		if (String.IsNullOrEmpty(Convert.ToString(revanno)) || String.IsNullOrEmpty(Convert.ToString(codice)))
+		{
+			return false;
+		}
+		return true;
+	}
+
+}
