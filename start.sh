@@ -1,0 +1,30 @@
+#!/usr/bin/env bash
+# ./start.sh NAME [ARGS...]: builds if needed, starts the stand-ins the program needs, creates missing catalogs,
+# writes missing ini files and runs the program under mono with ARGS as its command line.
+set -u
+cd "$(dirname "$0")"
+. ./tools/env.sh
+name=${1:-}; shift || true
+case "$name" in
+  slktoxls) proj=003_SlkToXls/src/SlkToXls.csproj; exe=SlkToXls.exe; standins=0 ;;
+  dorvonor) proj=007_DorvoNor/src/DorvoNor.csproj; exe=dorvonor.exe; standins=1 ;;
+  servizi) proj=004_ServiziTelematici/src/ServiziTelematici.vbproj; exe=ServiziTelematici.exe; standins=1 ;;
+  aggiornamento) proj=002_AggiornamentoDordalix/src/AggiornamentoDordalix.vbproj; exe=AggiornamentoDordalix.exe; standins=1 ;;
+  mirafen) proj=005_MiraFen/src/MiraFen.vbproj; exe=MiraFen.exe; standins=1 ;;
+  *) echo "usage: ./start.sh slktoxls|dorvonor|servizi|aggiornamento|mirafen [ARGS...]"; exit 2 ;;
+esac
+if ! grep -q "$(basename "$proj")" Program.sln 2>/dev/null; then echo "$name: this part is not built yet (see README)"; exit 2; fi
+out=$(dirname "$proj")/bin/Debug/net48
+[ -f "$out/$exe" ] || dotnet build Program.sln -nologo -v q || exit 1
+started=()
+if [ $standins = 1 ]; then
+  start_standins "$PWD/.run/db"
+  [ ${#started[@]} -gt 0 ] && echo "stand-ins started (PIDs ${started[*]}); they keep running for the next start"
+  medico=${MEDICO:-MED001}
+  for catalog in datibase:datibase applicationdata:applicationdata DB$medico:medico; do
+    [ -f ".run/db/${catalog%%:*}.db" ] || mono tools/CreateDb/bin/Debug/net48/CreateDb.exe 127.0.0.1,$SQLSERVER_PORT "${catalog%%:*}" "db/${catalog##*:}.sql" || exit 1
+  done
+fi
+[ $standins = 0 ] && exec mono "$out/$exe" "$@"
+runner=(mono); [ -z "${DISPLAY:-}" ] && runner=(xvfb-run -a mono)
+cd "$out" && exec "${runner[@]}" "$exe" "$@"

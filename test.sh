@@ -1,0 +1,28 @@
+#!/usr/bin/env bash
+# Builds Program.sln, starts the stand-ins, runs every test assembly under tests/ with xunit.runner.console under
+# xvfb-run mono, stops what it started, and ends with one line "N passed, N failed".
+set -u
+cd "$(dirname "$0")"
+. ./tools/env.sh
+dotnet build Program.sln -nologo -v q || { echo "build failed"; echo "0 passed, 1 failed"; exit 1; }
+started=()
+trap 'for p in "${started[@]}"; do kill "$p" 2>/dev/null; done' EXIT
+TEST_DB_DIR=$(mktemp -d)
+start_standins "$TEST_DB_DIR"
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe 2>/dev/null)
+results=$(mktemp -d)
+for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
+  [ -f "$dll" ] || continue
+  name=$(basename "$dll" .dll)
+  echo "== $name"
+  (cd "$(dirname "$dll")" && xvfb-run -a mono "$runner" "$(basename "$dll")" -noappdomain -xml "$results/$name.xml")
+done
+python3 - "$results" <<'PY'
+import sys, glob, xml.etree.ElementTree as ET
+p = f = 0
+for x in glob.glob(sys.argv[1] + "/*.xml"):
+    for a in ET.parse(x).getroot().iter("assembly"):
+        p += int(a.get("passed", 0)); f += int(a.get("failed", 0)) + int(a.get("errors", 0))
+print(f"{p} passed, {f} failed")
+sys.exit(1 if f or not p else 0)
+PY
