@@ -15,10 +15,11 @@ case "$name" in
 esac
 if ! grep -q "$(basename "$proj")" Program.sln 2>/dev/null; then echo "$name: this part is not built yet (see README)"; exit 2; fi
 out=$(dirname "$proj")/bin/Debug/net48
-[ -f "$out/$exe" ] || dotnet build Program.sln -nologo -v q || exit 1
+build_win32; [ -f "$out/$exe" ] || dotnet build Program.sln -nologo -v q || exit 1
 started=()
 if [ $standins = 1 ]; then
   start_standins "$PWD/.run/db"
+  start_printer
   [ ${#started[@]} -gt 0 ] && echo "stand-ins started (PIDs ${started[*]}); they keep running for the next start"
   medico=${MEDICO:-MED001}
   for catalog in datibase:datibase applicationdata:applicationdata DB$medico:medico; do

@@ -4,18 +4,20 @@
 set -u
 cd "$(dirname "$0")"
 . ./tools/env.sh
-dotnet build Program.sln -nologo -v q || { echo "build failed"; echo "0 passed, 1 failed"; exit 1; }
+build_win32 && dotnet build Program.sln -nologo -v q || { echo "build failed"; echo "0 passed, 1 failed"; exit 1; }
 started=()
 trap 'for p in "${started[@]}"; do kill "$p" 2>/dev/null; done' EXIT
 TEST_DB_DIR=$(mktemp -d)
 start_standins "$TEST_DB_DIR"
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe 2>/dev/null)
+start_printer
+runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
 results=$(mktemp -d)
-for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
-  [ -f "$dll" ] || continue
-  name=$(basename "$dll" .dll)
+for proj in $(grep -oE 'tests[\\/][^"]*\.Tests\.(cs|vb)proj' Program.sln | tr '\\' /); do
+  name=$(basename "${proj%.*}"); dll=$(dirname "$proj")/bin/Debug/net48/$name.dll
   echo "== $name"
-  (cd "$(dirname "$dll")" && xvfb-run -a mono "$runner" "$(basename "$dll")" -noappdomain -xml "$results/$name.xml")
+  # the runner sits beside the tests, so the program's folder (Application.StartupPath) is the test's output folder
+  cp -n "$runner"/*.* "$(dirname "$dll")"/
+  (cd "$(dirname "$dll")" && xvfb-run -a mono xunit.console.exe "$name.dll" -noappdomain -xml "$results/$name.xml")
 done
 python3 - "$results" <<'PY'
 import sys, glob, xml.etree.ElementTree as ET

@@ -15,14 +15,14 @@ namespace HL7SDK.Cda
     [GuidAttribute("ed6fdbff-0948-4680-827a-ae2976506156")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IED : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IBIN, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
+    public interface IED : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IBIN, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
     {
         /// <summary>
         /// Rappresenta l\'oggetto collezione: ChildObjects
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
 
         /// <summary>
         /// Raw bytes of the integrity check. The algorithm that produced them is held separately in

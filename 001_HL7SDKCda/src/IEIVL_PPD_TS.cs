@@ -11,14 +11,14 @@ namespace HL7SDK.Cda
     [GuidAttribute("77750fb9-5679-4aec-b420-9de27a25ea99")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IEIVL_PPD_TS : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ISXCM_PPD_TS, HL7SDK.Cda.IPPD_TS, HL7SDK.Cda.ITS, HL7SDK.Cda.IQTY, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
+    public interface IEIVL_PPD_TS : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ISXCM_PPD_TS, HL7SDK.Cda.IPPD_TS, HL7SDK.Cda.ITS, HL7SDK.Cda.IQTY, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
     {
         /// <summary>
         /// Rappresenta l\'oggetto collezione: ChildObjects
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

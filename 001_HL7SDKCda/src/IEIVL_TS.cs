@@ -11,14 +11,14 @@ namespace HL7SDK.Cda
     [GuidAttribute("2eced17a-bc80-41bc-b8d3-8573aa9981a7")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IEIVL_TS : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ISXCM_TS, HL7SDK.Cda.ITS, HL7SDK.Cda.IQTY, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
+    public interface IEIVL_TS : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ISXCM_TS, HL7SDK.Cda.ITS, HL7SDK.Cda.IQTY, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
     {
         /// <summary>
         /// Rappresenta l\'oggetto collezione: ChildObjects
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

@@ -11,14 +11,14 @@ namespace HL7SDK.Cda
     [GuidAttribute("e85dd8be-619d-49df-bf83-7abe64aa3828")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IEN : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
+    public interface IEN : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
     {
         /// <summary>
         /// Rappresenta l\'oggetto collezione: ChildObjects
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

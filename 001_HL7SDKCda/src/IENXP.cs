@@ -15,14 +15,14 @@ namespace HL7SDK.Cda
     [GuidAttribute("dc23286f-d685-4619-ae46-7c81bb65724d")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IENXP : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IST, HL7SDK.Cda.IED, HL7SDK.Cda.IBIN, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
+    public interface IENXP : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IST, HL7SDK.Cda.IED, HL7SDK.Cda.IBIN, HL7SDK.Cda.IANY, HL7SDK.Cda.IDataTypeElement
     {
         /// <summary>
         /// Rappresenta l\'oggetto collezione: ChildObjects
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

@@ -11,14 +11,14 @@ namespace HL7SDK.Cda
     [GuidAttribute("4360b98c-445f-45c4-903b-8b7f481571d4")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IEntity : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
+    public interface IEntity : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
     {
         /// <summary>
         /// Rappresenta l\'oggetto collezione: ChildObjects
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

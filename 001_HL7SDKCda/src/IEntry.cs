@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
     [GuidAttribute("48e94811-a309-4fce-a021-1c4f2cf80189")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IEntry : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
+    public interface IEntry : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
     {
         /// <summary>
         /// Rappresenta l\'elemento non modellato della classe: Any
@@ -35,7 +35,7 @@ namespace HL7SDK.Cda
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
     [GuidAttribute("c02c07f3-4ccb-436f-8fe1-9fe3d2a283ab")]
     [InterfaceTypeAttribute(ComInterfaceType.InterfaceIsDual)]
     [ComVisibleAttribute(true)]
-    public interface IEntryRelationship : HL7SDK.Cda.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
+    public interface IEntryRelationship : HL7SDK.IHL73Object, HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
     {
         /// <summary>
         /// Rappresenta l\'elemento non modellato della classe: Any
@@ -33,7 +33,7 @@ namespace HL7SDK.Cda
         /// </summary>
         [DispId(2000)]
         [Browsable(false)]
-        HL7SDK.Cda.IHL73ObjectCollection ChildObjects {get;}
+        HL7SDK.IHL73ObjectCollection ChildObjects {get;}
         
         /// <summary>
         /// Restituisce la rappresentazione Xml dell\'istanza corrente.

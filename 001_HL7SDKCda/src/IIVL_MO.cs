@@ -51,7 +51,7 @@ namespace HL7SDK.Cda
 		/// would round. It defaults to 0 when omitted.
 		/// </summary>
 		IIVL_MO Init(
-			decimal Value = 0m,
+			[Optional]decimal Value,
 			[Optional]IIVXB_MO low,
 			[Optional]IIVXB_MO high,
 			[Optional]IMO width,

@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("04A8B261-7A38-4b79-B2B5-CF26D29F6E3D")]
-	public interface IREALCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IREAL>
+	public interface IREALCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IREAL>
 	{   
 		/// <summary>
 		/// Id -4 lets COM clients enumerate this collection with For Each.

@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("03072080-5D6F-4899-9FF2-149DB6A1FF5E")]
-	public interface IRTO_MO_PQ : HL7SDK.ICDAObject, HL7SDK.Cda.IQTY
+	public interface IRTO_MO_PQ : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IQTY
   {
 		[DispId(1000)]
 		bool Equals(

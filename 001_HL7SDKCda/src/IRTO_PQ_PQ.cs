@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("3FF26BC3-659E-48CC-A08A-69EE2D96D81B")]
-	public interface IRTO_PQ_PQ : HL7SDK.ICDAObject, HL7SDK.Cda.IQTY
+	public interface IRTO_PQ_PQ : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IQTY
 	{
 		/// <summary>
 		/// The other object is marshaled as IDispatch, so COM clients pass an automation object.

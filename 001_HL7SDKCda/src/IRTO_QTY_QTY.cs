@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("78448AA5-065D-4154-81BB-28A82901480A")]
-	public interface IRTO_QTY_QTY : HL7SDK.ICDAObject, HL7SDK.Cda.IQTY
+	public interface IRTO_QTY_QTY : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IQTY
 	{
 		[DispId(1000)]
 		bool Equals(

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("A6C767C8-92C9-4329-9228-1CC29B02BA5D")]
-	public interface IRecordTarget : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IRecordTarget : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

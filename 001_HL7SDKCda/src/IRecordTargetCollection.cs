@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("CF4331BC-7F0B-45e4-AF99-FB1B8551AE33")]
-	public interface IRecordTargetCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRecordTarget>
+	public interface IRecordTargetCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRecordTarget>
 	{   
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();

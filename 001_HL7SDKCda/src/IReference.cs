@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("D9DF6A1E-178F-4533-A1A9-31A7417D1132")]
-	public interface IReference : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IReference : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

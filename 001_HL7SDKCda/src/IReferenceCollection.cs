@@ -8,7 +8,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("9F5D4C8D-DA71-4619-8007-AD77DA704021")]
-	public interface IReferenceCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IReference>
+	public interface IReferenceCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IReference>
 	{   
 		/// <summary>
 		/// C# foreach over this interface binds to this non-generic method, so items arrive as

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("E30ECBA6-188D-4447-A080-BD8F8118891B")]
-	public interface IReferenceRange : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IReferenceRange : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

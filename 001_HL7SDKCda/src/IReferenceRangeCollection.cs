@@ -8,7 +8,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("C90D1CB4-D188-4268-A732-AF73369C10B5")]
-	public interface IReferenceRangeCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IReferenceRange>
+	public interface IReferenceRangeCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IReferenceRange>
 	{   
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("F67E8470-803E-4798-8A09-40CF2AB2E8FC")]
-	public interface IRegionOfInterest : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IRegionOfInterest : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

@@ -8,7 +8,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("5DA86937-3FF8-400C-BEB1-4773DDC9C33E")]
-	public interface IRegionOfInterestCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRegionOfInterest>
+	public interface IRegionOfInterestCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRegionOfInterest>
 	{   
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("08E82B71-55D5-44FC-866F-C38AD352D4B5")]
-	public interface IRegionOfInterestvalue : HL7SDK.ICDAObject, HL7SDK.Cda.IINT
+	public interface IRegionOfInterestvalue : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.IINT
 	{
 		[DispId(1000)]
 		bool Equals(

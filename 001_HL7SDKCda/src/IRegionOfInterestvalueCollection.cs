@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("CF2E0133-AECE-406C-B78A-977ACD557B74")]
-	public interface IRegionOfInterestvalueCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRegionOfInterestvalue>
+	public interface IRegionOfInterestvalueCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRegionOfInterestvalue>
 	{   
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("90C56C63-3A14-460F-8340-810E61066EAB")]
-	public interface IRelatedDocument : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IRelatedDocument : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

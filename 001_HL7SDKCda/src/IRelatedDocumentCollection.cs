@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("9F745D69-816E-49F8-8964-70E1ED71F00A")]
-	public interface IRelatedDocumentCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRelatedDocument>
+	public interface IRelatedDocumentCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRelatedDocument>
 	{   
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("EF3CF2B6-63D0-4635-80F6-A1903A6D3EC2")]
-	public interface IRelatedEntity : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IRelatedEntity : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

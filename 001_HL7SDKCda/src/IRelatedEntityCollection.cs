@@ -8,7 +8,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("CDF3AB95-EF9D-4AB9-BBED-B3AE1E002104")]
-	public interface IRelatedEntityCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRelatedEntity>
+	public interface IRelatedEntityCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRelatedEntity>
 	{   
 		/// <summary>
 		/// Id -4 is the COM new-enum id, so For Each in script clients goes through this method.

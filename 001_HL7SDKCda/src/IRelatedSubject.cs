@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("75FCA908-7F71-4542-A539-45BD569F617D")]
-	public interface IRelatedSubject : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IRelatedSubject : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     [DispId(1000)]
     bool Equals(

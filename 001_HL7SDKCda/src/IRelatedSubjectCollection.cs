@@ -12,7 +12,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("9897142A-CA24-4611-9592-A50BDFC6E4FD")]
-	public interface IRelatedSubjectCollection : HL7SDK.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRelatedSubject>
+	public interface IRelatedSubjectCollection : HL7SDK.Cda.ICDACollection, System.Collections.IEnumerable, System.Collections.Generic.IEnumerable<HL7SDK.Cda.IRelatedSubject>
 	{   
 		[DispId(-4)]
 		new IEnumerator GetEnumerator();

@@ -11,7 +11,7 @@ namespace HL7SDK.Cda
 	[ComVisible(true)]
 	[InterfaceType(ComInterfaceType.InterfaceIsDual)]
 	[Guid("EA5EE6D0-9C7D-4680-9650-86A99D3ED801")]
-	public interface IResponsibleParty : HL7SDK.ICDAObject, HL7SDK.Cda.ICDAElement
+	public interface IResponsibleParty : HL7SDK.Cda.ICDAObject, HL7SDK.Cda.ICDAElement
 	{
     /// <summary>
     /// Exposed with id 1000 and an IDispatch argument, the same as the other element interfaces, so

@@ -73,7 +73,7 @@ public class SamlMessageInspector : IClientMessageInspector
                     plaintext = w.ToString();
                     // The placeholder header name is stripped later as text, so each assertion
                     // sits directly in the header section.
-                    request.Headers.Add(MessageHeader.CreateHeader("<REMOVE>", "", assertionAsXmlElement, false));
+                    request.Headers.Add(MessageHeader.CreateHeader("REMOVE", "", assertionAsXmlElement, false));
 
 
 
@@ -84,8 +84,8 @@ public class SamlMessageInspector : IClientMessageInspector
         String s1 = request.ToString();
         // These placeholder removals must run before the namespacing steps, which expect the bare
         // assertion tags.
-        s1 = s1.Replace("<<REMOVE>>", "");
-        s1 = s1.Replace("</<REMOVE>>", "");
+        s1 = s1.Replace("<REMOVE>", "");
+        s1 = s1.Replace("</REMOVE>", "");
         s1 = s1.Replace("<AuthnContextDeclRef>http://localhost/</AuthnContextDeclRef>", "<AuthnContextDecl/><AuthenticatingAuthority/>");
         s1 = s1.Replace("\r\n          <Attribute Name=\"REMOVE\">\r\n            <AttributeValue />\r\n          </Attribute>\r\n        ", "");
 

@@ -21,7 +21,7 @@ Module Arsan
     Public conteggioErrori As Integer = 0
 
     Public patientDataWS As PatientDataService
-    Public relevationServiceWS As RelevationService
+    Public relevationServiceWS As it.bralalio.di.airRelevation.RelevationService
     Public relevationYear As Integer
 
     Public Function CalculateMD5Hash(ByVal input As String) As String

@@ -260,6 +260,7 @@ Partial Public Class frmUpgrade
         End If
 
     End Sub
+    Public m_strURL As String
     Public Function Scarica() As String
         Dim objWebRequest As WebRequest
         Dim objResponse As WebResponse

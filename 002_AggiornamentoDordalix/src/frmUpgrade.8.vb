@@ -324,7 +324,7 @@ Partial Public Class frmUpgrade
         If PrendiCampo("datibase.dbo.INVII", "DATA", "TIPO='INVIOARSAN' AND CODMED = '" & CodiceMedico & "'", sqlconn) <> "" Then
             ' Keeps date and time and puts "alle" in the space, e.g. "14/07/2009 10:30" becomes
             ' "14/07/2009 alle 10:30".
-            lblDataUltimoInvioArsan.Text = "Ultimo Invio il: " & vbCrLf & Replace(Mid(PrendiCampo("datibase.dbo.INVII", "DATA", "TIPO='INVIOARSAN' AND CODMED = '" & CodiceMedico & "'", sqlconn), 1, 16), " ", " alle ")
+            lblDataUltimoInvioArsan.Text = "Ultimo Invio il: " & vbCrLf & Strings.Replace(Mid(PrendiCampo("datibase.dbo.INVII", "DATA", "TIPO='INVIOARSAN' AND CODMED = '" & CodiceMedico & "'", sqlconn), 1, 16), " ", " alle ")
         Else
             lblDataUltimoInvioArsan.Text = ""
         End If

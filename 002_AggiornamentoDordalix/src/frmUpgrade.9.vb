@@ -153,7 +153,6 @@ Partial Public Class frmUpgrade
                 pingrolesql.Parameters.AddWithValue("@CodMed", Indir.CodiceMedico)
                 pingrolesql.Parameters.AddWithValue("@Data", CStr(CDate(scad)))
                 pingrolesql.ExecuteNonQuery()
-                Indir.sqlconn.Close()
                 scad = Indir.PrendiCampo("Blocco", "Data", "CodMed='" & Replace(Indir.CodiceMedico, "'", "''") & "'", Indir.sqlconn)
                 If IsDate(scad) Then
                     lblScad.Text = "01/" & MonthName(Month(CDate(scad))) & "/" & Year(CDate(scad))
@@ -279,6 +278,7 @@ Partial Public Class frmUpgrade
                         Indir.AltroRecapito = dtsFatture.Tables(5).Rows(0).Item(9).ToString
                         Indir.Email = dtsFatture.Tables(5).Rows(0).Item(10).ToString
                         Indir.MedicoGiovane = CBool(dtsFatture.Tables(5).Rows(0).Item(12).ToString)
+                        Indir.sqlconn.Close()
                         If Indir.MedicoGiovane Then
                             app.Open()
                             Indir.NumeroPazienti = Indir.PrendiCampo("[ANAGRAFICA PAZIENTI]", "count(*)", "(TIPOLOGIA = 'PRV' OR ((tipologia='ASS' and cessato = 0) or (tipologia='TMP' and cessato = 1) AND (DataFine='' or DataFine is null or Right(Datafine, 4) + substring(Datafine, 3, 2) + Left(Datafine, 2)>GETDATE())) AND deceduto=0 AND trasferito=0)", app)

@@ -177,7 +177,7 @@ Partial Public Class Form1
 
                     SydeZa.Zip.ZipFile(My.Application.Info.DirectoryPath & "\backup\invio_dordalix.zip", My.Application.Info.DirectoryPath & "\backup\invio.xml")
 
-                    Dim validationCallback As New RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
+                    Dim validationCallback As New Security.RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
                     ServicePointManager.ServerCertificateValidationCallback = validationCallback
                     pRicette.ClientCredentials.UserName.UserName = USER_NAME
                     pRicette.ClientCredentials.UserName.Password = PASSWORD
@@ -509,7 +509,7 @@ Partial Public Class Form1
 
                     SydeZa.Zip.ZipFile(My.Application.Info.DirectoryPath & "\backup\invio_dordalix.zip", My.Application.Info.DirectoryPath & "\backup\invio.xml")
 
-                    Dim validationCallback1 As New RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
+                    Dim validationCallback1 As New Security.RemoteCertificateValidationCallback(AddressOf ValidateServerCertificate)
                     ServicePointManager.ServerCertificateValidationCallback = validationCallback1
                     pRicette.ClientCredentials.UserName.UserName = USER_NAME
                     pRicette.ClientCredentials.UserName.Password = PASSWORD

@@ -21,7 +21,7 @@ Partial Public Class Form1
         Dim mydto As New wsStatoInviiSintetico.ElencoSinteticoStatoInviiDTO
         mydto.pinCodeIn = Convert.ToBase64String(EncryptData(gPincode))
         mydto.dataIniRange = Format(Data, "dd/MM/yyyy")
-        mydto.dataFineRange = DateAdd(DateInterval.Day, 7, DateAdd(DateInterval.Day, 1, mydto.dataIniRange))
+        mydto.dataFineRange = DateAdd(DateInterval.Day, 7, DateAdd(DateInterval.Day, 1, CDate(mydto.dataIniRange)))
 
         Dim cb As New Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
         ServicePointManager.ServerCertificateValidationCallback = cb
@@ -112,7 +112,7 @@ Partial Public Class Form1
 
         mydto.pinCodeIn = Convert.ToBase64String(EncryptData(PIN))
         mydto.dataIniRange = Format(CDate("01" & "/" & Month(dtaStato.Value) & "/" & Year(dtaStato.Value)), "dd/MM/yyyy")
-        mydto.dataFineRange = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Day, 1, mydto.dataIniRange))
+        mydto.dataFineRange = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Day, 1, CDate(mydto.dataIniRange)))
         Dim cb As New Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate2)
 
         ServicePointManager.ServerCertificateValidationCallback = cb

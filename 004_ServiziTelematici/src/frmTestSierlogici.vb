@@ -425,7 +425,7 @@ Public Class frmTestSierlogici
             DataNascita = Giorno & "/" & MeseLitt & "/" & Anno
         End If
 
-        Eta = DateDiff(DateInterval.Year, DataNascita, Date.Today())
+        Eta = DateDiff(DateInterval.Year, CDate(DataNascita), Date.Today())
 
         cn.ConnectionString = "Persist Security Info=True; User ID=sa;Password=YOUR_DB_PASSWORD; Data Source= " & gPercorso & ";Initial Catalog=datibase;Connection Timeout=300"
         cn.Open()

@@ -274,11 +274,9 @@ uscita:
             Dim GiornoBambino As Integer
             Dim sqlconn2 As New SqlClient.SqlConnection(ConnStrDBMEdico)
             If CodicePaziente <> "" Then
-                ' Parsing uses the invariant culture. A code that is not a whole number throws,
-                ' which ends the application through the Catch.
-                Dim CodiceNumerico As Long = Long.Parse(CodicePaziente, Globalization.CultureInfo.InvariantCulture)
+                ' The code comes as MyID does, wrapped in single quotes.
                 sqlconn2.Open()
-                Call GestioneEtaPediatri(PrendiCampo("[Anagrafica Pazienti]", "Datanascita", "Codice=" & CodiceNumerico.ToString(Globalization.CultureInfo.InvariantCulture), sqlconn2), Data, AnnoBambino, MeseBambino, GiornoBambino)
+                Call GestioneEtaPediatri(PrendiCampo("[Anagrafica Pazienti]", "Datanascita", "Codice=" & CodicePaziente, sqlconn2), Data, AnnoBambino, MeseBambino, GiornoBambino)
                 sqlconn2.Close()
             Else
                 sqlconn2.Open()

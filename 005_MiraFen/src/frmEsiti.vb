@@ -838,12 +838,12 @@ Public Class frmEsiti
 
             sqlConnData.Open()
             If TipoEsito = 7 Or TipoEsito = 2 Or TipoEsito = 3 Then
-                sqlQry = "INSERT INTO EsitiEsamiLab VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
+                sqlQry = "INSERT INTO EsitiEsamiLab (DataPresc, CodicePaz, CodiceEsame, Laboratorio, DataEff, DataReg, RisNum, RisTesto, ValMin, ValMax, TIME_UPDATE, USER_UPDATE, Pr) VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
             Else
                 If TipoEsito = 0 Or TipoEsito = 6 Or TipoEsito = 5 Or TipoEsito = 4 Or TipoEsito = 8 Or TipoEsito = 9 Or TipoEsito = 10 Then
-                    sqlQry = "INSERT INTO REFERTI VALUES(@CodicePrestazioneOLD,'" & Date.Today & "',@DataPresc, '', '', '" & indir.gCodMED & "','" & Date.Today & "','" & indir.gCodMED & "','')"
+                    sqlQry = "INSERT INTO REFERTI (Codice, DataReg, DataEff, Ospedale, Referto, MedPresc, TIME_UPDATE, USER_UPDATE, Esito) VALUES(@CodicePrestazioneOLD,'" & Date.Today & "',@DataPresc, '', '', '" & indir.gCodMED & "','" & Date.Today & "','" & indir.gCodMED & "','')"
                 Else
-                    sqlQry = "INSERT INTO EsitiEsamiLab VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
+                    sqlQry = "INSERT INTO EsitiEsamiLab (DataPresc, CodicePaz, CodiceEsame, Laboratorio, DataEff, DataReg, RisNum, RisTesto, ValMin, ValMax, TIME_UPDATE, USER_UPDATE, Pr) VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
                 End If
             End If
 

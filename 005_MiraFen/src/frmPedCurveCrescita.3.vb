@@ -269,7 +269,7 @@ Partial Public Class frmPedCurveCrescita
             ' Rows come newest visit first.
             sqlcmd = New SqlCommand("SELECT * From PedCurveGrafici Where codice= @codice" & _
                     " Order by Data desc", sqlconnDB)
-            sqlcmd.Parameters.AddWithValue("@codice", MyID)
+            sqlcmd.Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))
 
             dbRead = sqlcmd.ExecuteReader
             Do While dbRead.Read

@@ -171,13 +171,13 @@ Partial Public Class frmPedCurveCrescita
             VediPresuntaAltezza()
             ' Up to 24 months of age uses optPeriodo, and 25 to 36 months uses optPeriodo1. Older
             ' children get a custom range built around their current age.
-            If DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) <= 24 Then
+            If DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) <= 24 Then
                 optPeriodo.Checked = True
 
-            ElseIf DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) <= 36 Then
+            ElseIf DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) <= 36 Then
                 optPeriodo1.Checked = True
 
-            ElseIf DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) > 36 And DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) <= 108 Then
+            ElseIf DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) > 36 And DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) <= 108 Then
                 optPeriodo5.Checked = True
                 Label1.Visible = True
                 cmbPeriodo.Visible = True
@@ -185,11 +185,11 @@ Partial Public Class frmPedCurveCrescita
                 PopolaPeriodo(0)
                 ' The window is plus or minus 24 months, using indices into the 0-216 month list.
                 ' For example, a child of 60 months gets a range from 36 to 84.
-                cmbDA.SelectedIndex = DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) - 24
-                cmbA.SelectedIndex = DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) + 24
+                cmbDA.SelectedIndex = DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) - 24
+                cmbA.SelectedIndex = DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) + 24
 
 
-            ElseIf DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) > 108 And DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) < 190 Then
+            ElseIf DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) > 108 And DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) < 190 Then
                 optPeriodo5.Checked = True
                 Label1.Visible = True
                 cmbPeriodo.Visible = True
@@ -197,9 +197,9 @@ Partial Public Class frmPedCurveCrescita
                 PopolaPeriodo(1)
                 ' DateDiff by Year counts calendar-year boundaries crossed, not completed years.
                 ' The window is plus or minus 2 on the 0-18 year list.
-                cmbDA.SelectedIndex = DateDiff(DateInterval.Year, MDIMenuold.lblDataNascita.Text, Date.Today) - 2
-                cmbA.SelectedIndex = DateDiff(DateInterval.Year, MDIMenuold.lblDataNascita.Text, Date.Today) + 2
-            ElseIf DateDiff(DateInterval.Month, MDIMenuold.lblDataNascita.Text, Date.Today) >= 190 Then
+                cmbDA.SelectedIndex = DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) - 2
+                cmbA.SelectedIndex = DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) + 2
+            ElseIf DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) >= 190 Then
                 optPeriodo5.Checked = True
                 Label1.Visible = True
                 cmbPeriodo.Visible = True
@@ -207,8 +207,8 @@ Partial Public Class frmPedCurveCrescita
                 PopolaPeriodo(1)
                 ' The range ends at the current year count because the year list stops at index
                 ' 18.
-                cmbDA.SelectedIndex = DateDiff(DateInterval.Year, MDIMenuold.lblDataNascita.Text, Date.Today) - 2
-                cmbA.SelectedIndex = DateDiff(DateInterval.Year, MDIMenuold.lblDataNascita.Text, Date.Today)
+                cmbDA.SelectedIndex = DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) - 2
+                cmbA.SelectedIndex = DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today)
 
             End If
 
@@ -229,8 +229,8 @@ Partial Public Class frmPedCurveCrescita
             ' With no family group, both parents' heights come only from the Tunner row keyed on
             ' the child's code.
             If FF = "-1" Or FF = "" Then
-                AltezzaMadre = PrendiCampo("Tunner", "AltezzaMadre", "codice=" & MyID, sqlconnDB)
-                AltezzaPadre = PrendiCampo("Tunner", "AltezzaPadre", "codice=" & MyID, sqlconnDB)
+                AltezzaMadre = Val(PrendiCampo("Tunner", "AltezzaMadre", "codice=" & MyID, sqlconnDB))
+                AltezzaPadre = Val(PrendiCampo("Tunner", "AltezzaPadre", "codice=" & MyID, sqlconnDB))
             Else
                 ' Every member sharing the family code is scanned. Each adult over 18 who is not a
                 ' child is treated as father if male or mother if female. When several rows match,

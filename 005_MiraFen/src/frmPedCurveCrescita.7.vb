@@ -48,7 +48,7 @@ Partial Public Class frmPedCurveCrescita
             ' the date part, the same form the UPDATE and INSERT use, so the count matches the row
             ' they write.
             Dim sqlcomm As New SqlCommand("SELECT COUNT(Codice) as Conta From PedCurveGrafici Where codice= @codice and Data=@data", sqlconnDB)
-            sqlcomm.Parameters.AddWithValue("@codice", MyID)
+            sqlcomm.Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))
             sqlcomm.Parameters.AddWithValue("@data", CStr(Me.DTData.Value.Date))
             Dim dtr As SqlDataReader = sqlcomm.ExecuteReader
             Dim connMe As New SqlConnection(ConnStrDBMEdico)
@@ -94,7 +94,7 @@ Partial Public Class frmPedCurveCrescita
                     .Parameters.AddWithValue("@pelvi", ValoreParametro(txtPelvi.Text))
                     .Parameters.AddWithValue("@bmi", ValoreParametro(tmp))
                     .Parameters.AddWithValue("@data", CStr(Me.DTData.Value.Date))
-                    .Parameters.AddWithValue("@codice", MyID)
+                    .Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))
                     .ExecuteNonQuery()
                     Call PulisciCampi()
                 End With
@@ -103,13 +103,12 @@ Partial Public Class frmPedCurveCrescita
                 With cmdmia
                     .CommandTimeout = 0
                     .Connection = sqlconnDB
-                    ' The INSERT has no column list, so the values must follow the table's column
-                    ' order exactly. Adding, removing or reordering a column in PedCurveGrafici
-                    ' breaks this statement.
-                    .CommandText = "INSERT INTO PedCurveGrafici VALUES (NewID(), @codice,@data,@lunghezza,@peso,@cranica," & ImpostaData() & ",@utente, @bmi, @addome, @tronco, @gamba, @torace, @pelvi)"
+                    ' The column list names the values in order; the table's later columns
+                    ' (TIME_SINC) stay NULL.
+                    .CommandText = "INSERT INTO PedCurveGrafici (UID, Codice, Data, Lunghezza, Peso, Cranica, TIME_UPDATE, USER_UPDATE, BMI, Addome, Tronco, Gamba, Torace, Pelvi) VALUES (NewID(), @codice,@data,@lunghezza,@peso,@cranica," & ImpostaData() & ",@utente, @bmi, @addome, @tronco, @gamba, @torace, @pelvi)"
                     ' SqlClient binds parameters by name, so the order of the AddWithValue calls
                     ' need not match the placeholders in the text.
-                    .Parameters.AddWithValue("@codice", MyID)
+                    .Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))
                     .Parameters.AddWithValue("@data", CStr(Me.DTData.Value.Date))
                     .Parameters.AddWithValue("@lunghezza", ValoreParametro(txtLung.Text))
                     .Parameters.AddWithValue("@peso", ValoreParametro(txtPeso.Text))

@@ -1020,7 +1020,7 @@ Partial Public Class frmPedCurveCrescita
             ' The birth date goes in as label text, so SQL Server converts it to a date under the
             ' connection's date-format setting.
             cmd.Parameters.AddWithValue("@DataNascita", MDIMenuold.lblDataNascita.Text)
-            cmd.Parameters.AddWithValue("@Codice", MyID)
+            cmd.Parameters.AddWithValue("@Codice", Replace(MyID, "'", ""))
             ' ExecuteReader needs sqlconnDB to be open already; this method neither opens nor
             ' closes it.
             Dim myReader As SqlDataReader = cmd.ExecuteReader()

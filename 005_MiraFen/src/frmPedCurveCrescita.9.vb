@@ -66,7 +66,7 @@ Partial Public Class frmPedCurveCrescita
                 ' Matches on patient code and date only, so every row of this patient with that
                 ' date is removed.
                 adapter.CommandText = "DELETE FROM PedCurveGrafici WHERE Codice=@Codice AND Data=@Data"
-                adapter.Parameters.AddWithValue("@Codice", MyID)
+                adapter.Parameters.AddWithValue("@Codice", Replace(MyID, "'", ""))
                 adapter.Parameters.AddWithValue("@Data", lstDatiCurve.SelectedItems(0).Text)
                 adapter.ExecuteNonQuery()
                 ' The list and chart are reloaded from the database so they no longer show the

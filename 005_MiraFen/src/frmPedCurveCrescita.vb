@@ -44,7 +44,6 @@ Partial Public Class frmPedCurveCrescita
         Dim sqlMyRead As SqlClient.SqlDataReader
         Try
             'cerco se il paziente è già presente in anagrafica dei pazienti
-            indir.MyID = "'XXXYYY00A01Z000K'"
             pazCognome = ""
             indirizzoPaziente = ""
             pazSesso = ""

@@ -1,5 +1,6 @@
 using System.Collections.Generic;
 using KSql;
+using RalreNia;
 
 public class Pressione : PressioneBase
 {

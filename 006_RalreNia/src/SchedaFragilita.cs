@@ -1,5 +1,6 @@
 using System.Collections.Generic;
 using System.Data.SqlClient;
+using RalreNia;
 /// <summary>
 /// Forwards to SchedaFragilitaBase. Key order is anno then cf, the reverse of tables keyed by
 /// codice and anno. getList takes an int codice rather than cf.

@@ -1,5 +1,6 @@
 using System.Collections.Generic;
 using System.Data.SqlClient;
+namespace RalreNia {
 /// <summary>
 /// Forwards to SchedaFragilitaComunicazioneBase. Key order is anno then cf, the reverse of tables
 /// keyed by codice and anno. getList takes an int codice rather than cf.
@@ -39,4 +40,5 @@ public class dati_SchedaFragilitaComunicazione : dati_SchedaFragilitaComunicazio
     {
         return base_IsValid();
     }
+}
 }

@@ -1,6 +1,10 @@
 using System;
 using System.Data.SqlClient;
 using System.Data;
+    /// <summary>
+    /// Instance name of the database utility class, which some wrappers hold as a field.
+    /// </summary>
+    public class Database { }
     public static class database
     {
         static string codice_medico_db;
@@ -215,7 +219,7 @@ using System.Data;
         /// CheckNull(0, 0) gives DBNull.Value and CheckNull(5, 0) gives 5. DateTime values compare
         /// only their year with the comparator.
         /// </summary>
-        public static object CheckNull(object valore, object nullcomparator)
+        public static object CheckNull(object valore, object defaultOutput)
         {
 
 
@@ -224,14 +228,14 @@ using System.Data;
             if (valore.GetType().Name != "DateTime")
             {
 
-                if (valore.ToString() != nullcomparator.ToString())
+                if (valore.ToString() != defaultOutput.ToString())
                     return valore;
                 else
                     return DBNull.Value;
             }
             else
             {
-                if (((DateTime)valore).Year != Convert.ToInt32(nullcomparator))
+                if (((DateTime)valore).Year != Convert.ToInt32(defaultOutput))
                     return valore;
                 else
                     return null;

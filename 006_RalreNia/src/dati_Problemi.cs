@@ -1,5 +1,6 @@
 using System;
 using System.Data.SqlClient;
+using RalreNia;
 public class dati_Problemi : dati_ProblemiBase
 {
     public string icd9cm_code;

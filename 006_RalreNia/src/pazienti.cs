@@ -622,7 +622,7 @@ public class pazienti
         cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
         cmd.Parameters["codice"].Value = cf;
 
-        database.Execute(ref cmd);
+        database.ExecuteNoClose(ref cmd);
 
 
 

@@ -1,4 +1,4 @@
-// Runs a T-SQL script, batch by batch (batches split on GO lines), against a catalog: CreateDb <server> <catalog> <script>
+// Creates a catalog and runs a T-SQL script in it, batch by batch (batches split on GO lines), against a catalog: CreateDb <server> <catalog> <script>
 using System;
 using System.Data.SqlClient;
 using System.IO;
@@ -13,8 +13,14 @@ static class Program
             Console.Error.WriteLine("usage: CreateDb <server> <catalog> <script.sql>");
             return 2;
         }
-        string connectionString = "Data Source=" + args[0] + ";Initial Catalog=" + args[1] + ";User ID=sa;Password=sa";
-        using (var connection = new SqlConnection(connectionString))
+        string server = "Data Source=" + args[0] + ";User ID=sa;Password=sa;Pooling=false;Initial Catalog=";
+        using (var master = new SqlConnection(server + "master"))
+        using (var create = new SqlCommand("CREATE DATABASE [" + args[1] + "]", master))
+        {
+            master.Open();
+            create.ExecuteNonQuery();
+        }
+        using (var connection = new SqlConnection(server + args[1]))
         {
             connection.Open();
             foreach (string batch in Regex.Split(File.ReadAllText(args[2]), @"^\s*GO\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))

@@ -69,7 +69,7 @@ namespace HL7SDK {
         new IEnumerator GetEnumerator();
     }
 
-    internal delegate void TraverserEventHandler(HL73Object item);
+    internal delegate void TraverserEventHandler(IHL73Object item);
 }
 
 namespace HL7SDK.Cda {

@@ -130,10 +130,10 @@ namespace PridaLix
             }
             catch (Exception e)
             {
-                // The offline case is recognised only by the message text, so the outcome depends
-                // on the wording and language of the exception message. Only these two cases
-                // return false and keep the file for a later pass.
-                if (e.Message.StartsWith("Nessun endpoint") || e.Message.ToLower().Contains("timeout"))
+                // The offline case is recognised by the exception type (no endpoint listening) or
+                // by the message text. Only these cases return false and keep the file for a later
+                // pass.
+                if (e is System.ServiceModel.EndpointNotFoundException || e.Message.StartsWith("Nessun endpoint") || e.Message.ToLower().Contains("timeout"))
                 {
                     OnLogEvent(new MyEventArgs("Impossibile raggiungere i server del SIST", null, null));
                     isFSEOnline = false;
@@ -832,7 +832,7 @@ namespace PridaLix
                     }
                     catch (Exception exx)
                     {
-                        if (exx.Message.StartsWith("Nessun endpoint"))
+                        if (exx is System.ServiceModel.EndpointNotFoundException || exx.Message.StartsWith("Nessun endpoint"))
                         {
                             OnFocusRequest(null);
                             DialogResult result = MessageBox.Show("Impossibile stabilire una connessione con il SIST Telbelia, verificare il collegamento ad internet e la connessione VPN al servizio regionale.\nClicca 'riprova' per ritentare l'operazione, 'annulla' per procedere senza connessione al SIST.", "Connettore SIST", MessageBoxButtons.RetryCancel);
@@ -1012,7 +1012,7 @@ namespace PridaLix
                                 // Only an unreachable endpoint or a timeout switches to offline.
                                 // Offline mode then holds for the remaining recipes of this call,
                                 // and any other error ends the call with its message.
-                                if (exxxx.Message.StartsWith("Nessun endpoint") || (exxxx.Message.ToLower().Contains("timeout")))
+                                if (exxxx is System.ServiceModel.EndpointNotFoundException || exxxx.Message.StartsWith("Nessun endpoint") || (exxxx.Message.ToLower().Contains("timeout")))
                                 {
                                     online = false;
                                 }
@@ -1586,7 +1586,7 @@ namespace PridaLix
             string msg = "";
             // A missing endpoint is reported as a VPN problem. Otherwise the inner message is
             // preferred, and the text is both stored and logged.
-            if (!ex.Message.StartsWith("Nessun endpoint"))
+            if (!(ex is System.ServiceModel.EndpointNotFoundException || ex.Message.StartsWith("Nessun endpoint")))
             {
                 if (ex.InnerException != null)
                     msg = "Errore: " + ex.InnerException.Message;

@@ -76,7 +76,7 @@ Namespace wsSchedeGIDiabetePazienti
             ' above. The flattened and wrapped forms therefore share one path to the channel.
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.doWriteExemptionCodeResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).doWriteExemptionCode(inValue)
             ' Unwraps the single return element of the response message.
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -111,7 +111,7 @@ Namespace wsSchedeGIDiabetePazienti
             inValue.MMGCodFisc = MMGCodFisc
             inValue.patientAnagraficData = patientAnagraficData
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.doWriteAnagraficDataResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).doWriteAnagraficData(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -143,7 +143,7 @@ Namespace wsSchedeGIDiabetePazienti
             inValue.citizenId = citizenId
             inValue.enrollDate = enrollDate
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.doWritePatientEnrollmentDateResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).doWritePatientEnrollmentDate(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -174,7 +174,7 @@ Namespace wsSchedeGIDiabetePazienti
             inValue.MMGCodFisc = MMGCodFisc
             inValue.patientComplications = patientComplications
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.doWriteComplicationsResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).doWriteComplications(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -202,7 +202,7 @@ Namespace wsSchedeGIDiabetePazienti
         Public Function getVersion() As String
             Dim inValue As ServiziTelematici.wsSchedeGIDiabetePazienti.getVersion = New ServiziTelematici.wsSchedeGIDiabetePazienti.getVersion()
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.getVersionResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).getVersion(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -229,7 +229,7 @@ Namespace wsSchedeGIDiabetePazienti
             inValue.MMGCodFisc = MMGCodFisc
             inValue.patientAnamnesticData = patientAnamnesticData
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.doWriteAnamnesticDataResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).doWriteAnamnesticData(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -261,7 +261,7 @@ Namespace wsSchedeGIDiabetePazienti
             inValue.citizenId = citizenId
             inValue.disenrollDate = disenrollDate
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.doWritePatientDisenrollmentDateResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).doWritePatientDisenrollmentDate(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -294,7 +294,7 @@ Namespace wsSchedeGIDiabetePazienti
             Dim retVal As ServiziTelematici.wsSchedeGIDiabetePazienti.getAuthorizationTokenResponse = CType(Me,ServiziTelematici.wsSchedeGIDiabetePazienti.PatientDataWebService).getAuthorizationToken(inValue)
             ' The token is returned as is. Nothing here caches it or tracks its lifetime, so
             ' callers must keep it and pass it to each write.
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _

@@ -1,0 +1,13 @@
+// Stand-in for the remote web services the programs call, one file per service, on the local web-service address
+// (http://127.0.0.1:8090/ unless --urls or ASPNETCORE_URLS says otherwise). SIST is under /sist/, Sistema TS under /sistemats/.
+using SistStandIn;
+using SistemaTsStandIn;
+
+var builder = WebApplication.CreateBuilder(args);
+if (string.IsNullOrEmpty(builder.Configuration["urls"]) && string.IsNullOrEmpty(Environment.GetEnvironmentVariable("ASPNETCORE_URLS")))
+    builder.WebHost.UseUrls("http://127.0.0.1:8090");
+builder.Logging.SetMinimumLevel(LogLevel.Warning);
+var app = builder.Build();
+app.MapSist();
+app.MapSistemaTs();
+app.Run();

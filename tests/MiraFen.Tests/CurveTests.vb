@@ -1,0 +1,166 @@
+Imports MiraFen
+Imports Xunit
+
+''' <summary>
+''' The growth-curves window (frmPedCurveCrescita) opened by the host for a child, as from
+''' "-CurveDotNet|codice|data": measurements saved and deleted, percentile bands and the age at the
+''' 50th percentile from the reference rows, the expected adult height from the parents' heights.
+''' </summary>
+<Collection("mirafen")>
+Public Class CurveTests
+    Private ReadOnly amb As Ambiente
+
+    Public Sub New(ambiente As Ambiente)
+        amb = ambiente
+    End Sub
+
+    ''' <summary>The host's window filled for the child, then the curves window for the same child.</summary>
+    Private Function ApriCurve(codice As String) As frmPedCurveCrescita
+        indir.MyID = "'" & codice & "'"
+        MiraFen.My.MyProject.Forms.MDIMenuold.CaricaPaziente()
+        Return New frmPedCurveCrescita()
+    End Function
+
+    <Fact>
+    Public Sub Misurazione_AggiuntaConBmiDopo36Mesi_EliminataConRigaMSDelete()
+        Dim codice = amb.NuovoPaziente("BIANCA", Date.Today.AddYears(-4).AddDays(-10), "F")
+        Dim curve = ApriCurve(codice)
+        curve.DTData.Value = Date.Today
+        curve.txtLung.Text = "105"
+        curve.txtPeso.Text = "18"
+        Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty)
+
+        ' 18 / 1,05² = 16,33, saved under the child's code for today's date.
+        Assert.Equal(16.33, CDbl(amb.Valore(amb.DbMedico, "SELECT BMI FROM PedCurveGrafici WHERE Codice=@p0", codice)), 2)
+        Assert.Equal(105.0, CDbl(amb.Valore(amb.DbMedico, "SELECT Lunghezza FROM PedCurveGrafici WHERE Codice=@p0", codice)))
+        Assert.Equal(1, curve.lstDatiCurve.Items.Count)
+        Assert.Equal(Date.Today.ToString("dd/MM/yyyy"), curve.lstDatiCurve.Items(0).Text)
+        Assert.Equal("", curve.txtPeso.Text)
+
+        ' Double click on the row, answered Yes: the row goes, MSDelete keeps its key.
+        curve.lstDatiCurve.Items(0).Selected = True
+        Ambiente.Rispondi(DialogResult.Yes, Sub() Ambiente.Chiama(curve, "lstDatiCurve_DoubleClick", curve.lstDatiCurve, EventArgs.Empty))
+        Assert.Equal(0, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM PedCurveGrafici WHERE Codice=@p0", codice)))
+        Assert.Equal(1, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM MSDelete WHERE Tabella='PedCurveGrafici' AND Chiave LIKE '%' + @p0 + '%'", codice)))
+        Assert.Equal(0, curve.lstDatiCurve.Items.Count)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Misurazione_EntroI36Mesi_SenzaBmi_ERichiedeLaLunghezza()
+        Dim codice = amb.NuovoPaziente("VERDE", Date.Today.AddMonths(-20), "M")
+        Dim curve = ApriCurve(codice)
+        curve.DTData.Value = Date.Today
+        curve.txtPeso.Text = "11"
+        ' Without the length nothing is saved and the user is told.
+        Dim testo = Ambiente.Rispondi(DialogResult.OK, Sub() Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty))
+        Assert.Contains("lunghezza", testo)
+        Assert.Equal(0, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM PedCurveGrafici WHERE Codice=@p0", codice)))
+
+        curve.txtLung.Text = "84,5"
+        Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty)
+        Assert.Equal(84.5, CDbl(amb.Valore(amb.DbMedico, "SELECT Lunghezza FROM PedCurveGrafici WHERE Codice=@p0", codice)))
+        Assert.True(IsDBNull(amb.Valore(amb.DbMedico, "SELECT BMI FROM PedCurveGrafici WHERE Codice=@p0", codice)))
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PesoForma_DallUltimaMisurazione()
+        Dim codice = amb.NuovoPaziente("AZZURRO", Date.Today.AddYears(-6), "M")
+        Dim curve = ApriCurve(codice)
+        curve.DTData.Value = Date.Today
+        curve.txtLung.Text = "120"
+        curve.txtPeso.Text = "25"
+        Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty)
+
+        Ambiente.Chiama(curve, "cmdPesoForma_Click", curve.cmdPesoForma, EventArgs.Empty)
+        Assert.Equal("25", curve.txtUltimoPeso.Text)
+        Assert.Equal("120", curve.txtUltimaAltezza.Text)
+        ' A boy of 120 cm: Lorenz (120-100)-(120-150)/4, BMI 25/1,2², ideal weight 22·1,2².
+        Assert.Equal("27,50", curve.txtLorenz.Text)
+        Assert.Equal("17,36", curve.txtBMI.Text)
+        Assert.Equal("31,68 kg", curve.txtIBW.Text)
+        Assert.Equal("80", curve.txtFCMin.Text)
+        Assert.Equal("120", curve.txtFCMax.Text)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AltezzaPresunta_DalleAltezzeDeiGenitori()
+        Dim codice = amb.NuovoPaziente("ROSSO", Date.Today.AddYears(-6), "M")
+        Dim curve = ApriCurve(codice)
+        curve.txtAltezzaPadre.Text = "180"
+        curve.txtAltezzaMadre.Text = "165"
+        Ambiente.Chiama(curve, "cmdCalcola_Click", curve.cmdCalcola, EventArgs.Empty)
+        ' A boy: (father + mother + 12) / 2.
+        Assert.Equal("Altezza presunta: " & 178.5.ToString() & " Cm", curve.lblPrAltezza.Text)
+
+        ' A missing height is refused with a message, the estimate stays as it was.
+        curve.txtAltezzaMadre.Text = ""
+        Dim testo = Ambiente.Rispondi(DialogResult.OK, Sub() Ambiente.Chiama(curve, "cmdCalcola_Click", curve.cmdCalcola, EventArgs.Empty))
+        Assert.Equal("Riempire tutti i campi!", testo)
+        Assert.Equal("Altezza presunta: " & 178.5.ToString() & " Cm", curve.lblPrAltezza.Text)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub CampiNumerici_RifiutanoLettereEPunto()
+        Dim codice = amb.NuovoPaziente("GIALLO", Date.Today.AddYears(-2), "F")
+        Dim curve = ApriCurve(codice)
+        For Each tasto In New Char() {"a"c, "."c, " "c}
+            Dim e As New KeyPressEventArgs(tasto)
+            Ambiente.Chiama(curve, "txtPeso_KeyPress", curve.txtPeso, e)
+            Assert.True(e.Handled, "refused: " & tasto)
+        Next
+        For Each tasto In New Char() {"7"c, ","c, ChrW(Keys.Back)}
+            Dim e As New KeyPressEventArgs(tasto)
+            Ambiente.Chiama(curve, "txtPeso_KeyPress", curve.txtPeso, e)
+            Assert.False(e.Handled, "accepted: " & AscW(tasto))
+        Next
+        curve.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' Percentile bands and the age at the 50th percentile (CurvePerentili) on reference rows of
+''' datibase.dbo.PedCurveCrescita.
+''' </summary>
+<Collection("mirafen")>
+Public Class PercentiliTests
+    Private ReadOnly amb As Ambiente
+
+    Public Sub New(ambiente As Ambiente)
+        amb = ambiente
+        ' WHO height, boys (400): rows at 24, 27 and 30 months, Perc1..Perc9.
+        amb.Esegui("datibase", "DELETE FROM PedCurveCrescita WHERE TipoPerc=400")
+        For Each riga In New Double()() {
+                New Double() {24, 80, 81, 82, 84, 86, 88, 90, 91, 92},
+                New Double() {27, 82, 83, 85, 87, 89, 91, 93, 94, 95},
+                New Double() {30, 84, 85, 87, 89, 91, 93, 95, 96, 97}}
+            amb.Esegui("datibase", "INSERT INTO PedCurveCrescita (TipoPerc, Eta, Perc1, Perc2, Perc3, Perc4, Perc5, Perc6, Perc7, Perc8, Perc9) VALUES (400, @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)",
+                       riga.Cast(Of Object)().ToArray())
+        Next
+    End Sub
+
+    <Theory>
+    <InlineData("85", "25-50")>
+    <InlineData("84", "15-25")>
+    <InlineData("79,5", "<3")>
+    <InlineData("92,5", ">97")>
+    Public Sub CalcoloPercentile_BandaDelValore(valore As String, banda As String)
+        Dim percentile As String = ""
+        Dim valMin, valMax As Double
+        CalcoloPercentile(400, valore, percentile, 24, False, valMin, valMax, 11)
+        Assert.Equal(banda, percentile)
+        Assert.Equal(80.0, valMin)
+        Assert.Equal(92.0, valMax)
+    End Sub
+
+    <Fact>
+    Public Sub Calcola50Perc_EtaDellaCurvaPiuVicina()
+        Dim giorno As Integer = 3
+        ' 86,5 cm: the nearest 50th-percentile value at or above it is 87 at 27 months.
+        Assert.Equal("2a,3m", Calcola50Perc(86.5, 400, "Lunghezza", "25-50", giorno))
+        Assert.Equal(3, giorno)
+    End Sub
+End Class

@@ -1,0 +1,70 @@
+Imports System.Reflection
+Imports System.Runtime.Serialization
+Imports MiraFen
+Imports Xunit
+
+''' <summary>
+''' The exam-results window (frmEsiti) for a patient: the dates of the patient's printed
+''' prescriptions of a category, the prescriptions of a date with their result state, a result
+''' recorded (EsitiEsamiLab row, Prescrizioni.ESITO = 'SI').
+''' </summary>
+<Collection("mirafen")>
+Public Class EsitiTests
+    Private ReadOnly amb As Ambiente
+
+    Public Sub New(ambiente As Ambiente)
+        amb = ambiente
+        amb.Esegui("datibase", "DELETE FROM EsamiLab WHERE Codice='90271.001'")
+        amb.Esegui("datibase", "INSERT INTO EsamiLab (Codice, Descrizione, CodiceOld, CodeRis, Classe, CodiceCateg) VALUES ('90271.001', 'GLICEMIA', '90.27.1', 1, '100', '100')")
+    End Sub
+
+    ''' <summary>
+    ''' frmEsiti as its constructor builds it after the command-line check (which needs the host's
+    ''' "-EsciDotNet|..." line and ends the process otherwise): the designer's controls, then the
+    ''' list of the laboratory category (3) for the patient.
+    ''' </summary>
+    Private Function ApriEsiti(codice As String) As frmEsiti
+        indir.MyID = codice
+        Dim f = CType(FormatterServices.GetUninitializedObject(GetType(frmEsiti)), frmEsiti)
+        GetType(Form).GetConstructor(Type.EmptyTypes).Invoke(f, Nothing)
+        Dim campo = Function(n As String) GetType(frmEsiti).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance)
+        campo("DataAdapter").SetValue(f, New SqlClient.SqlDataAdapter())
+        campo("DataSet").SetValue(f, New DataSet())
+        Ambiente.Chiama(f, "InitializeComponent")
+        campo("CheckSelezionato").SetValue(f, 3)
+        Ambiente.Chiama(f, "CaricaListaGruppi", 3, 0)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Esito_Registrato_ImpostaEsitoSullaPrescrizione()
+        Dim codice = amb.NuovoPaziente("NERI", New Date(1970, 5, 4), "M")
+        Dim data As New Date(2024, 3, 15)
+        amb.Esegui(amb.DbMedico, "INSERT INTO Prescrizioni (Pr, Codice, Data, TipoPresc, CodPresc, Descrizione, Classe, FlagStampa, UID) VALUES (@p0, @p1, @p2, 'N', '90271.001', 'GLICEMIA', '100', 1, NEWID())",
+                   7001, codice, data)
+        ' A drug prescription of another day stays out of the laboratory list.
+        amb.Esegui(amb.DbMedico, "INSERT INTO Prescrizioni (Pr, Codice, Data, TipoPresc, CodPresc, Descrizione, Classe, FlagStampa, UID) VALUES (@p0, @p1, @p2, 'F', '012345678', 'FARMACO', '', 1, NEWID())",
+                   7002, codice, data.AddDays(1))
+
+        Dim f = ApriEsiti(codice)
+        Assert.Equal(1, f.lstDataGruppo.Items.Count)
+        Assert.Equal("15/03/2024", f.lstDataGruppo.Items(0).Text)
+
+        Ambiente.Chiama(f, "CaricaDatiEsiti", 3, 0)
+        Assert.Equal(1, f.lstEsiti.Items.Count)
+        Dim riga = f.lstEsiti.Items(0)
+        Assert.Equal("GLICEMIA", riga.SubItems(2).Text)
+        Assert.Equal("NO", riga.SubItems(3).Text)
+        Assert.Equal("90271.001", riga.SubItems(5).Text)
+        Assert.Equal("90.27.1", riga.SubItems(6).Text)
+
+        ' The result is recorded as dgEsiti_Click does after the user's Yes.
+        Ambiente.Chiama(f, "InsertEsito", riga.SubItems(5).Text, riga.SubItems(6).Text, CInt(riga.SubItems(7).Text), riga.SubItems(0).Text, 0)
+
+        Assert.Equal("SI", amb.Valore(amb.DbMedico, "SELECT Esito FROM Prescrizioni WHERE Pr=7001 AND Codice=@p0", codice))
+        Assert.Equal(1, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM EsitiEsamiLab WHERE CodicePaz=@p0 AND CodiceEsame='90.27.1'", codice)))
+        Assert.Equal("SI", f.lstEsiti.Items(0).SubItems(3).Text)
+        Assert.NotEqual("", f.lstEsiti.Items(0).SubItems(1).Text)
+        f.Dispose()
+    End Sub
+End Class

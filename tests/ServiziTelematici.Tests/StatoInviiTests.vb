@@ -1,0 +1,36 @@
+Imports Xunit
+
+''' <summary>The main window's "Stato invii" and "Elenco errori" lists: what the Sistema TS says about the month's sendings.</summary>
+<Collection("ServiziTelematici")>
+Public Class StatoInviiTests
+    Public Sub New(ambiente As Ambiente)
+    End Sub
+
+    <Fact>
+    Public Sub StatoInvii_ElencaGliInviiDelMeseScelto()
+        Dim principale = Ambiente.Accedi()
+        principale.dtaStato.Value = New Date(2025, 3, 20)
+
+        Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() principale.Button2.PerformClick())
+
+        Assert.Single(messaggi)
+        Dim riga = principale.lstView.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = Ambiente.Protocollo)
+        Assert.Equal("01/03/2025 10:15:00", riga.SubItems(0).Text)
+        ' One of the two prescriptions names a patient the practice has no record of.
+        Assert.Equal("Elaborato con errori", riga.SubItems(2).Text)
+        Assert.Equal(Color.Red, riga.ForeColor)
+    End Sub
+
+    <Fact>
+    Public Sub ElencoErrori_MostraLEsitoDiOgniRicetta()
+        Dim principale = Ambiente.Accedi()
+        principale.dtaStato.Value = New Date(2025, 3, 20)
+
+        Ambiente.ChiudendoMessaggi(Sub() principale.Button3.PerformClick())
+
+        Dim righe = principale.lstView.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text = Ambiente.Protocollo).ToList()
+        Assert.Equal(2, righe.Count)
+        Assert.Equal("", righe.Single(Function(i) i.SubItems(3).Text = "12025000000456").SubItems(2).Text)
+        Assert.Equal("-Codice fiscale assistito non valido", righe.Single(Function(i) i.SubItems(3).Text = "12025000000457").SubItems(2).Text)
+    End Sub
+End Class
