@@ -4,7 +4,7 @@
 set -u
 cd "$(dirname "$0")"
 . ./tools/env.sh
-build_win32 && dotnet build Program.sln -nologo -v q || { echo "build failed"; echo "0 passed, 1 failed"; exit 1; }
+build_win32 && dotnet build Program.sln -nologo -v q -clp:ErrorsOnly || { echo "build failed"; echo "0 passed, 1 failed"; exit 1; }
 started=()
 trap 'for p in "${started[@]}"; do kill "$p" 2>/dev/null; done' EXIT
 TEST_DB_DIR=$(mktemp -d)
@@ -18,6 +18,7 @@ for proj in $(grep -oE 'tests[\\/][^"]*\.Tests\.(cs|vb)proj' Program.sln | tr '\
   # the runner sits beside the tests, so the program's folder (Application.StartupPath) is the test's output folder
   cp -n "$runner"/*.* "$(dirname "$dll")"/
   (cd "$(dirname "$dll")" && xvfb-run -a mono xunit.console.exe "$name.dll" -noappdomain -xml "$results/$name.xml")
+  [ -s "$results/$name.xml" ] || { echo "$name: the run ended without results"; echo "<assemblies><assembly errors='1'/></assemblies>" > "$results/$name.xml"; }
 done
 python3 - "$results" <<'PY'
 import sys, glob, xml.etree.ElementTree as ET

@@ -583,6 +583,7 @@ CREATE TABLE [dbo].[EsamiLabValRiferimento] (
 )
 GO
 
+-- no TIME_SINC: 005 inserts into this table without a column list
 CREATE TABLE [dbo].[EsitiEsamiLab] (
     [DataPresc] datetime NOT NULL,
     [CodicePaz] varchar(16) NOT NULL,
@@ -597,7 +598,6 @@ CREATE TABLE [dbo].[EsitiEsamiLab] (
     [TIME_UPDATE] datetime NULL,
     [USER_UPDATE] varchar(6) NULL,
     [Pr] int NOT NULL,
-    [TIME_SINC] datetime NULL,
     PRIMARY KEY ([DataPresc], [CodicePaz], [CodiceEsame], [Pr])
 )
 GO
@@ -823,12 +823,12 @@ CREATE TABLE [dbo].[MediciIndotti] (
 )
 GO
 
+-- no TIME_SINC: 005 inserts into this table without a column list
 CREATE TABLE [dbo].[MSDelete] (
     [Tabella] varchar(100) NULL,
     [CHIAVE] varchar(255) NULL,
     [TIME_UPDATE] datetime NULL,
-    [USER_UPDATE] varchar(6) NULL,
-    [TIME_SINC] datetime NULL
+    [USER_UPDATE] varchar(6) NULL
 )
 GO
 
@@ -1574,6 +1574,7 @@ CREATE TABLE [dbo].[PedCalVacc] (
 )
 GO
 
+-- no TIME_SINC: 005 inserts into this table without a column list
 CREATE TABLE [dbo].[PedCurveGrafici] (
     [UID] uniqueidentifier NOT NULL,
     [Codice] varchar(16) NULL,
@@ -1589,7 +1590,6 @@ CREATE TABLE [dbo].[PedCurveGrafici] (
     [Gamba] float NULL,
     [Torace] float NULL,
     [Pelvi] float NULL,
-    [TIME_SINC] datetime NULL,
     PRIMARY KEY ([UID])
 )
 GO
@@ -2010,6 +2010,7 @@ CREATE TABLE [dbo].[ProtocolliDiagnosi] (
 )
 GO
 
+-- no TIME_SINC: 005 inserts into this table without a column list
 CREATE TABLE [dbo].[Referti] (
     [Codice] int NOT NULL,
     [DataReg] datetime NULL,
@@ -2020,7 +2021,6 @@ CREATE TABLE [dbo].[Referti] (
     [TIME_UPDATE] datetime NULL,
     [USER_UPDATE] varchar(6) NULL,
     [Esito] varchar(1) NULL,
-    [TIME_SINC] datetime NULL,
     PRIMARY KEY ([Codice], [MedPresc])
 )
 GO
@@ -2688,6 +2688,7 @@ CREATE TABLE [dbo].[TicketCancellati] (
 )
 GO
 
+-- no TIME_SINC: 005 inserts into this table without a column list
 CREATE TABLE [dbo].[Tunner] (
     [Codice] varchar(16) NOT NULL,
     [FF] varchar(16) NULL,
@@ -2695,7 +2696,6 @@ CREATE TABLE [dbo].[Tunner] (
     [AltezzaMadre] float NULL,
     [TIME_UPDATE] datetime NULL,
     [USER_UPDATE] varchar(6) NULL,
-    [TIME_SINC] datetime NULL,
     PRIMARY KEY ([Codice])
 )
 GO
@@ -2762,4 +2762,8 @@ GO
 
 -- one row: 002 converts VERSION.NUMERO to Integer and fails on an empty table
 INSERT INTO [dbo].[VERSION] ([NUMERO], [TIME_UPDATE], [USER_UPDATE], [TIME_SINC]) VALUES (1, GETDATE(), '000000', GETDATE())
+GO
+
+-- 005 (indir.Avvio) drops and recreates this view at its start
+CREATE VIEW PrescView AS SELECT * FROM Prescrizioni
 GO

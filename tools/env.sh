@@ -1,6 +1,6 @@
 # Shared by test.sh and start.sh: environment and the stand-ins' start (ports from ../shared/design.md).
 export MONO_IOMAP=all LANG=it_IT.UTF-8 LC_ALL=it_IT.UTF-8
-export SQLSERVER_PORT=14330 SERVICES_URL=http://127.0.0.1:8090/
+export SQLSERVER_PORT=${SQLSERVER_PORT:-14330} SERVICES_URL=http://127.0.0.1:8090/
 # stubs/win32: TaskKill on PATH, libwin32.so (the programs' dllmap target) on the library path
 export PATH="$PWD/stubs/win32:$PATH" LD_LIBRARY_PATH="$PWD/stubs/win32${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
 . stubs/win32/printer.sh

@@ -52,6 +52,10 @@ Module indir
 
             cmd.CommandText = "SELECT " & campo & " FROM " & tabella & " WHERE " & where
 
+            ' Callers also pass the shared connection after another handler (Timer1) has closed it:
+            ' a closed connection is opened for the query and closed again.
+            Dim chiudi As Boolean = Connessione.State = ConnectionState.Closed
+            If chiudi Then Connessione.Open()
             Try
                 Dim oneValue As Object = cmd.ExecuteScalar
                 If oneValue IsNot Nothing Then
@@ -61,6 +65,8 @@ Module indir
                 End If
             Catch e As SqlException
                 MessageBox.Show(e.Message)
+            Finally
+                If chiudi Then Connessione.Close()
             End Try
             cmd = Nothing
         Catch ex As Exception

@@ -434,7 +434,7 @@ Public Class frmEsiti
 
     Private Sub lstEsiti_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstEsiti.SelectedIndexChanged
         Try
-            Me.dgEsiti.DataSource = DBNull.Value
+            Me.dgEsiti.DataSource = Nothing
 
             Me.dgEsiti.Refresh()
             For i = 0 To Me.lstEsiti.Items.Count - 1
@@ -446,7 +446,7 @@ Public Class frmEsiti
 
 
                 If Me.lstEsiti.Items(i).SubItems(3).Text = "NO" Then
-                    Me.dgEsiti.DataSource = DBNull.Value
+                    Me.dgEsiti.DataSource = Nothing
 
                     Me.dgEsiti.Refresh()
 
@@ -483,7 +483,7 @@ Public Class frmEsiti
         Dim rw As DataRow
 
         Try
-            Me.dgEsiti.DataSource = DBNull.Value
+            Me.dgEsiti.DataSource = Nothing
 
             Me.dgEsiti.Refresh()
             Me.dgEsiti.DefaultCellStyle.WrapMode = DataGridViewTriState.True
@@ -644,8 +644,8 @@ Public Class frmEsiti
                     Me.dgEsiti.Columns("TIME_UPDATE").Visible = False
                     Me.dgEsiti.Columns("USER_UPDATE").HeaderText = "USER_UPDATE"
                     Me.dgEsiti.Columns("USER_UPDATE").Visible = False
-                    Me.dgEsiti.Columns("PR").HeaderText = "PR"
-                    Me.dgEsiti.Columns("PR").Visible = False
+                    Me.dgEsiti.Columns("Pr").HeaderText = "PR"
+                    Me.dgEsiti.Columns("Pr").Visible = False
             End Select
 
             If Me.lstEsiti.SelectedItems(0).SubItems(1).Text <> "" Then
@@ -838,12 +838,12 @@ Public Class frmEsiti
 
             sqlConnData.Open()
             If TipoEsito = 7 Or TipoEsito = 2 Or TipoEsito = 3 Then
-                sqlQry = "INSERT INTO EsitiEsamiLab (DataPresc, CodicePaz, CodiceEsame, Laboratorio, DataEff, DataReg, RisNum, RisTesto, ValMin, ValMax, TIME_UPDATE, USER_UPDATE, Pr) VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
+                sqlQry = "INSERT INTO EsitiEsamiLab VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
             Else
                 If TipoEsito = 0 Or TipoEsito = 6 Or TipoEsito = 5 Or TipoEsito = 4 Or TipoEsito = 8 Or TipoEsito = 9 Or TipoEsito = 10 Then
-                    sqlQry = "INSERT INTO REFERTI (Codice, DataReg, DataEff, Ospedale, Referto, MedPresc, TIME_UPDATE, USER_UPDATE, Esito) VALUES(@CodicePrestazioneOLD,'" & Date.Today & "',@DataPresc, '', '', '" & indir.gCodMED & "','" & Date.Today & "','" & indir.gCodMED & "','')"
+                    sqlQry = "INSERT INTO REFERTI VALUES(@CodicePrestazioneOLD,'" & Date.Today & "',@DataPresc, '', '', '" & indir.gCodMED & "','" & Date.Today & "','" & indir.gCodMED & "','')"
                 Else
-                    sqlQry = "INSERT INTO EsitiEsamiLab (DataPresc, CodicePaz, CodiceEsame, Laboratorio, DataEff, DataReg, RisNum, RisTesto, ValMin, ValMax, TIME_UPDATE, USER_UPDATE, Pr) VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
+                    sqlQry = "INSERT INTO EsitiEsamiLab VALUES(@DataPresc, @CodicePaz, @CodiceEsame, '','" & Date.Today & "', '" & Date.Today & "',Null,Null,0,0,Getdate(),'" & indir.gCodMED & "'," & PRNew & ")"
                 End If
             End If
 
@@ -888,7 +888,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbFarmaci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbFarmaci.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
         Me.CheckSelezionato = 1
@@ -896,7 +896,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbLaboratorio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbLaboratorio.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -907,7 +907,7 @@ Public Class frmEsiti
 
 
     Private Sub rbVisite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbVisite.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -917,7 +917,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbStrumentali_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbStrumentali.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -926,7 +926,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbRiabilitazione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbRiabilitazione.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -935,7 +935,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbAltre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbAltre.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -944,7 +944,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbLBP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbLBP.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -954,7 +954,7 @@ Public Class frmEsiti
     End Sub
 
     Private Sub rbRicoveri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbRicoveri.Click
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
 
@@ -1063,7 +1063,7 @@ Public Class frmEsiti
 
     Private Sub lstDataGruppo_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDataGruppo.SelectedIndexChanged
         Me.lstEsiti.Items.Clear()
-        Me.dgEsiti.DataSource = DBNull.Value
+        Me.dgEsiti.DataSource = Nothing
 
         Me.dgEsiti.Refresh()
         Dim i As Integer

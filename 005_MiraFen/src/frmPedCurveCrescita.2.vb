@@ -105,6 +105,7 @@ Partial Public Class frmPedCurveCrescita
             ' Close finishes the PDF and releases the file. It must run before StartDoc, so the
             ' viewer gets a complete file.
             doc.Close()
+            file.Close()
 
             StartDoc(My.Application.Info.DirectoryPath & "\test.pdf")
 

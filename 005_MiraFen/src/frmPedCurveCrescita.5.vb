@@ -77,9 +77,10 @@ Partial Public Class frmPedCurveCrescita
                         Else
                             comm.CommandTimeout = 0
                             comm.Connection = sqlconnDB
-                            ' The values follow the column list: child id, FF, father height,
-                            ' mother height, update time, user.
-                            comm.CommandText = "INSERT INTO TUNNER (Codice, FF, AltezzaPadre, AltezzaMadre, TIME_UPDATE, USER_UPDATE) VALUES(" & MyID & "," & FF & "," & IIf(PadreTrovato, "", "@altezzaPadre") & "," & IIf(MadreTrovata, "", "@altezzaMadre") & "," & ImpostaData() & ",@userUpdate)"
+                            ' VALUES is positional, so the order here must match the TUNNER column
+                            ' order: child id, FF, father height, mother height, update time,
+                            ' user.
+                            comm.CommandText = "INSERT INTO TUNNER VALUES(" & MyID & "," & FF & "," & IIf(PadreTrovato, "", "@altezzaPadre") & "," & IIf(MadreTrovata, "", "@altezzaMadre") & "," & ImpostaData() & ",@userUpdate)"
                             comm.Parameters.Clear()
                             comm.Parameters.AddWithValue("@altezzaPadre", Replace(txtAltezzaPadre.Text, ",", "."))
                             comm.Parameters.AddWithValue("@altezzaMadre", Replace(txtAltezzaMadre.Text, ",", "."))

@@ -103,9 +103,10 @@ Partial Public Class frmPedCurveCrescita
                 With cmdmia
                     .CommandTimeout = 0
                     .Connection = sqlconnDB
-                    ' The column list names the values in order; the table's later columns
-                    ' (TIME_SINC) stay NULL.
-                    .CommandText = "INSERT INTO PedCurveGrafici (UID, Codice, Data, Lunghezza, Peso, Cranica, TIME_UPDATE, USER_UPDATE, BMI, Addome, Tronco, Gamba, Torace, Pelvi) VALUES (NewID(), @codice,@data,@lunghezza,@peso,@cranica," & ImpostaData() & ",@utente, @bmi, @addome, @tronco, @gamba, @torace, @pelvi)"
+                    ' The INSERT has no column list, so the values must follow the table's column
+                    ' order exactly. Adding, removing or reordering a column in PedCurveGrafici
+                    ' breaks this statement.
+                    .CommandText = "INSERT INTO PedCurveGrafici VALUES (NewID(), @codice,@data,@lunghezza,@peso,@cranica," & ImpostaData() & ",@utente, @bmi, @addome, @tronco, @gamba, @torace, @pelvi)"
                     ' SqlClient binds parameters by name, so the order of the AddWithValue calls
                     ' need not match the placeholders in the text.
                     .Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))

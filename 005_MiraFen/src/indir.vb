@@ -703,7 +703,7 @@ Module indir
                                 sCommand.ExecuteNonQuery()
                             End If
                             sCommand.Parameters.AddWithValue("@CodMed", DecodeCodMed())
-                            sCommand.CommandText = "INSERT INTO MSDelete (Tabella, Chiave, TIME_UPDATE, USER_UPDATE) VALUES (@Tabella,@chiave," & ImpostaData() & ",@CodMed)"
+                            sCommand.CommandText = "INSERT INTO MSDelete VALUES (@Tabella,@chiave," & ImpostaData() & ",@CodMed)"
                             sCommand.ExecuteNonQuery()
                         End If
                     End If

@@ -429,9 +429,20 @@ namespace System.Windows.Forms.DataVisualization.Charting
 
         internal PrintingManager(Chart chart) { this.chart = chart; }
 
+        /// <summary>
+        /// Draws the chart into position of a page. It is drawn on an image at twice the size first, then
+        /// the image on the page: Mono's printing graphics place text apart from lines, an image lands whole.
+        /// </summary>
         public void PrintPaint(Graphics graphics, Rectangle position)
         {
-            chart.Render(graphics, position, false);
+            const int k = 2;
+            using (var bmp = new Bitmap(Math.Max(1, position.Width * k), Math.Max(1, position.Height * k)))
+            using (var g = Graphics.FromImage(bmp))
+            {
+                g.ScaleTransform(k, k);
+                chart.Render(g, new Rectangle(0, 0, position.Width, position.Height), false);
+                graphics.DrawImage(bmp, position);
+            }
         }
     }
 }

@@ -10,4 +10,5 @@ builder.Logging.SetMinimumLevel(LogLevel.Warning);
 var app = builder.Build();
 app.MapSist();
 app.MapSistemaTs();
+AggiornamentoStandIn.AggiornamentoService.Map(app);
 app.Run();

@@ -1,10 +1,10 @@
 // Stand-in for the Sistema TS (MEF) services 004 calls: what they share. The accounts (identification code, password,
 // PIN) are those the practice keeps in datibase.Impostazioni; the prescription sendings the SAC received are the rows the
 // program marked with the SAC's protocol in DB<codice medico>.Prescrizioni; both are read from the SQL Server stand-in's
-// catalog files (SQLSERVER_DATA). The key pair whose certificate the program uses as Sanitelcf.cer is made on first start
-// in SERVICES_DATA, else beside the stand-in (sistemats.cer, sistemats.key), and published at /sistemats/Sanitelcf.cer. Requests and replies are SOAP 1.1 in the XmlSerializer form of the
-// program's proxies: wrapper element in the service namespace, every part and member unqualified, members in
-// declaration order.
+// catalog files (folder SQLSERVER_DATA). The key pair whose certificate the program uses as Sanitelcf.cer is made on first
+// start in SERVICES_DATA (else beside the stand-in) as sistemats.cer / sistemats.key, and the certificate is published at
+// /sistemats/Sanitelcf.cer. Requests and replies are SOAP 1.1 in the XmlSerializer form of the program's proxies: wrapper
+// element in the service namespace, every part and member unqualified, members in declaration order.
 using System.Globalization;
 using System.Security.Cryptography;
 using System.Security.Cryptography.X509Certificates;
@@ -53,9 +53,12 @@ namespace SistemaTsStandIn
             }
         }
 
+        /// <summary>A Sistema TS user: the studios (codici medico) that registered this identification code and password.</summary>
         public class Utente
         {
-            public string CodMed, CodIdentificativo, Password, Pincode;
+            public string CodIdentificativo;
+            public readonly List<string> CodMed = new List<string>();
+            public readonly List<string> Pincode = new List<string>();
         }
 
         private static SqliteConnection Catalogo(string nome)
@@ -92,12 +95,14 @@ namespace SistemaTsStandIn
             var codici = new List<string>();
             using (var r = cmd.ExecuteReader())
                 while (r.Read()) codici.Add(r.GetString(0));
+            var u = new Utente { CodIdentificativo = user };
             foreach (string codMed in codici)
             {
-                var u = new Utente { CodMed = codMed, CodIdentificativo = user, Password = Impostazione(db, codMed, "PasswordSistemaTS"), Pincode = Impostazione(db, codMed, "Pincode") };
-                if (u.Password != null && u.Password == password) return u;
+                if (Impostazione(db, codMed, "PasswordSistemaTS") != password) continue;
+                u.CodMed.Add(codMed);
+                u.Pincode.Add(Impostazione(db, codMed, "Pincode"));
             }
-            return null;
+            return u.CodMed.Count == 0 ? null : u;
         }
 
         private static string Impostazione(SqliteConnection db, string codMed, string chiave)
@@ -132,12 +137,19 @@ namespace SistemaTsStandIn
             }
         }
 
-        /// <summary>The sendings of the doctor accepted by the SAC with a date in [da, a], each with its prescriptions checked.</summary>
+        /// <summary>The sendings of the user's studios accepted by the SAC with a date in [da, a], each with its prescriptions checked.</summary>
         public List<Invio> Invii(Utente u, DateTime da, DateTime a)
         {
             var invii = new Dictionary<string, Invio>();
-            using var db = Catalogo("DB" + u.CodMed);
-            if (db == null) return new List<Invio>();
+            foreach (string codMed in u.CodMed)
+                LeggiInvii(codMed, da, a, invii);
+            return invii.Values.OrderBy(i => i.DataInvio).ToList();
+        }
+
+        private static void LeggiInvii(string codMed, DateTime da, DateTime a, Dictionary<string, Invio> invii)
+        {
+            using var db = Catalogo("DB" + codMed);
+            if (db == null) return;
             var cmd = db.CreateCommand();
             cmd.CommandText = "SELECT p.protocolloSAC, p.dataAccoglienza, p.Ricetta, p.CodBarreUno, p.CodBarreDue, a.CF FROM Prescrizioni p LEFT JOIN [Anagrafica Pazienti] a ON a.Codice = p.Codice " +
                               "WHERE p.protocolloSAC IS NOT NULL AND p.protocolloSAC <> ''";
@@ -159,7 +171,6 @@ namespace SistemaTsStandIn
                     ricetta.Errori.Add(("2001", "Codice fiscale assistito non valido"));
                 invio.Ricette.Add(ricetta);
             }
-            return invii.Values.OrderBy(i => i.DataInvio).ToList();
         }
 
         public class Ricettario
@@ -247,7 +258,7 @@ namespace SistemaTsStandIn
                     }
                     if (r.Operation == null || Dto(r) == null) return Soap.Fault("Body SOAP vuoto");
                     string pin = state.Decrypt(Soap.Child(Dto(r), "pinCodeIn"));
-                    if (pin == null || pin != utente.Pincode) return Soap.Fault("Pincode errato");
+                    if (pin == null || !utente.Pincode.Contains(pin)) return Soap.Fault("Pincode errato");
                     return handler(r, utente);
                 });
             }

@@ -11,6 +11,8 @@ Imports Xunit
 ''' CaricaMedico and CaricaCategorie as the program's start runs them.
 ''' </summary>
 Public Class Ambiente
+    Implements IDisposable
+
     Public ReadOnly Server As String
     Public ReadOnly CodiceMedico As String
 
@@ -33,12 +35,56 @@ Public Class Ambiente
         File.WriteAllText(Path.Combine(cartella, "dordalix.ini"), "Percorso=" & Server & vbCrLf & "TipoAccesso=Server" & vbCrLf)
         File.WriteAllText(Path.Combine(cartella, "medico.ini"), CodiceMedico & vbCrLf)
 
+        ' The stubs/win32 library the program's .config maps shell32/user32 to, beside the program as
+        ' the runner copied it.
+        Dim cartellaProgramma = Path.GetDirectoryName(GetType(MiraFen.indir).Assembly.Location)
+        Dim libreria = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "libwin32.so")
+        If File.Exists(libreria) AndAlso Not File.Exists(Path.Combine(cartellaProgramma, "libwin32.so")) Then File.Copy(libreria, Path.Combine(cartellaProgramma, "libwin32.so"))
+        AvviaGuardia()
         MiraFen.indir.Avvio()
         MiraFen.indir.gDataServer = Date.Today.ToString("dd/MM/yyyy")
         MiraFen.indir.gTipoAccesso = MiraFen.indir.TipoAccesso
         MiraFen.indir.CaricaMedico()
         MiraFen.indir.CaricaCategorie()
     End Sub
+
+    ''' <summary>The shared catalog datibase gets back to what it held: this run's doctor and reference rows go.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Esegui("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM=@p0", CodiceMedico)
+        Esegui("datibase", "DELETE FROM PedCurveCrescita WHERE TipoPerc=400")
+        Esegui("datibase", "DELETE FROM EsamiLab WHERE Codice='90271.001'")
+        If guardia IsNot Nothing Then guardia.Dispose()
+    End Sub
+
+    Private Shared guardia As Threading.Timer
+
+    ''' <summary>
+    ''' A message box no test expects (the program's error messages, after which it ends) is written to
+    ''' the output and closed, so a failing run ends instead of waiting for a click.
+    ''' </summary>
+    Private Shared Sub AvviaGuardia()
+        Dim visti As New Dictionary(Of Form, Integer)
+        guardia = New Threading.Timer(Sub()
+                                          Try
+                                              For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                                  If Not f.GetType().Name.Contains("MessageBox") Then Continue For
+                                                  Dim n As Integer = 0
+                                                  visti.TryGetValue(f, n)
+                                                  visti(f) = n + 1
+                                                  If n + 1 = 6 Then
+                                                      Console.Error.WriteLine("MESSAGE BOX: " & TestoMessaggio(f))
+                                                      f.BeginInvoke(Sub() f.DialogResult = DialogResult.OK)
+                                                  End If
+                                              Next
+                                          Catch ex As Exception
+                                          End Try
+                                      End Sub, Nothing, 500, 500)
+    End Sub
+
+    Friend Shared Function TestoMessaggio(f As Form) As String
+        Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(campo IsNot Nothing, CStr(campo.GetValue(f)), f.Text)
+    End Function
 
     Private Shared Function CartellaDb() As String
         Dim dir As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
@@ -108,6 +154,18 @@ Public Class Ambiente
         End Get
     End Property
 
+    ''' <summary>Reference rows of WHO height for boys (TipoPerc 400) at 24, 27 and 30 months, Perc1..Perc9.</summary>
+    Public Sub RighePercentiliWho()
+        Esegui("datibase", "DELETE FROM PedCurveCrescita WHERE TipoPerc=400")
+        For Each riga In New Double()() {
+                New Double() {24, 80, 81, 82, 84, 86, 88, 90, 91, 92},
+                New Double() {27, 82, 83, 85, 87, 89, 91, 93, 94, 95},
+                New Double() {30, 84, 85, 87, 89, 91, 93, 95, 96, 97}}
+            Esegui("datibase", "INSERT INTO PedCurveCrescita (TipoPerc, Eta, Perc1, Perc2, Perc3, Perc4, Perc5, Perc6, Perc7, Perc8, Perc9) VALUES (400, @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)",
+                   riga.Cast(Of Object)().ToArray())
+        Next
+    End Sub
+
     ''' <summary>A patient of this run: code, birth date, sex.</summary>
     Public Function NuovoPaziente(cognome As String, nascita As Date, sesso As String) As String
         Static n As Integer
@@ -138,8 +196,7 @@ Public Class Ambiente
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
                                        If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
-                                           Dim campo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                           testo = If(campo IsNot Nothing, CStr(campo.GetValue(f)), f.Text)
+                                           testo = TestoMessaggio(f)
                                            timer.Stop()
                                            f.DialogResult = risposta
                                            Exit For

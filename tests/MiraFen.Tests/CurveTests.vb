@@ -3,8 +3,8 @@ Imports Xunit
 
 ''' <summary>
 ''' The growth-curves window (frmPedCurveCrescita) opened by the host for a child, as from
-''' "-CurveDotNet|codice|data": measurements saved and deleted, percentile bands and the age at the
-''' 50th percentile from the reference rows, the expected adult height from the parents' heights.
+''' "-CurveDotNet|codice|data": measurements saved and deleted, the chart of the chosen standard,
+''' the ideal-weight panel, the table as PDF, the chart printed, the expected adult height.
 ''' </summary>
 <Collection("mirafen")>
 Public Class CurveTests
@@ -18,7 +18,9 @@ Public Class CurveTests
     Private Function ApriCurve(codice As String) As frmPedCurveCrescita
         indir.MyID = "'" & codice & "'"
         MiraFen.My.MyProject.Forms.MDIMenuold.CaricaPaziente()
-        Return New frmPedCurveCrescita()
+        Dim curve As New frmPedCurveCrescita()
+        curve.Show()
+        Return curve
     End Function
 
     <Fact>
@@ -86,6 +88,76 @@ Public Class CurveTests
     End Sub
 
     <Fact>
+    Public Sub StampaValori_ScriveLaTabellaInPdfEAprendola()
+        Dim codice = amb.NuovoPaziente("VIOLA", Date.Today.AddYears(-3), "F")
+        Dim curve = ApriCurve(codice)
+        curve.DTData.Value = Date.Today.AddDays(-1)
+        curve.txtLung.Text = "95"
+        curve.txtPeso.Text = "14"
+        Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty)
+
+        Dim pdf = IO.Path.Combine(MiraFen.My.MyProject.Application.Info.DirectoryPath, "test.pdf")
+        If IO.File.Exists(pdf) Then IO.File.Delete(pdf)
+        ' Where no desktop opener is installed, ShellExecute answers "no association", shown as a message.
+        Ambiente.Rispondi(DialogResult.OK, Sub() Ambiente.Chiama(curve, "cmdStampa_Click", curve.cmdStampa, EventArgs.Empty))
+        Dim lettore As New iTextSharp.text.pdf.PdfReader(pdf)
+        Assert.Equal(1, lettore.NumberOfPages)
+        Assert.True(lettore.GetPageSizeWithRotation(1).Width > lettore.GetPageSizeWithRotation(1).Height, "A4 landscape")
+        lettore.Close()
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub StampaCurva_SullaStampantePredefinita()
+        ' Printing needs a printer: the scripts set up CUPS with the PDF printer (cups-pdf, into ~/PDF)
+        ' as default; without one there is nothing to print to.
+        Dim impostazioni As New Drawing.Printing.PrinterSettings()
+        If Drawing.Printing.PrinterSettings.InstalledPrinters.Count = 0 OrElse impostazioni.PrinterName <> "PDF" Then Return
+        Dim cartellaPdf = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim prima = If(IO.Directory.Exists(cartellaPdf), IO.Directory.GetFiles(cartellaPdf).Length, 0)
+
+        Dim codice = amb.NuovoPaziente("ARANCIO", Date.Today.AddMonths(-14), "M")
+        Dim curve = ApriCurve(codice)
+        Ambiente.Chiama(curve, "cmdStampaCurva_Click", curve.cmdStampaCurva, EventArgs.Empty)
+        curve.Dispose()
+
+        Dim fine = Date.Now.AddSeconds(20)
+        Do While Date.Now < fine AndAlso Not (IO.Directory.Exists(cartellaPdf) AndAlso IO.Directory.GetFiles(cartellaPdf).Length > prima)
+            Threading.Thread.Sleep(200)
+        Loop
+        Assert.True(IO.Directory.GetFiles(cartellaPdf).Length > prima, "a printed page in " & cartellaPdf)
+    End Sub
+
+    <Fact>
+    Public Sub Grafico_CurveDelloStandardScelto_EMisureDelBambino()
+        amb.RighePercentiliWho()
+        Dim codice = amb.NuovoPaziente("BLU", Date.Today.AddMonths(-27), "M")
+        Dim curve = ApriCurve(codice)
+        curve.DTData.Value = Date.Today
+        curve.txtLung.Text = "87"
+        curve.txtPeso.Text = "12"
+        Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty)
+        curve.cmbCurve.SelectedIndex = 10   ' WHO - height for age
+
+        ' The chart as printed: the nine WHO curves bound to the reference rows, the child's point.
+        Using immagine As New Bitmap(1150, 700), g = Graphics.FromImage(immagine)
+            curve.ChartSerie.Printing.PrintPaint(g, New Rectangle(0, 0, 1150, 700))
+        End Using
+        Dim serie = curve.ChartSerie.Series
+        Assert.Equal(11, serie.Count)
+        Assert.Equal(New Double() {24, 27, 30}, serie("Series1").Points.Select(Function(p) p.XValue).ToArray())
+        Assert.Equal(New Double() {80, 82, 84}, serie("Series1").Points.Select(Function(p) p.YValues(0)).ToArray())
+        Assert.Equal(97.0, serie("Series9").Points(2).YValues(0))
+        Assert.Equal(79.0, curve.ChartSerie.ChartAreas("ChartAreaSerie").AxisY.Minimum)
+        Assert.Equal(98.0, curve.ChartSerie.ChartAreas("ChartAreaSerie").AxisY.Maximum)
+        Dim punto = serie("SeriesValori").Points.Single()
+        Assert.Equal(27.0, punto.XValue)
+        Assert.Equal(87.0, punto.YValues(0))
+        Assert.Equal("15-25", punto.ToolTip)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub AltezzaPresunta_DalleAltezzeDeiGenitori()
         Dim codice = amb.NuovoPaziente("ROSSO", Date.Today.AddYears(-6), "M")
         Dim curve = ApriCurve(codice)
@@ -131,15 +203,7 @@ Public Class PercentiliTests
 
     Public Sub New(ambiente As Ambiente)
         amb = ambiente
-        ' WHO height, boys (400): rows at 24, 27 and 30 months, Perc1..Perc9.
-        amb.Esegui("datibase", "DELETE FROM PedCurveCrescita WHERE TipoPerc=400")
-        For Each riga In New Double()() {
-                New Double() {24, 80, 81, 82, 84, 86, 88, 90, 91, 92},
-                New Double() {27, 82, 83, 85, 87, 89, 91, 93, 94, 95},
-                New Double() {30, 84, 85, 87, 89, 91, 93, 95, 96, 97}}
-            amb.Esegui("datibase", "INSERT INTO PedCurveCrescita (TipoPerc, Eta, Perc1, Perc2, Perc3, Perc4, Perc5, Perc6, Perc7, Perc8, Perc9) VALUES (400, @p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)",
-                       riga.Cast(Of Object)().ToArray())
-        Next
+        amb.RighePercentiliWho()
     End Sub
 
     <Theory>

@@ -31,6 +31,7 @@ Public Class EsitiTests
         campo("DataAdapter").SetValue(f, New SqlClient.SqlDataAdapter())
         campo("DataSet").SetValue(f, New DataSet())
         Ambiente.Chiama(f, "InitializeComponent")
+        f.Show()
         campo("CheckSelezionato").SetValue(f, 3)
         Ambiente.Chiama(f, "CaricaListaGruppi", 3, 0)
         Return f
@@ -65,6 +66,50 @@ Public Class EsitiTests
         Assert.Equal(1, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM EsitiEsamiLab WHERE CodicePaz=@p0 AND CodiceEsame='90.27.1'", codice)))
         Assert.Equal("SI", f.lstEsiti.Items(0).SubItems(3).Text)
         Assert.NotEqual("", f.lstEsiti.Items(0).SubItems(1).Text)
+
+        ' The report text of the selected result, confirmed.
+        f.lstEsiti.Items(0).Selected = True
+        f.rtbReferto.Text = "Glicemia 92 mg/dl, nella norma"
+        Ambiente.Chiama(f, "btnConferma_Click", f.btnConferma, EventArgs.Empty)
+        Assert.Equal("Glicemia 92 mg/dl, nella norma", amb.Valore(amb.DbMedico, "SELECT RisTesto FROM EsitiEsamiLab WHERE CodicePaz=@p0", codice))
         f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Referto_DiUnaPrescrizioneBianca_RegistratoEConfermato()
+        Dim codice = amb.NuovoPaziente("GRIGI", New Date(1985, 1, 9), "F")
+        amb.Esegui(amb.DbMedico, "INSERT INTO Prescrizioni (Pr, Codice, Data, TipoPresc, CodPresc, Descrizione, Classe, FlagStampa, UID) VALUES (@p0, @p1, @p2, 'B', '88761', 'ECOGRAFIA ADDOME', '25', 1, NEWID())",
+                   7101, codice, New Date(2024, 6, 3))
+        Dim f = ApriEsiti(codice)
+        ' The "libere, bianche, private" category, as its radio button loads it.
+        Ambiente.Chiama(f, "rbLBP_Click", f.rbLBP, EventArgs.Empty)
+        Assert.Equal("03/06/2024", f.lstDataGruppo.Items(0).Text)
+        Ambiente.Chiama(f, "CaricaDatiEsiti", 9, 0)
+        Dim riga = f.lstEsiti.Items(0)
+        Assert.Equal("ECOGRAFIA ADDOME", riga.SubItems(2).Text)
+        Assert.Equal("7101", riga.SubItems(6).Text)
+
+        Ambiente.Chiama(f, "InsertEsito", riga.SubItems(5).Text, riga.SubItems(6).Text, CInt(riga.SubItems(7).Text), riga.SubItems(0).Text, 0)
+        Assert.Equal("SI", amb.Valore(amb.DbMedico, "SELECT Esito FROM Prescrizioni WHERE Pr=7101"))
+        f.lstEsiti.Items(0).Selected = True
+        f.rtbReferto.Text = "Fegato e reni nella norma"
+        Ambiente.Chiama(f, "btnConferma_Click", f.btnConferma, EventArgs.Empty)
+        Assert.Equal("Fegato e reni nella norma", amb.Valore(amb.DbMedico, "SELECT Referto FROM Referti WHERE Codice=7101"))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Avvio_SenzaLaRigaDiComandoDelProgrammaOIlFileDiControllo_Termina()
+        ' The program folder as built, without erroreriparadb.txt: even the host's command line ends it.
+        Dim cartella = AppDomain.CurrentDomain.BaseDirectory
+        Dim controllo = IO.Path.Combine(cartella, "erroreriparadb.txt")
+        If IO.File.Exists(controllo) Then IO.File.Delete(controllo)
+        For Each riga In New String() {"-EsciDotNet|NERI|15/03/2024", "NERI"}
+            Dim avvio As New Diagnostics.ProcessStartInfo("mono", """" & IO.Path.Combine(cartella, "MiraFen.exe") & """ """ & riga & """") With {.UseShellExecute = False}
+            Using p = Diagnostics.Process.Start(avvio)
+                Assert.True(p.WaitForExit(60000), "ended: " & riga)
+                Assert.Equal(0, p.ExitCode)
+            End Using
+        Next
     End Sub
 End Class

@@ -45,6 +45,20 @@ Public Class Ambiente
         Using web As New WebClient()
             certificato = web.DownloadData(Servizi & "sistemats/Sanitelcf.cer")
         End Using
+        ' A refused login ends the program, and this process with it when the program runs here: make sure first that the
+        ' web-service stand-in knows the account (it reads datibase from the SQL Server stand-in's folder).
+        Dim prova = CType(WebRequest.Create(Servizi & "sistemats/ElencoSinteticoStatoInvii"), HttpWebRequest)
+        prova.Method = "POST"
+        prova.ContentLength = 0
+        prova.Headers(HttpRequestHeader.Authorization) = "Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(Utente & ":" & Password))
+        Try
+            prova.GetResponse().Close()
+        Catch ex As WebException When ex.Response IsNot Nothing
+            ex.Response.Close()
+            If CType(ex.Response, HttpWebResponse).StatusCode = HttpStatusCode.Unauthorized Then
+                Throw New InvalidOperationException("The web-service stand-in refuses the test account: start it with SQLSERVER_DATA set to the SQL Server stand-in's folder.")
+            End If
+        End Try
         For Each cartellaProgramma In {Cartella, Path.GetDirectoryName(Programma.Location)}.Distinct()
             File.WriteAllText(Path.Combine(cartellaProgramma, "dordalix.ini"), "Percorso=" & Server & vbCrLf & "TipoAccesso=Server" & vbCrLf)
             File.WriteAllText(Path.Combine(cartellaProgramma, "medico.ini"), CodMed)
@@ -116,6 +130,11 @@ Public Class Ambiente
         End Using
     End Sub
 
+    ''' <summary>Clicks a button of the program's windows, as the user does.</summary>
+    Public Shared Sub Clic(pulsante As Button)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(pulsante, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs an action of the program, closing each message box it shows; returns their texts.</summary>
     Public Shared Function ChiudendoMessaggi(azione As Action) As List(Of String)
         Dim testi As New List(Of String)
@@ -123,7 +142,7 @@ Public Class Ambiente
             AddHandler timer.Tick, Sub()
                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
                                            testi.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
-                                           f.Close()
+                                           f.DialogResult = DialogResult.OK
                                        Next
                                    End Sub
             timer.Start()
@@ -151,17 +170,22 @@ Public Class Ambiente
         Dim info As New ProcessStartInfo("mono", """" & Path.Combine(Cartella, "ServiziTelematici.exe") & """" & If(argomento Is Nothing, "", " """ & argomento & """")) With {
             .UseShellExecute = False, .WorkingDirectory = Cartella, .RedirectStandardOutput = True, .RedirectStandardError = True}
         info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Dim messaggi As New HashSet(Of String)
+        Dim messaggi As New Dictionary(Of String, Date)
+        ' Windows already on the display belong to this process (the tests that run the program in it).
+        Dim giaAperte = Xdotool("search --onlyvisible --name .").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
         Using p = Process.Start(info)
             p.BeginOutputReadLine()
             p.BeginErrorReadLine()
             Dim fine = Date.Now.AddSeconds(120)
             Do Until p.WaitForExit(500) OrElse Date.Now > fine
-                For Each id In Xdotool("search --onlyvisible --name ^ServiziTelematici$").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+                For Each id In Xdotool("search --onlyvisible --name ^ServiziTelematici$").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Except(giaAperte)
+                    ' Enter once per message box (again only if it is still there after a while): a key sent after it closed
+                    ' would reach whatever window has the focus.
+                    If messaggi.ContainsKey(id) AndAlso Date.Now < messaggi(id).AddSeconds(3) Then Continue For
+                    messaggi(id) = Date.Now
                     Xdotool("windowfocus --sync " & id & " key --window " & id & " Return")
-                    messaggi.Add(id)
                 Next
-                If Xdotool("search --onlyvisible --name ""^Servizi telematici DordaLix$""").Trim() <> "" Then finestraPrincipale = True
+                If Xdotool("search --onlyvisible --name ""^Servizi telematici DordaLix$""").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Except(giaAperte).Any() Then finestraPrincipale = True
             Loop
             If Not p.HasExited Then
                 p.Kill()

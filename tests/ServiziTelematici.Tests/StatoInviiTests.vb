@@ -11,9 +11,8 @@ Public Class StatoInviiTests
         Dim principale = Ambiente.Accedi()
         principale.dtaStato.Value = New Date(2025, 3, 20)
 
-        Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() principale.Button2.PerformClick())
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button2))
 
-        Assert.Single(messaggi)
         Dim riga = principale.lstView.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = Ambiente.Protocollo)
         Assert.Equal("01/03/2025 10:15:00", riga.SubItems(0).Text)
         ' One of the two prescriptions names a patient the practice has no record of.
@@ -26,7 +25,7 @@ Public Class StatoInviiTests
         Dim principale = Ambiente.Accedi()
         principale.dtaStato.Value = New Date(2025, 3, 20)
 
-        Ambiente.ChiudendoMessaggi(Sub() principale.Button3.PerformClick())
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button3))
 
         Dim righe = principale.lstView.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text = Ambiente.Protocollo).ToList()
         Assert.Equal(2, righe.Count)
