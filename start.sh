@@ -23,9 +23,18 @@ if [ $standins = 1 ]; then
   [ ${#started[@]} -gt 0 ] && echo "stand-ins started (PIDs ${started[*]}); they keep running for the next start"
   medico=${MEDICO:-MED001}
   for catalog in datibase:datibase applicationdata:applicationdata DB$medico:medico; do
-    [ -f ".run/db/${catalog%%:*}.db" ] || mono tools/CreateDb/bin/Debug/net48/CreateDb.exe 127.0.0.1,$SQLSERVER_PORT "${catalog%%:*}" "db/${catalog##*:}.sql" || exit 1
+    mono tools/CreateDb/bin/Debug/net48/CreateDb.exe 127.0.0.1,$SQLSERVER_PORT "${catalog%%:*}" "db/${catalog##*:}.sql" || exit 1
   done
 fi
 [ $standins = 0 ] && exec mono "$out/$exe" "$@"
-runner=(mono); [ -z "${DISPLAY:-}" ] && runner=(xvfb-run -a mono)
+# settings the programs read from their own folder, pointing at the stand-ins (written only when missing)
+[ -f "$out/dordalix.ini" ] || printf 'Percorso=127.0.0.1,%s\r\nTipoAccesso=Server\r\nIDSecStudio=0\r\nPercorsoDatiBase=\r\n' $SQLSERVER_PORT > "$out/dordalix.ini"
+[ -f "$out/medico.ini" ] || printf '%s\r\n' "$medico" > "$out/medico.ini"
+[ $name = mirafen ] && touch "$out/erroreriparadb.txt"
+if [ $name = servizi ]; then
+  mkdir -p "$out/backup"
+  [ -f "$out/sistserver.ini" ] || printf localhost > "$out/sistserver.ini"
+  [ -f "$out/Sanitelcf.cer" ] || curl -sf -o "$out/Sanitelcf.cer" ${SERVICES_URL}sistemats/Sanitelcf.cer
+fi
+runner=(mono); [ -z "${DISPLAY:-}" ] && runner=(xvfb-run -a -s "-screen 0 1920x1080x24" mono)
 cd "$out" && exec "${runner[@]}" "$exe" "$@"

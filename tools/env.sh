@@ -14,6 +14,6 @@ start_standins() {
     mkdir -p "$1"; dotnet $sql $SQLSERVER_PORT "$1" > "$1/sqlserver.log" 2>&1 & started+=($!); wait_port $SQLSERVER_PORT
   fi
   if ! port_open 8090 && [ -f $svc ]; then
-    dotnet $svc --urls $SERVICES_URL > "$1/services.log" 2>&1 & started+=($!); wait_port 8090
+    mkdir -p "$1"; SQLSERVER_DATA="$1" dotnet $svc --urls $SERVICES_URL > "$1/services.log" 2>&1 & started+=($!); wait_port 8090
   fi
 }

@@ -11,6 +11,9 @@ namespace DorvoNor
         [STAThread]
         static void Main()
         {
+            // SIST's service calls run on this window thread (frmConsenso); Mono's web requests would post their
+            // completion to a WinForms synchronization context that the waiting thread never pumps.
+            WindowsFormsSynchronizationContext.AutoInstall = false;
             Application.EnableVisualStyles();
             Application.SetCompatibleTextRenderingDefault(false);
             Application.Run(new frmDorvoNor());

@@ -58,7 +58,6 @@ namespace DorvoNor
             this.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen;
             this.Text = "DorvoNor - Connettore SIST";
             this.Load += new System.EventHandler(this.frmDorvoNor_Load);
-            this.FormClosed += new System.Windows.Forms.FormClosedEventHandler(this.frmDorvoNor_FormClosed);
             this.ResumeLayout(false);
         }
 

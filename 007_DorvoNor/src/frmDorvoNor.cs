@@ -55,19 +55,6 @@ namespace DorvoNor
             timerCoda.Start();
         }
 
-        private void frmDorvoNor_FormClosed(object sender, FormClosedEventArgs e)
-        {
-            timerCoda.Stop();
-            PridaLix.SIST.LogEvent -= SIST_LogEvent;
-            PridaLix.SIST.FocusRequest -= SIST_FocusRequest;
-            PridaLix.SIST.ShowFSE -= SIST_ShowFSE;
-            PridaLix.SIST.ShowAnagrafica -= SIST_ShowAnagrafica;
-            PridaLix.SIST.ShowEsenzioni -= SIST_ShowEsenzioni;
-            sponsor.Close();
-            RemotingServices.Disconnect(Global.sistService);
-            ChannelServices.UnregisterChannel(canale);
-        }
-
         private void timerCoda_Tick(object sender, EventArgs e)
         {
             // Every tenth pass is forced, so the queue is tried again after SIST went offline.

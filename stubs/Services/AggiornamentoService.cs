@@ -22,10 +22,6 @@ namespace AggiornamentoStandIn
         static readonly CultureInfo It = CultureInfo.InvariantCulture;
         static readonly string Data = Path.Combine(Environment.GetEnvironmentVariable("SERVICES_DATA") ?? AppContext.BaseDirectory, "aggiornamento");
         static readonly string Files = TrovaFiles();
-        // DataSet tables whose TableName carries a value: tables 0-3 of the FATTURE answer go in this namespace, 4-9 in none, so
-        // that table 1 (contract signed, "1") and table 4 (server DB version, "1") may share a name; the reader lists the
-        // namespaced tables first, keeping the order of each group.
-        const string NsFatture = "http://tempuri.org/Fatture";
 
         static string TrovaFiles()
         {
@@ -53,6 +49,9 @@ namespace AggiornamentoStandIn
             });
             app.MapGet("/aggiornamento/{file}", (string file) => Scarica(file));
             app.MapGet("/vedifattura.aspx", (string ID, string UID) => Fattura(ID, UID));
+            app.MapGet("/gestionale/portale.pem", () => Results.Text(PortaleTunnel.Pem(), "application/x-pem-file"));
+            // the mail the SMTP sink received, oldest first (what the vendor's operators would read)
+            app.MapGet("/gestionale/posta", () => Results.Text(string.Join("\r\n.\r\n", Directory.GetFiles(Path.Combine(Data, "posta"), "*.eml").OrderBy(x => x, StringComparer.Ordinal).Select(File.ReadAllText)), "text/plain; charset=utf-8"));
             app.MapGet("/bannernews.asp", () => Pagina("bannernews.htm"));
             app.MapGet("/history.asp", () => Pagina("history.htm"));
         }
@@ -71,7 +70,10 @@ namespace AggiornamentoStandIn
                     return Soap.Reply(Ns, r.Name, new XElement(Ns + "InviaDatiResult",
                         Ricevi(r.Str("CodiceMedicoGruppo"), Convert.FromBase64String(r.Str("DatiInvio") ?? ""), r.Str("InviaTutto") == "true")));
                 case "AggMediciGruppo":
-                    return Risultato(r.Name, DatiMedico(r.Str("CodiceMedicoScarico"), r.Str("RiceviTutto") == "true" ? DateTime.MinValue : Data_(r.Str("DataAgg")), null));
+                    // version 1 of the doctor's catalog: the program reloads each table whole (DELETE, then INSERT), so
+                    // every row is sent back, not only those changed after DataAgg
+                    bool tutto = r.Str("RiceviTutto") == "true" || Int(r.Str("Versioni")) <= 1;
+                    return Risultato(r.Name, DatiMedico(r.Str("CodiceMedicoScarico"), tutto ? DateTime.MinValue : Data_(r.Str("DataAgg")), null));
                 case "DataUltimaPrescrizioneGruppo":
                     return Risultato(r.Name, UltimaPrescrizione(r.Str("CodiceMedicoScarico")));
                 case "AggMediciAFT":
@@ -102,15 +104,15 @@ namespace AggiornamentoStandIn
                     "Licenza d'uso anno " + DateTime.Today.Year, "250,00", "NUOVA", "");
                 Salva(dir, fatture);
             }
-            fatture.Namespace = NsFatture;
             ds.Tables.Add(fatture);
             DataTable fatturazione = Carica(dir, "Fatturazione");
-            // the contract counts as signed once the doctor has sent his billing data
-            ds.Tables.Add(new DataTable(fatturazione != null ? "1" : "0", NsFatture));
+            // tables 1, 2, 4 and 9 carry a value in their name. Contract signed: -1 (True as a number, what frmFatture's
+            // "Not ContrattoFirmato" reads), else 0; it counts as signed once the doctor has sent his billing data.
+            ds.Tables.Add(new DataTable(fatturazione != null ? "-1" : "0"));
             // the licence has expired: it ran to the end of the previous month
             DateTime scadenza = new DateTime(DateTime.Today.Year, DateTime.Today.Month, 1).AddDays(-1);
-            ds.Tables.Add(new DataTable(scadenza.ToString("dd/MM/yyyy", It), NsFatture));
-            var agg = new DataTable("Aggiornamento", NsFatture);
+            ds.Tables.Add(new DataTable(scadenza.ToString("dd/MM/yyyy", It)));
+            var agg = new DataTable("Aggiornamento");
             foreach (string c in new[] { "Programma", "Tabelle", "Componenti", "DataServer" }) agg.Columns.Add(c);
             agg.Rows.Add(PrimaRiga(Path.Combine(Files, "dordalix", "versione.txt")), VersioneTabelle().ToString(),
                 PrimaRiga(Path.Combine(Files, "componenti", "componenti.ini")), DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss", It));
@@ -147,7 +149,8 @@ namespace AggiornamentoStandIn
             DataTable msdelete = Carica(dir, "MSDelete");
             int cancellate = msdelete == null || !msdelete.Columns.Contains("TABELLA") ? 0
                 : msdelete.Rows.Cast<DataRow>().Count(x => string.Equals(x["TABELLA"].ToString(), "Prescrizioni", StringComparison.OrdinalIgnoreCase));
-            ds.Tables.Add(new DataTable(cancellate.ToString()));
+            // written with its sign, so that it never takes the name of table 1 ("0") or table 4 ("1")
+            ds.Tables.Add(new DataTable("+" + cancellate));
             return ds;
         }
 
@@ -408,9 +411,17 @@ namespace AggiornamentoStandIn
 
         static byte[] Comprimi(DataSet ds)
         {
+            var xml = new MemoryStream();
+            new XmlSerializer(typeof(DataSet)).Serialize(xml, ds);
+            // column types outside the XML Schema ones (Guid) are named with their assembly: the client's is mscorlib
+            string testo = System.Text.Encoding.UTF8.GetString(xml.ToArray())
+                .Replace(typeof(Guid).Assembly.FullName, "mscorlib, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b77a5c561934e089");
             var ms = new MemoryStream();
             using (var gz = new GZipStream(ms, CompressionMode.Compress, true))
-                new XmlSerializer(typeof(DataSet)).Serialize(gz, ds);
+            {
+                byte[] b = System.Text.Encoding.UTF8.GetBytes(testo);
+                gz.Write(b, 0, b.Length);
+            }
             return ms.ToArray();
         }
 

@@ -143,6 +143,7 @@ namespace SistemaTsStandIn
             var invii = new Dictionary<string, Invio>();
             foreach (string codMed in u.CodMed)
                 LeggiInvii(codMed, da, a, invii);
+            foreach (var caricato in InvioTelematicoSanitaService.Invii(u, da, a)) invii[caricato.ProtocolloSac] = caricato;
             return invii.Values.OrderBy(i => i.DataInvio).ToList();
         }
 

@@ -1,5 +1,5 @@
-// SQL Server stand-in: DDL and the DML forms SQLite lacks (CREATE TABLE with SQL Server types, views, indexes,
-// ALTER TABLE ADD/DROP COLUMN, SELECT INTO, UPDATE/DELETE ... FROM joins) and the catalog views (sysobjects, ...).
+// SQL Server stand-in: DDL and the DML forms SQLite lacks (CREATE TABLE with SQL Server types, views, TRUNCATE,
+// ALTER TABLE ADD/DROP COLUMN, SELECT INTO, DELETE ... FROM joins), datetime normalising triggers and sysobjects.
 using Microsoft.SqlServer.TransactSql.ScriptDom;
 
 namespace SqlServerStandIn;
@@ -8,14 +8,7 @@ partial class Engine
 {
     const string SysViews =
         "CREATE TEMP VIEW IF NOT EXISTS sysobjects AS SELECT name, CASE type WHEN 'table' THEN 'U' WHEN 'view' THEN 'V' ELSE 'TR' END AS xtype, " +
-        "CASE type WHEN 'table' THEN 'U' WHEN 'view' THEN 'V' ELSE 'TR' END AS type, rowid AS id FROM main.sqlite_master WHERE type IN ('table','view','trigger') AND name NOT LIKE 'sqlite%';" +
-        "CREATE TEMP VIEW IF NOT EXISTS sys_objects AS SELECT name, rowid AS object_id, CASE type WHEN 'table' THEN 'U' ELSE 'V' END AS type FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%';" +
-        "CREATE TEMP VIEW IF NOT EXISTS sys_tables AS SELECT name, rowid AS object_id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%';" +
-        "CREATE TEMP VIEW IF NOT EXISTS information_schema_tables AS SELECT 'dbo' AS TABLE_SCHEMA, name AS TABLE_NAME, CASE type WHEN 'table' THEN 'BASE TABLE' ELSE 'VIEW' END AS TABLE_TYPE " +
-        "FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%';" +
-        "CREATE TEMP VIEW IF NOT EXISTS information_schema_columns AS SELECT 'dbo' AS TABLE_SCHEMA, m.name AS TABLE_NAME, p.name AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, " +
-        "substr(p.type, 1, instr(p.type || '_', '_') - 1) AS DATA_TYPE, CASE p.[notnull] WHEN 1 THEN 'NO' ELSE 'YES' END AS IS_NULLABLE " +
-        "FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite%';";
+        "CASE type WHEN 'table' THEN 'U' WHEN 'view' THEN 'V' ELSE 'TR' END AS type, rowid AS id FROM main.sqlite_master WHERE type IN ('table','view','trigger') AND name NOT LIKE 'sqlite%';";
 
     static readonly HashSet<string> TextTypes = new() { "char", "nchar", "varchar", "nvarchar", "text", "ntext", "sysname", "xml" };
     static readonly HashSet<string> DateTypes = new() { "datetime", "smalldatetime", "date", "datetime2", "datetimeoffset", "time" };
@@ -137,17 +130,6 @@ partial class Engine
                 }
                 DateTriggers(tr.ObjName(a.SchemaObjectName), false);
                 break;
-            case CreateIndexStatement i:
-                string on = tr.ObjName(i.OnName);
-                int dot = on.IndexOf("].[");
-                string idx = $"[{i.OnName.BaseIdentifier.Value}_{i.Name.Value}]";
-                Exec($"CREATE {(i.Unique ? "UNIQUE " : "")}INDEX {(dot < 0 ? idx : on.Substring(0, dot + 1) + "." + idx)} ON {(dot < 0 ? on : on.Substring(dot + 1))} ({Cols(i.Columns)})");
-                break;
-            case DropIndexStatement d:
-                foreach (var c in d.DropIndexClauses)
-                    if (c is DropIndexClause x) Exec($"DROP INDEX {(d.IsIfExists ? "IF EXISTS " : "")}[{x.Object.BaseIdentifier.Value}_{x.Index.Value}]");
-                    else if (c is BackwardsCompatibleDropIndexClause b) Exec($"DROP INDEX [{b.Index.BaseIdentifier.Value}_{b.Index.ChildIdentifier.Value}]");
-                break;
             case TruncateTableStatement t:
                 Exec($"DELETE FROM {tr.ObjName(t.TableName)}");
                 try { Exec($"DELETE FROM sqlite_sequence WHERE name = '{t.TableName.BaseIdentifier.Value.Replace("'", "''")}'"); } catch (Microsoft.Data.Sqlite.SqliteException) { }
@@ -207,15 +189,5 @@ partial class Engine
     {
         var (table, alias) = Target(tr, d.Target, d.FromClause);
         return $"DELETE FROM {table} WHERE rowid IN (SELECT {(alias != null ? $"[{alias}]" : table)}.rowid {tr.Emit(d.FromClause)} {tr.Emit(d.WhereClause)})";
-    }
-
-    string UpdateFrom(Translator tr, UpdateSpecification u)
-    {
-        var (table, alias) = Target(tr, u.Target, u.FromClause);
-        if (alias == null) return tr.Emit(u);
-        string from = tr.Emit(u.FromClause), where = u.WhereClause != null ? tr.Emit(u.WhereClause.SearchCondition) : "1=1";
-        var sets = u.SetClauses.Select(c => c is AssignmentSetClause a && a.Column != null && a.AssignmentKind == AssignmentKind.Equals ? a : throw Translator.NotSupported("UPDATE SET form"))
-            .Select(a => $"[{a.Column.MultiPartIdentifier.Identifiers[^1].Value}] = (SELECT {tr.Emit(a.NewValue)} {from} WHERE ({where}) AND [{alias}].rowid = __u.rowid)");
-        return $"UPDATE {table} AS __u SET {string.Join(", ", sets)} WHERE __u.rowid IN (SELECT [{alias}].rowid {from} WHERE {where})";
     }
 }

@@ -1,5 +1,5 @@
 // SQL Server stand-in: one session's SQLite side. Runs each translated T-SQL statement on the catalog's SQLite file,
-// keeps session state (transaction count, NOCOUNT, DATEFORMAT, variables) and types the result columns.
+// keeps session state (transaction count, NOCOUNT, FMTONLY, DATEFORMAT) and types the result columns.
 using System.Globalization;
 using System.Text.RegularExpressions;
 using Microsoft.Data.Sqlite;
@@ -121,7 +121,7 @@ partial class Engine : IDisposable
         if ((x = Regex.Match(m, @"NOT NULL constraint failed: (\w+)\.(\w+)")).Success) return (515, $"Cannot insert the value NULL into column '{x.Groups[2].Value}', table '{x.Groups[1].Value}'; column does not allow nulls. INSERT fails.");
         if (m.Contains("FOREIGN KEY constraint failed")) return (547, "The statement conflicted with a FOREIGN KEY constraint.");
         if (m.Contains("CHECK constraint failed")) return (547, "The statement conflicted with a CHECK constraint.");
-        if ((x = Regex.Match(m, @"(?:table|view|index) (\S+) already exists")).Success) return (2714, $"There is already an object named '{x.Groups[1].Value.Trim('\'', '.', '[', ']')}' in the database.");
+        if ((x = Regex.Match(m, @"(?:table|view|index) (.+?) already exists")).Success) return (2714, $"There is already an object named '{x.Groups[1].Value.Trim('\'', '.', '[', ']')}' in the database.");
         if ((x = Regex.Match(m, @"duplicate column name: (\S+)")).Success) return (2705, $"Column names in each table must be unique. Column name '{x.Groups[1].Value.Trim('\'', '.')}' is specified more than once.");
         if (Regex.IsMatch(m, @"has \d+ columns but \d+ values|\d+ values for \d+ columns")) return (213, "Column name or number of supplied values does not match table definition.");
         if ((x = Regex.Match(m, @"no such (view|table): (\S+)")).Success) return (3701, $"Cannot drop the {x.Groups[1].Value} '{x.Groups[2].Value.Trim('\'', '.')}', because it does not exist or you do not have permission.");
@@ -134,11 +134,11 @@ partial class Engine : IDisposable
     {
         switch (st)
         {
+            case SelectStatement s when s.QueryExpression is QuerySpecification q && q.SelectElements.Any(e => e is SelectSetVariable): throw Translator.NotSupported("SELECT @variable =");
             case SelectStatement s when s.Into != null: SelectInto(tr, s); break;
-            case SelectStatement s when s.QueryExpression is QuerySpecification q && q.SelectElements.Any(e => e is SelectSetVariable): SelectAssign(tr, s, q); break;
             case SelectStatement s: outs.Add(Query(tr.Emit(s), tr.Hints(s.QueryExpression), Translator.Tables(s), tr)); break;
             case InsertStatement: outs.Add(NonQuery(tr.Emit(st), 0xC3)); break;
-            case UpdateStatement u: outs.Add(NonQuery(u.UpdateSpecification.FromClause != null ? UpdateFrom(tr, u.UpdateSpecification) : tr.Emit(st), 0xC5)); break;
+            case UpdateStatement u: outs.Add(NonQuery(u.UpdateSpecification.FromClause != null ? throw Translator.NotSupported("UPDATE ... FROM") : tr.Emit(st), 0xC5)); break;
             case DeleteStatement d: outs.Add(NonQuery(d.DeleteSpecification.FromClause != null ? DeleteFrom(tr, d.DeleteSpecification) : tr.Emit(st), 0xC4)); break;
             case BeginTransactionStatement: Begin(); break;
             case CommitTransactionStatement: Commit(); break;
@@ -151,12 +151,6 @@ partial class Engine : IDisposable
             case IfStatement i:
                 if (Truth(tr.Emit(i.Predicate))) Run(tr, i.ThenStatement);
                 else if (i.ElseStatement != null) Run(tr, i.ElseStatement);
-                break;
-            case DeclareVariableStatement d:
-                foreach (var v in d.Declarations) prms[v.VariableName.Value.TrimStart('@').ToLowerInvariant()] = v.Value == null ? null : Scalar(tr.Emit(v.Value));
-                break;
-            case SetVariableStatement sv when sv.Expression != null && sv.AssignmentKind == AssignmentKind.Equals:
-                prms[sv.Variable.Name.TrimStart('@').ToLowerInvariant()] = Scalar(tr.Emit(sv.Expression));
                 break;
             case PredicateSetStatement p:
                 if (p.Options.HasFlag(SetOptions.NoCount)) NoCount = p.IsOn;
@@ -195,18 +189,6 @@ partial class Engine : IDisposable
     }
 
     bool Truth(string pred) => Scalar($"CASE WHEN {pred} THEN 1 ELSE 0 END") is long l && l == 1;
-
-    void SelectAssign(Translator tr, SelectStatement s, QuerySpecification q)
-    {
-        if (q.SelectElements.Any(e => e is not SelectSetVariable)) throw new SqlError(141, "A SELECT statement that assigns a value to a variable must not be combined with data-retrieval operations.");
-        var vars = q.SelectElements.Cast<SelectSetVariable>().ToList();
-        if (vars.Any(v => v.AssignmentKind != AssignmentKind.Equals)) throw Translator.NotSupported("compound assignment");
-        string sql = "SELECT " + string.Join(", ", vars.Select(v => tr.Emit(v.Expression))) + " " + tr.Emit(vars[^1].LastTokenIndex + 1, s.LastTokenIndex);
-        using var c = Command(sql);
-        using var rd = c.ExecuteReader();
-        while (rd.Read())
-            for (int i = 0; i < vars.Count; i++) prms[vars[i].Variable.Name.TrimStart('@').ToLowerInvariant()] = rd.IsDBNull(i) ? null : rd.GetValue(i);
-    }
 
     // what SqlBulkCopy asks before a bulk load: one row per column, the collation for text columns
     void TableCollations(string name)

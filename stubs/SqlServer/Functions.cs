@@ -251,11 +251,16 @@ static class Functions
     public static void Register(Engine e)
     {
         var db = e.Db;
-        void F(string name, Func<object[], object> f, params int[] arities)
+        // F: functions returning NULL when an argument is NULL (most of T-SQL's); G: functions that look at NULLs themselves
+        void G(string name, Func<object[], object> f, params int[] arities) => Reg(name, f, false, arities);
+        void F(string name, Func<object[], object> f, params int[] arities) => Reg(name, f, true, arities);
+        void Reg(string name, Func<object[], object> f, bool strict, int[] arities)
         {
             object Safe(object[] a)
             {
-                try { return f(a.Select(N).ToArray()); }
+                a = a.Select(N).ToArray();
+                if (strict && a.Any(x => x == null)) return null;
+                try { return f(a); }
                 catch (SqlError x) { throw new InvalidOperationException($"#E{x.Number}#{x.Message}#"); }
             }
             foreach (int n in arities)
@@ -277,86 +282,62 @@ static class Functions
             return a.HasValue && b.HasValue ? a.Value.CompareTo(b.Value) : string.CompareOrdinal(x, y);
         });
         F("getdate", a => Fmt(DateTime.Now), 0);
-        F("sysdatetime", a => Fmt(DateTime.Now), 0);
         F("getutcdate", a => Fmt(DateTime.UtcNow), 0);
         F("tsql_add", a => Add(a[0], a[1], 1), 2);
         F("tsql_sub", a => Add(a[0], a[1], -1), 2);
-        F("tsql_convert", a => ConvertTo(e, (string)a[0], a[1], a.Length > 2 && a[2] != null ? (int)ToLong(a[2]) : null), 2, 3);
-        F("tsql_tryconvert", a => { try { return ConvertTo(e, (string)a[0], a[1], a.Length > 2 && a[2] != null ? (int)ToLong(a[2]) : null); } catch (SqlError) { return null; } }, 2, 3);
-        F("tsql_left", a => a[0] == null || a[1] == null ? null : ToStr(a[0]) is var s && ToLong(a[1]) is var n && n < s.Length ? s.Substring(0, (int)n) : ToStr(a[0]), 2);
-        F("tsql_right", a => a[0] == null || a[1] == null ? null : ToStr(a[0]) is var s && ToLong(a[1]) is var n && n < s.Length ? s.Substring(s.Length - (int)n) : ToStr(a[0]), 2);
+        G("tsql_convert", a => ConvertTo(e, (string)a[0], a[1], a.Length > 2 && a[2] != null ? (int)ToLong(a[2]) : null), 2, 3);
+        F("tsql_left", a => ToStr(a[0]) is var s && ToLong(a[1]) is var n && n < s.Length ? s.Substring(0, (int)n) : s, 2);
+        F("tsql_right", a => ToStr(a[0]) is var s && ToLong(a[1]) is var n && n < s.Length ? s.Substring(s.Length - (int)n) : s, 2);
         F("substring", a =>
         {
-            if (a[0] == null || a[1] == null || a[2] == null) return null;
             string s = ToStr(a[0]);
-            long st = ToLong(a[1]) - 1, en = st + ToLong(a[2]);
-            st = Math.Clamp(st, 0, s.Length); en = Math.Clamp(en, 0, s.Length);
+            long st = Math.Clamp(ToLong(a[1]) - 1, 0, s.Length), en = Math.Clamp(ToLong(a[1]) - 1 + ToLong(a[2]), 0, s.Length);
             return en <= st ? "" : s.Substring((int)st, (int)(en - st));
         }, 3);
-        F("len", a => a[0] == null ? null : (long)ToStr(a[0]).TrimEnd(' ').Length, 1);
-        F("datalength", a => a[0] == null ? null : a[0] is byte[] b ? b.Length : (long)Encoding.Unicode.GetByteCount(ToStr(a[0])), 1);
-        F("charindex", a => a[0] == null || a[1] == null ? null : ToStr(a[0]) == "" ? 0L
+        F("len", a => (long)ToStr(a[0]).TrimEnd(' ').Length, 1);
+        F("datalength", a => a[0] is byte[] b ? b.Length : (long)Encoding.Unicode.GetByteCount(ToStr(a[0])), 1);
+        G("charindex", a => a[0] == null || a[1] == null ? null : ToStr(a[0]) == "" ? 0L
             : (long)ToStr(a[1]).IndexOf(ToStr(a[0]), Math.Clamp((int)(a.Length > 2 && a[2] != null ? ToLong(a[2]) - 1 : 0), 0, ToStr(a[1]).Length), StringComparison.OrdinalIgnoreCase) + 1, 2, 3);
-        F("patindex", a => a[0] == null || a[1] == null ? null : (long)Enumerable.Range(0, ToStr(a[1]).Length + 1).Select(i => (long)Like(ToStr(a[0]).TrimStart('%') is var p && p.EndsWith('%') ? p : p + "%", ToStr(a[1]).Substring(i), null) == 1 ? i + 1 : 0).FirstOrDefault(i => i > 0), 2);
-        F("replace", a => a[0] == null || a[1] == null || a[2] == null ? null : ToStr(a[1]) == "" ? ToStr(a[0]) : ToStr(a[0]).Replace(ToStr(a[1]), ToStr(a[2]), StringComparison.OrdinalIgnoreCase), 3);
-        F("upper", a => ToStr(a[0])?.ToUpperInvariant(), 1);
-        F("lower", a => ToStr(a[0])?.ToLowerInvariant(), 1);
-        F("reverse", a => a[0] == null ? null : new string(ToStr(a[0]).Reverse().ToArray()), 1);
-        F("ascii", a => a[0] == null || ToStr(a[0]) == "" ? null : (long)ToStr(a[0])[0], 1);
-        F("space", a => a[0] == null ? null : new string(' ', (int)Math.Max(0, ToLong(a[0]))), 1);
-        F("replicate", a => a[0] == null || a[1] == null ? null : string.Concat(Enumerable.Repeat(ToStr(a[0]), (int)Math.Max(0, ToLong(a[1])))), 2);
-        F("stuff", a =>
+        F("replace", a => ToStr(a[1]) == "" ? ToStr(a[0]) : ToStr(a[0]).Replace(ToStr(a[1]), ToStr(a[2]), StringComparison.OrdinalIgnoreCase), 3);
+        F("upper", a => ToStr(a[0]).ToUpperInvariant(), 1);
+        F("lower", a => ToStr(a[0]).ToLowerInvariant(), 1);
+        G("stuff", a =>
         {
             if (a[0] == null || a[1] == null || a[2] == null) return null;
             string s = ToStr(a[0]);
             long st = ToLong(a[1]), n = ToLong(a[2]);
-            if (st < 1 || st > s.Length || n < 0) return null;
-            return s.Remove((int)st - 1, (int)Math.Min(n, s.Length - st + 1)).Insert((int)st - 1, ToStr(a[3]) ?? "");
+            return st < 1 || st > s.Length || n < 0 ? null : s.Remove((int)st - 1, (int)Math.Min(n, s.Length - st + 1)).Insert((int)st - 1, ToStr(a[3]) ?? "");
         }, 4);
         F("str", a =>
         {
-            if (a[0] == null) return null;
             int len = a.Length > 1 ? (int)ToLong(a[1]) : 10, dec = a.Length > 2 ? (int)ToLong(a[2]) : 0;
             string s = Math.Round(ToDouble(a[0]), dec, MidpointRounding.AwayFromZero).ToString("F" + dec, Inv);
             return s.Length > len ? new string('*', len) : s.PadLeft(len);
         }, 1, 2, 3);
-        F("isnumeric", a => a[0] is long or double ? 1L : a[0] is string s && s.Trim() != "" && double.TryParse(s.Trim(), NumberStyles.Float | NumberStyles.AllowThousands | NumberStyles.AllowCurrencySymbol, Inv, out _) ? 1L : 0L, 1);
-        F("isdate", a => a[0] is string s && ToDate(s, e.DateFormat, null) != null ? 1L : 0L, 1);
         F("newid", a => Guid.NewGuid().ToString().ToUpperInvariant(), 0);
-        F("year", a => a[0] == null ? null : (long)Date(e, a[0]).Year, 1);
-        F("month", a => a[0] == null ? null : (long)Date(e, a[0]).Month, 1);
-        F("day", a => a[0] == null ? null : (long)Date(e, a[0]).Day, 1);
-        F("datediff", a => a[1] == null || a[2] == null ? null : DateDiff(Part(a[0]), Date(e, a[1]), Date(e, a[2])), 3);
-        F("dateadd", a => a[1] == null || a[2] == null ? null : Fmt(DateAdd(Part(a[0]), ToLong(a[1]), Date(e, a[2]))), 3);
-        F("datepart", a => a[1] == null ? null : DatePart(Part(a[0]), Date(e, a[1])), 2);
-        F("datename", a =>
+        F("year", a => (long)Date(e, a[0]).Year, 1);
+        F("month", a => (long)Date(e, a[0]).Month, 1);
+        F("day", a => (long)Date(e, a[0]).Day, 1);
+        F("datediff", a => DateDiff(Part(a[0]), Date(e, a[1]), Date(e, a[2])), 3);
+        F("dateadd", a => Fmt(DateAdd(Part(a[0]), ToLong(a[1]), Date(e, a[2]))), 3);
+        F("datepart", a => DatePart(Part(a[0]), Date(e, a[1])), 2);
+        F("datename", a => Part(a[0]) switch
         {
-            if (a[1] == null) return null;
-            var d = Date(e, a[1]);
-            return Part(a[0]) switch { "month" => d.ToString("MMMM", Inv), "weekday" => d.DayOfWeek.ToString(), var p => DatePart(p, d).ToString() };
+            "month" => Date(e, a[1]).ToString("MMMM", Inv), "weekday" => Date(e, a[1]).DayOfWeek.ToString(), var p => DatePart(p, Date(e, a[1])).ToString(),
         }, 2);
-        F("eomonth", a => a[0] == null ? null : Fmt(Date(e, a[0]).Date.AddMonths(a.Length > 1 ? (int)ToLong(a[1]) : 0) is var d ? new DateTime(d.Year, d.Month, DateTime.DaysInMonth(d.Year, d.Month)) : default), 1, 2);
-        F("ceiling", a => a[0] == null ? null : a[0] is long ? a[0] : Math.Ceiling(ToDouble(a[0])), 1);
-        F("floor", a => a[0] == null ? null : a[0] is long ? a[0] : Math.Floor(ToDouble(a[0])), 1);
-        F("power", a => a[0] == null || a[1] == null ? null : Math.Pow(ToDouble(a[0]), ToDouble(a[1])), 2);
-        F("like", a => Like(a[0], a[1], a.Length > 2 ? a[2] : null), 2, 3);
+        G("like", a => Like(a[0], a[1], a.Length > 2 ? a[2] : null), 2, 3);
         F("tsql_xmlesc", a => XmlEsc(ToStr(a[0])), 1);
-        F("tsql_xmltag", a => a[1] == null ? null : $"<{a[0]}>{XmlEsc(ToStr(a[1]))}</{a[0]}>", 2);
+        F("tsql_xmltag", a => $"<{a[0]}>{XmlEsc(ToStr(a[1]))}</{a[0]}>", 2);
         F("tsql_trancount", a => (long)e.TranCount, 0);
         F("db_name", a => e.Catalog, 0);
-        F("db_id", a => a[0] == null ? null : Engine.Exists(ToStr(a[0])) ? (long)(Math.Abs(ToStr(a[0]).ToLowerInvariant().GetHashCode()) % 30000 + 5) : null, 1);
+        F("db_id", a => Engine.Exists(ToStr(a[0])) ? (long)(Math.Abs(ToStr(a[0]).ToLowerInvariant().GetHashCode()) % 30000 + 5) : null, 1);
         F("object_id", a =>
         {
-            string n = ToStr(a[0]);
-            if (n == null) return null;
-            n = n.Split('.')[^1].Trim('[', ']');
+            string n = ToStr(a[0]).Split('.')[^1].Trim('[', ']');
             using var c = db.CreateCommand();
             c.CommandText = $"SELECT rowid FROM {(n.StartsWith('#') ? "temp" : "main")}.sqlite_master WHERE name = @n COLLATE NOCASE AND type IN ('table','view')";
             c.Parameters.AddWithValue("@n", n);
             return N(c.ExecuteScalar());
         }, 1, 2);
-        F("user_name", a => "dbo", 0);
-        F("suser_sname", a => "sa", 0);
-        F("host_name", a => Environment.MachineName, 0);
     }
 }

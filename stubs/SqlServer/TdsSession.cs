@@ -32,14 +32,24 @@ class TdsSession
                 if (type == 0x10) { if (!Login(msg)) break; continue; }
                 if ((status & 0x08) != 0 && engine != null) engine.Reset(loginDb);
                 var w = new BinaryWriter(new MemoryStream());
-                switch (type)
+                try
                 {
-                    case 0x01: Batch(w, msg); break;
-                    case 0x03: Rpc(w, msg); break;
-                    case 0x0E: Tm(w, msg); break;
-                    case 0x07: BulkLoad(w, msg); break;
-                    case 0x06: Done(w, 0xFD, 0x20, 0, 0); break;
-                    default: Error(w, 50000, $"stand-in: TDS packet type {type} not supported"); Done(w, 0xFD, 2, 0, 0); break;
+                    switch (type)
+                    {
+                        case 0x01: Batch(w, msg); break;
+                        case 0x03: Rpc(w, msg); break;
+                        case 0x0E: Tm(w, msg); break;
+                        case 0x07: BulkLoad(w, msg); break;
+                        case 0x06: Done(w, 0xFD, 0x20, 0, 0); break;
+                        default: throw new InvalidDataException($"stand-in: TDS packet type {type} not supported");
+                    }
+                }
+                catch (Exception e) when (e is not IOException)
+                {
+                    Console.Error.WriteLine(e);
+                    w = new BinaryWriter(new MemoryStream());
+                    Error(w, 50000, e.Message);
+                    Done(w, 0xFD, 2, 0, 0);
                 }
                 Send(((MemoryStream)w.BaseStream).ToArray());
             }
@@ -68,12 +78,7 @@ class TdsSession
     byte[] ReadExact(int n)
     {
         var b = new byte[n];
-        for (int o = 0; o < n;)
-        {
-            int r = ns.Read(b, o, n - o);
-            if (r <= 0) return null;
-            o += r;
-        }
+        try { ns.ReadExactly(b); } catch (EndOfStreamException) { return null; }
         return b;
     }
 
@@ -124,10 +129,7 @@ class TdsSession
         EnvChange(w, 1, loginDb, "master");
         EnvChangeBytes(w, 7, Collation, Array.Empty<byte>());
         EnvChange(w, 2, "Italiano", "");
-        var ack = new BinaryWriter(new MemoryStream());
-        ack.Write((byte)1); ack.Write(new byte[] { 0x74, 0, 0, 4 }); BVarChar(ack, "Microsoft SQL Server"); ack.Write(new byte[] { 15, 0, 0x07, 0xD0 });
-        var ab = ((MemoryStream)ack.BaseStream).ToArray();
-        w.Write((byte)0xAD); w.Write((ushort)ab.Length); w.Write(ab);
+        Token(w, 0xAD, x => { x.Write((byte)1); x.Write(new byte[] { 0x74, 0, 0, 4 }); BVarChar(x, "Microsoft SQL Server"); x.Write(new byte[] { 15, 0, 0x07, 0xD0 }); });
         EnvChange(w, 4, packetSize.ToString(), "4096");
         Done(w, 0xFD, 0, 0, 0);
         Send(((MemoryStream)w.BaseStream).ToArray());
@@ -154,7 +156,7 @@ class TdsSession
         var prms = new List<(string name, object value)>();
         while (r.P < m.Length)
         {
-            if (m[r.P] == 0x80 || m[r.P] == 0xFF) { Error(w, 50000, "stand-in: batched RPC not supported"); Done(w, 0xFE, 2, 0, 0); return; }
+            if (m[r.P] == 0x80 || m[r.P] == 0xFF) throw new InvalidDataException("stand-in: batched RPC not supported");
             string name = Encoding.Unicode.GetString(r.Bytes(r.U8() * 2));
             r.U8();
             prms.Add((name, ReadValue(r)));
@@ -173,8 +175,7 @@ class TdsSession
     void Tm(BinaryWriter w, byte[] m)
     {
         int req = BitConverter.ToUInt16(m, SkipHeaders(m));
-        string sql = req switch { 5 => "BEGIN TRANSACTION", 7 => "COMMIT TRANSACTION", 8 => "ROLLBACK TRANSACTION", _ => null };
-        if (sql == null) { Error(w, 50000, $"stand-in: transaction request {req} not supported"); Done(w, 0xFD, 2, 0, 0); return; }
+        string sql = req switch { 5 => "BEGIN TRANSACTION", 7 => "COMMIT TRANSACTION", 8 => "ROLLBACK TRANSACTION", _ => throw new InvalidDataException($"stand-in: transaction request {req} not supported") };
         WriteOutcomes(w, engine.Execute(sql, new Dictionary<string, object>()), false);
     }
 
@@ -238,20 +239,17 @@ class TdsSession
         }
         if (o.Tables != null)
         {
-            var t = new BinaryWriter(new MemoryStream());
-            foreach (var tn in o.Tables) { t.Write((byte)1); t.Write((ushort)tn.Length); t.Write(Encoding.Unicode.GetBytes(tn)); }
-            var tb = ((MemoryStream)t.BaseStream).ToArray();
-            w.Write((byte)0xA4); w.Write((ushort)tb.Length); w.Write(tb);
-            var ci = new BinaryWriter(new MemoryStream());
-            for (int i = 0; i < o.Cols.Count; i++)
+            Token(w, 0xA4, x => o.Tables.ForEach(tn => { x.Write((byte)1); x.Write((ushort)tn.Length); x.Write(Encoding.Unicode.GetBytes(tn)); }));
+            Token(w, 0xA5, x =>
             {
-                var c = o.Cols[i];
-                bool diff = c.BaseName != null && c.BaseName != c.Name;
-                ci.Write((byte)(i + 1)); ci.Write(c.Table); ci.Write((byte)((c.Table == 0 ? 0x04 : 0) | (c.Key ? 0x08 : 0) | (diff ? 0x20 : 0)));
-                if (diff) BVarChar(ci, c.BaseName);
-            }
-            var cb = ((MemoryStream)ci.BaseStream).ToArray();
-            w.Write((byte)0xA5); w.Write((ushort)cb.Length); w.Write(cb);
+                for (int i = 0; i < o.Cols.Count; i++)
+                {
+                    var c = o.Cols[i];
+                    bool diff = c.BaseName != null && c.BaseName != c.Name;
+                    x.Write((byte)(i + 1)); x.Write(c.Table); x.Write((byte)((c.Table == 0 ? 0x04 : 0) | (c.Key ? 0x08 : 0) | (diff ? 0x20 : 0)));
+                    if (diff) BVarChar(x, c.BaseName);
+                }
+            });
         }
         foreach (var row in o.Rows)
         {
@@ -409,7 +407,7 @@ class TdsSession
     void BulkLoad(BinaryWriter w, byte[] m)
     {
         var r = new Rd(m, 0);
-        if (r.U8() != 0x81 || bulkTarget == null) { Error(w, 4819, "Cannot bulk load: no INSERT BULK target."); Done(w, 0xFD, 2, 0, 0); return; }
+        if (r.U8() != 0x81 || bulkTarget == null) throw new InvalidDataException("stand-in: bulk load without INSERT BULK");
         var cols = new List<(string name, TypeInfo ti)>();
         for (int i = 0, n = r.U16(); i < n && n != 0xFFFF; i++)
         {
@@ -431,34 +429,26 @@ class TdsSession
 
     static void BVarChar(BinaryWriter w, string s) { w.Write((byte)s.Length); w.Write(Encoding.Unicode.GetBytes(s)); }
 
-    static void EnvChange(BinaryWriter w, byte type, string nv, string ov)
+    static void Token(BinaryWriter w, byte token, Action<BinaryWriter> body)
     {
         var x = new BinaryWriter(new MemoryStream());
-        x.Write(type); BVarChar(x, nv); BVarChar(x, ov);
+        body(x);
         var b = ((MemoryStream)x.BaseStream).ToArray();
-        w.Write((byte)0xE3); w.Write((ushort)b.Length); w.Write(b);
+        w.Write(token); w.Write((ushort)b.Length); w.Write(b);
     }
 
-    static void EnvChangeBytes(BinaryWriter w, byte type, byte[] nv, byte[] ov)
-    {
-        w.Write((byte)0xE3); w.Write((ushort)(3 + nv.Length + ov.Length)); w.Write(type);
-        w.Write((byte)nv.Length); w.Write(nv); w.Write((byte)ov.Length); w.Write(ov);
-    }
+    static void EnvChange(BinaryWriter w, byte type, string nv, string ov) => Token(w, 0xE3, x => { x.Write(type); BVarChar(x, nv); BVarChar(x, ov); });
 
-    static void Done(BinaryWriter w, byte token, ushort status, ushort cmd, long count)
-    {
-        w.Write(token); w.Write(status); w.Write(cmd); w.Write(count);
-    }
+    static void EnvChangeBytes(BinaryWriter w, byte type, byte[] nv, byte[] ov) =>
+        Token(w, 0xE3, x => { x.Write(type); x.Write((byte)nv.Length); x.Write(nv); x.Write((byte)ov.Length); x.Write(ov); });
 
-    static void Error(BinaryWriter w, int number, string msg, byte cls = 16)
+    static void Done(BinaryWriter w, byte token, ushort status, ushort cmd, long count) { w.Write(token); w.Write(status); w.Write(cmd); w.Write(count); }
+
+    static void Error(BinaryWriter w, int number, string msg, byte cls = 16) => Token(w, 0xAA, x =>
     {
-        var x = new BinaryWriter(new MemoryStream());
-        x.Write(number); x.Write((byte)1); x.Write(cls);
-        x.Write((ushort)msg.Length); x.Write(Encoding.Unicode.GetBytes(msg));
+        x.Write(number); x.Write((byte)1); x.Write(cls); x.Write((ushort)msg.Length); x.Write(Encoding.Unicode.GetBytes(msg));
         BVarChar(x, "STANDIN"); BVarChar(x, ""); x.Write(1);
-        var b = ((MemoryStream)x.BaseStream).ToArray();
-        w.Write((byte)0xAA); w.Write((ushort)b.Length); w.Write(b);
-    }
+    });
 
     class Rd
     {

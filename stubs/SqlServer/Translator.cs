@@ -153,7 +153,6 @@ class Translator : TSqlFragmentVisitor
     }
 
     public override void Visit(CastCall c) => Cast(c, c.Parameter, c.DataType, "tsql_convert");
-    public override void Visit(TryCastCall c) => Cast(c, c.Parameter, c.DataType, "tsql_tryconvert");
 
     void Cast(TSqlFragment c, ScalarExpression p, DataTypeReference dt, string fn)
     {
@@ -163,7 +162,6 @@ class Translator : TSqlFragmentVisitor
     }
 
     public override void Visit(ConvertCall c) => Convert(c, c.DataType, "tsql_convert");
-    public override void Visit(TryConvertCall c) => Convert(c, c.DataType, "tsql_tryconvert");
 
     void Convert(TSqlFragment c, DataTypeReference dt, string fn)
     {
@@ -265,8 +263,6 @@ class Translator : TSqlFragmentVisitor
         {
             case CastCall c: return TypeName(c.DataType);
             case ConvertCall c: return TypeName(c.DataType);
-            case TryCastCall c: return TypeName(c.DataType);
-            case TryConvertCall c: return TypeName(c.DataType);
             case ParenthesisExpression p: return Hint(p.Expression);
             case ColumnReferenceExpression c when c.MultiPartIdentifier != null: return "col:" + c.MultiPartIdentifier.Identifiers[^1].Value;
             case LeftFunctionCall or RightFunctionCall: return "nvarchar";
@@ -285,16 +281,16 @@ class Translator : TSqlFragmentVisitor
             case FunctionCall f:
                 switch (f.FunctionName.Value.ToUpperInvariant())
                 {
-                    case "GETDATE": case "GETUTCDATE": case "SYSDATETIME": case "DATEADD": case "EOMONTH": return "datetime";
+                    case "GETDATE": case "GETUTCDATE": case "DATEADD": return "datetime";
                     case "COUNT": case "LEN": case "DATEDIFF": case "CHARINDEX": case "YEAR": case "MONTH": case "DAY": case "DATEPART":
-                    case "DATALENGTH": case "PATINDEX": case "ISDATE": case "ISNUMERIC": return "int";
+                    case "DATALENGTH": return "int";
                     case "COUNT_BIG": return "bigint";
                     case "SCOPE_IDENTITY": return "decimal_38_0";
                     case "NEWID": return "uniqueidentifier";
-                    case "ISNULL": case "MAX": case "MIN": case "SUM": case "AVG": case "ABS": case "ROUND": case "FLOOR": case "CEILING":
+                    case "ISNULL": case "MAX": case "MIN": case "SUM": case "AVG": case "ABS": case "ROUND":
                         return f.Parameters.Count > 0 ? Hint(f.Parameters[0]) : null;
                     case "DATENAME": case "UPPER": case "LOWER": case "SUBSTRING": case "REPLACE": case "LTRIM": case "RTRIM": case "TRIM":
-                    case "STUFF": case "REPLICATE": case "SPACE": case "STR": case "CONCAT": return "nvarchar";
+                    case "STUFF": case "STR": return "nvarchar";
                 }
                 return null;
         }

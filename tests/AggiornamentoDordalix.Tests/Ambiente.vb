@@ -33,6 +33,15 @@ Public Class Ambiente
         WebRequest.DefaultWebProxy = New WebProxy(Servizi, True)
         Dim impostazioni = Programma.GetType("AggiornamentoDordalix.My.MySettings").GetProperty("Default", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing)
         CType(impostazioni, System.Configuration.ApplicationSettingsBase)("AggiornamentoDordalix_it_dordalix_gestionale_WebServiceAggiornamento") = Servizi & "gestionale/WebServiceAggiornamento.asmx"
+        PortaPosta()
+    End Sub
+
+    ''' <summary>The <mailSettings> port of the program's app.config, the SMTP sink's (the mail server's name is mapped to
+    ''' this machine by the scripts). The runner's configuration is read again while the program works: set it again then.</summary>
+    Public Shared Sub PortaPosta()
+        Dim rete = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), Net.Configuration.SmtpSection).Network
+        GetType(System.Configuration.ConfigurationElement).GetField("readOnly", BindingFlags.Instance Or BindingFlags.NonPublic)?.SetValue(rete, False)
+        rete.Port = CInt(If(Environment.GetEnvironmentVariable("SMTP_PORT"), "2525"))
     End Sub
 
     ''' <summary>A doctor the practice has just put in: his catalog, his studio row and the ini files naming him.</summary>
@@ -126,6 +135,7 @@ Public Class Ambiente
         Dim testi As New List(Of String)
         Using timer As New Timer With {.Interval = 200}
             AddHandler timer.Tick, Sub()
+                                       PortaPosta()
                                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
                                            testi.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                                            f.DialogResult = DialogResult.OK

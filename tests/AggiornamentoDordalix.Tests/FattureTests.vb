@@ -42,7 +42,7 @@ Public Class FattureTests
         Dim messaggi As List(Of String) = Nothing
         Dim f = Ambiente.AvviaConFatture(messaggi)
         Assert.Empty(messaggi)
-        Assert.Equal("1", Ambiente.Indir("ContrattoFirmato"))
+        Assert.Equal("-1", Ambiente.Indir("ContrattoFirmato"))
         Assert.Equal("VERDI LUCA", Ambiente.Indir("NominativoFattura"))
         Assert.Equal("80100", Ambiente.Indir("CapFattura"))
         Assert.Equal("luca.verdi@example.org", Ambiente.Indir("Email"))
@@ -71,6 +71,10 @@ Public Class FattureTests
         Assert.Contains(messaggi, Function(m) m.Contains("superati i 150 assistiti"))
         Assert.Equal(Today, CDate(Ambiente.Esegui("datibase", "SELECT Data FROM Blocco WHERE CodMed = @c", codice)))
         Assert.Equal(Color.Red, Ambiente.Campo(Of Label)(f, "lblScad").ForeColor)
+        ' and the vendor is told by mail to end the licence
+        Using web As New Net.WebClient()
+            Assert.Contains("IL MEDICO " & codice & " HA SUPERATO I 150 PAZIENTI", web.DownloadString(Ambiente.Servizi & "gestionale/posta"))
+        End Using
         f.Dispose()
     End Sub
 End Class

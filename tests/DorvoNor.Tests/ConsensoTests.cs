@@ -34,6 +34,8 @@ namespace DorvoNor.Tests
             Exception errore = null;
             Thread t = new Thread(delegate ()
             {
+                // As in the connector's start: no WinForms synchronization context, see DorvoNor.Program.
+                WindowsFormsSynchronizationContext.AutoInstall = false;
                 // An error inside a window's handler fails the test instead of opening a dialog nobody closes.
                 Application.SetUnhandledExceptionMode(UnhandledExceptionMode.ThrowException, false);
                 try { prova(); }
@@ -186,16 +188,25 @@ namespace DorvoNor.Tests
                         try { ctx = tramite.GetContext(); } catch (Exception) { return; }
                         HttpWebRequest avanti = (HttpWebRequest)WebRequest.Create(sist + ctx.Request.Url.AbsolutePath.Substring("/sist/".Length));
                         avanti.Method = "POST";
+                        avanti.KeepAlive = false;
                         avanti.ContentType = ctx.Request.ContentType;
                         avanti.Headers["SOAPAction"] = ctx.Request.Headers["SOAPAction"];
                         using (Stream s = avanti.GetRequestStream()) ctx.Request.InputStream.CopyTo(s);
                         HttpWebResponse risposta;
                         try { risposta = (HttpWebResponse)avanti.GetResponse(); } catch (WebException e) { risposta = (HttpWebResponse)e.Response; }
-                        XDocument soap = XDocument.Load(risposta.GetResponseStream());
+                        XDocument soap;
+                        using (risposta)
+                        {
+                            soap = XDocument.Load(risposta.GetResponseStream());
+                            ctx.Response.StatusCode = (int)risposta.StatusCode;
+                            ctx.Response.ContentType = risposta.ContentType;
+                        }
                         soap.Descendants().Where(x => x.Name.LocalName == "Consenso" && x.Elements().Any(n => n.Name.LocalName == "name" && n.Value == "Pregresso")).Remove();
-                        ctx.Response.StatusCode = (int)risposta.StatusCode;
-                        ctx.Response.ContentType = risposta.ContentType;
-                        soap.Save(ctx.Response.OutputStream);
+                        MemoryStream corpo = new MemoryStream();
+                        soap.Save(corpo);
+                        ctx.Response.KeepAlive = false;
+                        ctx.Response.ContentLength64 = corpo.Length;
+                        ctx.Response.OutputStream.Write(corpo.ToArray(), 0, (int)corpo.Length);
                         ctx.Response.Close();
                     }
                 }) { IsBackground = true }.Start();

@@ -50,6 +50,7 @@ Public Class Ambiente
         Dim prova = CType(WebRequest.Create(Servizi & "sistemats/ElencoSinteticoStatoInvii"), HttpWebRequest)
         prova.Method = "POST"
         prova.ContentLength = 0
+        prova.KeepAlive = False
         prova.Headers(HttpRequestHeader.Authorization) = "Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(Utente & ":" & Password))
         Try
             prova.GetResponse().Close()

@@ -1,4 +1,4 @@
-// Creates a catalog and runs a T-SQL script in it, batch by batch (batches split on GO lines), against a catalog: CreateDb <server> <catalog> <script>
+// Creates a catalog, unless it exists, and runs a T-SQL script in it, batch by batch (batches split on GO lines), against a catalog: CreateDb <server> <catalog> <script>
 using System;
 using System.Data.SqlClient;
 using System.IO;
@@ -15,9 +15,12 @@ static class Program
         }
         string server = "Data Source=" + args[0] + ";User ID=sa;Password=sa;Pooling=false;Initial Catalog=";
         using (var master = new SqlConnection(server + "master"))
+        using (var exists = new SqlCommand("SELECT DB_ID(@catalog)", master))
         using (var create = new SqlCommand("CREATE DATABASE [" + args[1] + "]", master))
         {
             master.Open();
+            exists.Parameters.AddWithValue("@catalog", args[1]);
+            if (!(exists.ExecuteScalar() is DBNull)) return 0;
             create.ExecuteNonQuery();
         }
         using (var connection = new SqlConnection(server + args[1]))

@@ -1,0 +1,61 @@
+Imports Xunit
+
+''' <summary>"Invia Ricette": the paper prescriptions not yet sent go to the Sistema TS as a zipped RicetteMIR batch, the
+''' cancelled ones first; the SAC's protocol comes back on every row. The Sistema TS is the web-service stand-in.</summary>
+<Collection("ServiziTelematici")>
+Public Class RicetteTests
+    Private Const Sano = "BRNFBA77L01H501Y"
+
+    Public Sub New(ambiente As Ambiente)
+        Archivio.Studio()
+        ' Only this test's prescriptions wait to be sent.
+        Archivio.Esegui("DELETE FROM Prescrizioni WHERE protocolloSAC IS NULL OR protocolloSAC = ''; DELETE FROM PrescCancellate; " &
+                        "DELETE FROM [Anagrafica Pazienti] WHERE Codice = @p0; " &
+                        "INSERT INTO [Anagrafica Pazienti] (Codice, Tipologia, CF, Cognome, Nome, Residenza, ASLa, TipoAssistito) VALUES (@p0, 'ASS', @p0, 'BRUNO', 'FABIO', '058091', '201', 'SSN')", Sano)
+    End Sub
+
+    Private Shared Sub Ricetta(numero As Integer, paziente As String, tipo As String, ParamArray righe As String())
+        Archivio.Esegui("DELETE FROM Prescrizioni WHERE Ricetta = @p0", numero)
+        For i = 0 To righe.Length - 1
+            Archivio.Esegui("INSERT INTO Prescrizioni (UID, Pr, Codice, Data, Ricetta, CodBarreUno, CodBarreDue, TipoPresc, CodPresc, Descrizione, Quantità, MotPrescr) " &
+                            "VALUES (NEWID(), @p0, @p1, @p2, @p3, '12026', @p4, @p5, @p6, @p6, 1, '1;' + @p6)",
+                            numero * 10 + i, paziente, Today, numero, Format(numero, "000000000"), tipo, righe(i))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub InviaRicette_InviaFinoAZeroRicetteDaInviare()
+        Ricetta(7001, Sano, "F", "TACHIPIRINA")
+        Ricetta(7002, Sano, "P", "91484", "90272")
+        Dim principale = Ambiente.Accedi()
+
+        Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+
+        Assert.Empty(messaggi)
+        Assert.Equal("Ci sono 0 Ricette da inviare", principale.lblNumRicette.Text)
+        Assert.Equal("Invio completato", principale.lblAttendere.Text)
+        ' One batch, one protocol of 23 characters on every line of both prescriptions.
+        Dim protocolli = Archivio.Riga("SELECT COUNT(DISTINCT protocolloSAC), MIN(protocolloSAC), COUNT(*) FROM Prescrizioni WHERE Ricetta IN (7001, 7002)")
+        Assert.Equal(1, CInt(protocolli(0)))
+        Assert.Matches("^\d{23}$", CStr(protocolli(1)))
+        Assert.Equal(3, CInt(protocolli(2)))
+        Assert.Equal(Today, CDate(Archivio.Valore("SELECT MIN(dataAccoglienza) FROM Prescrizioni WHERE Ricetta = 7002")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub InviaRicette_AnnullaPrimaLeRicetteCancellate()
+        Ricetta(7021, Sano, "F", "TACHIPIRINA")
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+        ' The doctor deletes the prescription already sent: the practice moves it to the cancellations.
+        Archivio.Esegui("INSERT INTO PrescCancellate SELECT * FROM Prescrizioni WHERE Ricetta = 7021; DELETE FROM Prescrizioni WHERE Ricetta = 7021")
+        Ricetta(7022, Sano, "F", "AUGMENTIN")
+
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+
+        ' The cancellation is accepted (protocol cleared, so it is not sent again), then the new prescription is sent.
+        Dim annullata = Archivio.Riga("SELECT protocolloSAC, dataAccoglienza FROM PrescCancellate WHERE Ricetta = 7021")
+        Assert.True(IsDBNull(annullata(0)) AndAlso IsDBNull(annullata(1)))
+        Assert.Matches("^\d{23}$", CStr(Archivio.Valore("SELECT protocolloSAC FROM Prescrizioni WHERE Ricetta = 7022")))
+    End Sub
+End Class
