@@ -2,6 +2,7 @@
 # ./start.sh NAME [ARGS...]: builds if needed, starts the stand-ins the program needs, creates missing catalogs,
 # writes missing ini files and runs the program under mono with ARGS as its command line.
 set -u
+here=$PWD
 cd "$(dirname "$0")"
 . ./tools/env.sh
 name=${1:-}; shift || true
@@ -23,14 +24,24 @@ if [ $standins = 1 ]; then
   [ ${#started[@]} -gt 0 ] && echo "stand-ins started (PIDs ${started[*]}); they keep running for the next start"
   medico=${MEDICO:-MED001}
   for catalog in datibase:datibase applicationdata:applicationdata DB$medico:medico; do
-    mono tools/CreateDb/bin/Debug/net48/CreateDb.exe 127.0.0.1,$SQLSERVER_PORT "${catalog%%:*}" "db/${catalog##*:}.sql" || exit 1
+    [ -f ".run/db/${catalog%%:*}.db" ] || mono tools/CreateDb/bin/Debug/net48/CreateDb.exe 127.0.0.1,$SQLSERVER_PORT "${catalog%%:*}" "db/${catalog##*:}.sql" || exit 1
   done
 fi
-[ $standins = 0 ] && exec mono "$out/$exe" "$@"
+[ $standins = 0 ] && out=$PWD/$out && cd "$here" && exec mono "$out/$exe" "$@"
 # settings the programs read from their own folder, pointing at the stand-ins (written only when missing)
 [ -f "$out/dordalix.ini" ] || printf 'Percorso=127.0.0.1,%s\r\nTipoAccesso=Server\r\nIDSecStudio=0\r\nPercorsoDatiBase=\r\n' $SQLSERVER_PORT > "$out/dordalix.ini"
 [ -f "$out/medico.ini" ] || printf '%s\r\n' "$medico" > "$out/medico.ini"
 [ $name = mirafen ] && touch "$out/erroreriparadb.txt"
+# the doctor's smart card: a self-signed certificate for the tax code MEDICO_CF, beside the connector
+if [ -n "${MEDICO_CF:-}" ] && [ $name = dorvonor -o $name = servizi ] && [ ! -f "$out/pennetta/$MEDICO_CF.pfx" ]; then
+  mkdir -p "$out/pennetta" .run && openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=$MEDICO_CF" -keyout .run/key.pem -out .run/cert.pem 2>/dev/null &&
+    openssl pkcs12 -export -inkey .run/key.pem -in .run/cert.pem -out "$out/pennetta/$MEDICO_CF.pfx" -passout pass: -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1
+fi
+if [ $name = aggiornamento ]; then
+  point_mail_host
+  # the vendor's HTTPS portal is reached through the stand-in, whose certificate Mono must trust
+  curl -sf ${SERVICES_URL}gestionale/portale.pem -o .run/portale.pem && cert-sync --user .run/portale.pem > /dev/null
+fi
 if [ $name = servizi ]; then
   mkdir -p "$out/backup"
   [ -f "$out/sistserver.ini" ] || printf localhost > "$out/sistserver.ini"

@@ -10,6 +10,7 @@ trap 'for p in "${started[@]}"; do kill "$p" 2>/dev/null; done' EXIT
 TEST_DB_DIR=$(mktemp -d)
 start_standins "$TEST_DB_DIR"
 start_printer
+point_mail_host
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
 results=$(mktemp -d)
 for proj in $(grep -oE 'tests[\\/][^"]*\.Tests\.(cs|vb)proj' Program.sln | tr '\\' /); do

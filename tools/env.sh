@@ -17,3 +17,5 @@ start_standins() {
     mkdir -p "$1"; SQLSERVER_DATA="$1" dotnet $svc --urls $SERVICES_URL > "$1/services.log" 2>&1 & started+=($!); wait_port 8090
   fi
 }
+# 002 names its mail host as a literal: it is pointed at this machine (the SMTP sink of stubs/Services) where /etc/hosts is writable
+point_mail_host() { grep -q smtp.dordalix.example /etc/hosts || { [ -w /etc/hosts ] && echo "127.0.0.1 smtp.dordalix.example" >> /etc/hosts; } || true; }

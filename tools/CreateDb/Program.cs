@@ -1,4 +1,4 @@
-// Creates a catalog, unless it exists, and runs a T-SQL script in it, batch by batch (batches split on GO lines), against a catalog: CreateDb <server> <catalog> <script>
+// Creates a catalog when absent, and runs a T-SQL script in it, batch by batch (batches split on GO lines), against a catalog: CreateDb <server> <catalog> <script>
 using System;
 using System.Data.SqlClient;
 using System.IO;
@@ -20,8 +20,7 @@ static class Program
         {
             master.Open();
             exists.Parameters.AddWithValue("@catalog", args[1]);
-            if (!(exists.ExecuteScalar() is DBNull)) return 0;
-            create.ExecuteNonQuery();
+            if (exists.ExecuteScalar() is DBNull) create.ExecuteNonQuery();
         }
         using (var connection = new SqlConnection(server + args[1]))
         {
@@ -32,7 +31,7 @@ static class Program
                 using (var command = new SqlCommand(batch, connection)) command.ExecuteNonQuery();
             }
         }
-        Console.WriteLine("catalog " + args[1] + " created from " + args[2]);
+        Console.WriteLine(args[2] + " run in catalog " + args[1]);
         return 0;
     }
 }
