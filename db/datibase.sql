@@ -25,6 +25,15 @@ CREATE TABLE [dbo].[Blocco] (
 )
 GO
 
+CREATE TABLE [dbo].[certificati] (
+    [Nome] varchar(255) NOT NULL,
+    [Testo] varchar(max) NULL,
+    [TIME_UPDATE] datetime NULL,
+    [USER_UPDATE] varchar(6) NULL,
+    PRIMARY KEY ([Nome])
+)
+GO
+
 CREATE TABLE [dbo].[Codice Fiscale] (
     [CodiceISTAT] varchar(16) NOT NULL,
     [Comune] varchar(255) NULL,

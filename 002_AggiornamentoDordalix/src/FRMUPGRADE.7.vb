@@ -321,7 +321,7 @@ Partial Public Class frmUpgrade
                 strURLGetDoc = "http://ds1.servizi.farmastampati.it/Servizi/FS_GetDocument.aspx?Doc=" & foglietto_var & "&Token=" & t
 
                 TipoFileFST = "PDF"
-                RiceviFST(foglietto_var + ".zip", foglietto_var + ".pdf", "http://ws1.servizi.farmastampati.it/Servizi/FS_GetDataSet.aspx?Username=YOUR_USERNAME&Password=YOUR_PASSWORD")
+                RiceviFST(foglietto_var + ".zip", foglietto_var + ".pdf", strURLGetDoc)
 
                 Exit For
             End If

@@ -16,7 +16,7 @@ using SistStandIn;
 
 namespace AggiornamentoStandIn
 {
-    public static class AggiornamentoService
+    public static partial class AggiornamentoService
     {
         static readonly XNamespace Ns = "http://tempuri.org/";
         static readonly CultureInfo It = CultureInfo.InvariantCulture;
@@ -73,10 +73,15 @@ namespace AggiornamentoStandIn
                     // version 1 of the doctor's catalog: the program reloads each table whole (DELETE, then INSERT), so
                     // every row is sent back, not only those changed after DataAgg
                     bool tutto = r.Str("RiceviTutto") == "true" || Int(r.Str("Versioni")) <= 1;
-                    return Risultato(r.Name, DatiMedico(r.Str("CodiceMedicoScarico"), tutto ? DateTime.MinValue : Data_(r.Str("DataAgg")), null));
+                    string scarico = r.Str("CodiceMedicoScarico"), titolare = r.Str("CodiceMedicoTitolare");
+                    if (!Permesso(scarico, titolare)) return Risultato(r.Name, NonPermesso(scarico, titolare));
+                    DataSet dati = DatiMedico(scarico, tutto ? DateTime.MinValue : Data_(r.Str("DataAgg")), null);
+                    return Risultato(r.Name, scarico == titolare ? ConGruppo(dati, titolare) : dati);
                 case "DataUltimaPrescrizioneGruppo":
-                    return Risultato(r.Name, UltimaPrescrizione(r.Str("CodiceMedicoScarico")));
+                    // a doctor who has not allowed the colleague: nothing of his is told (no date, no tax code)
+                    return Risultato(r.Name, UltimaPrescrizione(r.Str("CodiceMedicoScarico"), Permesso(r.Str("CodiceMedicoScarico"), r.Str("CodiceMedicoTitolare"))));
                 case "AggMediciAFT":
+                    if (!Permesso(r.Str("CodiceMedicoAFT"), r.Str("CodiceMedicoTitolareAFT"))) return Risultato(r.Name, NonPermesso(r.Str("CodiceMedicoAFT"), r.Str("CodiceMedicoTitolareAFT")));
                     return Risultato(r.Name, DatiMedico(r.Str("CodiceMedicoAFT"), Data_(r.Str("DataScaricoAFT")), r.Str("CodicePazienteAFT")));
             }
             return Soap.Fault("Operazione non supportata: " + r.Name);
@@ -321,9 +326,9 @@ namespace AggiornamentoStandIn
             return ds;
         }
 
-        static DataSet UltimaPrescrizione(string cod)
+        static DataSet UltimaPrescrizione(string cod, bool permesso)
         {
-            string dir = Cartella(cod);
+            string dir = permesso ? Cartella(cod) : Path.Combine(Data, "-");
             var ds = new DataSet("NewDataSet");
             var d = new DataTable("DataPrescrizione");
             d.Columns.Add("Data");

@@ -25,4 +25,7 @@ app.MapInserimentoTestSierologico();
 app.MapElencoTestSierologici();
 app.MapCancellazioneTestSierologico();
 AggiornamentoStandIn.AggiornamentoService.Map(app);
+AggiornamentoStandIn.AirService.Map(app);
+AggiornamentoStandIn.FimmgService.Map(app);
+AggiornamentoStandIn.FarmaStampatiService.Map(app);
 app.Run();

@@ -179,7 +179,7 @@ Public Class Ambiente
             p.BeginErrorReadLine()
             Dim fine = Date.Now.AddSeconds(120)
             Do Until p.WaitForExit(500) OrElse Date.Now > fine
-                For Each id In Xdotool("search --onlyvisible --name ^ServiziTelematici$").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Except(giaAperte)
+                For Each id In Xdotool("search --onlyvisible --name ""^(ServiziTelematici|MESSAGGIO DEL SISTEMA TS)$""").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Except(giaAperte)
                     ' Enter once per message box (again only if it is still there after a while): a key sent after it closed
                     ' would reach whatever window has the focus.
                     If messaggi.ContainsKey(id) AndAlso Date.Now < messaggi(id).AddSeconds(3) Then Continue For

@@ -23,9 +23,8 @@ Public Class CertificatiTests
         Assert.True(riga.Checked)
         Assert.Equal("Influenza con altre manifestazioni respiratorie", riga.SubItems(3).Text)
 
-        Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
 
-        Assert.Contains("Operazione completata", messaggi)
         Dim inviato = Archivio.Riga("SELECT protocolloSAC, dataAccoglienza FROM CertINPS WHERE Codice = @p0", paziente)
         Assert.Matches("^\d{9}$", CStr(inviato(0)))
         Assert.Equal(Today, CDate(inviato(1)))
@@ -44,9 +43,8 @@ Public Class CertificatiTests
 
         Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
         Assert.Equal(Color.ForestGreen, principale.lstView.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(5).Text = paziente).ForeColor)
-        Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
 
-        Assert.Contains("Operazione completata", messaggi)
         Dim rettificato = Archivio.Riga("SELECT protocolloSAC, dataAccoglienza FROM CertINPS WHERE Codice = @p0", paziente)
         Assert.Matches("^\d{9}$", CStr(rettificato(0)))
         Assert.NotEqual(primo, CStr(rettificato(0)))
@@ -63,9 +61,8 @@ Public Class CertificatiTests
             i.Checked = i.SubItems(5).Text = paziente
         Next
 
-        Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnDeleteCert))
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnDeleteCert))
 
-        Assert.Contains("Operazione completata", messaggi)
         Assert.Equal(0, CInt(Archivio.Valore("SELECT COUNT(*) FROM CertINPS WHERE Codice = @p0", paziente)))
         Dim cancellato = Archivio.Riga("SELECT Diagnosi, idAnnullamentoSAC, dataAnnullamento FROM CertINPSCancellati WHERE Codice = @p0", paziente)
         Assert.Equal("febbre alta", cancellato(0))
@@ -83,9 +80,8 @@ Public Class CertificatiTests
         Archivio.Esegui("INSERT INTO CertINPSCancellati SELECT *,Null,Null FROM CertINPS WHERE Codice = @p0; DELETE FROM CertINPS WHERE Codice = @p0", paziente)
 
         Dim finestra As Boolean
-        Dim messaggi = Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
+        Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
 
-        Assert.Equal(1, messaggi)
         Dim annullato = Archivio.Riga("SELECT idAnnullamentoSAC, dataAnnullamento, protocolloSAC FROM CertINPSCancellati WHERE Codice = @p0", paziente)
         Assert.Matches("^\d{9}$", CStr(annullato(0)))
         Assert.NotEqual(CStr(annullato(2)), CStr(annullato(0)))

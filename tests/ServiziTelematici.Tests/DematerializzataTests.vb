@@ -81,7 +81,7 @@ Public Class DematerializzataTests
     <Fact>
     Public Sub AnnullaSingole_SpostaLaRicettaInPrescCancellate()
         Ricetta(821, Paziente, "F", "012745093|TACHIPIRINA 500MG 20 CPR")
-        Invia("821", Paziente)
+        Assert.Equal(0, Invia("821", Paziente))
         Dim numero = Nre(821)
         Dim principale As Boolean
 
@@ -100,7 +100,7 @@ Public Class DematerializzataTests
     Public Sub ListaNRE_ElencaLeRicetteInviateNelMese()
         Ricetta(831, Paziente, "F", "012745093|TACHIPIRINA 500MG 20 CPR")
         Ricetta(832, Paziente, "P", "90.27.1|GLUCOSIO")
-        Invia("831,832", Paziente)
+        Assert.Equal(0, Invia("831,832", Paziente))
         Dim principale = Ambiente.Accedi()
 
         Ambiente.Clic(principale.btnListaNRE)

@@ -1,0 +1,58 @@
+Imports Xunit
+
+''' <summary>The exemptions the Sistema TS knows for the doctor's patients (lista esenti) compared with the practice's
+''' TICKET table: income exemptions (frmesenzioni) and those for a condition (frmEsenzioniPatologia).</summary>
+<Collection("ServiziTelematici")>
+Public Class EsenzioniTests
+    Const Esente As String = "VLTPLA70A41H501E"
+
+    Public Sub New(ambiente As Ambiente)
+        RegistriMef.Registro("sistemats-esenti.txt",
+                             Esente & ";VIOLA;PAOLA;E01;01/01/2025;31/12/2099",
+                             Esente & ";VIOLA;PAOLA;RFG050;01/03/2025;")
+        RegistriMef.Paziente(Esente, "VIOLA", "PAOLA", "01012015")
+        RegistriMef.Sql("datibase", "DELETE FROM TicketTab WHERE ID IN (9001, 9002); " &
+                        "INSERT INTO TicketTab (ID, NuovoCod, Ticket) VALUES (9001, 'E01', 'E01'), (9002, 'RFG050', 'SCLEROSI SISTEMICA')")
+    End Sub
+
+    <Fact>
+    Public Sub EsenzioniReddito_Aggiornamento_RegistraLEsenzioneNelTicket()
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnEsenzioni))
+        Dim frm = Application.OpenForms.OfType(Of ServiziTelematici.frmesenzioni)().Single()
+        Try
+            Dim voce = frm.lstEsenzioni.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = Esente)
+            Assert.Equal("Aggiungi Esenzione con data scadenza=31/12/2099", voce.SubItems(5).Text)
+            Assert.Equal(New Byte() {&HD0, &HCF, &H11, &HE0}, File.ReadAllBytes(Path.Combine(RegistriMef.CartellaListe, "Lista_MEF.xls")).Take(4).ToArray())
+
+            Ambiente.ChiudendoMessaggi(Sub() frm.btnAggiornamento.Checked = True)
+            RegistriMef.SoloSpuntati(frm.lstEsenzioni, Esente)
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
+
+            Assert.Equal(#12/31/2099#, CDate(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Scadenza FROM Ticket WHERE Codice = @p0 AND CodEse = 'E01'", Esente)))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EsenzioniPatologia_Aggiornamento_RegistraLEsenzioneNelTicket()
+        ' The condition exemption is offered only to a patient who holds an income exemption.
+        RegistriMef.Sql(RegistriMef.CatalogoMedico, "INSERT INTO Ticket (Codice, Pr, Patologia, Scadenza, Numero, CodEse, Tipo, DataInizio) VALUES (@p0, 1, 'E01', '2099-12-31', 'E01', 'E01', 'A', '2025-01-01')", Esente)
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnEsenzioniPatologia))
+        Dim frm = Application.OpenForms.OfType(Of ServiziTelematici.frmEsenzioniPatologia)().Single()
+        Try
+            Dim voce = frm.lstEsenzioniPatologia.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = Esente)
+            Assert.Equal("RFG050", voce.SubItems(2).Text)
+            Assert.Equal("SCLEROSI SISTEMICA", voce.SubItems(3).Text)
+            RegistriMef.SoloSpuntati(frm.lstEsenzioniPatologia, Esente)
+
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
+
+            Assert.Equal("P", RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Tipo FROM Ticket WHERE Codice = @p0 AND CodEse = 'RFG050'", Esente))
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+End Class
