@@ -56,9 +56,9 @@ Partial Public Class frmUpgrade
             If VersioneDBLocal.ToString = Me.VersioneDBServer Then
 
 
-                ' A gap of more than two days is split into steps of two. For example, a gap of 5
-                ' gives Y = 0, 2, 4, which means three iterations, progress indexes 1 to 6 and a
-                ' total of 7.
+                ' A gap of more than two days is sent and received in steps of two years (the period
+                ' each step reads). For example, a gap of 5 years gives Y = 0, 2, 4, which means three
+                ' iterations, progress indexes 1 to 6 and a total of 7.
                 If DateDiff(DateInterval.Day, CDate(dataInvio), Now.Date) > 2 Then
 
                     Dim Y As Integer
@@ -66,7 +66,7 @@ Partial Public Class frmUpgrade
                     Dim giorni As Integer
 
                     indice = 1
-                    giorni = CInt(DateDiff(DateInterval.Day, CDate(dataInvio), Now.Date))
+                    giorni = CInt(DateDiff(DateInterval.Year, CDate(dataInvio), Now.Date))
 
                     For Y = 0 To giorni Step 2
 

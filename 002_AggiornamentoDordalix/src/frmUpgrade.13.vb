@@ -267,11 +267,11 @@ Partial Public Class frmUpgrade
 #End Region
 
     Private Sub cmdPrivacy_Click(sender As System.Object, e As System.EventArgs) Handles cmdPrivacy.Click
-        System.Diagnostics.Process.Start(Application.StartupPath & "\lettera_incarico_privacy.pdf")
+        ShellExecute(0, "open", Application.StartupPath & "\lettera_incarico_privacy.pdf", "", "", 1)
     End Sub
 
     Private Sub cmdContrattoPrivacy_Click(sender As System.Object, e As System.EventArgs) Handles cmdContrattoPrivacy.Click
-        System.Diagnostics.Process.Start(Application.StartupPath & "\ContrattoPrivacyDordalix.pdf")
+        ShellExecute(0, "open", Application.StartupPath & "\ContrattoPrivacyDordalix.pdf", "", "", 1)
     End Sub
 
     Private Sub rdbParziale_Click(sender As System.Object, e As System.EventArgs) Handles rdbParziale.Click

@@ -391,6 +391,6 @@ Partial Public Class frmUpgrade
         st = Indir.Crypt(st, Indir.Checksum(st))
         parametri = "code=" & st & "&" & parametri
         str = "http://" & url & "/history.asp?" & parametri
-        System.Diagnostics.Process.Start(str)
+        ShellExecute(0, "open", str, "", "", 1)
     End Sub
 End Class

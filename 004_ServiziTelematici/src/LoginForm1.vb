@@ -80,14 +80,14 @@ Public Class LoginForm1
                         Me.Cursor = Cursors.Default
                         MsgBox(pasw, MsgBoxStyle.Critical, Nothing)
                         MsgBox("Attenzione: la PASSWORD memorizzata nelle impostazioni non è corretta. È necessario verificare la PASSWORD sul sito e poi procedere alla verifica con quella memorizzata nelle impostazioni di DordaLix (MENU – IMPOSTAZIONI – SERVIZI TELEMATICI verificare con quella riportata nel riquadro Password).")
-                        Process.Start("https://sistemats4.sanita.finanze.it/simossHome/login.jsp")
+                        ShellEx(0, "open", "https://sistemats4.sanita.finanze.it/simossHome/login.jsp", "", "", 1)
                         PasswordTextBox.TabIndex = 0
                         End
                     Else
                         Me.Cursor = Cursors.Default
                         Try
                             MsgBox("Attenzione la PASSWORD potrebbe essere scaduta. Si invita a  collegarsi sul sito www.sistemats.it/password per modificarla. Si fa presente che superati i 3 tentativi con la PASSWORD ERRATA il sito SistemaTs bloccherà la posizione con conseguente rilascio di nuova busta da parte della ASL o dell'Help Desk (numero verde:800030070 Dal Lunedi al Sabato dalle 08:00 alle 20:00) per il ripristino.", MsgBoxStyle.Information)
-                            Process.Start("https://sistemats4.sanita.finanze.it/simossHome/login.jsp")
+                            ShellEx(0, "open", "https://sistemats4.sanita.finanze.it/simossHome/login.jsp", "", "", 1)
                             End
                         Catch ex As Exception
                             MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical, "Errore")
@@ -219,14 +219,14 @@ Public Class LoginForm1
                     Me.Cursor = Cursors.Default
                     MsgBox(pasw, MsgBoxStyle.Critical, Nothing)
                     MsgBox("Attenzione: la PASSWORD memorizzata nelle impostazioni non è corretta. È necessario verificare la PASSWORD sul sito e poi procedere alla verifica con quella memorizzata nelle impostazioni di DordaLix (MENU – IMPOSTAZIONI – SERVIZI TELEMATICI verificare con quella riportata nel riquadro Password).")
-                    Process.Start("https://sistemats4.sanita.finanze.it/simossHome/login.jsp")
+                    ShellEx(0, "open", "https://sistemats4.sanita.finanze.it/simossHome/login.jsp", "", "", 1)
                     PasswordTextBox.TabIndex = 0
                     End
                 Else
                     Me.Cursor = Cursors.Default
                     Try
                         MsgBox("Attenzione la PASSWORD potrebbe essere scaduta. Si invita a  collegarsi sul sito www.sistemats.it/password per modificarla. Si fa presente che superati i 3 tentativi con la PASSWORD ERRATA il sito SistemaTs bloccherà la posizione con conseguente rilascio di nuova busta da parte della ASL o dell'Help Desk (numero verde:800030070 Dal Lunedi al Sabato dalle 08:00 alle 20:00) per il ripristino.", MsgBoxStyle.Information)
-                        Process.Start("https://sistemats4.sanita.finanze.it/simossHome/login.jsp")
+                        ShellEx(0, "open", "https://sistemats4.sanita.finanze.it/simossHome/login.jsp", "", "", 1)
                         End
                     Catch ex As Exception
                         MsgBox("Errore: " & ex.Message, MsgBoxStyle.Critical, "Errore")

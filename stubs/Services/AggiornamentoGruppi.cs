@@ -3,6 +3,8 @@
 // CodiceMedicoTitolare = him, CodiceMedicoPermesso = the colleague). When a doctor receives his own data he is also told
 // his group: "Gruppo" (the doctors who allowed him, with their names as sent in their billing data) and
 // "Gest_GruppiPermessi" (those permission rows), which the program writes into its datibase.Gruppi / GruppiPermessi.
+// The deletions a doctor sends (MSDelete: table, key as a condition, time) are applied to the rows kept for him, so
+// they are not handed back to him or his colleagues.
 using System.Data;
 
 namespace AggiornamentoStandIn
@@ -27,6 +29,32 @@ namespace AggiornamentoStandIn
         static DataSet NonPermesso(string dati, string richiedente)
         {
             return Messaggio("Il medico " + dati + " non ha autorizzato il medico " + richiedente + " a ricevere i propri dati.");
+        }
+
+        /// <summary>Removes from the doctor's kept tables the rows his MSDelete rows name, when deleted after their last change.</summary>
+        static void Cancella(string dir, DataTable msdelete)
+        {
+            foreach (var gruppo in msdelete.Rows.Cast<DataRow>().GroupBy(r => r[0].ToString(), StringComparer.OrdinalIgnoreCase))
+            {
+                DataTable t = Carica(dir, gruppo.Key);
+                if (t == null) continue;
+                bool cambiata = false;
+                foreach (DataRow d in gruppo)
+                {
+                    DataRow[] righe;
+                    try { righe = t.Select(d[1].ToString()); }
+                    catch (Exception) { continue; }
+                    foreach (DataRow r in righe)
+                        if (!t.Columns.Contains("TIME_UPDATE") || !(r["TIME_UPDATE"] is DateTime tu) || !(d[2] is DateTime quando) || quando >= tu)
+                        {
+                            r.Delete();
+                            cambiata = true;
+                        }
+                }
+                if (!cambiata) continue;
+                t.AcceptChanges();
+                Salva(dir, t);
+            }
         }
 
         /// <summary>Adds to the doctor's own data the group he belongs to.</summary>

@@ -266,20 +266,26 @@ namespace AggiornamentoStandIn
             {
                 if (t.TableName == "Vuota") continue;
                 DataTable e = Carica(dir, t.TableName);
-                if (t.TableName == "Fatturazione" || e == null || tutto || !StesseColonne(e, t))
+                // a send in steps (InviaTutto) brings one period at a time: each is merged by key like the others
+                if (t.TableName == "Fatturazione" || e == null || !StesseColonne(e, t))
                     e = t.Copy();
                 else if (t.PrimaryKey.Length > 0)
                 {
-                    e.PrimaryKey = t.PrimaryKey.Select(c => e.Columns[c.ColumnName]).ToArray();
-                    e.BeginLoadData();
-                    foreach (DataRow r in t.Rows) e.LoadDataRow(r.ItemArray, true);
-                    e.EndLoadData();
+                    try
+                    {
+                        e.PrimaryKey = t.PrimaryKey.Select(c => e.Columns[c.ColumnName]).ToArray();
+                        e.BeginLoadData();
+                        foreach (DataRow r in t.Rows) e.LoadDataRow(r.ItemArray, true);
+                        e.EndLoadData();
+                    }
+                    catch (Exception x) { throw new InvalidOperationException(t.TableName + ": " + x.Message); }
                 }
                 else
                     foreach (DataRow r in t.Rows) e.ImportRow(r);
                 e.AcceptChanges();
                 Salva(dir, e);
             }
+            if (ds.Tables.Contains("MSDelete")) Cancella(dir, ds.Tables["MSDelete"]);
             return "OK";
         }
 
@@ -394,6 +400,8 @@ namespace AggiornamentoStandIn
             if (!File.Exists(f)) return null;
             var t = new DataTable();
             t.ReadXml(f);
+            // rows read back are unchanged rows (LoadDataRow matches a key against the rows' original values)
+            t.AcceptChanges();
             return t;
         }
 

@@ -3,7 +3,8 @@
 // Each doctor's portal is kept in SERVICES_DATA/fimmg/<user>.xml: his password (set at his first login, checked after), his
 // details and the records of his patients. The records are what the doctor keeps on the portal (its own web pages, here
 // POST /fimmg/portale?user=<user> with a <paziente cf cognome nome sesso datanascita> element holding <farmaco .../> and
-// <allergia .../> elements, attributes named as the service's fields); GET /fimmg/portale?user=<user> reads them back.
+// <allergia .../> elements, attributes named as the service's fields; DELETE /fimmg/portale?user=<user>&cf=<prefix> removes
+// the patients whose tax code starts so); GET /fimmg/portale?user=<user> reads them back.
 // login gives a session token, the other operations need it; search_pazienti_small matches each given field as a prefix
 // (all of them for tiporicerca AND, any for OR).
 using System.Globalization;
@@ -52,6 +53,16 @@ namespace AggiornamentoStandIn
                     u.Add(paz);
                     Salva(u);
                     return Results.Text(id);
+                }
+            });
+            app.MapDelete("/fimmg/portale", (string user, string cf) =>
+            {
+                lock (typeof(FimmgService))
+                {
+                    XElement u = Utente(user);
+                    u.Elements("paziente").Where(p => ((string)p.Attribute("cf") ?? "").StartsWith(cf ?? "", StringComparison.OrdinalIgnoreCase)).Remove();
+                    Salva(u);
+                    return Results.Ok();
                 }
             });
             app.MapGet("/fimmg/portale", (string user) =>

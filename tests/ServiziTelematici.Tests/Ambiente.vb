@@ -185,6 +185,9 @@ Public Class Ambiente
                     If messaggi.ContainsKey(id) AndAlso Date.Now < messaggi(id).AddSeconds(3) Then Continue For
                     messaggi(id) = Date.Now
                     Xdotool("windowfocus --sync " & id & " key --window " & id & " Return")
+                    ' When the box closes between the key's press and release, xdotool fails on the vanished window and
+                    ' leaves Return held down: its auto-repeat would then close every later message box at once.
+                    Xdotool("keyup Return")
                 Next
                 If Xdotool("search --onlyvisible --name ""^Servizi telematici DordaLix$""").Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Except(giaAperte).Any() Then finestraPrincipale = True
             Loop

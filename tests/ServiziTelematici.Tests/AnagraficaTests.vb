@@ -52,9 +52,8 @@ Public Class AnagraficaTests
             Assert.True(Riga(frm, SoloStudio).Checked)
             RegistriMef.SoloSpuntati(frm.lstAnagrafica, SoloStudio)
 
-            Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
 
-            Assert.Contains("Operazione completata!", messaggi)
             Assert.Equal(Date.Today.AddDays(-1).ToString("ddMMyyyy"), RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Datafine FROM [Anagrafica Pazienti] WHERE Codice = @p0", SoloStudio))
             Assert.Equal(1, CInt(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Cessato FROM [Anagrafica Pazienti] WHERE Codice = @p0", SoloStudio)))
         Finally

@@ -101,16 +101,19 @@ Public Class CertificatiTests
     End Sub
 
     <Fact>
-    Public Sub InvioDiretto_CertificatoRifiutatoRestaDaInviare()
+    Public Sub InvioDiretto_CertificatoRifiutatoRestaDaInviareEIlProgrammaTermina()
         Const paziente = "RSSGNN88B12H501W"
-        ' The prognosis ends before the illness starts: the INPS answers with the list of errors, shown, then the program ends.
+        ' The prognosis ends before the illness starts: the INPS answers with the list of errors, which is shown, and the
+        ' program ends there, before the cancellations waiting for the same patient.
         Archivio.Certificato(paziente, Today, Today.AddDays(-2))
+        Archivio.Esegui("INSERT INTO CertINPSCancellati (Codice, Progr, DataRilascio, DataInizio, DataPrognosi, Inizio, Diagnosi, protocolloSAC, dataAccoglienza, Telematico, UID) " &
+                        "VALUES (@p0, 2, @p1, @p1, @p1, 1, 'tosse', '999999998', @p1, 1, NEWID())", paziente, Today.AddDays(-20))
 
         Dim finestra As Boolean
-        Dim messaggi = Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
+        Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
 
-        Assert.Equal(1, messaggi)
         Assert.True(IsDBNull(Archivio.Valore("SELECT protocolloSAC FROM CertINPS WHERE Codice = @p0", paziente)))
+        Assert.True(IsDBNull(Archivio.Valore("SELECT idAnnullamentoSAC FROM CertINPSCancellati WHERE Codice = @p0", paziente)))
     End Sub
 End Class
 

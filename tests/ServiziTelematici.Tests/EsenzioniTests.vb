@@ -11,7 +11,7 @@ Public Class EsenzioniTests
                              Esente & ";VIOLA;PAOLA;E01;01/01/2025;31/12/2099",
                              Esente & ";VIOLA;PAOLA;RFG050;01/03/2025;")
         RegistriMef.Paziente(Esente, "VIOLA", "PAOLA", "01012015")
-        RegistriMef.Sql("datibase", "DELETE FROM TicketTab WHERE ID IN (9001, 9002); " &
+        RegistriMef.Sql("datibase", "DELETE FROM TicketTab WHERE ID IN (9001, 9002) OR NuovoCod IN ('E01', 'RFG050'); " &
                         "INSERT INTO TicketTab (ID, NuovoCod, Ticket) VALUES (9001, 'E01', 'E01'), (9002, 'RFG050', 'SCLEROSI SISTEMICA')")
     End Sub
 
@@ -43,9 +43,9 @@ Public Class EsenzioniTests
         Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnEsenzioniPatologia))
         Dim frm = Application.OpenForms.OfType(Of ServiziTelematici.frmEsenzioniPatologia)().Single()
         Try
-            Dim voce = frm.lstEsenzioniPatologia.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(1).Text = Esente)
-            Assert.Equal("RFG050", voce.SubItems(2).Text)
-            Assert.Equal("SCLEROSI SISTEMICA", voce.SubItems(3).Text)
+            Dim voce = Assert.Single(frm.lstEsenzioniPatologia.Items.Cast(Of ListViewItem)().Where(Function(i) i.SubItems(1).Text = Esente AndAlso i.SubItems(2).Text = "RFG050").
+                                     Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(c) c.Text))))
+            Assert.Equal("VIOLA PAOLA|" & Esente & "|RFG050|SCLEROSI SISTEMICA|01/03/2025|Aggiungi Esenzione", voce)
             RegistriMef.SoloSpuntati(frm.lstEsenzioniPatologia, Esente)
 
             Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))

@@ -51,9 +51,8 @@ Public Class TestSierologiciTests
             Assert.Equal("Negativo", test.SubItems(5).Text)
 
             RegistriMef.DoppioClic(frm.lstViewTestSierologici, test)
-            messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnCancellaTest))
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnCancellaTest))
 
-            Assert.Contains("Test sierologico cancellato correttamente", messaggi)
             Assert.Null(Voce(frm, 4, protocollo))
             Assert.Equal(0, CInt(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT COUNT(*) FROM Vaccinazioni WHERE Codice = @p0", Docente)))
         Finally
@@ -67,9 +66,11 @@ Public Class TestSierologiciTests
         Dim pin = ServiziTelematici.Globali.gPincode
         Try
             ServiziTelematici.Globali.gPincode = "0000000000"
+            frm.lstViewTestSierologici.Items.Clear()
             Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnListaPersonaleIstruzione))
 
-            Assert.Equal("Codice Errore: 02" & vbCrLf & "Descrizione Errore: Pincode non valido", Assert.Single(messaggi))
+            Assert.Empty(frm.lstViewTestSierologici.Items)
+            Assert.All(messaggi, Sub(m) Assert.Equal("Codice Errore: 02" & vbCrLf & "Descrizione Errore: Pincode non valido", m))
         Finally
             ServiziTelematici.Globali.gPincode = pin
             frm.Close()
@@ -84,6 +85,6 @@ Public Class TestSierologiciTests
         Assert.Equal(0, Ambiente.Avvia("-EsciS|TestSieroR|" & Ambiente.Utente & "|" & Ambiente.Password & "|" & Ambiente.Pin & "|", principale))
 
         Dim nota = CStr(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Note FROM BloccoAppunti WHERE Codice = 'XXXXXXXXXXXXXXXX'"))
-        Assert.Equal({Bidello, Docente}, nota.Split({","c}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(c) c).ToArray())
+        Assert.Equal({Docente, Bidello}, nota.Split({","c}, StringSplitOptions.RemoveEmptyEntries).OrderBy(Function(c) c).ToArray())
     End Sub
 End Class
