@@ -14,7 +14,8 @@ start_standins() {
     mkdir -p "$1"; dotnet $sql $SQLSERVER_PORT "$1" > "$1/sqlserver.log" 2>&1 & started+=($!); wait_port $SQLSERVER_PORT
   fi
   if ! port_open 8090 && [ -f $svc ]; then
-    mkdir -p "$1"; SQLSERVER_DATA="$1" dotnet $svc --urls $SERVICES_URL > "$1/services.log" 2>&1 & started+=($!); wait_port 8090
+    export SERVICES_DATA=${SERVICES_DATA:-$1/services}; mkdir -p "$SERVICES_DATA"
+    SQLSERVER_DATA="$1" dotnet $svc --urls $SERVICES_URL > "$1/services.log" 2>&1 & started+=($!); wait_port 8090
   fi
 }
 # 002 names its mail host as a literal: it is pointed at this machine (the SMTP sink of stubs/Services) where /etc/hosts is writable

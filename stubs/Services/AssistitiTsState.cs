@@ -18,8 +18,8 @@ namespace SistemaTsStandIn
     public static class AssistitiTsState
     {
         public static readonly CultureInfo It = CultureInfo.InvariantCulture;
-        /// <summary>Downloads of the exemption list a user may make in a calendar month (SISTEMATS_LIMITE_ESENTI, else 20).</summary>
-        public static readonly int LimiteScarichiEsenti = int.TryParse(Environment.GetEnvironmentVariable("SISTEMATS_LIMITE_ESENTI"), out int l) ? l : 20;
+        /// <summary>Downloads of the exemption list a user may make in a calendar month (SISTEMATS_LIMITE_ESENTI, else 100).</summary>
+        public static readonly int LimiteScarichiEsenti = int.TryParse(Environment.GetEnvironmentVariable("SISTEMATS_LIMITE_ESENTI"), out int l) ? l : 100;
 
         private static SistemaTsState ts;
         private static readonly object Lock = new object();

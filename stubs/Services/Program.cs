@@ -9,6 +9,8 @@ if (string.IsNullOrEmpty(builder.Configuration["urls"]) && string.IsNullOrEmpty(
 builder.Logging.SetMinimumLevel(LogLevel.Warning);
 builder.WebHost.ConfigureKestrel(o => o.ConfigureEndpointDefaults(l => l.Use(AggiornamentoStandIn.PortaleTunnel.Connessione)));
 var app = builder.Build();
+// Mono's WCF client can wait out its timeout when it reuses a kept-alive connection: every answer closes its connection.
+app.Use((context, next) => { context.Response.Headers.Connection = "close"; return next(); });
 app.MapSist();
 app.MapSistemaTs();
 app.MapInvioPrescritto();

@@ -13,6 +13,7 @@ Public Class Gruppo
     Public Shared ReadOnly Server2 As String = "127.0.0.1," & If(Environment.GetEnvironmentVariable("SQLSERVER2_PORT"), "14338")
     Private Shared ReadOnly Blocco As New Object()
     Private Shared avviato As Boolean
+    Private Shared ReadOnly Caso As New Random()
 
     ''' <summary>The AIR and NetMedica addresses of the program's settings, on the web-service stand-in.</summary>
     Public Shared Sub Servizi()
@@ -97,7 +98,10 @@ Public Class Gruppo
     ''' <summary>The doctor of the second practice: his studio, his catalog and the ini files naming him and its server.</summary>
     Public Shared Function NuovoMedico() As String
         Avvia()
-        Dim codice = "G" & New Random().Next(10000, 99999).ToString()
+        Dim codice As String
+        SyncLock Caso
+            codice = "G" & Caso.Next(10000, 99999).ToString()
+        End SyncLock
         Catalogo("DB" & codice, "medico.sql")
         Esegui(Server2, "datibase", "INSERT INTO [Anagrafica Studio] (CodiceM, Nominativo, Indirizzo, Cap, [Città], CF, Regione, ASL, Distretto) VALUES (@c, 'BIANCHI ANNA', 'VIA TOLEDO 5', '80100', 'NAPOLI', 'BNCNNA72B41F839U', '150', '101', '001')", codice)
         Usa(Server2, codice)
@@ -152,7 +156,9 @@ Public Class Gruppo
                                                For Each voce As ListViewItem In Ambiente.Campo(Of ListView)(f, "lstGruppo").Items
                                                    voce.Checked = True
                                                Next
-                                               Ambiente.Invoca(f, "cmdAggiorna_Click", f, EventArgs.Empty)
+                                               ' from the window's own queue, so that this handler returns and the messages it shows are answered
+                                               Dim gruppo = f
+                                               f.BeginInvoke(New Action(Sub() Ambiente.Invoca(gruppo, "cmdAggiorna_Click", gruppo, EventArgs.Empty)))
                                            End If
                                        Next
                                    End Sub
@@ -165,9 +171,16 @@ Public Class Gruppo
     ''' <summary>The main window for the doctor of the ini files, as the program shows it (invoices read, dates of the last
     ''' sends), ready for the Kloud.</summary>
     Public Shared Function Finestra() As AggiornamentoDordalix.frmUpgrade
+        ' as in a new start of the program: no window of an earlier run is reused (a closed dialog is only hidden)
+        Dim forms = Ambiente.Programma.GetType("AggiornamentoDordalix.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
+        For Each nome In {"frmGruppo", "frmConsenso"}
+            forms.GetType().GetProperty(nome).SetValue(forms, Nothing)
+        Next
         Dim f As New AggiornamentoDordalix.frmUpgrade()
         Rispondendo(Sub()
                         f.VisualizzaFatture()
+                        ' the window's start-up timer (connection check, versions, news) has run, as before any click
+                        Ambiente.Attendi(Function() Not Ambiente.Campo(Of Timer)(f, "Timer1").Enabled, 20)
                         Ambiente.Invoca(f, "DateAggiornamenti")
                     End Sub)
         Return f

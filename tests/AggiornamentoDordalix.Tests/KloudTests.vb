@@ -60,8 +60,8 @@ Public Class KloudTests
         Dim b As String = Nothing
         Dim uid = Guid.NewGuid().ToString()
         Dim a = MedicoCheInvia(b, uid)
-        ColleagaRiceve(a, b)
-        Assert.Equal(1, CInt(Gruppo.Esegui(Gruppo.Server2, "DB" & a, "SELECT COUNT(*) FROM Prescrizioni WHERE UID = @c", uid)))
+        Dim messaggi = ColleagaRiceve(a, b)
+        Assert.True(1 = CInt(Gruppo.Esegui(Gruppo.Server2, "DB" & a, "SELECT COUNT(*) FROM Prescrizioni WHERE UID = @c", uid)), String.Join(" | ", messaggi))
 
         ' A deletes the prescription (the record program notes it in MSDelete) and makes his Kloud again
         Threading.Thread.Sleep(1100)

@@ -1,3 +1,4 @@
+Imports System.Net
 Imports Xunit
 
 ''' <summary>The exemptions the Sistema TS knows for the doctor's patients (lista esenti) compared with the practice's
@@ -53,6 +54,39 @@ Public Class EsenzioniTests
             Assert.Equal("P", RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Tipo FROM Ticket WHERE Codice = @p0 AND CodEse = 'RFG050'", Esente))
         Finally
             frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LimiteMensileSuperato_AvvisaETermina()
+        ' A second studio of the practice, whose doctor has already downloaded the list as many times as the month allows.
+        Const Studio As String = "T04009", Utente As String = "VRDLGU65C10H501W"
+        RegistriMef.Sql("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM = @p0; DELETE FROM Impostazioni WHERE CodMed = @p0; " &
+                        "INSERT INTO [Anagrafica Studio] (CodiceM, Nominativo, CF, Regione, ASL, Distretto) VALUES (@p0, 'VERDI LUIGI', @p1, '120', '201', '001'); " &
+                        "INSERT INTO Impostazioni (Chiave, Valore, CodMed) VALUES ('CodIdentificativo', @p1, @p0), ('PasswordSistemaTS', @p2, @p0), ('Pincode', @p3, @p0), ('Nickname', 'lverdi', @p0)",
+                        Studio, Utente, Ambiente.Password, Ambiente.Pin)
+        GetType(Ambiente).GetMethod("Catalogo", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {"DB" & Studio, "medico.sql"})
+        Dim medicoIni = Path.Combine(Ambiente.Cartella, "medico.ini")
+        Try
+            Dim risposta = ""
+            For i = 1 To 1000
+                Using web As New WebClient()
+                    web.Headers(HttpRequestHeader.Authorization) = "Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes(Utente & ":" & Ambiente.Password))
+                    web.Headers(HttpRequestHeader.ContentType) = "text/xml; charset=utf-8"
+                    risposta = web.UploadString(Ambiente.Servizi & "sistemats/ListaEsentiReddito", "<s:Envelope xmlns:s=""http://schemas.xmlsoap.org/soap/envelope/""><s:Body><listaEsentiPerReddito xmlns=""http://listaesentireddito.ws.sanita.finanze.it""/></s:Body></s:Envelope>")
+                End Using
+                If risposta.Contains(">7012<") Then Exit For
+            Next
+            Assert.Contains(">7012<", risposta)
+            File.WriteAllText(medicoIni, Studio)
+            Dim principale As Boolean
+
+            ' The limit message, then the program ends.
+            Assert.Equal(1, Ambiente.Avvia("-EsciS|Esenzioni", principale))
+            Assert.False(principale)
+        Finally
+            File.WriteAllText(medicoIni, Ambiente.CodMed)
+            RegistriMef.Sql("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM = @p0; DELETE FROM Impostazioni WHERE CodMed = @p0", Studio)
         End Try
     End Sub
 End Class
