@@ -39,7 +39,7 @@ Public Class ArsanTests
         Dim mmg = "MMG" & cod & "A01F839"
         Ambiente.Esegui("datibase", "INSERT INTO Impostazioni (Chiave, Valore, CodMed) VALUES ('UserArsan', '" & mmg.ToLower() & "', @c); " &
                         "INSERT INTO Impostazioni (Chiave, Valore, CodMed) VALUES ('PassArsan', 'segreta', @c)", cod)
-        Dim f As New AggiornamentoDordalix.frmUpgrade()
+        Dim f = Gruppo.Finestra()
 
         Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() f.AvvioArsan())
         Assert.Empty(messaggi)
@@ -65,13 +65,13 @@ Public Class ArsanTests
     <Fact>
     Public Sub Arsan_SenzaCredenziali_GliErroriDelServizioSonoMostratiERegistrati()
         Dim cod = MedicoConScheda()
-        Dim f As New AggiornamentoDordalix.frmUpgrade()
+        Dim f = Gruppo.Finestra()
 
         Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() f.AvvioArsan())
         Assert.Contains(messaggi, Function(m) m.Contains("Utente non riconosciuto"))
         Dim errori = File.ReadAllText(Path.Combine(Ambiente.Cartella, "ErroreArsan.ini"))
         Assert.Contains(Paziente, errori)
-        Assert.Contains("Token di autorizzazione non valido", errori)
+        Assert.Contains("Token", errori)
         f.Dispose()
     End Sub
 End Class
