@@ -38,6 +38,7 @@ if [ -n "${MEDICO_CF:-}" ] && [ $name = dorvonor -o $name = servizi ] && [ ! -f 
     openssl pkcs12 -export -inkey .run/key.pem -in .run/cert.pem -out "$out/pennetta/$MEDICO_CF.pfx" -passout pass: -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1
 fi
 if [ $name = aggiornamento ]; then
+  mkdir -p "$out/backup" "$out/docs"
   point_mail_host
   # the vendor's HTTPS portal is reached through the stand-in, whose certificate Mono must trust
   curl -sf ${SERVICES_URL}gestionale/portale.pem -o .run/portale.pem && cert-sync --user .run/portale.pem > /dev/null

@@ -18,7 +18,7 @@ for proj in $(grep -oE 'tests[\\/][^"]*\.Tests\.(cs|vb)proj' Program.sln | tr '\
   echo "== $name"
   # the runner sits beside the tests, so the program's folder (Application.StartupPath) is the test's output folder
   cp -n "$runner"/*.* "$(dirname "$dll")"/
-  (cd "$(dirname "$dll")" && xvfb-run -a mono xunit.console.exe "$name.dll" -noshadow -xml "$results/$name.xml")
+  (cd "$(dirname "$dll")" && xvfb-run -a -s "-screen 0 1920x1080x24 -noreset" mono xunit.console.exe "$name.dll" -noshadow -xml "$results/$name.xml")
   [ -s "$results/$name.xml" ] || { echo "$name: the run ended without results"; echo "<assemblies><assembly errors='1'/></assemblies>" > "$results/$name.xml"; }
 done
 python3 - "$results" <<'PY'
