@@ -43,20 +43,9 @@ namespace HL7SDK.Cda
             return List.GetEnumerator();
         }
 
-        protected bool DeleteItem(object index)
-        {
-            return Delete(index);
-        }
-
         protected void AddItem(object item)
         {
             List.Add(item);
-            global::HL7SDK.HL73Object.Adopt(item, this);
-        }
-
-        protected void SetItem(int index, object item)
-        {
-            List[index] = item;
             global::HL7SDK.HL73Object.Adopt(item, this);
         }
 
@@ -65,14 +54,6 @@ namespace HL7SDK.Cda
             for (int i = 0; i < List.Count; i++)
                 if (ReferenceEquals(List[i], item)) return i;
             return -1;
-        }
-
-        protected void ExchangeItems(object a, object b)
-        {
-            int i = IndexOfItem(a), j = IndexOfItem(b);
-            if (i < 0 || j < 0) return;
-            List[i] = b;
-            List[j] = a;
         }
 
         internal bool IsEmpty()
