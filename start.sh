@@ -22,7 +22,7 @@ if [ $standins = 1 ]; then
   start_standins "$PWD/.run/db"
   start_printer
   [ ${#started[@]} -gt 0 ] && echo "stand-ins started (PIDs ${started[*]}); they keep running for the next start"
-  medico=${MEDICO:-MED001}
+  medico=${MEDICO:-100001}
   for catalog in datibase:datibase applicationdata:applicationdata DB$medico:medico; do
     [ -f ".run/db/${catalog%%:*}.db" ] || mono tools/CreateDb/bin/Debug/net48/CreateDb.exe 127.0.0.1,$SQLSERVER_PORT "${catalog%%:*}" "db/${catalog##*:}.sql" || exit 1
   done

@@ -71,6 +71,7 @@ CREATE TABLE [dbo].[AllergieFarm] (
 )
 GO
 
+-- no TIME_SINC: 004 inserts into this table without a column list
 CREATE TABLE [dbo].[Anagrafica Pazienti] (
     [Codice] varchar(16) NOT NULL,
     [Tipologia] varchar(3) NOT NULL,
@@ -130,7 +131,6 @@ CREATE TABLE [dbo].[Anagrafica Pazienti] (
     [DataScadenzaTessera] datetime NULL,
     [TesseraSASN] varchar(255) NULL,
     [SocietaNavigazione] varchar(255) NULL,
-    [TIME_SINC] datetime NULL,
     PRIMARY KEY ([Codice], [Tipologia])
 )
 GO

@@ -16,7 +16,7 @@ Public Class frmFatture
         VSB.SmallChange = VSB.LargeChange
 
         If Not indir.ContrattoFirmato Then              'Mostra Contratto firmato alla prima pagina
-            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-1.jpg")
+            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-1.jpg")
             pagina = 1
             cmdPagPre.Visible = True
             cmdPagSucc.Visible = True
@@ -26,7 +26,7 @@ Public Class frmFatture
             cmdPagPre.Visible = False
             cmdPagSucc.Visible = False
             lblpagina.Text = ""
-            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\" & indir.CodiceMedico & ".jpg")
+            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/" & indir.CodiceMedico & ".jpg")
         End If
     End Sub
 
@@ -46,7 +46,7 @@ Public Class frmFatture
         ' A visible contract button means the contract has not been printed yet, so the picture
         ' may still show a contract page. The invoice is reloaded so only the invoice is printed.
         If cmdContratto.Visible = True Then
-            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\" & indir.CodiceMedico & ".jpg")
+            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/" & indir.CodiceMedico & ".jpg")
         End If
 
         AddHandler ObjsPrintDoc.PrintPage, AddressOf OnPrintPage
@@ -66,7 +66,7 @@ Public Class frmFatture
         ' Pages run from 1 to 4, matching the files contratto-1 to contratto-4.
         If pagina > 1 Then
             pagina -= 1
-            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-" & pagina & ".jpg")
+            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-" & pagina & ".jpg")
             lblpagina.Text = pagina & "/4"
         End If
     End Sub
@@ -74,7 +74,7 @@ Public Class frmFatture
     Private Sub cmdPagSucc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPagSucc.Click
         If pagina < 4 Then
             pagina += 1
-            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-" & pagina & ".jpg")
+            PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-" & pagina & ".jpg")
             lblpagina.Text = pagina & "/4"
         End If
     End Sub
@@ -91,20 +91,20 @@ Public Class frmFatture
 
         Dim ObjPrintDoc As PrintDocument = New PrintDocument()
 
-        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-1.jpg")
+        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-1.jpg")
         AddHandler ObjPrintDoc.PrintPage, AddressOf OnPrintPage
         ObjPrintDoc.Print()
-        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-2.jpg")
+        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-2.jpg")
         AddHandler ObjPrintDoc.PrintPage, AddressOf OnPrintPage
         ObjPrintDoc.Print()
-        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-3.jpg")
+        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-3.jpg")
         AddHandler ObjPrintDoc.PrintPage, AddressOf OnPrintPage
         ObjPrintDoc.Print()
-        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\contratto-4.jpg")
+        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-4.jpg")
         AddHandler ObjPrintDoc.PrintPage, AddressOf OnPrintPage
         ObjPrintDoc.Print()
         ' The invoice prints last and stays on screen, so a later invoice print needs no reload.
-        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\docs\" & indir.CodiceMedico & ".jpg")
+        PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/" & indir.CodiceMedico & ".jpg")
         AddHandler ObjPrintDoc.PrintPage, AddressOf OnPrintPage
         ObjPrintDoc.Print()
 

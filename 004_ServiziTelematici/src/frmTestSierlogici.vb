@@ -375,7 +375,7 @@ Public Class frmTestSierlogici
         cn.ConnectionString = gConnessioneDB
         cn.Open()
 
-        Dim cmde As New SqlCommand("INSERT INTO [Anagrafica Pazienti] VALUES(@Codice,'OCC',@CodReg,'" & gDsNum & "','" & gAslNum & "','-1',@Codice,'" & CheckApice(lstViewTestSierologici.SelectedItems(0).Text) & "','" & CheckApice(lstViewTestSierologici.SelectedItems(0).SubItems(1).Text) & "','" & Eta & "','VIA','" & Sesso & "','','" & gAslNum & "',@CodMed,'" & data & "','','12','10','',@DataNascita,'1','','0','0','0','" & CheckApice(CittaNascita) & "','" & gDsNum & "','','','','','','0',Null,Null,'',0,Null,GETDATE(),@User,'0','0','0','0','0','0','',''," & PrCodiceXT & ",'SSN',Null,Null,Null,Null,Null,Null,Null)", cn)
+        Dim cmde As New SqlCommand("INSERT INTO [Anagrafica Pazienti] VALUES(@Codice,'OCC',@CodReg,'" & gAslNum & "','" & gDsNum & "','-1',@Codice,'" & CheckApice(lstViewTestSierologici.SelectedItems(0).Text) & "','" & CheckApice(lstViewTestSierologici.SelectedItems(0).SubItems(1).Text) & "','" & Eta & "','VIA','" & Sesso & "','','" & gAslNum & "',@CodMed,'" & data & "','','12','10','',@DataNascita,'1','','0','0','0','" & CheckApice(CittaNascita) & "','" & gDsNum & "','','','','','','0',Null,Null,'',0,Null,GETDATE(),@User,'0','0','0','0','0','0','',''," & PrCodiceXT & ",'SSN',Null,Null,Null,Null,Null,Null,Null)", cn)
         AggiungiParametro(cmde, "@Codice", CodiceFiscale)
         AggiungiParametro(cmde, "@CodReg", gCodReg)
         AggiungiParametro(cmde, "@CodMed", gCodMed)

@@ -27,7 +27,7 @@ namespace SistClient
                     "     | documento CF_MEDICO ASL CF_PAZIENTE ID_DOCUMENTO [NODO] | oscuramento CF_MEDICO ASL CF_PAZIENTE ID_DOCUMENTO [NODO]");
                 return 2;
             }
-            string medico = Environment.GetEnvironmentVariable("MEDICO") ?? "MED001";
+            string medico = Environment.GetEnvironmentVariable("MEDICO") ?? "100001";
             string server = "127.0.0.1," + (Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "14330");
             database.initialize(medico, server);
 

@@ -140,7 +140,7 @@ namespace AggiornamentoStandIn
 
         static readonly string[] Date = { "dataprescr", "datains", "dataup", "data_ril" };
 
-        // one record of the patient's file: its attributes as fields (dates as xsd:date, numconf a positive integer)
+        // one record of the patient's file: its attributes as fields (dates, written dd/MM/yyyy on the portal, as xsd:date; numconf a positive integer)
         static XElement Record(string tipo, XElement e, string idPaziente)
         {
             var campi = new List<XElement> { Campo("id_paziente", idPaziente) };
@@ -148,7 +148,7 @@ namespace AggiornamentoStandIn
             {
                 string n = a.Name.LocalName;
                 if (Date.Contains(n))
-                    campi.Add(Campo(n, DateTime.Parse(a.Value, CultureInfo.GetCultureInfo("it-IT")).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), "date"));
+                    campi.Add(Campo(n, DateTime.ParseExact(a.Value, new[] { "dd/MM/yyyy", "d/M/yyyy", "yyyy-MM-dd" }, CultureInfo.InvariantCulture, DateTimeStyles.None).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture), "date"));
                 else
                     campi.Add(Campo(n, a.Value, n == "numconf" ? "positiveInteger" : "string"));
             }

@@ -2,7 +2,6 @@ Imports System.Collections.ObjectModel
 Imports System.Data.SqlClient
 Imports System.Net
 Imports System.Reflection
-Imports System.Text.RegularExpressions
 Imports Microsoft.VisualBasic.ApplicationServices
 
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
@@ -19,11 +18,10 @@ Public Class Ambiente
     Public Shared ReadOnly Programma As Assembly = GetType(AggiornamentoDordalix.frmUpgrade).Assembly
     ''' <summary>The program's folder (My.Application.Info.DirectoryPath): the build output of the tests.</summary>
     Public Shared ReadOnly Cartella As String = Path.GetDirectoryName(New Uri(Programma.CodeBase).LocalPath)
-    Private Shared ReadOnly Radice As String = TrovaRadice()
     Private Shared ReadOnly Caso As New Random()
 
     Shared Sub New()
-        Catalogo("datibase", "datibase.sql")
+        Gruppo.Catalogo("datibase", "datibase.sql", Server)
         ' In this process My.Application is the test runner's: give it the program's assembly and the empty command line
         ' the practice starts it with.
         Dim app = Programma.GetType("AggiornamentoDordalix.My.MyProject").GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Nothing)
@@ -44,13 +42,24 @@ Public Class Ambiente
         rete.Port = CInt(If(Environment.GetEnvironmentVariable("SMTP_PORT"), "2525"))
     End Sub
 
+    ''' <summary>The vendor portal's certificate (the stand-in's) is trusted, as start.sh has Mono trust it with cert-sync.
+    ''' Set again where it counts: the ARSAN job, run in this same process, sets its own check.</summary>
+    Public Shared Sub PortaleFidato()
+        Dim pem As String
+        Using w As New WebClient() With {.Proxy = Nothing}
+            pem = w.DownloadString(Servizi & "gestionale/portale.pem")
+        End Using
+        Dim portale = Convert.FromBase64String(String.Concat(pem.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) Not l.StartsWith("-----"))))
+        ServicePointManager.ServerCertificateValidationCallback = Function(s, c, catena, errori) errori = Security.SslPolicyErrors.None OrElse c.GetRawCertData().SequenceEqual(portale)
+    End Sub
+
     ''' <summary>A doctor the practice has just put in: his catalog, his studio row and the ini files naming him.</summary>
     Public Shared Function NuovoMedico() As String
         Dim codice As String
         SyncLock Caso
             codice = "T" & Caso.Next(10000, 99999).ToString()
         End SyncLock
-        Catalogo("DB" & codice, "medico.sql")
+        Gruppo.Catalogo("DB" & codice, "medico.sql", Server)
         Esegui("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM = @c; DELETE FROM Impostazioni WHERE CodMed = @c; " &
                "INSERT INTO [Anagrafica Studio] (CodiceM, Nominativo, Indirizzo, Cap, [Città], CF, Regione, ASL, Distretto) VALUES (@c, 'VERDI LUCA', 'VIA ROMA 1', '80100', 'NAPOLI', 'VRDLCU70A01F839Q', '150', '101', '001')", codice)
         File.WriteAllText(Path.Combine(Cartella, "dordalix.ini"), "Percorso=" & Server & vbCrLf & "TipoAccesso=Server" & vbCrLf & "IDSecStudio=0" & vbCrLf & "PercorsoDatiBase=" & vbCrLf)
@@ -58,43 +67,9 @@ Public Class Ambiente
         Return codice
     End Function
 
-    Private Shared Function TrovaRadice() As String
-        Dim d = New DirectoryInfo(Path.GetDirectoryName(New Uri(GetType(Ambiente).Assembly.CodeBase).LocalPath))
-        Do Until d Is Nothing OrElse File.Exists(Path.Combine(d.FullName, "db", "datibase.sql"))
-            d = d.Parent
-        Loop
-        Return d.FullName
-    End Function
-
     Private Shared Function Connessione(catalogo As String) As SqlConnection
         Return New SqlConnection("Data Source=" & Server & ";User ID=sa;Password=sa;Pooling=false;Initial Catalog=" & catalogo)
     End Function
-
-    ''' <summary>Creates the catalog from its script in db/ unless it is already there.</summary>
-    Private Shared Sub Catalogo(nome As String, script As String)
-        Try
-            Using db = Connessione(nome)
-                db.Open()
-                Return
-            End Using
-        Catch ex As SqlException When ex.Number = 4060
-        End Try
-        Using master = Connessione("master")
-            master.Open()
-            Using c As New SqlCommand("CREATE DATABASE [" & nome & "]", master)
-                c.ExecuteNonQuery()
-            End Using
-        End Using
-        Using db = Connessione(nome)
-            db.Open()
-            For Each batch In Regex.Split(File.ReadAllText(Path.Combine(Radice, "db", script)), "^\s*GO\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
-                If batch.Trim() = "" Then Continue For
-                Using c As New SqlCommand(batch, db)
-                    c.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     ''' <summary>Runs SQL with @c = the doctor's code; returns the first value of the first row.</summary>
     Public Shared Function Esegui(catalogo As String, sql As String, codice As String) As Object

@@ -9,6 +9,16 @@ Public Class FattureTests
         Return New Date(Today.Year, Today.Month, 1).AddDays(-1)
     End Function
 
+    ''' <summary>The picture of the window the program opened to show the invoice or contract (closed then, so the next
+    ''' one is new).</summary>
+    Private Shared Function ImmagineMostrata() As Image
+        Ambiente.Attendi(Function() Application.OpenForms.OfType(Of AggiornamentoDordalix.frmFatture)().Any())
+        Dim finestra = Application.OpenForms.OfType(Of AggiornamentoDordalix.frmFatture)().Single()
+        Dim immagine = Ambiente.Campo(Of PictureBox)(finestra, "PicBox").Image
+        finestra.Close()
+        Return immagine
+    End Function
+
     <Fact>
     Public Sub NuovoMedico_FattureLicenzaScadutaInRossoEContrattoDaFirmare()
         Dim codice = Ambiente.NuovoMedico()
@@ -30,6 +40,8 @@ Public Class FattureTests
         Assert.False(Ambiente.Campo(Of Button)(f, "btnKloud").Enabled)
         Ambiente.Attendi(Function() File.Exists(Path.Combine(Ambiente.Cartella, "docs", "contratto-4.jpg")))
         Assert.True(File.Exists(Path.Combine(Ambiente.Cartella, "docs", "contratto-1.jpg")))
+        ' and shown from its first page
+        Assert.NotNull(ImmagineMostrata())
         f.Dispose()
     End Sub
 
@@ -47,6 +59,12 @@ Public Class FattureTests
         Assert.Equal("80100", Ambiente.Indir("CapFattura"))
         Assert.Equal("luca.verdi@example.org", Ambiente.Indir("Email"))
         Assert.Equal("12345678903", Ambiente.Esegui("datibase", "SELECT Valore FROM Impostazioni WHERE Chiave = 'PIVA' AND CodMed = @c", codice))
+        ' a double click on the invoice in the window shows its image from the vendor's portal
+        f.Show()
+        Ambiente.PortaleFidato()
+        Ambiente.Campo(Of ListView)(f, "lstFatture").Items(0).Selected = True
+        Ambiente.Invoca(f, "lstFatture_DoubleClick", f, EventArgs.Empty)
+        Assert.NotNull(ImmagineMostrata())
         f.Dispose()
     End Sub
 

@@ -95,4 +95,39 @@ Public Class KloudTests
         Assert.Equal("KO", Ambiente.Campo(Of String)(f, "Errore"))
         f.Dispose()
     End Sub
+
+    ''' <summary>The practice's main program starts the Kloud (a command line naming no other job) on a catalog older
+    ''' than the vendor's: the program says the database is not aligned and ends, sending and receiving nothing.</summary>
+    <Fact>
+    Public Sub KloudDaRigaDiComando_DataBaseNonAllineato_Termina()
+        Dim a = Ambiente.NuovoMedico()
+        Ambiente.InviaDatiFatturazione(a, "luca.verdi@example.org", "12345678903")
+        Gruppo.KloudIeri(Ambiente.Server, a)
+        Ambiente.Esegui("DB" & a, "UPDATE VERSION SET NUMERO = 0", a)
+        ' windows already on the display belong to this process
+        Dim giaAperte = Xdotool("search --onlyvisible --name .")
+        Dim messaggi As New HashSet(Of String)
+        Using p = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(Ambiente.Cartella, "AggiornamentoDordalix.exe") & """ -KLOUD") With {.UseShellExecute = False, .WorkingDirectory = Ambiente.Cartella})
+            Dim fine = Date.Now.AddSeconds(90)
+            Do Until p.WaitForExit(1000) OrElse Date.Now > fine
+                ' its message box, answered with Enter (the key released again should the box vanish meanwhile)
+                For Each id In Xdotool("search --onlyvisible --name ""^AggiornamentoDordalix$""").Except(giaAperte).Where(Function(x) messaggi.Add(x))
+                    Xdotool("windowfocus --sync " & id & " key --window " & id & " Return")
+                    Xdotool("keyup Return")
+                Next
+            Loop
+            If Not p.HasExited Then p.Kill()
+            Assert.True(p.HasExited AndAlso p.ExitCode = 0, "the program did not end")
+        End Using
+        Assert.Single(messaggi)
+        Assert.Equal(2, CInt(Ambiente.Esegui("datibase", "SELECT COUNT(*) FROM Invii WHERE CodMed = @c AND DATA < DATEADD(hour, -12, GETDATE())", a)))
+    End Sub
+
+    Private Shared Function Xdotool(argomenti As String) As String()
+        Using x = Process.Start(New ProcessStartInfo("xdotool", argomenti) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim testo = x.StandardOutput.ReadToEnd()
+            x.WaitForExit()
+            Return testo.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
 End Class

@@ -4,7 +4,7 @@ Imports Xunit
 ''' practice's patients, the lists written as .xls, and the changes the doctor confirms.</summary>
 <Collection("ServiziTelematici")>
 Public Class AnagraficaTests
-    Const Entrambi As String = "BLUANN70A41H501A", SoloStudio As String = "GRGLCU66B12H501B", SoloMef As String = "RSAMRA90C43H501C", Riassegnato As String = "CSSGNN55D04H501D"
+    Const Entrambi As String = "BLUANN70A41H501A", SoloStudio As String = "GRGLCU66B12H501B", SoloMef As String = "RSAMRA90C52H501C", Riassegnato As String = "CSSGNN55D04H501D"
 
     Public Sub New(ambiente As Ambiente)
         RegistriMef.Registro("sistemats-assistiti.txt",
@@ -62,18 +62,22 @@ Public Class AnagraficaTests
     End Sub
 
     <Fact>
-    Public Sub Aggiornamento_RiattivaIlPazienteDiNuovoInCaricoAlMedico()
+    Public Sub Aggiornamento_RiattivaIlPazienteDiNuovoInCaricoEAggiungeQuelloNuovo()
         Dim frm = Apri()
         Try
             Ambiente.ChiudendoMessaggi(Sub() frm.btnAggiornamento.Checked = True)
             Assert.True(Riga(frm, Riassegnato).Checked)
-            RegistriMef.SoloSpuntati(frm.lstAnagrafica, Riassegnato)
+            Assert.True(Riga(frm, SoloMef).Checked)
+            RegistriMef.SoloSpuntati(frm.lstAnagrafica, Riassegnato, SoloMef)
 
             Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
 
             Assert.Equal("ASS", RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Tipologia FROM [Anagrafica Pazienti] WHERE Codice = @p0", Riassegnato))
             Assert.Equal("", RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Datafine FROM [Anagrafica Pazienti] WHERE Codice = @p0", Riassegnato))
             Assert.Equal(0, CInt(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Cessato FROM [Anagrafica Pazienti] WHERE Codice = @p0", Riassegnato)))
+            ' The new patient, with what the tax code tells (born 12 March 1990, female) and the MEF's start date.
+            Assert.Equal("ASS|ROSA|MARIA|F|12/03/1990|15032024|" & Ambiente.CodMed, RegistriMef.Sql(RegistriMef.CatalogoMedico,
+                "SELECT Tipologia + '|' + Cognome + '|' + Nome + '|' + Sesso + '|' + CONVERT(varchar(10), Datanascita, 103) + '|' + Datainizio + '|' + CodiceMedico FROM [Anagrafica Pazienti] WHERE Codice = @p0 AND CF = @p0", SoloMef))
         Finally
             frm.Close()
         End Try
