@@ -7,10 +7,10 @@ start_printer() {
   if ! command -v lpadmin >/dev/null || [ ! -x /usr/lib/cups/backend/cups-pdf ]; then
     echo "printing: CUPS or printer-driver-cups-pdf not installed (apt-get install cups printer-driver-cups-pdf)"; return 0
   fi
-  if ! lpstat -r 2>/dev/null | grep -q 'is running'; then
+  if ! LC_ALL=C lpstat -r 2>/dev/null | grep -q 'is running'; then
     if [ "$(id -u)" != 0 ]; then echo "printing: the CUPS scheduler is not running (sudo service cups start)"; return 0; fi
-    /usr/sbin/cupsd -f & started+=($!)
-    for _ in $(seq 1 50); do lpstat -r 2>/dev/null | grep -q 'is running' && break; sleep 0.1; done
+    /usr/sbin/cupsd -f > /dev/null 2>&1 & started+=($!)
+    for _ in $(seq 1 50); do LC_ALL=C lpstat -r 2>/dev/null | grep -q 'is running' && break; sleep 0.1; done
   fi
   if ! lpstat -p PDF >/dev/null 2>&1; then
     lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null ||
