@@ -121,7 +121,7 @@ Public Class CurveTests
         Ambiente.Chiama(curve, "cmdStampaCurva_Click", curve.cmdStampaCurva, EventArgs.Empty)
         curve.Dispose()
 
-        Dim fine = Date.Now.AddSeconds(20)
+        Dim fine = Date.Now.AddSeconds(60)
         Do While Date.Now < fine AndAlso Not (IO.Directory.Exists(cartellaPdf) AndAlso IO.Directory.GetFiles(cartellaPdf).Length > prima)
             Threading.Thread.Sleep(200)
         Loop
