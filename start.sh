@@ -30,7 +30,7 @@ fi
 [ $standins = 0 ] && out=$PWD/$out && cd "$here" && exec mono "$out/$exe" "$@"
 # settings the programs read from their own folder, pointing at the stand-ins (written only when missing)
 [ -f "$out/dordalix.ini" ] || printf 'Percorso=127.0.0.1,%s\r\nTipoAccesso=Server\r\nIDSecStudio=0\r\nPercorsoDatiBase=\r\n' $SQLSERVER_PORT > "$out/dordalix.ini"
-[ -f "$out/medico.ini" ] || printf '%s\r\n' "$medico" > "$out/medico.ini"
+[ -f "$out/medico.ini" ] && [ -z "${MEDICO:-}" ] || printf '%s\r\n' "$medico" > "$out/medico.ini"
 [ $name = mirafen ] && touch "$out/erroreriparadb.txt"
 # the doctor's smart card: a self-signed certificate for the tax code MEDICO_CF, beside the connector
 if [ -n "${MEDICO_CF:-}" ] && [ $name = dorvonor -o $name = servizi ] && [ ! -f "$out/pennetta/$MEDICO_CF.pfx" ]; then

@@ -264,10 +264,12 @@ namespace AggiornamentoStandIn
             string dir = Cartella(cod);
             foreach (DataTable t in ds.Tables)
             {
-                if (t.TableName == "Vuota") continue;
+                // the practice's own Fatture table would take the place of the invoices this service issues to the doctor
+                if (t.TableName == "Vuota" || t.TableName == "Fatture") continue;
                 DataTable e = Carica(dir, t.TableName);
-                // a send in steps (InviaTutto) brings one period at a time: each is merged by key like the others
-                if (t.TableName == "Fatturazione" || e == null || !StesseColonne(e, t))
+                // a send in steps (InviaTutto) brings one period at a time: each is merged by key like the others;
+                // the billing data and the permissions come whole each time
+                if (t.TableName == "Fatturazione" || t.TableName == "GruppiPermessi" || e == null || !StesseColonne(e, t))
                     e = t.Copy();
                 else if (t.PrimaryKey.Length > 0)
                 {

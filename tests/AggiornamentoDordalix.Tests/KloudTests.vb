@@ -44,6 +44,9 @@ Public Class KloudTests
         Dim b As String = Nothing
         Dim uid = Guid.NewGuid().ToString()
         Dim a = MedicoCheInvia(b, uid)
+        ' a second Kloud sends his permissions again: they replace the first ones
+        Gruppo.KloudIeri(Ambiente.Server, a)
+        Kloud()
 
         Dim messaggi = ColleagaRiceve(a, b)
         Assert.Contains(messaggi, Function(m) m.Contains("ricevere anche i dati dei medici del gruppo"))
