@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
-Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' A second practice for the Kloud of a group: its own SQL Server (a second SQL Server stand-in, port SQLSERVER2_PORT,
@@ -70,29 +69,12 @@ Public Class Gruppo
     ''' <summary>A catalog of the second practice (or of the given server), made from its script in db/ when absent.</summary>
     Public Shared Sub Catalogo(nome As String, script As String, Optional server As String = Nothing)
         server = If(server, Server2)
-        Using master = Connessione(server, "master")
-            master.Open()
-            Using c As New SqlCommand("SELECT DB_ID(@n)", master)
-                c.Parameters.AddWithValue("@n", nome)
-                If Not IsDBNull(c.ExecuteScalar()) Then Return
-            End Using
-            Using c As New SqlCommand("CREATE DATABASE [" & nome & "]", master)
-                c.ExecuteNonQuery()
-            End Using
-        End Using
+        If Not SqlCatalog.Create(server, nome) Then Return
         Dim radice = New DirectoryInfo(Ambiente.Cartella)
         Do Until File.Exists(Path.Combine(radice.FullName, "db", script))
             radice = radice.Parent
         Loop
-        Using db = Connessione(server, nome)
-            db.Open()
-            For Each batch In Regex.Split(File.ReadAllText(Path.Combine(radice.FullName, "db", script)), "^\s*GO\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
-                If batch.Trim() = "" Then Continue For
-                Using c As New SqlCommand(batch, db)
-                    c.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        SqlCatalog.RunScript(server, nome, Path.Combine(radice.FullName, "db", script))
     End Sub
 
     ''' <summary>The doctor of the second practice: his studio, his catalog and the ini files naming him and its server.</summary>

@@ -1,7 +1,6 @@
 using System;
 using System.Data.SqlClient;
 using System.IO;
-using System.Text.RegularExpressions;
 using Xunit;
 
 [assembly: CollectionBehavior(DisableTestParallelization = true)]
@@ -23,12 +22,8 @@ namespace DorvoNor.Tests
         {
             Server = "127.0.0.1," + (Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "14330");
             CodiceMedico = "D" + (DateTime.UtcNow.Ticks / 10000 % 100000).ToString("00000");
-            Exec("master", "CREATE DATABASE [DB" + CodiceMedico + "]");
-            using (SqlConnection conn = Open("DB" + CodiceMedico))
-                foreach (string batch in Regex.Split(File.ReadAllText(Path.Combine(DbFolder(), "medico.sql")), @"^\s*GO\s*;?\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
-                    if (batch.Trim().Length > 0)
-                        using (SqlCommand cmd = new SqlCommand(batch, conn))
-                            cmd.ExecuteNonQuery();
+            SqlCatalog.Create(Server, "DB" + CodiceMedico);
+            SqlCatalog.RunScript(Server, "DB" + CodiceMedico, Path.Combine(DbFolder(), "medico.sql"));
         }
 
         /// <summary>

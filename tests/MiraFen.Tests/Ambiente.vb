@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Reflection
-Imports System.Text.RegularExpressions
 Imports Xunit
 
 ''' <summary>
@@ -20,15 +19,15 @@ Public Class Ambiente
         Server = "127.0.0.1," & If(Environment.GetEnvironmentVariable("SQLSERVER_PORT"), "14330")
         CodiceMedico = "M" & (DateTime.UtcNow.Ticks \ 10000 Mod 100000).ToString("00000")
         Dim dbDir As String = CartellaDb()
-        CreaCatalogo("DB" & CodiceMedico)
-        EseguiScript("DB" & CodiceMedico, Path.Combine(dbDir, "medico.sql"))
+        SqlCatalog.Create(Server, "DB" & CodiceMedico)
+        SqlCatalog.RunScript(Server, "DB" & CodiceMedico, Path.Combine(dbDir, "medico.sql"))
         ' The practice program keeps the view PrescView in the doctor's catalog; Avvio drops and remakes it.
         Try
             Esegui("DB" & CodiceMedico, "CREATE VIEW PrescView AS SELECT * FROM Prescrizioni")
         Catch ex As SqlException
         End Try
-        CreaCatalogo("datibase")
-        If Not HaTabella("datibase", "PedCurveCrescita") Then EseguiScript("datibase", Path.Combine(dbDir, "datibase.sql"))
+        SqlCatalog.Create(Server, "datibase")
+        If Not HaTabella("datibase", "PedCurveCrescita") Then SqlCatalog.RunScript(Server, "datibase", Path.Combine(dbDir, "datibase.sql"))
         Esegui("datibase", "INSERT INTO [Anagrafica Studio] (CodiceM, Nominativo, Indirizzo, Cap, Città, CF, Regione, ASL, Distretto) VALUES (@p0, 'ROSSI MARIO', 'VIA ROMA 1', '80100', 'NAPOLI', 'RSSMRA60A01F839X', '150', '101', '1')", CodiceMedico)
 
         Dim cartella As String = MiraFen.My.MyProject.Application.Info.DirectoryPath
@@ -100,23 +99,6 @@ Public Class Ambiente
         conn.Open()
         Return conn
     End Function
-
-    Private Sub CreaCatalogo(nome As String)
-        Using conn = Apri("master"), cmd As New SqlCommand("IF DB_ID('" & nome & "') IS NULL CREATE DATABASE [" & nome & "]", conn)
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Sub EseguiScript(catalogo As String, file As String)
-        Using conn = Apri(catalogo)
-            For Each batch In Regex.Split(System.IO.File.ReadAllText(file), "^\s*GO\s*;?\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
-                If batch.Trim() = "" Then Continue For
-                Using cmd As New SqlCommand(batch, conn)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-    End Sub
 
     Private Function HaTabella(catalogo As String, tabella As String) As Boolean
         Try

@@ -1,7 +1,6 @@
 using System;
 using System.Data.SqlClient;
 using System.IO;
-using System.Text.RegularExpressions;
 using Xunit;
 
 namespace PridaLix.Tests
@@ -20,13 +19,12 @@ namespace PridaLix.Tests
             Server = "127.0.0.1," + (Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "14330");
             CodiceMedico = "P" + (DateTime.UtcNow.Ticks / 10000 % 100000).ToString("00000");
             string dbDir = FindDbFolder();
-            CreateDatabase("DB" + CodiceMedico);
-            RunScript("DB" + CodiceMedico, Path.Combine(dbDir, "medico.sql"));
+            SqlCatalog.Create(Server, "DB" + CodiceMedico);
+            SqlCatalog.RunScript(Server, "DB" + CodiceMedico, Path.Combine(dbDir, "medico.sql"));
             if (!HasTable("datibase", "tickettab"))
             {
-                if (!HasTable("datibase", null))
-                    CreateDatabase("datibase");
-                RunScript("datibase", Path.Combine(dbDir, "datibase.sql"));
+                SqlCatalog.Create(Server, "datibase");
+                SqlCatalog.RunScript(Server, "datibase", Path.Combine(dbDir, "datibase.sql"));
             }
         }
 
@@ -47,26 +45,6 @@ namespace PridaLix.Tests
             return conn;
         }
 
-        void CreateDatabase(string catalog)
-        {
-            using (SqlConnection conn = Open("master"))
-            using (SqlCommand cmd = new SqlCommand("CREATE DATABASE [" + catalog + "]", conn))
-                cmd.ExecuteNonQuery();
-        }
-
-        void RunScript(string catalog, string file)
-        {
-            using (SqlConnection conn = Open(catalog))
-            {
-                foreach (string batch in Regex.Split(File.ReadAllText(file), @"^\s*GO\s*;?\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
-                {
-                    if (batch.Trim().Length == 0)
-                        continue;
-                    using (SqlCommand cmd = new SqlCommand(batch, conn))
-                        cmd.ExecuteNonQuery();
-                }
-            }
-        }
 
         /// <summary>Whether the catalog can be opened and, when a table is named, holds it.</summary>
         bool HasTable(string catalog, string table)

@@ -1,7 +1,6 @@
 using System;
 using System.Data.SqlClient;
 using System.IO;
-using System.Text.RegularExpressions;
 using Xunit;
 
 namespace RalreNia.Tests
@@ -18,13 +17,13 @@ namespace RalreNia.Tests
             Server = "127.0.0.1," + (Environment.GetEnvironmentVariable("SQLSERVER_PORT") ?? "14330");
             CodiceMedico = "T" + new Random().Next(100000).ToString("00000");
             string dbDir = FindDbFolder();
-            CreateCatalog("DB" + CodiceMedico);
-            RunScript("DB" + CodiceMedico, Path.Combine(dbDir, "medico.sql"));
+            SqlCatalog.Create(Server, "DB" + CodiceMedico);
+            SqlCatalog.RunScript(Server, "DB" + CodiceMedico, Path.Combine(dbDir, "medico.sql"));
             foreach (string shared in new[] { "datibase", "applicationdata" })
             {
-                CreateCatalog(shared);
+                SqlCatalog.Create(Server, shared);
                 if (!HasTable(shared, shared == "datibase" ? "tickettab" : "anag_medici"))
-                    RunScript(shared, Path.Combine(dbDir, shared + ".sql"));
+                    SqlCatalog.RunScript(Server, shared, Path.Combine(dbDir, shared + ".sql"));
             }
 
             database.initialize(CodiceMedico, Server);
@@ -57,26 +56,6 @@ namespace RalreNia.Tests
             return conn;
         }
 
-        void CreateCatalog(string name)
-        {
-            using (SqlConnection conn = Open("master"))
-            using (SqlCommand cmd = new SqlCommand("IF DB_ID('" + name + "') IS NULL CREATE DATABASE [" + name + "]", conn))
-                cmd.ExecuteNonQuery();
-        }
-
-        void RunScript(string catalog, string file)
-        {
-            using (SqlConnection conn = Open(catalog))
-            {
-                foreach (string batch in Regex.Split(File.ReadAllText(file), @"^\s*GO\s*;?\s*$", RegexOptions.Multiline | RegexOptions.IgnoreCase))
-                {
-                    if (batch.Trim().Length == 0)
-                        continue;
-                    using (SqlCommand cmd = new SqlCommand(batch, conn))
-                        cmd.ExecuteNonQuery();
-                }
-            }
-        }
 
         bool HasTable(string catalog, string table)
         {

@@ -2,7 +2,6 @@ Imports System.Collections.ObjectModel
 Imports System.Data.SqlClient
 Imports System.Net
 Imports System.Reflection
-Imports System.Text.RegularExpressions
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports Xunit
 
@@ -93,28 +92,7 @@ Public Class Ambiente
 
     ''' <summary>Creates the catalog from its script in db/ unless it is already there.</summary>
     Private Shared Sub Catalogo(nome As String, script As String)
-        Try
-            Using db = Connessione(nome)
-                db.Open()
-                Return
-            End Using
-        Catch ex As SqlException When ex.Number = 4060
-        End Try
-        Using master = Connessione("master")
-            master.Open()
-            Using c As New SqlCommand("CREATE DATABASE [" & nome & "]", master)
-                c.ExecuteNonQuery()
-            End Using
-        End Using
-        Using db = Connessione(nome)
-            db.Open()
-            For Each batch In Regex.Split(File.ReadAllText(Path.Combine(Radice, "db", script)), "^\s*GO\s*$", RegexOptions.Multiline Or RegexOptions.IgnoreCase)
-                If batch.Trim() = "" Then Continue For
-                Using c As New SqlCommand(batch, db)
-                    c.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        If SqlCatalog.Create(Server, nome) Then SqlCatalog.RunScript(Server, nome, Path.Combine(Radice, "db", script))
     End Sub
 
     Private Shared Sub Esegui(catalogo As String, sql As String)
