@@ -651,7 +651,7 @@ Public Class frmEsiti
             If Me.lstEsiti.SelectedItems(0).SubItems(1).Text <> "" Then
                 Me.dgEsiti.AllowUserToAddRows = False
             Else
-                Me.dgEsiti.AllowUserToAddRows = True
+                Me.dgEsiti.AllowUserToAddRows = False
             End If
 
             Me.dgEsiti.Refresh()

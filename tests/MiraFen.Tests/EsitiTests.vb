@@ -37,6 +37,19 @@ Public Class EsitiTests
         Return f
     End Function
 
+    ''' <summary>Text typed on the display (xdotool) into the window as a user types it, the window taking its messages meanwhile.</summary>
+    Private Shared Sub Digita(f As Form, testo As String)
+        Using x = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "windowfocus --sync " & f.Handle.ToInt64() & " type " & testo) With {.UseShellExecute = False})
+            Do Until x.WaitForExit(20)
+                Application.DoEvents()
+            Loop
+        End Using
+        Dim fine = Date.Now.AddMilliseconds(500)
+        Do While Date.Now < fine
+            Application.DoEvents()
+        Loop
+    End Sub
+
     <Fact>
     Public Sub Esito_Registrato_ImpostaEsitoSullaPrescrizione()
         Dim codice = amb.NuovoPaziente("NERI", New Date(1970, 5, 4), "M")
@@ -66,6 +79,16 @@ Public Class EsitiTests
         Assert.Equal(1, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM EsitiEsamiLab WHERE CodicePaz=@p0 AND CodiceEsame='90.27.1'", codice)))
         Assert.Equal("SI", f.lstEsiti.Items(0).SubItems(3).Text)
         Assert.NotEqual("", f.lstEsiti.Items(0).SubItems(1).Text)
+
+        ' The numeric result typed into its cell and Enter, then SALVA MODIFICHE: the window stays and stores the value.
+        f.dgEsiti.CurrentCell = f.dgEsiti.Rows(0).Cells("RisNum")
+        Digita(f, "92")
+        ' Enter as the program's message loop hands a key to the control with the focus (Application.DoEvents skips that step).
+        Dim invio = Message.Create(f.dgEsiti.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+        f.dgEsiti.EditingControl.PreProcessMessage(invio)
+        Assert.False(f.IsDisposed)
+        Ambiente.Chiama(f, "btnModifica_Click", f.btnModifica, EventArgs.Empty)
+        Assert.Equal(92.0, CDbl(amb.Valore(amb.DbMedico, "SELECT RisNum FROM EsitiEsamiLab WHERE CodicePaz=@p0", codice)))
 
         ' The report text of the selected result, confirmed.
         f.lstEsiti.Items(0).Selected = True
