@@ -46,7 +46,7 @@ fi
 if [ $name = servizi ]; then
   mkdir -p "$out/backup"
   [ -f "$out/sistserver.ini" ] || printf localhost > "$out/sistserver.ini"
-  [ -f "$out/Sanitelcf.cer" ] || curl -sf -o "$out/Sanitelcf.cer" ${SERVICES_URL}sistemats/Sanitelcf.cer
+  curl -sf -o "$out/Sanitelcf.cer" ${SERVICES_URL}sistemats/Sanitelcf.cer
 fi
 runner=(mono); [ -z "${DISPLAY:-}" ] && runner=(xvfb-run -a -s "-screen 0 1920x1080x24" mono)
 cd "$out" && exec "${runner[@]}" "$exe" "$@"

@@ -71,7 +71,7 @@ Public Class clsAnagrafiche
                 Dim objAnagrafica As clsAnagrafica
                 Dim PathFile As New StreamWriter(My.Application.Info.DirectoryPath + "\Lista_Anagrafica_MEF.slk", True)
 
-                ' Rows follow the array position (Y = Index + 1), not the count of patients kept.
+                ' Rows follow the array position (Y = Index + 2, under the header in Y1), not the count of patients kept.
                 For Index = 0 To ElencoAssistitiOut.arrayRecordAssistitiOut.Length - 1
                     ' inizializzo la varibile della classe dove andrò a memorizzare i dati che poi inserirò nella collection
                     If ListaAnagrafica.Contains(Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codFiscAss)) = False Then
@@ -104,14 +104,14 @@ Public Class clsAnagrafiche
                         PathFile.WriteLine("C;Y1;X5;K" + Chr(34) + "Data Inizio Assistenza" + Chr(34))
                         PathFile.WriteLine("C;Y1;X6;K" + Chr(34) + "Data FineAssistenza" + Chr(34))
 
-                        PathFile.WriteLine("C;Y" + (Index + 1).ToString + ";X1;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).nome) + Chr(34))
-                        PathFile.WriteLine("C;Y" + (Index + 1).ToString + ";X2;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).cognome) + Chr(34))
-                        PathFile.WriteLine("C;Y" + (Index + 1).ToString + ";X3;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codFiscAss) + Chr(34))
-                        PathFile.WriteLine("C;Y" + (Index + 1).ToString + ";X4;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codAsl) + Chr(34))
+                        PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X1;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).nome) + Chr(34))
+                        PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X2;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).cognome) + Chr(34))
+                        PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X3;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codFiscAss) + Chr(34))
+                        PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X4;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codAsl) + Chr(34))
                         ' The first 10 characters are taken as the date; Substring throws if the
                         ' value is shorter, and CDate parses with the current culture.
-                        PathFile.WriteLine("C;Y" + (Index + 1).ToString + ";X5;K" + Chr(34) + CDate(Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).dataInizioAssistenza.ToString.Substring(0, 10))) + Chr(34))
-                        PathFile.WriteLine("C;Y" + (Index + 1).ToString + ";X6;K" + Chr(34) + CDate(Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).dataFineAssistenza.ToString.Substring(0, 10))) + Chr(34))
+                        PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X5;K" + Chr(34) + CDate(Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).dataInizioAssistenza.ToString.Substring(0, 10))) + Chr(34))
+                        PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X6;K" + Chr(34) + CDate(Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).dataFineAssistenza.ToString.Substring(0, 10))) + Chr(34))
                     End If
                 Next
                 PathFile.Close()

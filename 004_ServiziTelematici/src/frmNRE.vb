@@ -21,7 +21,7 @@ Public Class frmNRE
         dDataDal = NreDal.Value
         dDataAl = NreAl.Value
 
-        If dDataDal > dDataAl Then
+        If dDataDal.Date > dDataAl.Date Then
             MsgBox("La Data Dal non può essere maggiore della Data Al", vbCritical)
             Exit Sub
         End If

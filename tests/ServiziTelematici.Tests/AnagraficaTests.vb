@@ -39,6 +39,12 @@ Public Class AnagraficaTests
                 ' SYLK turned into BIFF8 (.xls): an OLE compound file.
                 Assert.Equal(New Byte() {&HD0, &HCF, &H11, &HE0}, File.ReadAllBytes(Path.Combine(RegistriMef.CartellaListe, lista)).Take(4).ToArray())
             Next
+            ' The MEF list: its header, then a row for every patient of the register (tax code in the third column).
+            Using xls = File.OpenRead(Path.Combine(RegistriMef.CartellaListe, "Lista_Anagrafica_MEF.xls"))
+                Dim foglio = New NPOI.HSSF.UserModel.HSSFWorkbook(xls).GetSheet("Foglio 1")
+                Assert.Equal("Codice Fiscale", foglio.GetRow(0).GetCell(2).StringCellValue)
+                Assert.Equal({Entrambi, SoloMef, Riassegnato}, Enumerable.Range(1, foglio.LastRowNum).Select(Function(r) foglio.GetRow(r).GetCell(2).StringCellValue))
+            End Using
         Finally
             frm.Close()
         End Try

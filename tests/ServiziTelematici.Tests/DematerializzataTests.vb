@@ -105,8 +105,7 @@ Public Class DematerializzataTests
 
         Ambiente.Clic(principale.btnListaNRE)
         Dim finestra = Application.OpenForms.OfType(Of ServiziTelematici.frmNRE)().Single()
-        finestra.NreDal.Value = New Date(Date.Today.Year, Date.Today.Month, 1)
-        finestra.NreAl.Value = Date.Today
+        ' The window's own dates: today to today.
         finestra.txtCF.Text = Paziente
         finestra.rbtPrestazioni.Checked = True
         Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(finestra.btnCerca))
