@@ -11,7 +11,8 @@ namespace DorvoNor
 {
     /// <summary>
     /// The connector's window. It publishes PridaLix.SIST as "SISTServer" on tcp 8283, where 004 looks for it,
-    /// shows what SIST logs, opens the consent window SIST asks for and works SIST's queue of documents to send.
+    /// shows what SIST logs, opens the consent window and the lists SIST asks for and works SIST's queue of documents
+    /// to send.
     /// </summary>
     public partial class frmDorvoNor : Form
     {
@@ -117,16 +118,48 @@ namespace DorvoNor
             }));
         }
 
+        // The regional code of the two lists is the doctor code 004 gives callPrescrizione as cod_regionale, which the
+        // requests carry as the connection's doctor code. A SIST fault is logged by the library, which keeps its message.
         private void SIST_ShowAnagrafica(object sender, EventArgs e)
         {
             PridaLix.MyEventArgs dati = (PridaLix.MyEventArgs)e;
-            AggiungiLog("Richiesta anagrafica assistiti per il medico " + dati.codice_fiscale);
+            BeginInvoke(new MethodInvoker(delegate
+            {
+                AggiungiLog("Richiesta anagrafica assistiti per il medico " + dati.codice_fiscale);
+                try
+                {
+                    Global.sistService.callGetElencoAssistiti(dati.codice_fiscale, dati.codice_medico_connessione);
+                }
+                catch (Exception)
+                {
+                    MessageBox.Show(Global.sistService.last_error_message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    return;
+                }
+                frmElenco frm = new frmElenco();
+                frm.Show(this);
+                frm.setAssistiti(PridaLix.SIST.elencoAssistiti);
+            }));
         }
 
         private void SIST_ShowEsenzioni(object sender, EventArgs e)
         {
             PridaLix.MyEventArgsConPaziente dati = (PridaLix.MyEventArgsConPaziente)e;
-            AggiungiLog("Richiesta esenzioni del paziente " + dati.cf_paziente + " per il medico " + dati.codice_fiscale);
+            BeginInvoke(new MethodInvoker(delegate
+            {
+                AggiungiLog("Richiesta esenzioni del paziente " + dati.cf_paziente + " per il medico " + dati.codice_fiscale);
+                try
+                {
+                    Global.sistService.callGetEsenzioniPaziente(dati.codice_fiscale, dati.codice_medico_connessione, dati.cf_paziente);
+                }
+                catch (Exception)
+                {
+                    MessageBox.Show(Global.sistService.last_error_message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error);
+                    return;
+                }
+                frmElenco frm = new frmElenco();
+                frm.Show(this);
+                frm.setEsenzioni(dati.cf_paziente, PridaLix.SIST.elencoEsenti);
+            }));
         }
     }
 }

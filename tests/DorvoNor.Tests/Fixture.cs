@@ -9,7 +9,7 @@ namespace DorvoNor.Tests
 {
     /// <summary>
     /// A doctor's catalog (a new name per run) on the SQL Server stand-in, made from db/medico.sql, holding the
-    /// patients the tests open; the consents live in the SIST stand-in (http://127.0.0.1:8090/sist/).
+    /// patients the tests open, and datibase where missing; the consents live in the SIST stand-in (http://127.0.0.1:8090/sist/).
     /// </summary>
     public class Fixture
     {
@@ -24,6 +24,8 @@ namespace DorvoNor.Tests
             CodiceMedico = "D" + (DateTime.UtcNow.Ticks / 10000 % 100000).ToString("00000");
             SqlCatalog.Create(Server, "DB" + CodiceMedico);
             SqlCatalog.RunScript(Server, "DB" + CodiceMedico, Path.Combine(DbFolder(), "medico.sql"));
+            if (SqlCatalog.Create(Server, "datibase"))
+                SqlCatalog.RunScript(Server, "datibase", Path.Combine(DbFolder(), "datibase.sql"));
         }
 
         /// <summary>
@@ -57,7 +59,8 @@ namespace DorvoNor.Tests
             return conn;
         }
 
-        void Exec(string catalog, string sql, params object[] values)
+        /// <summary>Setup rows the program has no job to write, with parameters.</summary>
+        public void Exec(string catalog, string sql, params object[] values)
         {
             using (SqlConnection conn = Open(catalog))
             using (SqlCommand cmd = new SqlCommand(sql, conn))
