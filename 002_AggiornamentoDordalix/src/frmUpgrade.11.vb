@@ -156,6 +156,7 @@ Partial Public Class frmUpgrade
         ' F3 on the invoice list is the only way shown to reveal the version recovery group.
         If e.KeyCode = Keys.F3 Then
             Me.grpRecuperoVersione.Visible = True
+            Me.grpRecuperoVersione.BringToFront()
         End If
     End Sub
 

@@ -67,7 +67,7 @@ Public Class AggiornamentiTests
     End Sub
 
     ''' <summary>"Programma" downloads the update and its components into the program's folder; F3 and the password
-    ''' recover the previous version, a wrong password recovers nothing.</summary>
+    ''' recover the previous version (F3 brings their group to the front), a wrong password recovers nothing.</summary>
     <Fact>
     Public Sub AggiornamentoProgramma_InstallaERecuperaLaVersionePrecedente()
         Ambiente.NuovoMedico()
@@ -87,6 +87,8 @@ Public Class AggiornamentiTests
         Assert.Equal(Ambiente.Campo(Of Label)(f, "lblProgDisp").Tag, IO.File.ReadAllText(Path.Combine(Ambiente.Cartella, "componenti.ini")).Trim())
 
         Ambiente.Invoca(f, "lstFatture_KeyDown", f, New KeyEventArgs(Keys.F3))
+        ' the group shows in front of "Gestione Fatture", which it covers
+        Assert.True(f.Controls.GetChildIndex(Ambiente.Campo(Of GroupBox)(f, "grpRecuperoVersione")) < f.Controls.GetChildIndex(Ambiente.Campo(Of GroupBox)(f, "GroupBox9")))
         Dim password = Ambiente.Campo(Of TextBox)(f, "txtPWDRecupera")
         password.Text = "recupera"
         messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Invoca(f, "btnRecupera_Click", f, EventArgs.Empty))

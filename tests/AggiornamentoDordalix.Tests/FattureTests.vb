@@ -42,6 +42,17 @@ Public Class FattureTests
         Assert.True(File.Exists(Path.Combine(Ambiente.Cartella, "docs", "contratto-1.jpg")))
         ' and shown from its first page
         Assert.NotNull(ImmagineMostrata())
+        ' the privacy buttons open their documents beside the program (through the desktop's opener, here one that notes them)
+        Dim apri = Path.Combine(Path.GetTempPath(), "apri" & codice)
+        Directory.CreateDirectory(apri)
+        File.WriteAllText(Path.Combine(apri, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & apri & "/aperti""" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(apri, "xdg-open") & """").WaitForExit()
+        Dim percorso = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", apri & ":" & percorso)
+        Ambiente.Invoca(f, "cmdPrivacy_Click", f, EventArgs.Empty)
+        Ambiente.Invoca(f, "cmdContrattoPrivacy_Click", f, EventArgs.Empty)
+        Environment.SetEnvironmentVariable("PATH", percorso)
+        Assert.Equal({Path.Combine(Ambiente.Cartella, "lettera_incarico_privacy.pdf"), Path.Combine(Ambiente.Cartella, "ContrattoPrivacyDordalix.pdf")}, File.ReadAllLines(Path.Combine(apri, "aperti")))
         f.Dispose()
     End Sub
 
