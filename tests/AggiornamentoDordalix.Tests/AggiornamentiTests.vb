@@ -72,11 +72,14 @@ Public Class AggiornamentiTests
     Public Sub AggiornamentoProgramma_InstallaERecuperaLaVersionePrecedente()
         Ambiente.NuovoMedico()
         Dim versione = Path.Combine(Ambiente.Cartella, "versione.txt")
-        For Each file In {versione, Path.Combine(Ambiente.Cartella, "componenti.ini")}
+        Dim contratto = Path.Combine(Ambiente.Cartella, "docs", "contratto-4.jpg")
+        For Each file In {versione, Path.Combine(Ambiente.Cartella, "componenti.ini"), contratto}
             If IO.File.Exists(file) Then IO.File.Delete(file)
         Next
         Dim messaggi As List(Of String) = Nothing
         Dim f = Ambiente.AvviaConFatture(messaggi)
+        ' the new doctor's contract download, begun at the start, ends before "Programma" begins its own
+        Ambiente.Attendi(Function() IO.File.Exists(contratto))
         Dim stato = Ambiente.Campo(Of Label)(f, "lblStat")
 
         Ambiente.Invoca(f, "cmdProg_Click", f, EventArgs.Empty)
