@@ -119,37 +119,35 @@ namespace DorvoNor
         }
 
         // The regional code of the two lists is the doctor code 004 gives callPrescrizione as cod_regionale, which the
-        // requests carry as the connection's doctor code. A SIST fault is logged by the library, which keeps its message.
+        // requests carry as the connection's doctor code.
         private void SIST_ShowAnagrafica(object sender, EventArgs e)
         {
             PridaLix.MyEventArgs dati = (PridaLix.MyEventArgs)e;
-            BeginInvoke(new MethodInvoker(delegate
-            {
-                AggiungiLog("Richiesta anagrafica assistiti per il medico " + dati.codice_fiscale);
-                try
-                {
-                    Global.sistService.callGetElencoAssistiti(dati.codice_fiscale, dati.codice_medico_connessione);
-                }
-                catch (Exception)
-                {
-                    MessageBox.Show(Global.sistService.last_error_message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error);
-                    return;
-                }
-                frmElenco frm = new frmElenco();
-                frm.Show(this);
-                frm.setAssistiti(PridaLix.SIST.elencoAssistiti);
-            }));
+            MostraElenco("Richiesta anagrafica assistiti per il medico " + dati.codice_fiscale,
+                delegate { Global.sistService.callGetElencoAssistiti(dati.codice_fiscale, dati.codice_medico_connessione); },
+                delegate (frmElenco frm) { frm.setAssistiti(PridaLix.SIST.elencoAssistiti); });
         }
 
         private void SIST_ShowEsenzioni(object sender, EventArgs e)
         {
             PridaLix.MyEventArgsConPaziente dati = (PridaLix.MyEventArgsConPaziente)e;
+            MostraElenco("Richiesta esenzioni del paziente " + dati.cf_paziente + " per il medico " + dati.codice_fiscale,
+                delegate { Global.sistService.callGetEsenzioniPaziente(dati.codice_fiscale, dati.codice_medico_connessione, dati.cf_paziente); },
+                delegate (frmElenco frm) { frm.setEsenzioni(dati.cf_paziente, PridaLix.SIST.elencoEsenti); });
+        }
+
+        /// <summary>
+        /// On the window's thread: the SIST request, then a new list window filled with what it left. A SIST fault is
+        /// logged by the library, which keeps its message for the message box.
+        /// </summary>
+        private void MostraElenco(string log, MethodInvoker richiesta, Action<frmElenco> riempi)
+        {
             BeginInvoke(new MethodInvoker(delegate
             {
-                AggiungiLog("Richiesta esenzioni del paziente " + dati.cf_paziente + " per il medico " + dati.codice_fiscale);
+                AggiungiLog(log);
                 try
                 {
-                    Global.sistService.callGetEsenzioniPaziente(dati.codice_fiscale, dati.codice_medico_connessione, dati.cf_paziente);
+                    richiesta();
                 }
                 catch (Exception)
                 {
@@ -158,7 +156,7 @@ namespace DorvoNor
                 }
                 frmElenco frm = new frmElenco();
                 frm.Show(this);
-                frm.setEsenzioni(dati.cf_paziente, PridaLix.SIST.elencoEsenti);
+                riempi(frm);
             }));
         }
     }

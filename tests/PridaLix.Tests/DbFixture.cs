@@ -45,18 +45,14 @@ namespace PridaLix.Tests
             return conn;
         }
 
-
-        /// <summary>Whether the catalog can be opened and, when a table is named, holds it.</summary>
+        /// <summary>Whether the catalog can be opened and holds the table.</summary>
         bool HasTable(string catalog, string table)
         {
             try
             {
                 using (SqlConnection conn = Open(catalog))
-                {
-                    if (table != null)
-                        using (SqlCommand cmd = new SqlCommand("SELECT COUNT(*) FROM [" + table + "]", conn))
-                            cmd.ExecuteScalar();
-                }
+                using (SqlCommand cmd = new SqlCommand("SELECT COUNT(*) FROM [" + table + "]", conn))
+                    cmd.ExecuteScalar();
                 return true;
             }
             catch (SqlException)

@@ -56,7 +56,6 @@ namespace RalreNia.Tests
             return conn;
         }
 
-
         bool HasTable(string catalog, string table)
         {
             try
