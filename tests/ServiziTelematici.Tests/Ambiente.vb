@@ -25,6 +25,9 @@ Public Class Ambiente
     Public Shared ReadOnly Radice As String = TrovaRadice()
 
     Public Sub New()
+        ' Under Mono the program's WCF requests now and then waited out their 60 s timeout on a connection the stand-in
+        ' had already closed (in about a third of the runs); sent without "Expect: 100-continue", none did in eight runs.
+        ServicePointManager.Expect100Continue = False
         Catalogo("datibase", "datibase.sql")
         Catalogo("DB" & CodMed, "medico.sql")
         Esegui("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM = @c; DELETE FROM Impostazioni WHERE CodMed = @c; DELETE FROM pwd WHERE CodMed = @c; " &
