@@ -78,23 +78,29 @@ namespace PridaLix
                 // remaining files are skipped in this pass and stay in the queue.
                 isFSEOnline = true; //assume che, appena riesco a fare un invio, ci sia la rete
                 isQueueProcessing = true;
-                foreach (string fname in files)
+                try
                 {
-                    if (isFSEOnline)
+                    foreach (string fname in files)
                     {
-                        string filename = Path.GetFileName(fname);
-                        bool result = trySendCda(filename);
-                        // A true result also covers generic send errors and badly formed names, so
-                        // those files leave coda_invio too. Only an unreachable server or a
-                        // timeout keeps a file queued.
-                        if (result)
-                            File.Move(Application.StartupPath + "\\coda_invio\\" + filename, Application.StartupPath + "\\cda_inviati\\" + filename);
+                        if (isFSEOnline)
+                        {
+                            string filename = Path.GetFileName(fname);
+                            bool result = trySendCda(filename);
+                            // A true result also covers generic send errors and badly formed names, so
+                            // those files leave coda_invio too. Only an unreachable server or a
+                            // timeout keeps a file queued.
+                            if (result)
+                                File.Move(Application.StartupPath + "\\coda_invio\\" + filename, Application.StartupPath + "\\cda_inviati\\" + filename);
+                        }
                     }
+                    // The count is taken again from disk after the pass, so inQueue includes the files
+                    // skipped after a connection loss.
+                    inQueue = Directory.GetFiles(Application.StartupPath + "\\coda_invio\\", "*-?-?.xml.p7m").Length;
                 }
-                // The count is taken again from disk after the pass, so inQueue includes the files
-                // skipped after a connection loss.
-                inQueue = Directory.GetFiles(Application.StartupPath + "\\coda_invio\\", "*-?-?.xml.p7m").Length;
-                isQueueProcessing = false;
+                finally
+                {
+                    isQueueProcessing = false;
+                }
             }
         }
 
@@ -463,9 +469,11 @@ namespace PridaLix
 
                 // Only consents C1 and C2 are sent. Each value is "true" or "false" in lower case,
                 // and each date is the current local time.
+                DateTime ora_consenso = DateTime.Now;
+                string data_consenso = ora_consenso.ToString("yyyy-MM-ddTHH:mm:ss") + ora_consenso.ToString("zzz").Replace(":00", "00");
                 agreements.consensoList = new ServiceReference4.Consenso[] {
-                    new ServiceReference4.Consenso() { date = DateTime.Now.ToString("yyyy-MM-ddTHH:mm:ssK").Replace(":00", "00"), id = "C1", name = "Alimentazione", value = alimentazione.ToString().ToLower() },
-                    new ServiceReference4.Consenso() { date = DateTime.Now.ToString("yyyy-MM-ddTHH:mm:ssK").Replace(":00", "00"), id = "C2", name = "Consultazione", value = consultazione.ToString().ToLower() }
+                    new ServiceReference4.Consenso() { date = data_consenso, id = "C1", name = "Alimentazione", value = alimentazione.ToString().ToLower() },
+                    new ServiceReference4.Consenso() { date = data_consenso, id = "C2", name = "Consultazione", value = consultazione.ToString().ToLower() }
                 };
 
                 last_set_agreements_response = client.setAgreements(cf_paziente, agreements);
@@ -927,9 +935,8 @@ namespace PridaLix
                             if (patient.tipo_assistito == "NE")
                                 assistito.codIdentificativoAssistito = patient.dati_Paziente_Estero.stato_estero + "." + assistito.numIdentTess;
                         }
-                        // suggerita is only ever set to "S" here and is otherwise left as it was.
-                        if (Convert.ToBoolean(dt.Rows[0]["SUGGERITA"]))
-                            suggerita = "S";
+                        // suggerita is "S" for a suggested recipe and null otherwise.
+                        suggerita = Convert.ToBoolean(dt.Rows[0]["SUGGERITA"]) ? "S" : null;
 
                         ServiceReference3.prestazioniPrescritte prestazioni_prescritte = null;
                         List<prescrizione_generica> prestazioni_KMprescritte = null;
@@ -1139,7 +1146,11 @@ namespace PridaLix
 
                 //se era già stato inserito un certificato per questa data di inizio, allora lo annullo
                 if (!String.IsNullOrEmpty(cert.documentURI))
-                    callAnnullaCertificatoFSE(cf_paziente, progr, cod_regionale, cf_medico, nome_medico, cognome_medico, asl_medico, db_medico_connessione, percorso_database, test_assenza_sac);
+                {
+                    string esito_annullamento = callAnnullaCertificatoFSE(cf_paziente, progr, cod_regionale, cf_medico, nome_medico, cognome_medico, asl_medico, db_medico_connessione, percorso_database, test_assenza_sac);
+                    if (!String.IsNullOrEmpty(esito_annullamento))
+                        return esito_annullamento;
+                }
 
                 // An empty cert.cf means no certificate was found. The method then does nothing
                 // and returns "".
