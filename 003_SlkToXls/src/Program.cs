@@ -143,13 +143,13 @@ namespace SlkToXls
                                 excel.Cells[y, x] = new Cell(outDataParameterString.Replace("\"", ""));
                             //Numero
                             else
-                                excel.Cells[y, x] = new Cell(double.Parse(outDataParameterString));
+                                excel.Cells[y, x] = new Cell(double.Parse(outDataParameterString.Replace(',', '.'), System.Globalization.CultureInfo.InvariantCulture));
                             break;
 
                         case '@':
                             //Data
                             DateTime outDataParameterDate;
-                            if (!DateTime.TryParse(fields[3].Substring(1), out outDataParameterDate))
+                            if (!DateTime.TryParse(fields[i].Substring(1), out outDataParameterDate))
                             {
                                 Console.WriteLine("Valore DATA errato alla riga:    " + line);
                                 // Skips only this field, so the rest of the record is still read,
