@@ -112,13 +112,13 @@ public abstract class AnagraficaFatturazioneBase
         cmd.Parameters.Add("Citta", SqlDbType.VarChar, 6);
         cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-        cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["RagioneSociale"].Value = item.ragionesociale;
-        cmd.Parameters["CF"].Value = item.cf;
-        cmd.Parameters["PIVA"].Value = item.piva;
-        cmd.Parameters["Indirizzo"].Value = item.indirizzo;
-        cmd.Parameters["Cap"].Value = item.cap;
-        cmd.Parameters["Citta"].Value = item.citta;
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        cmd.Parameters["RagioneSociale"].Value = database.CheckNull(item.ragionesociale, "-1232356");
+        cmd.Parameters["CF"].Value = database.CheckNull(item.cf, "-1232356");
+        cmd.Parameters["PIVA"].Value = database.CheckNull(item.piva, "-1232356");
+        cmd.Parameters["Indirizzo"].Value = database.CheckNull(item.indirizzo, "-1232356");
+        cmd.Parameters["Cap"].Value = database.CheckNull(item.cap, "-1232356");
+        cmd.Parameters["Citta"].Value = database.CheckNull(item.citta, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
         return database.Execute(ref cmd) != 0;
