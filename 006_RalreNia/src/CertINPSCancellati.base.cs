@@ -195,35 +195,36 @@ public abstract class CertINPSCancellatiBase
 		cmd.Parameters.Add("Agevolazione", SqlDbType.Int, 4);
 		cmd.Parameters.Add("documenturi", SqlDbType.VarChar, 255);
 
-		// Unlike inserisci, values go to the parameters as they are, without database.CheckNull.
-		cmd.Parameters["Codice"].Value = item.codice;
+		// As in inserisci, text and date values pass through database.CheckNull; the others go to
+		// the parameters as they are.
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
 		cmd.Parameters["Progr"].Value = item.progr;
-		cmd.Parameters["DataPrognosi"].Value = item.dataprognosi;
-		cmd.Parameters["DataInizio"].Value = item.datainizio;
-		cmd.Parameters["DataRilascio"].Value = item.datarilascio;
-		cmd.Parameters["CodiceNosologico"].Value = item.codicenosologico;
+		cmd.Parameters["DataPrognosi"].Value = database.CheckNull(item.dataprognosi, "-1232356");
+		cmd.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
+		cmd.Parameters["DataRilascio"].Value = database.CheckNull(item.datarilascio, "-1232356");
+		cmd.Parameters["CodiceNosologico"].Value = database.CheckNull(item.codicenosologico, "-1232356");
 		cmd.Parameters["Turno"].Value = item.turno;
 		cmd.Parameters["Inizio"].Value = item.inizio;
 		cmd.Parameters["Continuazione"].Value = item.continuazione;
 		cmd.Parameters["Ricaduta"].Value = item.ricaduta;
-		cmd.Parameters["Diagnosi"].Value = item.diagnosi;
-		cmd.Parameters["MedPresc"].Value = item.medpresc;
+		cmd.Parameters["Diagnosi"].Value = database.CheckNull(item.diagnosi, "-1232356");
+		cmd.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
 		// As on insert, USER_UPDATE always comes from the logged-in doctor, never from the item.
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["ICD9CM"].Value = item.icd9cm;
-		cmd.Parameters["protocolloSAC"].Value = item.protocollosac;
-		cmd.Parameters["dataAccoglienza"].Value = item.dataaccoglienza;
+		cmd.Parameters["ICD9CM"].Value = database.CheckNull(item.icd9cm, "-1232356");
+		cmd.Parameters["protocolloSAC"].Value = database.CheckNull(item.protocollosac, "-1232356");
+		cmd.Parameters["dataAccoglienza"].Value = database.CheckNull(item.dataaccoglienza, "-1232356");
 		cmd.Parameters["Telematico"].Value = item.telematico;
-		cmd.Parameters["TipoVisita"].Value = item.tipovisita;
+		cmd.Parameters["TipoVisita"].Value = database.CheckNull(item.tipovisita, "-1232356");
 		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["NominativoMedPresc"].Value = item.nominativomedpresc;
-		cmd.Parameters["idAnnullamentoSAC"].Value = item.idannullamentosac;
-		cmd.Parameters["dataAnnullamento"].Value = item.dataannullamento;
+		cmd.Parameters["NominativoMedPresc"].Value = database.CheckNull(item.nominativomedpresc, "-1232356");
+		cmd.Parameters["idAnnullamentoSAC"].Value = database.CheckNull(item.idannullamentosac, "-1232356");
+		cmd.Parameters["dataAnnullamento"].Value = database.CheckNull(item.dataannullamento, "-1232356");
 		cmd.Parameters["RuoloMedico"].Value = item.ruolomedico;
 		cmd.Parameters["GiornataLavorata"].Value = item.giornatalavorata;
 		cmd.Parameters["Trauma"].Value = item.trauma;
 		cmd.Parameters["Agevolazione"].Value = item.agevolazione;
-		cmd.Parameters["documenturi"].Value = item.documenturi;
+		cmd.Parameters["documenturi"].Value = database.CheckNull(item.documenturi, "-1232356");
 
 		return (database.Execute(ref cmd) != 0);
 	}
