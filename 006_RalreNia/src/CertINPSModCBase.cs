@@ -194,25 +194,25 @@ public abstract class CertINPSModCBase
 		cmm.Parameters.Add("Handicap", SqlDbType.Bit, 2);
 		cmm.Parameters.Add("Disabilita", SqlDbType.Bit, 2);
 		cmm.Parameters["UID"].Value = item.uid;
-		cmm.Parameters["Codice"].Value = item.codice;
+		cmm.Parameters["Codice"].Value = (object)item.codice ?? DBNull.Value;
 		// Data is sent as a SQL datetime, which accepts dates from 1753 onward. DateTime.MinValue,
-		// the value drToDataField leaves when Data is NULL, makes this command fail.
-		cmm.Parameters["Data"].Value = item.data;
-		cmm.Parameters["Numero"].Value = item.numero;
-		cmm.Parameters["Anamnesi"].Value = item.anamnesi;
-		cmm.Parameters["Obiettivita"].Value = item.obiettivita;
-		cmm.Parameters["Diagnosi"].Value = item.diagnosi;
-		cmm.Parameters["ICD9CM0"].Value = item.icd9cm0;
-		cmm.Parameters["Descrizione0"].Value = item.descrizione0;
-		cmm.Parameters["ICD9CM1"].Value = item.icd9cm1;
-		cmm.Parameters["Descrizione1"].Value = item.descrizione1;
-		cmm.Parameters["ICD9CM2"].Value = item.icd9cm2;
-		cmm.Parameters["Descrizione2"].Value = item.descrizione2;
-		cmm.Parameters["ICD9CM3"].Value = item.icd9cm3;
-		cmm.Parameters["Descrizione3"].Value = item.descrizione3;
-		cmm.Parameters["ICD9CM4"].Value = item.icd9cm4;
-		cmm.Parameters["Descrizione4"].Value = item.descrizione4;
-		cmm.Parameters["Terapia"].Value = item.terapia;
+		// the value drToDataField leaves when Data is NULL, is written back as NULL.
+		cmm.Parameters["Data"].Value = item.data == DateTime.MinValue ? (object)DBNull.Value : item.data;
+		cmm.Parameters["Numero"].Value = (object)item.numero ?? DBNull.Value;
+		cmm.Parameters["Anamnesi"].Value = (object)item.anamnesi ?? DBNull.Value;
+		cmm.Parameters["Obiettivita"].Value = (object)item.obiettivita ?? DBNull.Value;
+		cmm.Parameters["Diagnosi"].Value = (object)item.diagnosi ?? DBNull.Value;
+		cmm.Parameters["ICD9CM0"].Value = (object)item.icd9cm0 ?? DBNull.Value;
+		cmm.Parameters["Descrizione0"].Value = (object)item.descrizione0 ?? DBNull.Value;
+		cmm.Parameters["ICD9CM1"].Value = (object)item.icd9cm1 ?? DBNull.Value;
+		cmm.Parameters["Descrizione1"].Value = (object)item.descrizione1 ?? DBNull.Value;
+		cmm.Parameters["ICD9CM2"].Value = (object)item.icd9cm2 ?? DBNull.Value;
+		cmm.Parameters["Descrizione2"].Value = (object)item.descrizione2 ?? DBNull.Value;
+		cmm.Parameters["ICD9CM3"].Value = (object)item.icd9cm3 ?? DBNull.Value;
+		cmm.Parameters["Descrizione3"].Value = (object)item.descrizione3 ?? DBNull.Value;
+		cmm.Parameters["ICD9CM4"].Value = (object)item.icd9cm4 ?? DBNull.Value;
+		cmm.Parameters["Descrizione4"].Value = (object)item.descrizione4 ?? DBNull.Value;
+		cmm.Parameters["Terapia"].Value = (object)item.terapia ?? DBNull.Value;
 		cmm.Parameters["Deambulare"].Value = item.deambulare;
 		cmm.Parameters["Neoplastica"].Value = item.neoplastica;
 		cmm.Parameters["Patologia"].Value = item.patologia;
