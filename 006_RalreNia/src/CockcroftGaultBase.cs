@@ -111,14 +111,14 @@ public abstract class CockcroftGaultBase
 		cmm.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		cmm.Parameters.Add("Legenda", SqlDbType.VarChar, 255);
 		cmm.Parameters["UID"].Value = item.uid;
-		cmm.Parameters["Codice"].Value = item.codice;
-		cmm.Parameters["Valore"].Value = item.valore;
-		cmm.Parameters["DataPeso"].Value = item.datapeso;
-		cmm.Parameters["DataCreatinemia"].Value = item.datacreatinemia;
-		cmm.Parameters["Peso"].Value = item.peso;
-		cmm.Parameters["Creatinemia"].Value = item.creatinemia;
+		cmm.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmm.Parameters["Valore"].Value = database.CheckNull(item.valore, "-1232356");
+		cmm.Parameters["DataPeso"].Value = database.CheckNull(item.datapeso, "-1232356");
+		cmm.Parameters["DataCreatinemia"].Value = database.CheckNull(item.datacreatinemia, "-1232356");
+		cmm.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+		cmm.Parameters["Creatinemia"].Value = database.CheckNull(item.creatinemia, "-1232356");
 		cmm.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmm.Parameters["Legenda"].Value = item.legenda;
+		cmm.Parameters["Legenda"].Value = database.CheckNull(item.legenda, "-1232356");
 		return database.Execute(ref cmm) != 0;
 	}
 
