@@ -20,7 +20,7 @@ public abstract class dati_RoutinesBase
 	/// </summary>
 	protected bool base_IsValid()
 	{
-			if (string.IsNullOrEmpty(Convert.ToString(uid)) )
+			if (uid == Guid.Empty)
 				return false;
 		return true;
 	}
