@@ -108,16 +108,16 @@ public abstract class FriedwaldBase
         cmd.Parameters.Add("ColHDL", SqlDbType.VarChar, 15);
         cmd.Parameters.Add("Trigliceridi", SqlDbType.VarChar, 15);
         cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-        // Unlike inserisci, the values here are assigned as they are, without CheckNull.
+        // Unlike inserisci, the values here are assigned without CheckNull; a null text is stored as NULL.
         cmd.Parameters["UID"].Value = item.uid;
-        cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["Valore"].Value = item.valore;
-        cmd.Parameters["DataColTotale"].Value = item.datacoltotale;
-        cmd.Parameters["DataColHDL"].Value = item.datacolhdl;
-        cmd.Parameters["DataTrigliceridi"].Value = item.datatrigliceridi;
-        cmd.Parameters["ColTotale"].Value = item.coltotale;
-        cmd.Parameters["ColHDL"].Value = item.colhdl;
-        cmd.Parameters["Trigliceridi"].Value = item.trigliceridi;
+        cmd.Parameters["Codice"].Value = (object)item.codice ?? DBNull.Value;
+        cmd.Parameters["Valore"].Value = (object)item.valore ?? DBNull.Value;
+        cmd.Parameters["DataColTotale"].Value = (object)item.datacoltotale ?? DBNull.Value;
+        cmd.Parameters["DataColHDL"].Value = (object)item.datacolhdl ?? DBNull.Value;
+        cmd.Parameters["DataTrigliceridi"].Value = (object)item.datatrigliceridi ?? DBNull.Value;
+        cmd.Parameters["ColTotale"].Value = (object)item.coltotale ?? DBNull.Value;
+        cmd.Parameters["ColHDL"].Value = (object)item.colhdl ?? DBNull.Value;
+        cmd.Parameters["Trigliceridi"].Value = (object)item.trigliceridi ?? DBNull.Value;
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return (database.Execute(ref cmd) != 0);
     }
