@@ -117,15 +117,15 @@ public abstract class IndotteBase
 
 		sqlCommand.Parameters["Pr"].Value = item.pr;
 		sqlCommand.Parameters["Dottore"].Value = item.dottore;
-		// Dates are passed unchanged. SqlDbType.DateTime accepts years 1753 to 9999, and an
+		// Dates go through CheckNull as in insert. SqlDbType.DateTime accepts years 1753 to 9999, and an
 		// unassigned DateTime is 0001-01-01.
-		sqlCommand.Parameters["Data"].Value = item.data;
+		sqlCommand.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
 		sqlCommand.Parameters["Codice"].Value = item.codice;
 		sqlCommand.Parameters["Struttura"].Value = item.struttura;
 		sqlCommand.Parameters["MedPresc"].Value = item.medpresc;
 		sqlCommand.Parameters["CodIndotta"].Value = item.codindotta;
 		sqlCommand.Parameters["NumCicli"].Value = item.numcicli;
-		sqlCommand.Parameters["DataScad"].Value = item.datascad;
+		sqlCommand.Parameters["DataScad"].Value = database.CheckNull(item.datascad, "-1232356");
 		sqlCommand.Parameters["AggrCiclo"].Value = item.aggrciclo;
 		sqlCommand.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		sqlCommand.Parameters["UID"].Value = item.uid;
