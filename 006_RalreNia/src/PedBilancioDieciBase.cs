@@ -226,23 +226,23 @@ public abstract class PedBilancioDieciBase
 		cmdQuery.Parameters.Add("PrevIncidenti", SqlDbType.Int, 4);
 		cmdQuery.Parameters.Add("Sostegno", SqlDbType.Int, 4);
 		cmdQuery.Parameters.Add("TempiTVPC", SqlDbType.Int, 4);
-		// Unlike inserisci, values are assigned as they are, without database.CheckNull.
+		// Fields that may be null or unset go through database.CheckNull, as in inserisci.
 		cmdQuery.Parameters["UID"].Value = item.uid;
-		cmdQuery.Parameters["Codice"].Value = item.codice;
-		cmdQuery.Parameters["DataComp"].Value = item.datacomp;
-		cmdQuery.Parameters["Comune"].Value = item.comune;
-		cmdQuery.Parameters["AlimSpec"].Value = item.alimspec;
-		cmdQuery.Parameters["Peso"].Value = item.peso;
-		cmdQuery.Parameters["PercPeso"].Value = item.percpeso;
-		cmdQuery.Parameters["Lunghezza"].Value = item.lunghezza;
-		cmdQuery.Parameters["PercLunghezza"].Value = item.perclunghezza;
-		cmdQuery.Parameters["Pressione"].Value = item.pressione;
-		cmdQuery.Parameters["FreCard"].Value = item.frecard;
+		cmdQuery.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmdQuery.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
+		cmdQuery.Parameters["Comune"].Value = database.CheckNull(item.comune, "-1232356");
+		cmdQuery.Parameters["AlimSpec"].Value = database.CheckNull(item.alimspec, "-1232356");
+		cmdQuery.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+		cmdQuery.Parameters["PercPeso"].Value = database.CheckNull(item.percpeso, "-1232356");
+		cmdQuery.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+		cmdQuery.Parameters["PercLunghezza"].Value = database.CheckNull(item.perclunghezza, "-1232356");
+		cmdQuery.Parameters["Pressione"].Value = database.CheckNull(item.pressione, "-1232356");
+		cmdQuery.Parameters["FreCard"].Value = database.CheckNull(item.frecard, "-1232356");
 		cmdQuery.Parameters["Soffi"].Value = item.soffi;
 		cmdQuery.Parameters["Telarca"].Value = item.telarca;
 		cmdQuery.Parameters["Pubarca"].Value = item.pubarca;
 		cmdQuery.Parameters["EsamOb"].Value = item.esamob;
-		cmdQuery.Parameters["ElemRil"].Value = item.elemril;
+		cmdQuery.Parameters["ElemRil"].Value = database.CheckNull(item.elemril, "-1232356");
 		cmdQuery.Parameters["Scoliosi"].Value = item.scoliosi;
 		cmdQuery.Parameters["Carie"].Value = item.carie;
 		cmdQuery.Parameters["Dent"].Value = item.dent;
@@ -250,9 +250,9 @@ public abstract class PedBilancioDieciBase
 		cmdQuery.Parameters["Alvo"].Value = item.alvo;
 		cmdQuery.Parameters["Fluoro"].Value = item.fluoro;
 		cmdQuery.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-		cmdQuery.Parameters["SvilPsicMotNota"].Value = item.svilpsicmotnota;
+		cmdQuery.Parameters["SvilPsicMotNota"].Value = database.CheckNull(item.svilpsicmotnota, "-1232356");
 		cmdQuery.Parameters["DiffScol"].Value = item.diffscol;
-		cmdQuery.Parameters["DiffScolNota"].Value = item.diffscolnota;
+		cmdQuery.Parameters["DiffScolNota"].Value = database.CheckNull(item.diffscolnota, "-1232356");
 		cmdQuery.Parameters["Fisica"].Value = item.fisica;
 		cmdQuery.Parameters["AutoTrasp"].Value = item.autotrasp;
 		cmdQuery.Parameters["Ustioni"].Value = item.ustioni;
@@ -264,7 +264,7 @@ public abstract class PedBilancioDieciBase
 		cmdQuery.Parameters["IgieneOrale"].Value = item.igieneorale;
 		cmdQuery.Parameters["Conclusione"].Value = item.conclusione;
 		cmdQuery.Parameters["Ricoveri"].Value = item.ricoveri;
-		cmdQuery.Parameters["RicoveriNota"].Value = item.ricoverinota;
+		cmdQuery.Parameters["RicoveriNota"].Value = database.CheckNull(item.ricoverinota, "-1232356");
 		// As on insert, every edit is stamped with the doctor currently logged in, replacing the
 		// previous author.
 		cmdQuery.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
