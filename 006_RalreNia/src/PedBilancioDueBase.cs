@@ -219,27 +219,27 @@ public abstract class PedBilancioDueBase
 		cmd.Parameters.Add("AllattamentoRic", SqlDbType.Int, 4);
 		cmd.Parameters.Add("DormeSupino", SqlDbType.Int, 4);
 		cmd.Parameters.Add("FumoCasa", SqlDbType.Int, 4);
-		// Values go in as the item holds them. Unlike in inserisci, they are not passed through
-		// database.CheckNull.
+		// Date and text values go through database.CheckNull as in inserisci. The other values go
+		// in as the item holds them.
 		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataComp"].Value = item.datacomp;
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
 		cmd.Parameters["ConSpe"].Value = item.conspe;
-		cmd.Parameters["ConSpeNota"].Value = item.conspenota;
+		cmd.Parameters["ConSpeNota"].Value = database.CheckNull(item.conspenota, "-1232356");
 		cmd.Parameters["Alimentazione"].Value = item.alimentazione;
-		cmd.Parameters["Peso"].Value = item.peso;
-		cmd.Parameters["PercPeso"].Value = item.percpeso;
-		cmd.Parameters["Lunghezza"].Value = item.lunghezza;
-		cmd.Parameters["PercLunghezza"].Value = item.perclunghezza;
-		cmd.Parameters["CircCranica"].Value = item.circcranica;
-		cmd.Parameters["PercCircCranica"].Value = item.perccirccranica;
+		cmd.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+		cmd.Parameters["PercPeso"].Value = database.CheckNull(item.percpeso, "-1232356");
+		cmd.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+		cmd.Parameters["PercLunghezza"].Value = database.CheckNull(item.perclunghezza, "-1232356");
+		cmd.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356");
+		cmd.Parameters["PercCircCranica"].Value = database.CheckNull(item.perccirccranica, "-1232356");
 		cmd.Parameters["EsamOb"].Value = item.esamob;
-		cmd.Parameters["ElemRil"].Value = item.elemril;
+		cmd.Parameters["ElemRil"].Value = database.CheckNull(item.elemril, "-1232356");
 		cmd.Parameters["Abduzione"].Value = item.abduzione;
 		cmd.Parameters["Ecografia"].Value = item.ecografia;
 		cmd.Parameters["EcografiaTipo"].Value = item.ecografiatipo;
 		cmd.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-		cmd.Parameters["SvilPsicMotNota"].Value = item.svilpsicmotnota;
+		cmd.Parameters["SvilPsicMotNota"].Value = database.CheckNull(item.svilpsicmotnota, "-1232356");
 		cmd.Parameters["ReazioneRum"].Value = item.reazionerum;
 		cmd.Parameters["Suoni"].Value = item.suoni;
 		cmd.Parameters["Luci"].Value = item.luci;
@@ -247,11 +247,11 @@ public abstract class PedBilancioDueBase
 		cmd.Parameters["PromAllSeno"].Value = item.promallseno;
 		cmd.Parameters["Vaccinazioni"].Value = item.vaccinazioni;
 		cmd.Parameters["Conclusione"].Value = item.conclusione;
-		cmd.Parameters["ProblemiRilInt"].Value = item.problemirilint;
+		cmd.Parameters["ProblemiRilInt"].Value = database.CheckNull(item.problemirilint, "-1232356");
 		cmd.Parameters["Ricoveri"].Value = item.ricoveri;
-		cmd.Parameters["RicoveriNota"].Value = item.ricoverinota;
+		cmd.Parameters["RicoveriNota"].Value = database.CheckNull(item.ricoverinota, "-1232356");
 		cmd.Parameters["PrSoccorso"].Value = item.prsoccorso;
-		cmd.Parameters["PrSoccorsoNota"].Value = item.prsoccorsonota;
+		cmd.Parameters["PrSoccorsoNota"].Value = database.CheckNull(item.prsoccorsonota, "-1232356");
 		// Every save overwrites USER_UPDATE, so the row records the last doctor who saved it, not
 		// the one who created it.
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
