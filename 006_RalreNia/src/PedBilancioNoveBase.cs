@@ -259,7 +259,7 @@ public abstract class PedBilancioNoveBase
 
         cmd.Parameters["UID"].Value = item.uid;
         cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["DataComp"].Value = item.datacomp;
+        cmd.Parameters["DataComp"].Value = (item.datacomp == DateTime.MinValue) ? (object)DBNull.Value : item.datacomp;
         cmd.Parameters["Peso"].Value = item.peso;
         cmd.Parameters["PercPeso"].Value = item.percpeso;
         cmd.Parameters["Lunghezza"].Value = item.lunghezza;
