@@ -185,8 +185,8 @@ public abstract class PedBilancioSeiBase
 
 		/// <summary>
 		/// Overwrites every column of the row whose UID matches, so fields left at their defaults
-		/// on the item replace stored values. Unlike the insert, the values are assigned straight
-		/// from the item.
+		/// on the item replace stored values. Unlike the insert, the values are assigned from the
+		/// item without CheckNull.
 		/// </summary>
 		private bool modifica(dati_PedBilancioSei item)
 		{
@@ -236,19 +236,19 @@ public abstract class PedBilancioSeiBase
 
 				c.Parameters["UID"].Value = item.uid;
 				c.Parameters["Codice"].Value = item.codice;
-				c.Parameters["DataComp"].Value = item.datacomp;
-				c.Parameters["AlimSpec"].Value = item.alimspec;
+				c.Parameters["DataComp"].Value = item.datacomp == DateTime.MinValue ? (object)DBNull.Value : item.datacomp;
+				c.Parameters["AlimSpec"].Value = (object)item.alimspec ?? DBNull.Value;
 				c.Parameters["Fluoro"].Value = item.fluoro;
-				c.Parameters["Peso"].Value = item.peso;
-				c.Parameters["PercPeso"].Value = item.percpeso;
-				c.Parameters["Lunghezza"].Value = item.lunghezza;
-				c.Parameters["PercLunghezza"].Value = item.perclunghezza;
-				c.Parameters["CircCranica"].Value = item.circcranica;
-				c.Parameters["PercCircCranica"].Value = item.perccirccranica;
+				c.Parameters["Peso"].Value = (object)item.peso ?? DBNull.Value;
+				c.Parameters["PercPeso"].Value = (object)item.percpeso ?? DBNull.Value;
+				c.Parameters["Lunghezza"].Value = (object)item.lunghezza ?? DBNull.Value;
+				c.Parameters["PercLunghezza"].Value = (object)item.perclunghezza ?? DBNull.Value;
+				c.Parameters["CircCranica"].Value = (object)item.circcranica ?? DBNull.Value;
+				c.Parameters["PercCircCranica"].Value = (object)item.perccirccranica ?? DBNull.Value;
 				c.Parameters["EsamOb"].Value = item.esamob;
-				c.Parameters["ElemRil"].Value = item.elemril;
+				c.Parameters["ElemRil"].Value = (object)item.elemril ?? DBNull.Value;
 				c.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-				c.Parameters["SvilPsicMotNota"].Value = item.svilpsicmotnota;
+				c.Parameters["SvilPsicMotNota"].Value = (object)item.svilpsicmotnota ?? DBNull.Value;
 				c.Parameters["Amici"].Value = item.amici;
 				c.Parameters["Mani"].Value = item.mani;
 				c.Parameters["AutoTrasp"].Value = item.autotrasp;
@@ -258,13 +258,13 @@ public abstract class PedBilancioSeiBase
 				c.Parameters["PromAlimSana"].Value = item.promalimsana;
 				c.Parameters["IgieneOrale"].Value = item.igieneorale;
 				c.Parameters["Conclusione"].Value = item.conclusione;
-				c.Parameters["ProblemiRilevanti"].Value = item.problemirilevanti;
+				c.Parameters["ProblemiRilevanti"].Value = (object)item.problemirilevanti ?? DBNull.Value;
 				c.Parameters["Ricoveri"].Value = item.ricoveri;
-				c.Parameters["RicoveriNota"].Value = item.ricoverinota;
+				c.Parameters["RicoveriNota"].Value = (object)item.ricoverinota ?? DBNull.Value;
 				c.Parameters["PrSoccorso"].Value = item.prsoccorso;
-				c.Parameters["PrSoccorsoNota"].Value = item.prsoccorsonota;
-				c.Parameters["Cons1"].Value = item.cons1;
-				c.Parameters["Cons2"].Value = item.cons2;
+				c.Parameters["PrSoccorsoNota"].Value = (object)item.prsoccorsonota ?? DBNull.Value;
+				c.Parameters["Cons1"].Value = (object)item.cons1 ?? DBNull.Value;
+				c.Parameters["Cons2"].Value = (object)item.cons2 ?? DBNull.Value;
 				// As on insert, the user recorded is the current login.
 				c.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 				c.Parameters["FumoCasa"].Value = item.fumocasa;
