@@ -192,7 +192,7 @@ public abstract class PedBilancioSetteBase
 		cmd.Parameters.Add("Spazzolino", SqlDbType.Int, 4);
 		cmd.Parameters.Add("TempiTVPC", SqlDbType.Int, 4);
 		// Every value on the insert path goes through database.CheckNull with the same second
-		// argument. The update path assigns the item's values directly.
+		// argument. The update path assigns the item's values directly, null text and an unset date as NULL.
 		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
 		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
 		cmd.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
@@ -288,27 +288,27 @@ public abstract class PedBilancioSetteBase
 		cmd.Parameters.Add("PrevIncidenti", SqlDbType.Int, 4);
 		cmd.Parameters.Add("Spazzolino", SqlDbType.Int, 4);
 		cmd.Parameters.Add("TempiTVPC", SqlDbType.Int, 4);
-		// Values go in as they are, with no CheckNull step, so the item should come from
-		// drToDataField or be fully filled before saving.
+		// Values go in without a CheckNull step. A null text field and an unset date
+		// (DateTime.MinValue) are sent as NULL.
 		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataComp"].Value = item.datacomp;
-		cmd.Parameters["AlimSpec"].Value = item.alimspec;
+		cmd.Parameters["Codice"].Value = (object)item.codice ?? DBNull.Value;
+		cmd.Parameters["DataComp"].Value = item.datacomp == DateTime.MinValue ? (object)DBNull.Value : item.datacomp;
+		cmd.Parameters["AlimSpec"].Value = (object)item.alimspec ?? DBNull.Value;
 		cmd.Parameters["Fluoro"].Value = item.fluoro;
-		cmd.Parameters["Peso"].Value = item.peso;
-		cmd.Parameters["PercPeso"].Value = item.percpeso;
-		cmd.Parameters["Lunghezza"].Value = item.lunghezza;
-		cmd.Parameters["PercLunghezza"].Value = item.perclunghezza;
-		cmd.Parameters["CircCranica"].Value = item.circcranica;
-		cmd.Parameters["PercCircCranica"].Value = item.perccirccranica;
-		cmd.Parameters["Pressione"].Value = item.pressione;
+		cmd.Parameters["Peso"].Value = (object)item.peso ?? DBNull.Value;
+		cmd.Parameters["PercPeso"].Value = (object)item.percpeso ?? DBNull.Value;
+		cmd.Parameters["Lunghezza"].Value = (object)item.lunghezza ?? DBNull.Value;
+		cmd.Parameters["PercLunghezza"].Value = (object)item.perclunghezza ?? DBNull.Value;
+		cmd.Parameters["CircCranica"].Value = (object)item.circcranica ?? DBNull.Value;
+		cmd.Parameters["PercCircCranica"].Value = (object)item.perccirccranica ?? DBNull.Value;
+		cmd.Parameters["Pressione"].Value = (object)item.pressione ?? DBNull.Value;
 		cmd.Parameters["EsamOb"].Value = item.esamob;
 		cmd.Parameters["Sneller"].Value = item.sneller;
 		cmd.Parameters["Cover"].Value = item.cover;
 		cmd.Parameters["Lang"].Value = item.lang;
-		cmd.Parameters["ElemRil"].Value = item.elemril;
+		cmd.Parameters["ElemRil"].Value = (object)item.elemril ?? DBNull.Value;
 		cmd.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-		cmd.Parameters["SvilPsicMotNota"].Value = item.svilpsicmotnota;
+		cmd.Parameters["SvilPsicMotNota"].Value = (object)item.svilpsicmotnota ?? DBNull.Value;
 		cmd.Parameters["AutoTrasp"].Value = item.autotrasp;
 		cmd.Parameters["Annegamento"].Value = item.annegamento;
 		cmd.Parameters["Ustioni"].Value = item.ustioni;
@@ -319,13 +319,13 @@ public abstract class PedBilancioSetteBase
 		cmd.Parameters["Fisica"].Value = item.fisica;
 		cmd.Parameters["TV"].Value = item.tv;
 		cmd.Parameters["Conclusione"].Value = item.conclusione;
-		cmd.Parameters["ProblemiRilevanti"].Value = item.problemirilevanti;
+		cmd.Parameters["ProblemiRilevanti"].Value = (object)item.problemirilevanti ?? DBNull.Value;
 		cmd.Parameters["Ricoveri"].Value = item.ricoveri;
-		cmd.Parameters["RicoveriNota"].Value = item.ricoverinota;
+		cmd.Parameters["RicoveriNota"].Value = (object)item.ricoverinota ?? DBNull.Value;
 		cmd.Parameters["PrSoccorso"].Value = item.prsoccorso;
-		cmd.Parameters["PrSoccorsoNota"].Value = item.prsoccorsonota;
-		cmd.Parameters["Cons1"].Value = item.cons1;
-		cmd.Parameters["Cons2"].Value = item.cons2;
+		cmd.Parameters["PrSoccorsoNota"].Value = (object)item.prsoccorsonota ?? DBNull.Value;
+		cmd.Parameters["Cons1"].Value = (object)item.cons1 ?? DBNull.Value;
+		cmd.Parameters["Cons2"].Value = (object)item.cons2 ?? DBNull.Value;
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		cmd.Parameters["FumoCasa"].Value = item.fumocasa;
 		cmd.Parameters["PrevIncidenti"].Value = item.previncidenti;
