@@ -100,11 +100,11 @@ public abstract class PedDieteNuoviBase
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		cmd.Parameters["UID"].Value = item.uid;
 		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Data"].Value = item.data;
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data,"-1232356");
 		cmd.Parameters["Dieta"].Value = item.dieta;
 		cmd.Parameters["Testo"].Value = item.testo;
 		cmd.Parameters["Cancellato"].Value = item.cancellato;
-		cmd.Parameters["DataCanc"].Value = item.datacanc;
+		cmd.Parameters["DataCanc"].Value = database.CheckNull(item.datacanc,"-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return database.Execute(ref cmd) != 0;
 	}
