@@ -140,8 +140,8 @@ public abstract class PedScadenzarioBase {
 		tmpCmd.Parameters.Add("Attiva", System.Data.SqlDbType.Bit,2);
 		// These values are assigned directly, unlike the CheckNull path used for insert.
 		tmpCmd.Parameters["UID"].Value = item.uid;
-		tmpCmd.Parameters["DataApertura"].Value = item.dataapertura;
-		tmpCmd.Parameters["DataChiusura"].Value = item.datachiusura;
+		tmpCmd.Parameters["DataApertura"].Value = item.dataapertura == DateTime.MinValue ? (object)DBNull.Value : item.dataapertura;
+		tmpCmd.Parameters["DataChiusura"].Value = item.datachiusura == DateTime.MinValue ? (object)DBNull.Value : item.datachiusura;
 		tmpCmd.Parameters["Sezione"].Value = item.sezione;
 		tmpCmd.Parameters["Descrizione"].Value = item.descrizione;
 		tmpCmd.Parameters["CodDescrizione"].Value = item.coddescrizione;
