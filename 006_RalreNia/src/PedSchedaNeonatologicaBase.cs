@@ -142,8 +142,8 @@ public abstract class PedSchedaNeonatologicaBase
         cmd.Parameters.Add("Otoe", System.Data.SqlDbType.Int, 4);
         cmd.Parameters.Add("RisOtoe", System.Data.SqlDbType.Int, 4);
 				// Every item value here goes through database.CheckNull with the same second
-				// argument. modifica binds the raw values instead, so that helper's handling
-				// applies only on the first save of a record.
+				// argument. modifica passes its text and date values through the same helper,
+				// so its handling applies on every save of a record.
 				cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
 				cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
 				cmd.Parameters["Registro"].Value = database.CheckNull(item.registro, "-1232356");
@@ -258,49 +258,49 @@ public abstract class PedSchedaNeonatologicaBase
         cmd.Parameters.Add("Otoe", System.Data.SqlDbType.Int, 4);
         cmd.Parameters.Add("RisOtoe", System.Data.SqlDbType.Int, 4);
 				cmd.Parameters["UID"].Value = item.uid;
-				cmd.Parameters["Codice"].Value = item.codice;
-				cmd.Parameters["Registro"].Value = item.registro;
-				cmd.Parameters["Cartella"].Value = item.cartella;
-				cmd.Parameters["OraNascita"].Value = item.oranascita;
-				cmd.Parameters["EtaGestaz"].Value = item.etagestaz;
-				cmd.Parameters["PesoNasc"].Value = item.pesonasc;
-				cmd.Parameters["Lunghezza"].Value = item.lunghezza;
-				cmd.Parameters["CircCranica"].Value = item.circcranica;
-				cmd.Parameters["Apgar1"].Value = item.apgar1;
-				cmd.Parameters["Apgar5"].Value = item.apgar5;
-				cmd.Parameters["DataDim"].Value = item.datadim;
-				cmd.Parameters["PesoDim"].Value = item.pesodim;
+				cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+				cmd.Parameters["Registro"].Value = database.CheckNull(item.registro, "-1232356");
+				cmd.Parameters["Cartella"].Value = database.CheckNull(item.cartella, "-1232356");
+				cmd.Parameters["OraNascita"].Value = database.CheckNull(item.oranascita, "-1232356");
+				cmd.Parameters["EtaGestaz"].Value = database.CheckNull(item.etagestaz, "-1232356");
+				cmd.Parameters["PesoNasc"].Value = database.CheckNull(item.pesonasc, "-1232356");
+				cmd.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+				cmd.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356");
+				cmd.Parameters["Apgar1"].Value = database.CheckNull(item.apgar1, "-1232356");
+				cmd.Parameters["Apgar5"].Value = database.CheckNull(item.apgar5, "-1232356");
+				cmd.Parameters["DataDim"].Value = database.CheckNull(item.datadim, "-1232356");
+				cmd.Parameters["PesoDim"].Value = database.CheckNull(item.pesodim, "-1232356");
 				cmd.Parameters["ProblemiGrav"].Value = item.problemigrav;
-				cmd.Parameters["ProblemiGravNote"].Value = item.problemigravnote;
+				cmd.Parameters["ProblemiGravNote"].Value = database.CheckNull(item.problemigravnote, "-1232356");
 				cmd.Parameters["TipoParto"].Value = item.tipoparto;
 				cmd.Parameters["Patologia"].Value = item.patologia;
 				cmd.Parameters["GruppoSan"].Value = item.grupposan;
 				cmd.Parameters["RH"].Value = item.rh;
 				cmd.Parameters["Coombs"].Value = item.coombs;
 				cmd.Parameters["Ortolani"].Value = item.ortolani;
-				cmd.Parameters["Malformazioni"].Value = item.malformazioni;
+				cmd.Parameters["Malformazioni"].Value = database.CheckNull(item.malformazioni, "-1232356");
 				cmd.Parameters["ProblemiRil"].Value = item.problemiril;
-				cmd.Parameters["ProblemiRilNote"].Value = item.problemirilnote;
-				cmd.Parameters["IndaginiLab"].Value = item.indaginilab;
-				cmd.Parameters["ProfilOculare"].Value = item.profiloculare;
-				cmd.Parameters["VitaminaK"].Value = item.vitaminak;
+				cmd.Parameters["ProblemiRilNote"].Value = database.CheckNull(item.problemirilnote, "-1232356");
+				cmd.Parameters["IndaginiLab"].Value = database.CheckNull(item.indaginilab, "-1232356");
+				cmd.Parameters["ProfilOculare"].Value = database.CheckNull(item.profiloculare, "-1232356");
+				cmd.Parameters["VitaminaK"].Value = database.CheckNull(item.vitaminak, "-1232356");
 				cmd.Parameters["OsIm"].Value = item.osim;
-				cmd.Parameters["DataVaccB"].Value = item.datavaccb;
-				cmd.Parameters["OraVaccB"].Value = item.oravaccb;
-				cmd.Parameters["LottoVaccB"].Value = item.lottovaccb;
-				cmd.Parameters["DataLottoVaccB"].Value = item.datalottovaccb;
-				cmd.Parameters["DataImmuB"].Value = item.dataimmub;
-				cmd.Parameters["OraImmuB"].Value = item.oraimmub;
-				cmd.Parameters["LottoImmuB"].Value = item.lottoimmub;
-				cmd.Parameters["DataLottoImmuB"].Value = item.datalottoimmub;
+				cmd.Parameters["DataVaccB"].Value = database.CheckNull(item.datavaccb, "-1232356");
+				cmd.Parameters["OraVaccB"].Value = database.CheckNull(item.oravaccb, "-1232356");
+				cmd.Parameters["LottoVaccB"].Value = database.CheckNull(item.lottovaccb, "-1232356");
+				cmd.Parameters["DataLottoVaccB"].Value = database.CheckNull(item.datalottovaccb, "-1232356");
+				cmd.Parameters["DataImmuB"].Value = database.CheckNull(item.dataimmub, "-1232356");
+				cmd.Parameters["OraImmuB"].Value = database.CheckNull(item.oraimmub, "-1232356");
+				cmd.Parameters["LottoImmuB"].Value = database.CheckNull(item.lottoimmub, "-1232356");
+				cmd.Parameters["DataLottoImmuB"].Value = database.CheckNull(item.datalottoimmub, "-1232356");
 				cmd.Parameters["PKU"].Value = item.pku;
 				cmd.Parameters["NumBambino"].Value = item.numbambino;
 				cmd.Parameters["SenoOre"].Value = item.senoore;
-				cmd.Parameters["NoSenoMotivo"].Value = item.nosenomotivo;
+				cmd.Parameters["NoSenoMotivo"].Value = database.CheckNull(item.nosenomotivo, "-1232356");
 				cmd.Parameters["Formula"].Value = item.formula;
-				cmd.Parameters["FormulaNota"].Value = item.formulanota;
+				cmd.Parameters["FormulaNota"].Value = database.CheckNull(item.formulanota, "-1232356");
 				cmd.Parameters["Alimentazione"].Value = item.alimentazione;
-				cmd.Parameters["CuraMoncone"].Value = item.curamoncone;
+				cmd.Parameters["CuraMoncone"].Value = database.CheckNull(item.curamoncone, "-1232356");
 				// The update re-stamps USER_UPDATE, so the row records the last doctor who saved
 				// it, not the one who created it.
 				cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
