@@ -145,24 +145,24 @@ public abstract class PedVaccinazioniBase
 	    cmd.Parameters.Add("CategReazione", SqlDbType.Int, 4);
 	    cmd.Parameters.Add("Reazione", SqlDbType.Int, 4);
 	    cmd.Parameters.Add("Note", SqlDbType.VarChar, int.MaxValue);
-	    // Unlike inserisci, values are assigned as they are, with no CheckNull.
+	    // As in inserisci, date and text values pass through CheckNull; the others are assigned as they are.
 	    cmd.Parameters["Codice"].Value = item.codice;
 	    cmd.Parameters["Pr"].Value = item.pr;
-	    cmd.Parameters["Vaccinazione"].Value = item.vaccinazione;
-	    cmd.Parameters["DataVacc"].Value = item.datavacc;
-	    cmd.Parameters["NomeComm"].Value = item.nomecomm;
-	    cmd.Parameters["Problema"].Value = item.problema;
+	    cmd.Parameters["Vaccinazione"].Value = database.CheckNull(item.vaccinazione, "-1232356");
+	    cmd.Parameters["DataVacc"].Value = database.CheckNull(item.datavacc, "-1232356");
+	    cmd.Parameters["NomeComm"].Value = database.CheckNull(item.nomecomm, "-1232356");
+	    cmd.Parameters["Problema"].Value = database.CheckNull(item.problema, "-1232356");
 	    cmd.Parameters["tipo"].Value = item.tipo;
 	    cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 	    cmd.Parameters["Dove"].Value = item.dove;
 	    cmd.Parameters["Motivo"].Value = item.motivo;
-	    cmd.Parameters["Preparazione"].Value = item.preparazione;
-	    cmd.Parameters["Lotto"].Value = item.lotto;
-	    cmd.Parameters["Scadenza"].Value = item.scadenza;
+	    cmd.Parameters["Preparazione"].Value = database.CheckNull(item.preparazione, "-1232356");
+	    cmd.Parameters["Lotto"].Value = database.CheckNull(item.lotto, "-1232356");
+	    cmd.Parameters["Scadenza"].Value = database.CheckNull(item.scadenza, "-1232356");
 	    cmd.Parameters["Somministrazione"].Value = item.somministrazione;
 	    cmd.Parameters["CategReazione"].Value = item.categreazione;
 	    cmd.Parameters["Reazione"].Value = item.reazione;
-	    cmd.Parameters["Note"].Value = item.note;
+	    cmd.Parameters["Note"].Value = database.CheckNull(item.note, "-1232356");
 
 	    return (database.Execute(ref cmd) != 0);
 	}
