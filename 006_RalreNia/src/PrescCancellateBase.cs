@@ -312,49 +312,49 @@ public abstract class PrescCancellateBase
         x.Parameters.Add("AggiuntivoDue",System.Data.SqlDbType.VarChar,255);
         /* campo: AggiuntivoTre*/
         x.Parameters.Add("AggiuntivoTre",System.Data.SqlDbType.VarChar,2147483647);
-        // Unlike inserisci, the item values here are assigned directly, not through
+        // As in inserisci, the item values here are assigned through
         // database.CheckNull.
-        x.Parameters["Pr"].Value = item.pr;
-        x.Parameters["Codice"].Value = item.codice;
-        x.Parameters["Data"].Value = item.data;
-        x.Parameters["Suggerita"].Value = item.suggerita;
-        x.Parameters["Integrativa"].Value = item.integrativa;
-        x.Parameters["Ricovero"].Value = item.ricovero;
-        x.Parameters["Altre"].Value = item.altre;
-        x.Parameters["Reddito"].Value = item.reddito;
-        x.Parameters["Esenzione"].Value = item.esenzione;
-        x.Parameters["Quantità"].Value = item.quantità;
-        x.Parameters["TipoPresc"].Value = item.tipopresc;
-        x.Parameters["CodPresc"].Value = item.codpresc;
-        x.Parameters["Descrizione"].Value = item.descrizione;
-        x.Parameters["Diagnosi"].Value = item.diagnosi;
-        x.Parameters["Dosaggio"].Value = item.dosaggio;
-        x.Parameters["Classe"].Value = item.classe;
-        x.Parameters["FlagStampa"].Value = item.flagstampa;
-        x.Parameters["Esito"].Value = item.esito;
-        x.Parameters["Ricetta"].Value = item.ricetta;
-        x.Parameters["Prezzo"].Value = item.prezzo;
-        x.Parameters["MedPresc"].Value = item.medpresc;
+        x.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
+        x.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        x.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+        x.Parameters["Suggerita"].Value = database.CheckNull(item.suggerita, "-1232356");
+        x.Parameters["Integrativa"].Value = database.CheckNull(item.integrativa, "-1232356");
+        x.Parameters["Ricovero"].Value = database.CheckNull(item.ricovero, "-1232356");
+        x.Parameters["Altre"].Value = database.CheckNull(item.altre, "-1232356");
+        x.Parameters["Reddito"].Value = database.CheckNull(item.reddito, "-1232356");
+        x.Parameters["Esenzione"].Value = database.CheckNull(item.esenzione, "-1232356");
+        x.Parameters["Quantità"].Value = database.CheckNull(item.quantità, "-1232356");
+        x.Parameters["TipoPresc"].Value = database.CheckNull(item.tipopresc, "-1232356");
+        x.Parameters["CodPresc"].Value = database.CheckNull(item.codpresc, "-1232356");
+        x.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
+        x.Parameters["Diagnosi"].Value = database.CheckNull(item.diagnosi, "-1232356");
+        x.Parameters["Dosaggio"].Value = database.CheckNull(item.dosaggio, "-1232356");
+        x.Parameters["Classe"].Value = database.CheckNull(item.classe, "-1232356");
+        x.Parameters["FlagStampa"].Value = database.CheckNull(item.flagstampa, "-1232356");
+        x.Parameters["Esito"].Value = database.CheckNull(item.esito, "-1232356");
+        x.Parameters["Ricetta"].Value = database.CheckNull(item.ricetta, "-1232356");
+        x.Parameters["Prezzo"].Value = database.CheckNull(item.prezzo, "-1232356");
+        x.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
         // The last writer is recorded from the login here too, replacing whatever USER_UPDATE the
         // row held before.
         x.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-        x.Parameters["Urgenza"].Value = item.urgenza;
-        x.Parameters["CodBarreUno"].Value = item.codbarreuno;
-        x.Parameters["CodBarreDue"].Value = item.codbarredue;
-        x.Parameters["protocolloSAC"].Value = item.protocollosac;
-        x.Parameters["dataAccoglienza"].Value = item.dataaccoglienza;
-        x.Parameters["CodiceExtra"].Value = item.codiceextra;
-        x.Parameters["NotaAIFA"].Value = item.notaaifa;
-        x.Parameters["MotPrescr"].Value = item.motprescr;
+        x.Parameters["Urgenza"].Value = database.CheckNull(item.urgenza, "-1232356");
+        x.Parameters["CodBarreUno"].Value = database.CheckNull(item.codbarreuno, "-1232356");
+        x.Parameters["CodBarreDue"].Value = database.CheckNull(item.codbarredue, "-1232356");
+        x.Parameters["protocolloSAC"].Value = database.CheckNull(item.protocollosac, "-1232356");
+        x.Parameters["dataAccoglienza"].Value = database.CheckNull(item.dataaccoglienza, "-1232356");
+        x.Parameters["CodiceExtra"].Value = database.CheckNull(item.codiceextra, "-1232356");
+        x.Parameters["NotaAIFA"].Value = database.CheckNull(item.notaaifa, "-1232356");
+        x.Parameters["MotPrescr"].Value = database.CheckNull(item.motprescr, "-1232356");
         // This value selects the row to overwrite. If it matches no row, nothing is changed.
-        x.Parameters["UID"].Value = item.uid;
-        x.Parameters["TipoAccesso"].Value = item.tipoaccesso;
-        x.Parameters["CodATC"].Value = item.codatc;
-        x.Parameters["CodFormato"].Value = item.codformato;
-        x.Parameters["CodPAtt"].Value = item.codpatt;
-        x.Parameters["AggiuntivoUno"].Value = item.aggiuntivouno;
-        x.Parameters["AggiuntivoDue"].Value = item.aggiuntivodue;
-        x.Parameters["AggiuntivoTre"].Value = item.aggiuntivotre;
+        x.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+        x.Parameters["TipoAccesso"].Value = database.CheckNull(item.tipoaccesso, "-1232356");
+        x.Parameters["CodATC"].Value = database.CheckNull(item.codatc, "-1232356");
+        x.Parameters["CodFormato"].Value = database.CheckNull(item.codformato, "-1232356");
+        x.Parameters["CodPAtt"].Value = database.CheckNull(item.codpatt, "-1232356");
+        x.Parameters["AggiuntivoUno"].Value = database.CheckNull(item.aggiuntivouno, "-1232356");
+        x.Parameters["AggiuntivoDue"].Value = database.CheckNull(item.aggiuntivodue, "-1232356");
+        x.Parameters["AggiuntivoTre"].Value = database.CheckNull(item.aggiuntivotre, "-1232356");
 
         // False when no row carried this UID or when Execute reports zero.
         return database.Execute(ref x) != 0;
