@@ -141,9 +141,9 @@ public abstract class PrescrizioniBase
 		cmd.Parameters.Add("AggiuntivoDue", SqlDbType.VarChar, 255);
 		cmd.Parameters.Add("AggiuntivoTre", SqlDbType.VarChar, int.MaxValue);
 
-		// On insert, every field except USER_UPDATE goes through database.CheckNull, while
-		// modifica assigns the item's values directly. A change to how one path prepares its
-		// values affects only that path.
+		// On insert, as in modifica, every field except USER_UPDATE goes through
+		// database.CheckNull. A change to how one path prepares its values affects only that
+		// path.
 		cmd.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
 		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
 		cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
@@ -241,45 +241,45 @@ public abstract class PrescrizioniBase
 		cmd.Parameters.Add("AggiuntivoDue", SqlDbType.VarChar, 255);
 		cmd.Parameters.Add("AggiuntivoTre", SqlDbType.VarChar, int.MaxValue);
 
-		cmd.Parameters["Pr"].Value = item.pr;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Data"].Value = item.data;
-		cmd.Parameters["Suggerita"].Value = item.suggerita;
-		cmd.Parameters["Integrativa"].Value = item.integrativa;
-		cmd.Parameters["Ricovero"].Value = item.ricovero;
-		cmd.Parameters["Altre"].Value = item.altre;
-		cmd.Parameters["Reddito"].Value = item.reddito;
-		cmd.Parameters["Esenzione"].Value = item.esenzione;
-		cmd.Parameters["Quantità"].Value = item.quantità;
-		cmd.Parameters["TipoPresc"].Value = item.tipopresc;
-		cmd.Parameters["CodPresc"].Value = item.codpresc;
-		cmd.Parameters["Descrizione"].Value = item.descrizione;
-		cmd.Parameters["Diagnosi"].Value = item.diagnosi;
-		cmd.Parameters["Dosaggio"].Value = item.dosaggio;
-		cmd.Parameters["Classe"].Value = item.classe;
-		cmd.Parameters["FlagStampa"].Value = item.flagstampa;
-		cmd.Parameters["Esito"].Value = item.esito;
-		cmd.Parameters["Ricetta"].Value = item.ricetta;
-		cmd.Parameters["Prezzo"].Value = item.prezzo;
-		cmd.Parameters["MedPresc"].Value = item.medpresc;
+		cmd.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+		cmd.Parameters["Suggerita"].Value = database.CheckNull(item.suggerita, "-1232356");
+		cmd.Parameters["Integrativa"].Value = database.CheckNull(item.integrativa, "-1232356");
+		cmd.Parameters["Ricovero"].Value = database.CheckNull(item.ricovero, "-1232356");
+		cmd.Parameters["Altre"].Value = database.CheckNull(item.altre, "-1232356");
+		cmd.Parameters["Reddito"].Value = database.CheckNull(item.reddito, "-1232356");
+		cmd.Parameters["Esenzione"].Value = database.CheckNull(item.esenzione, "-1232356");
+		cmd.Parameters["Quantità"].Value = database.CheckNull(item.quantità, "-1232356");
+		cmd.Parameters["TipoPresc"].Value = database.CheckNull(item.tipopresc, "-1232356");
+		cmd.Parameters["CodPresc"].Value = database.CheckNull(item.codpresc, "-1232356");
+		cmd.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
+		cmd.Parameters["Diagnosi"].Value = database.CheckNull(item.diagnosi, "-1232356");
+		cmd.Parameters["Dosaggio"].Value = database.CheckNull(item.dosaggio, "-1232356");
+		cmd.Parameters["Classe"].Value = database.CheckNull(item.classe, "-1232356");
+		cmd.Parameters["FlagStampa"].Value = database.CheckNull(item.flagstampa, "-1232356");
+		cmd.Parameters["Esito"].Value = database.CheckNull(item.esito, "-1232356");
+		cmd.Parameters["Ricetta"].Value = database.CheckNull(item.ricetta, "-1232356");
+		cmd.Parameters["Prezzo"].Value = database.CheckNull(item.prezzo, "-1232356");
+		cmd.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
 		// As on insert, USER_UPDATE is replaced by the logged-in doctor's code on every save.
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["Urgenza"].Value = item.urgenza;
-		cmd.Parameters["CodBarreUno"].Value = item.codbarreuno;
-		cmd.Parameters["CodBarreDue"].Value = item.codbarredue;
-		cmd.Parameters["protocolloSAC"].Value = item.protocollosac;
-		cmd.Parameters["dataAccoglienza"].Value = item.dataaccoglienza;
-		cmd.Parameters["CodiceExtra"].Value = item.codiceextra;
-		cmd.Parameters["NotaAIFA"].Value = item.notaaifa;
-		cmd.Parameters["MotPrescr"].Value = item.motprescr;
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["TipoAccesso"].Value = item.tipoaccesso;
-		cmd.Parameters["CodATC"].Value = item.codatc;
-		cmd.Parameters["CodFormato"].Value = item.codformato;
-		cmd.Parameters["CodPAtt"].Value = item.codpatt;
-		cmd.Parameters["AggiuntivoUno"].Value = item.aggiuntivouno;
-		cmd.Parameters["AggiuntivoDue"].Value = item.aggiuntivodue;
-		cmd.Parameters["AggiuntivoTre"].Value = item.aggiuntivotre;
+		cmd.Parameters["Urgenza"].Value = database.CheckNull(item.urgenza, "-1232356");
+		cmd.Parameters["CodBarreUno"].Value = database.CheckNull(item.codbarreuno, "-1232356");
+		cmd.Parameters["CodBarreDue"].Value = database.CheckNull(item.codbarredue, "-1232356");
+		cmd.Parameters["protocolloSAC"].Value = database.CheckNull(item.protocollosac, "-1232356");
+		cmd.Parameters["dataAccoglienza"].Value = database.CheckNull(item.dataaccoglienza, "-1232356");
+		cmd.Parameters["CodiceExtra"].Value = database.CheckNull(item.codiceextra, "-1232356");
+		cmd.Parameters["NotaAIFA"].Value = database.CheckNull(item.notaaifa, "-1232356");
+		cmd.Parameters["MotPrescr"].Value = database.CheckNull(item.motprescr, "-1232356");
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters["TipoAccesso"].Value = database.CheckNull(item.tipoaccesso, "-1232356");
+		cmd.Parameters["CodATC"].Value = database.CheckNull(item.codatc, "-1232356");
+		cmd.Parameters["CodFormato"].Value = database.CheckNull(item.codformato, "-1232356");
+		cmd.Parameters["CodPAtt"].Value = database.CheckNull(item.codpatt, "-1232356");
+		cmd.Parameters["AggiuntivoUno"].Value = database.CheckNull(item.aggiuntivouno, "-1232356");
+		cmd.Parameters["AggiuntivoDue"].Value = database.CheckNull(item.aggiuntivodue, "-1232356");
+		cmd.Parameters["AggiuntivoTre"].Value = database.CheckNull(item.aggiuntivotre, "-1232356");
 
 
 		return database.Execute(ref cmd) != 0;
