@@ -85,7 +85,7 @@ public abstract class ProtocolliBase
 	///<param name="item">Item Protocolli</param>
   private bool inserisci(dati_Protocolli item)
     {
-		// Here each value goes through database.CheckNull, while modifica assigns values directly.
+		// Here each value goes through database.CheckNull, as in modifica.
 		// The parameter list and the column list in the SQL text must be changed together.
 		System.Data.SqlClient.SqlCommand comando = new System.Data.SqlClient.SqlCommand(@"insert into [Protocolli] ([UID], [CodiceDiagnosi], [DescrizioneDiagnosi], [CodPresc], [Descrizione], [TipoPresc], [TIME_UPDATE], [USER_UPDATE], [TIME_SINC])
 				  VALUES (@UID, @CodiceDiagnosi, @DescrizioneDiagnosi, @CodPresc, @Descrizione, @TipoPresc, GETDATE(), @USER_UPDATE, GETDATE())");
@@ -132,12 +132,12 @@ public abstract class ProtocolliBase
 		comando.Parameters.Add("TipoPresc", System.Data.SqlDbType.VarChar, 1);
 		comando.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 		// Valori Parametri
-		comando.Parameters["UID"].Value = item.uid; 
-		comando.Parameters["CodiceDiagnosi"].Value = item.codicediagnosi; 
-		comando.Parameters["DescrizioneDiagnosi"].Value = item.descrizionediagnosi; 
-		comando.Parameters["CodPresc"].Value = item.codpresc; 
-		comando.Parameters["Descrizione"].Value = item.descrizione; 
-		comando.Parameters["TipoPresc"].Value = item.tipopresc; 
+		comando.Parameters["UID"].Value = database.CheckNull(item.uid,"-1232356"); 
+		comando.Parameters["CodiceDiagnosi"].Value = database.CheckNull(item.codicediagnosi,"-1232356"); 
+		comando.Parameters["DescrizioneDiagnosi"].Value = database.CheckNull(item.descrizionediagnosi,"-1232356"); 
+		comando.Parameters["CodPresc"].Value = database.CheckNull(item.codpresc,"-1232356"); 
+		comando.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione,"-1232356"); 
+		comando.Parameters["TipoPresc"].Value = database.CheckNull(item.tipopresc,"-1232356"); 
         comando.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         
 		return (database.Execute(ref comando) != 0);
