@@ -161,20 +161,20 @@ namespace RalreNia
 			cmd.Parameters.Add("RischioMalattie", System.Data.SqlDbType.VarChar, 255);
 			cmd.Parameters["Codice"].Value = item.codice;
 			cmd.Parameters["Pr"].Value = item.pr;
-			cmd.Parameters["Data"].Value = item.data;
-			cmd.Parameters["Ora"].Value = item.ora;
-			cmd.Parameters["Pmax"].Value = item.pmax;
-			cmd.Parameters["Pmin"].Value = item.pmin;
-			cmd.Parameters["Fc"].Value = item.fc;
+			cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+			cmd.Parameters["Ora"].Value = database.CheckNull(item.ora, "-1232356");
+			cmd.Parameters["Pmax"].Value = database.CheckNull(item.pmax, "-1232356");
+			cmd.Parameters["Pmin"].Value = database.CheckNull(item.pmin, "-1232356");
+			cmd.Parameters["Fc"].Value = database.CheckNull(item.fc, "-1232356");
 			cmd.Parameters["Peso"].Value = item.peso;
 			cmd.Parameters["Altezza"].Value = item.altezza;
-			cmd.Parameters["Braccio"].Value = item.braccio;
+			cmd.Parameters["Braccio"].Value = database.CheckNull(item.braccio, "-1232356");
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			cmd.Parameters["Fumo"].Value = item.fumo;
 			cmd.Parameters["CirconferenzaVita"].Value = item.circonferenzavita;
 			cmd.Parameters["BMI"].Value = item.bmi;
-			cmd.Parameters["Classificazione"].Value = item.classificazione;
-			cmd.Parameters["RischioMalattie"].Value = item.rischiomalattie;
+			cmd.Parameters["Classificazione"].Value = database.CheckNull(item.classificazione, "-1232356");
+			cmd.Parameters["RischioMalattie"].Value = database.CheckNull(item.rischiomalattie, "-1232356");
 			return (database.Execute(ref cmd) != 0);
 		}
 
