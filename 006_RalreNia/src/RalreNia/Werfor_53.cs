@@ -114,10 +114,10 @@ namespace RalreNia
 			cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 			cmd.Parameters["CodicePrest"].Value = item.codiceprest;
 			cmd.Parameters["CodiceCateg"].Value = item.codicecateg;
-			cmd.Parameters["Descrizione"].Value = item.descrizione;
-			cmd.Parameters["TARIFFA"].Value = item.tariffa;
-			cmd.Parameters["DescAlias"].Value = item.descalias;
-			cmd.Parameters["Note"].Value = item.note;
+			cmd.Parameters["Descrizione"].Value = (object)item.descrizione ?? DBNull.Value;
+			cmd.Parameters["TARIFFA"].Value = (object)item.tariffa ?? DBNull.Value;
+			cmd.Parameters["DescAlias"].Value = (object)item.descalias ?? DBNull.Value;
+			cmd.Parameters["Note"].Value = (object)item.note ?? DBNull.Value;
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			return (database.Execute(ref cmd) != 0);
 		}
