@@ -129,10 +129,10 @@ namespace RalreNia
 			cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 			cmd.Parameters["Pr"].Value = item.pr;
 			cmd.Parameters["ID"].Value = item.id;
-			cmd.Parameters["IDPat"].Value = item.idpat;
-			cmd.Parameters["DataInizio"].Value = item.datainizio;
-			cmd.Parameters["DataFine"].Value = item.datafine;
-			cmd.Parameters["Nota"].Value = item.nota;
+			cmd.Parameters["IDPat"].Value = (object)item.idpat ?? DBNull.Value;
+			cmd.Parameters["DataInizio"].Value = item.datainizio == DateTime.MinValue ? (object)DBNull.Value : item.datainizio;
+			cmd.Parameters["DataFine"].Value = item.datafine == DateTime.MinValue ? (object)DBNull.Value : item.datafine;
+			cmd.Parameters["Nota"].Value = (object)item.nota ?? DBNull.Value;
 			cmd.Parameters["MedPresc"].Value = item.medpresc;
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			return (database.Execute(ref cmd) != 0);
