@@ -125,7 +125,7 @@ public abstract class SchedaDiabeticaBase
 		cmd.Parameters.Add("DataHB", SqlDbType.DateTime, 16);
 		cmd.Parameters.Add("DataBMI", SqlDbType.DateTime, 16);
 		// Every value here goes through database.CheckNull with the same second argument. modifica
-		// assigns values directly, so an insert and an update of the same item can send different
+		// assigns values other than the dates directly, so an insert and an update of the same item can send different
 		// values.
 		cmd.Parameters["RevAnno"].Value = database.CheckNull(item.revanno, "-1232356");
 		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
@@ -223,11 +223,11 @@ public abstract class SchedaDiabeticaBase
 		cmd.Parameters["Altro"].Value = item.altro;
 		cmd.Parameters["DosaggioHB"].Value = item.dosaggiohb;
 		cmd.Parameters["BMI"].Value = item.bmi;
-		cmd.Parameters["DataPiano"].Value = item.datapiano;
-		cmd.Parameters["DataRevisione"].Value = item.datarevisione;
+		cmd.Parameters["DataPiano"].Value = database.CheckNull(item.datapiano, "-1232356");
+		cmd.Parameters["DataRevisione"].Value = database.CheckNull(item.datarevisione, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["DataHB"].Value = item.datahb;
-		cmd.Parameters["DataBMI"].Value = item.databmi;
+		cmd.Parameters["DataHB"].Value = database.CheckNull(item.datahb, "-1232356");
+		cmd.Parameters["DataBMI"].Value = database.CheckNull(item.databmi, "-1232356");
 
 		// A nonzero result counts as success. If the row was removed after base_Salva's existence
 		// check, the update touches nothing.
