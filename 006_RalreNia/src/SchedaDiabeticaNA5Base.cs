@@ -324,6 +324,8 @@ public abstract class SchedaDiabeticaNA5Base
 		cmd.Parameters["NumAppPungidito"].Value = item.numapppungidito;
 		cmd.Parameters["AttribuzioneAnamnestica"].Value = item.attribuzioneanamnestica;
 		cmd.Parameters["DataCompilazione"].Value = item.datacompilazione;
+		foreach (SqlParameter p in cmd.Parameters)
+			if (p.Value == null) p.Value = DBNull.Value;
 		// The update also overwrites USER_UPDATE with the current login, so the row records the
 		// last editor and not the original author.
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
