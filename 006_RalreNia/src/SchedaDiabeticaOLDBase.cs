@@ -188,14 +188,14 @@ public abstract class SchedaDiabeticaOLDBase
 		cmd.Parameters["Statine"].Value = item.statine;
 		cmd.Parameters["Antipertensivi"].Value = item.antipertensivi;
 		cmd.Parameters["Antiaggreganti"].Value = item.antiaggreganti;
-		cmd.Parameters["Altro"].Value = item.altro;
+		cmd.Parameters["Altro"].Value = database.CheckNull(item.altro, "-1232356");
 		cmd.Parameters["DosaggioHB"].Value = item.dosaggiohb;
 		cmd.Parameters["BMI"].Value = item.bmi;
-		cmd.Parameters["DataPiano"].Value = item.datapiano;
-		cmd.Parameters["DataRevisione"].Value = item.datarevisione;
+		cmd.Parameters["DataPiano"].Value = database.CheckNull(item.datapiano, "-1232356");
+		cmd.Parameters["DataRevisione"].Value = database.CheckNull(item.datarevisione, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["DataHB"].Value = item.datahb;
-		cmd.Parameters["DataBMI"].Value = item.databmi;
+		cmd.Parameters["DataHB"].Value = database.CheckNull(item.datahb, "-1232356");
+		cmd.Parameters["DataBMI"].Value = database.CheckNull(item.databmi, "-1232356");
 		return database.Execute(ref cmd) != 0;
 	}
 
