@@ -247,52 +247,52 @@ public abstract class SchedaFragilitaBase {
     cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
     cmd.Parameters.Add("InListaStampata", System.Data.SqlDbType.Bit, 2);
     cmd.Parameters.Add("CF", System.Data.SqlDbType.VarChar, 16);
-    // Unlike the insert, the values here are assigned as they are, without database.CheckNull. The
-    // same item may therefore be written differently depending on whether its row already existed.
-    cmd.Parameters["Codice"].Value = item.codice;
-    cmd.Parameters["Anno"].Value = item.anno;
-    cmd.Parameters["DataCompilazione"].Value = item.datacompilazione;
-    cmd.Parameters["PDRNominativo"].Value = item.pdrnominativo;
-    cmd.Parameters["PDRIndirizzo"].Value = item.pdrindirizzo;
-    cmd.Parameters["PDRTelefono"].Value = item.pdrtelefono;
-    cmd.Parameters["Vive"].Value = item.vive;
-    cmd.Parameters["Fumo"].Value = item.fumo;
-    cmd.Parameters["Alcool"].Value = item.alcool;
-    cmd.Parameters["TipoAlcool"].Value = item.tipoalcool;
-    cmd.Parameters["Fisica"].Value = item.fisica;
-    cmd.Parameters["IncUrinaria"].Value = item.incurinaria;
-    cmd.Parameters["IncFecale"].Value = item.incfecale;
-    cmd.Parameters["Peso"].Value = item.peso;
-    cmd.Parameters["Altezza"].Value = item.altezza;
-    cmd.Parameters["TipoPeso"].Value = item.tipopeso;
-    cmd.Parameters["DescPeso"].Value = item.descpeso;
-    cmd.Parameters["Cerebrovascolare"].Value = item.cerebrovascolare;
-    cmd.Parameters["Cardiovascolare"].Value = item.cardiovascolare;
-    cmd.Parameters["BroncopneumopatiaCronica"].Value = item.broncopneumopatiacronica;
-    cmd.Parameters["Mentale"].Value = item.mentale;
-    cmd.Parameters["Neoplasie"].Value = item.neoplasie;
-    cmd.Parameters["Dismetabolica"].Value = item.dismetabolica;
-    cmd.Parameters["InsRenaleCronica"].Value = item.insrenalecronica;
-    cmd.Parameters["InsEpatica"].Value = item.insepatica;
-    cmd.Parameters["MalattiaAltro"].Value = item.malattiaaltro;
-    cmd.Parameters["DescMalattiaAltro"].Value = item.descmalattiaaltro;
-    cmd.Parameters["Diuretici"].Value = item.diuretici;
-    cmd.Parameters["Betabloccanti"].Value = item.betabloccanti;
-    cmd.Parameters["CalcioAntagonisti"].Value = item.calcioantagonisti;
-    cmd.Parameters["AntiCoagulantiAntiaggreganti"].Value = item.anticoagulantiantiaggreganti;
-    cmd.Parameters["AntiDiabetici"].Value = item.antidiabetici;
-    cmd.Parameters["AntiDislipidemici"].Value = item.antidislipidemici;
-    cmd.Parameters["AntiPsicotici"].Value = item.antipsicotici;
-    cmd.Parameters["AntiDepressivi"].Value = item.antidepressivi;
-    cmd.Parameters["AntiEpilettici"].Value = item.antiepilettici;
-    cmd.Parameters["AntiParkinsoniani"].Value = item.antiparkinsoniani;
-    cmd.Parameters["Cortisonici"].Value = item.cortisonici;
-    cmd.Parameters["OrmoniTiroidei"].Value = item.ormonitiroidei;
+    // As in the insert, every value except USER_UPDATE goes through database.CheckNull, so the
+    // same item is written the same way whether or not its row already existed.
+    cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+    cmd.Parameters["Anno"].Value = database.CheckNull(item.anno, "-1232356");
+    cmd.Parameters["DataCompilazione"].Value = database.CheckNull(item.datacompilazione, "-1232356");
+    cmd.Parameters["PDRNominativo"].Value = database.CheckNull(item.pdrnominativo, "-1232356");
+    cmd.Parameters["PDRIndirizzo"].Value = database.CheckNull(item.pdrindirizzo, "-1232356");
+    cmd.Parameters["PDRTelefono"].Value = database.CheckNull(item.pdrtelefono, "-1232356");
+    cmd.Parameters["Vive"].Value = database.CheckNull(item.vive, "-1232356");
+    cmd.Parameters["Fumo"].Value = database.CheckNull(item.fumo, "-1232356");
+    cmd.Parameters["Alcool"].Value = database.CheckNull(item.alcool, "-1232356");
+    cmd.Parameters["TipoAlcool"].Value = database.CheckNull(item.tipoalcool, "-1232356");
+    cmd.Parameters["Fisica"].Value = database.CheckNull(item.fisica, "-1232356");
+    cmd.Parameters["IncUrinaria"].Value = database.CheckNull(item.incurinaria, "-1232356");
+    cmd.Parameters["IncFecale"].Value = database.CheckNull(item.incfecale, "-1232356");
+    cmd.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+    cmd.Parameters["Altezza"].Value = database.CheckNull(item.altezza, "-1232356");
+    cmd.Parameters["TipoPeso"].Value = database.CheckNull(item.tipopeso, "-1232356");
+    cmd.Parameters["DescPeso"].Value = database.CheckNull(item.descpeso, "-1232356");
+    cmd.Parameters["Cerebrovascolare"].Value = database.CheckNull(item.cerebrovascolare, "-1232356");
+    cmd.Parameters["Cardiovascolare"].Value = database.CheckNull(item.cardiovascolare, "-1232356");
+    cmd.Parameters["BroncopneumopatiaCronica"].Value = database.CheckNull(item.broncopneumopatiacronica, "-1232356");
+    cmd.Parameters["Mentale"].Value = database.CheckNull(item.mentale, "-1232356");
+    cmd.Parameters["Neoplasie"].Value = database.CheckNull(item.neoplasie, "-1232356");
+    cmd.Parameters["Dismetabolica"].Value = database.CheckNull(item.dismetabolica, "-1232356");
+    cmd.Parameters["InsRenaleCronica"].Value = database.CheckNull(item.insrenalecronica, "-1232356");
+    cmd.Parameters["InsEpatica"].Value = database.CheckNull(item.insepatica, "-1232356");
+    cmd.Parameters["MalattiaAltro"].Value = database.CheckNull(item.malattiaaltro, "-1232356");
+    cmd.Parameters["DescMalattiaAltro"].Value = database.CheckNull(item.descmalattiaaltro, "-1232356");
+    cmd.Parameters["Diuretici"].Value = database.CheckNull(item.diuretici, "-1232356");
+    cmd.Parameters["Betabloccanti"].Value = database.CheckNull(item.betabloccanti, "-1232356");
+    cmd.Parameters["CalcioAntagonisti"].Value = database.CheckNull(item.calcioantagonisti, "-1232356");
+    cmd.Parameters["AntiCoagulantiAntiaggreganti"].Value = database.CheckNull(item.anticoagulantiantiaggreganti, "-1232356");
+    cmd.Parameters["AntiDiabetici"].Value = database.CheckNull(item.antidiabetici, "-1232356");
+    cmd.Parameters["AntiDislipidemici"].Value = database.CheckNull(item.antidislipidemici, "-1232356");
+    cmd.Parameters["AntiPsicotici"].Value = database.CheckNull(item.antipsicotici, "-1232356");
+    cmd.Parameters["AntiDepressivi"].Value = database.CheckNull(item.antidepressivi, "-1232356");
+    cmd.Parameters["AntiEpilettici"].Value = database.CheckNull(item.antiepilettici, "-1232356");
+    cmd.Parameters["AntiParkinsoniani"].Value = database.CheckNull(item.antiparkinsoniani, "-1232356");
+    cmd.Parameters["Cortisonici"].Value = database.CheckNull(item.cortisonici, "-1232356");
+    cmd.Parameters["OrmoniTiroidei"].Value = database.CheckNull(item.ormonitiroidei, "-1232356");
     // As in the insert, the stamp is the current login, so editing an old form attributes the
     // whole form to the doctor who saved it last.
     cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-    cmd.Parameters["InListaStampata"].Value = item.inlistastampata;
-    cmd.Parameters["CF"].Value = item.cf;
+    cmd.Parameters["InListaStampata"].Value = database.CheckNull(item.inlistastampata, "-1232356");
+    cmd.Parameters["CF"].Value = database.CheckNull(item.cf, "-1232356");
 
     return database.Execute(ref cmd)!=0;
   }
