@@ -210,18 +210,18 @@ public abstract class SchedeGIDiabeteBase
         cmd.Parameters.Add("CF", SqlDbType.VarChar, 16);
         cmd.Parameters.Add("Pmax", SqlDbType.Int, 4);
         cmd.Parameters.Add("Pmin", SqlDbType.Int, 4);
-        // Values are assigned as they are, without the database.CheckNull wrapping used in
-        // inserisci.
+        // Non-date values are assigned as they are, without the database.CheckNull wrapping used
+        // in inserisci. Dates pass through database.CheckNull as in inserisci.
         cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["DataCompilazione"].Value = item.datacompilazione;
+        cmd.Parameters["DataCompilazione"].Value = database.CheckNull(item.datacompilazione, "-1232356");
         cmd.Parameters["Anno"].Value = item.anno;
         cmd.Parameters["Revisione"].Value = item.revisione;
-        cmd.Parameters["AutocontrolloGlicemico"].Value = item.autocontrolloglicemico;
-        cmd.Parameters["IspezionePiede"].Value = item.ispezionepiede;
-        cmd.Parameters["Alimentazione"].Value = item.alimentazione;
-        cmd.Parameters["AttivitaMotoria"].Value = item.attivitamotoria;
-        cmd.Parameters["Autocontrollo"].Value = item.autocontrollo;
-        cmd.Parameters["PrevenzionePiede"].Value = item.prevenzionepiede;
+        cmd.Parameters["AutocontrolloGlicemico"].Value = database.CheckNull(item.autocontrolloglicemico, "-1232356");
+        cmd.Parameters["IspezionePiede"].Value = database.CheckNull(item.ispezionepiede, "-1232356");
+        cmd.Parameters["Alimentazione"].Value = database.CheckNull(item.alimentazione, "-1232356");
+        cmd.Parameters["AttivitaMotoria"].Value = database.CheckNull(item.attivitamotoria, "-1232356");
+        cmd.Parameters["Autocontrollo"].Value = database.CheckNull(item.autocontrollo, "-1232356");
+        cmd.Parameters["PrevenzionePiede"].Value = database.CheckNull(item.prevenzionepiede, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         cmd.Parameters["Peso"].Value = item.peso;
         cmd.Parameters["Altezza"].Value = item.altezza;
@@ -238,14 +238,14 @@ public abstract class SchedeGIDiabeteBase
         cmd.Parameters["AST"].Value = item.ast;
         cmd.Parameters["ALT"].Value = item.alt;
         cmd.Parameters["GGT"].Value = item.ggt;
-        cmd.Parameters["ECG"].Value = item.ecg;
-        cmd.Parameters["OCULARE"].Value = item.oculare;
-        cmd.Parameters["EMOCROMO"].Value = item.emocromo;
-        cmd.Parameters["DIABETE"].Value = item.diabete;
-        cmd.Parameters["CARDIOLOGICA"].Value = item.cardiologica;
-        cmd.Parameters["OCULISTICA"].Value = item.oculistica;
-        cmd.Parameters["NEFROLOGICA"].Value = item.nefrologica;
-        cmd.Parameters["NEUROLOGICA"].Value = item.neurologica;
+        cmd.Parameters["ECG"].Value = database.CheckNull(item.ecg, "-1232356");
+        cmd.Parameters["OCULARE"].Value = database.CheckNull(item.oculare, "-1232356");
+        cmd.Parameters["EMOCROMO"].Value = database.CheckNull(item.emocromo, "-1232356");
+        cmd.Parameters["DIABETE"].Value = database.CheckNull(item.diabete, "-1232356");
+        cmd.Parameters["CARDIOLOGICA"].Value = database.CheckNull(item.cardiologica, "-1232356");
+        cmd.Parameters["OCULISTICA"].Value = database.CheckNull(item.oculistica, "-1232356");
+        cmd.Parameters["NEFROLOGICA"].Value = database.CheckNull(item.nefrologica, "-1232356");
+        cmd.Parameters["NEUROLOGICA"].Value = database.CheckNull(item.neurologica, "-1232356");
         cmd.Parameters["CF"].Value = item.cf;
         cmd.Parameters["Pmax"].Value = item.pmax;
         cmd.Parameters["Pmin"].Value = item.pmin;
