@@ -205,29 +205,29 @@ public abstract class SchedeReportisticaIpertensioneBase
 		cmd.Parameters.Add("F9", SqlDbType.Bit, 2);
 		cmd.Parameters.Add("CF", SqlDbType.VarChar, 16);
 		
-		// Values go in exactly as held on the item, without the CheckNull mapping that inserisci
-		// applies.
+		// Values go in as held on the item, with null text and an unset date sent as NULL, without
+		// the CheckNull mapping that inserisci applies.
 		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataCompilazione"].Value = item.datacompilazione;
+		cmd.Parameters["DataCompilazione"].Value = item.datacompilazione == DateTime.MinValue ? (object)DBNull.Value : item.datacompilazione;
 		cmd.Parameters["Anno"].Value = item.anno;
 		cmd.Parameters["Revisione"].Value = item.revisione;
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["ICD9CM"].Value = item.icd9cm;
+		cmd.Parameters["ICD9CM"].Value = (object)item.icd9cm ?? DBNull.Value;
 		cmd.Parameters["FUMO"].Value = item.fumo;
-		cmd.Parameters["BMI"].Value = item.bmi;
-		cmd.Parameters["Pmax"].Value = item.pmax;
-		cmd.Parameters["Pmin"].Value = item.pmin;
-		cmd.Parameters["LDL"].Value = item.ldl;
-		cmd.Parameters["Creatinina"].Value = item.creatinina;
-		cmd.Parameters["DataECG"].Value = item.dataecg;
-		cmd.Parameters["ColTotale"].Value = item.coltotale;
-		cmd.Parameters["ColHDL"].Value = item.colhdl;
-		cmd.Parameters["Trigliceridi"].Value = item.trigliceridi;
-		cmd.Parameters["Creatininemia"].Value = item.creatininemia;
-		cmd.Parameters["Glicemia"].Value = item.glicemia;
-		cmd.Parameters["Potassiemia"].Value = item.potassiemia;
+		cmd.Parameters["BMI"].Value = (object)item.bmi ?? DBNull.Value;
+		cmd.Parameters["Pmax"].Value = (object)item.pmax ?? DBNull.Value;
+		cmd.Parameters["Pmin"].Value = (object)item.pmin ?? DBNull.Value;
+		cmd.Parameters["LDL"].Value = (object)item.ldl ?? DBNull.Value;
+		cmd.Parameters["Creatinina"].Value = (object)item.creatinina ?? DBNull.Value;
+		cmd.Parameters["DataECG"].Value = (object)item.dataecg ?? DBNull.Value;
+		cmd.Parameters["ColTotale"].Value = (object)item.coltotale ?? DBNull.Value;
+		cmd.Parameters["ColHDL"].Value = (object)item.colhdl ?? DBNull.Value;
+		cmd.Parameters["Trigliceridi"].Value = (object)item.trigliceridi ?? DBNull.Value;
+		cmd.Parameters["Creatininemia"].Value = (object)item.creatininemia ?? DBNull.Value;
+		cmd.Parameters["Glicemia"].Value = (object)item.glicemia ?? DBNull.Value;
+		cmd.Parameters["Potassiemia"].Value = (object)item.potassiemia ?? DBNull.Value;
 		cmd.Parameters["Ricoveri"].Value = item.ricoveri;
-		cmd.Parameters["EsameUrine"].Value = item.esameurine;
+		cmd.Parameters["EsameUrine"].Value = (object)item.esameurine ?? DBNull.Value;
 		cmd.Parameters["F0"].Value = item.f0;
 		cmd.Parameters["F1"].Value = item.f1;
 		cmd.Parameters["F2"].Value = item.f2;
