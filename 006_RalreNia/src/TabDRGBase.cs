@@ -145,8 +145,8 @@ public abstract class TabDRGBase
 		cmd.Parameters["CodDRGPaz"].Value = item.coddrgpaz;
 		cmd.Parameters["CodDRG"].Value = item.coddrg;
 		cmd.Parameters["DescDRG"].Value = item.descdrg;
-		cmd.Parameters["TipoDRG"].Value = item.tipodrg;
-		cmd.Parameters["Presidio"].Value = item.presidio;
+		cmd.Parameters["TipoDRG"].Value = database.CheckNull(item.tipodrg, "-1232356");
+		cmd.Parameters["Presidio"].Value = database.CheckNull(item.presidio, "-1232356");
 		cmd.Parameters["Data"].Value = item.data;
 		cmd.Parameters["Durata"].Value = item.durata;
 		cmd.Parameters["Prezzo"].Value = item.prezzo;
