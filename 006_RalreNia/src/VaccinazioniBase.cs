@@ -132,8 +132,8 @@ public abstract class VaccinazioniBase
         comm.Parameters["Codice"].Value = item.codice;
         comm.Parameters["Pr"].Value = item.pr;
         comm.Parameters["Vaccinazione"].Value = item.vaccinazione;
-        comm.Parameters["Dataultima"].Value = item.dataultima;
-        comm.Parameters["Richiamo"].Value = item.richiamo;
+        comm.Parameters["Dataultima"].Value = database.CheckNull(item.dataultima, "-1232356");
+        comm.Parameters["Richiamo"].Value = database.CheckNull(item.richiamo, "-1232356");
         comm.Parameters["Motivo"].Value = item.motivo;
         comm.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         comm.Parameters["tipo"].Value = item.tipo;
