@@ -249,10 +249,13 @@ public class pazienti
         DataTable tab = database.getDataTableFromCmd(ref cmd);
         if (tab.Rows.Count > 0)
         {
-            // Età holds the age in whole years as stored when the row was inserted. Int32.Parse
-            // throws if it is empty or not a number. Below 17, the display age is rebuilt from the
-            // birth date.
-            if (Int32.Parse(tab.Rows[0]["Età"].ToString()) < 17)
+            // Età holds the age in whole years as stored when the row was inserted, so the current
+            // age is computed from the birth date. Età is used only when the birth date is
+            // missing, and Int32.Parse then throws if it is empty or not a number. Below 17, the
+            // display age is rebuilt from the birth date.
+            object nascita = tab.Rows[0]["datanascita"];
+            int etaAttuale = nascita == DBNull.Value ? Int32.Parse(tab.Rows[0]["Età"].ToString()) : EtaAsInt(Convert.ToDateTime(nascita));
+            if (etaAttuale < 17)
             {
                 // "Eta" is the [eta] alias from the query, a separate column from Età. It carries
                 // the display text, for example "5a 3m 12g" for children and plain years
@@ -261,7 +264,7 @@ public class pazienti
             }
             else
             {
-                tab.Rows[0]["Eta"] = tab.Rows[0]["Età"].ToString();
+                tab.Rows[0]["Eta"] = etaAttuale.ToString();
             }
 
             return tab.Rows[0];
