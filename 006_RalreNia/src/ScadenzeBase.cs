@@ -58,8 +58,8 @@ public abstract class ScadenzeBase
 				  VALUES (@Pr, @MedPresc, @DataScadenza, GETDATE(), @USER_UPDATE, GETDATE())");
 		sql.Parameters.Add("Pr", SqlDbType.Int, 4);
 		sql.Parameters.Add("MedPresc", SqlDbType.VarChar, 6);
-		// SQL Server datetime starts in 1753, so an unset DateTime (year 1) cannot be stored and
-		// the command throws.
+		// SQL Server datetime starts in 1753, so an unset DateTime (year 1) goes in as NULL
+		// through CheckNull.
 		sql.Parameters.Add("DataScadenza", SqlDbType.DateTime, 16);
 		sql.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		sql.Parameters["Pr"].Value =  database.CheckNull( item.pr, "-1232356");

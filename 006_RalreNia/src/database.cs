@@ -217,7 +217,7 @@ using System.Data;
         /// <summary>
         /// Maps a sentinel value to database NULL. Non-DateTime values are compared as text, so
         /// CheckNull(0, 0) gives DBNull.Value and CheckNull(5, 0) gives 5. DateTime values compare
-        /// only their year with the comparator.
+        /// only their year with the comparator, and DateTime.MinValue, an unset date, gives DBNull.Value.
         /// </summary>
         public static object CheckNull(object valore, object defaultOutput)
         {
@@ -235,10 +235,10 @@ using System.Data;
             }
             else
             {
-                if (((DateTime)valore).Year != Convert.ToInt32(defaultOutput))
+                if (((DateTime)valore).Year != Convert.ToInt32(defaultOutput) && (DateTime)valore != DateTime.MinValue)
                     return valore;
                 else
-                    return null;
+                    return DBNull.Value;
             }
 
 
