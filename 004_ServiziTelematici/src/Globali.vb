@@ -246,13 +246,13 @@ Module Globali
                                 excel.Cells(y, x) = New Cell(valore.Replace("""", ""))
                                 Exit Select
                             Else
-                                excel.Cells(y, x) = New Cell(Double.Parse(valore))
+                                excel.Cells(y, x) = New Cell(Double.Parse(valore.Replace(",", "."), Globalization.CultureInfo.InvariantCulture))
                                 Exit Select
                             End If
                             Exit Select
                         Case "@" ' Formato data
                             Dim data As DateTime
-                            If Not DateTime.TryParse(cells(3).Substring(1), data) Then
+                            If Not DateTime.TryParse(cells(index).Substring(1), data) Then
                                 Console.WriteLine(Convert.ToString("Valore DATA errato alla riga:    ") & line)
                             Else
                                 excel.Cells(y, x) = New Cell(data, "DD/MM/YYYY")
