@@ -96,6 +96,10 @@ namespace PridaLix.Tests
             File.WriteAllBytes(Path.Combine(coda, nome), Firma.SignP7m(File.ReadAllBytes(xml), Certificati.getCertificatoPersonale(Medico)));
             try
             {
+                // A pass that fails on the move (the file is already among the sent ones) leaves the queue free for the next.
+                File.WriteAllText(Path.Combine(inviati, nome), "");
+                Assert.ThrowsAny<IOException>(() => new SIST().processQueue(true));
+                File.Delete(Path.Combine(inviati, nome));
                 new SIST().processQueue(true);
 
                 Assert.True(File.Exists(Path.Combine(inviati, nome)));

@@ -62,6 +62,9 @@ namespace RalreNia.Tests
                 Assert.Equal("00100", p.cap);
                 Assert.Equal(new DateTime(1990, 3, 3), p.data_nascita);
                 Assert.Equal(pazienti.Eta(new DateTime(1990, 3, 3)), pazienti.getPaziente(cf)["Eta"].ToString());
+                // The age comes from the birth date, not from the Età stored at insertion.
+                db.Exec("DB" + db.CodiceMedico, "UPDATE [Anagrafica Pazienti] SET [Età] = 20 WHERE Codice = @p0", cf);
+                Assert.Equal(pazienti.Eta(new DateTime(1990, 3, 3)), pazienti.getPaziente(cf)["Eta"].ToString());
 
                 Assert.False(pazienti.hasDomicilio(cf));
                 pazienti.impostaDomicilio(cf, "VIA MARE 2", istat, db.CodiceMedico);
@@ -121,6 +124,9 @@ namespace RalreNia.Tests
             Assert.Equal("080A0", inviata.codbarreuno);
             Assert.Equal("1234567890", inviata.codbarredue);
             Assert.True(inviata.flagstampa);
+            // A row read back with a NULL date saves again.
+            db.Exec("DB" + db.CodiceMedico, "UPDATE Prescrizioni SET DataAccoglienza = NULL WHERE UID = @p0", esame.uid);
+            Assert.True(archivio.Salva(archivio.getItem(esame.uid)));
 
             prescrizioni.annullaRicetta(nre);
             Assert.Empty(archivio.getList(cf));

@@ -55,6 +55,8 @@ namespace RalreNia.Tests
             Assert.Equal(DBNull.Value, database.CheckNull(0, 0));
             Assert.Equal(5, database.CheckNull(5, 0));
             Assert.Equal("-1", database.CheckNull("-1", defaultOutput: "x"));
+            // An unset date, what a NULL column reads back as, goes back as NULL.
+            Assert.Equal(DBNull.Value, database.CheckNull(DateTime.MinValue, "-1232356"));
         }
     }
 }

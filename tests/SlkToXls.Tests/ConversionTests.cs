@@ -81,6 +81,8 @@ namespace SlkToXls.Tests
                                "C;Y2;X2;K\"04/03/2020\"\n" +
                                "C;Y2;X3;K12,5\n" +
                                "C;Y2;X4;@25/12/2019\n" +
+                               "C;Y2;X5;K1.25\n" +
+                               "C;X6;@01/02/2020\n" +
                                "E\n");
 
             string printed = RunMain(input, Output);
@@ -96,6 +98,9 @@ namespace SlkToXls.Tests
             Assert.True(DateUtil.IsCellDateFormatted(date));
             Assert.Equal(new DateTime(2019, 12, 25), date.DateCellValue);
             Assert.Equal("DD/MM/YYYY", date.CellStyle.GetDataFormatString());
+            // A decimal point reads as one too; a date is read from its own field, here the third.
+            Assert.Equal(1.25, CellAt(sheet, 1, 4).NumericCellValue);
+            Assert.Equal(new DateTime(2020, 2, 1), CellAt(sheet, 1, 5).DateCellValue);
         }
 
         // Coordinates carry over from the previous record; a line holding only E ends the data.
