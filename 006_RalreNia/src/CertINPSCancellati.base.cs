@@ -518,7 +518,7 @@ public abstract class dati_CertINPSCancellatiBase
 	protected bool base_IsValid()
 	{
 		if (string.IsNullOrEmpty(Convert.ToString(codice))
- 		|| string.IsNullOrEmpty(Convert.ToString(uid))
+ 		|| uid == Guid.Empty
 		)
 		{
 			return false;

@@ -359,7 +359,7 @@ using System.Data.SqlClient;
         /// </summary>
         protected bool base_IsValid()
         {
-            if (string.IsNullOrEmpty(Convert.ToString(uid)))
+            if (uid == Guid.Empty)
             {
                 return false;
             }

@@ -45,7 +45,7 @@ public abstract class dati_BloccoAppuntiBase
 		// string null, so IsNullOrEmpty covers both cases. drToDataField turns NULL columns into
 		// empty strings, so an item loaded from a row with a NULL Codice or CodMed fails this
 		// check and cannot be saved back unchanged.
-		if(string.IsNullOrEmpty(Convert.ToString(uid)) || 
+		if(uid == Guid.Empty || 
 			string.IsNullOrEmpty(Convert.ToString(codice)) || 
 			string.IsNullOrEmpty(Convert.ToString(codmed))
 			)

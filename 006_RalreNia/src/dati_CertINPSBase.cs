@@ -43,7 +43,7 @@ public abstract class dati_CertINPSBase
 			datainizio.Year == 1 ||
 			datarilascio.Year == 1 ||
 			string.IsNullOrEmpty(Convert.ToString(medpresc)) ||
-			string.IsNullOrEmpty(Convert.ToString(uid)))
+			uid == Guid.Empty)
             return false;
         return true;
     }

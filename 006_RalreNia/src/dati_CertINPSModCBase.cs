@@ -43,7 +43,7 @@ public abstract class dati_CertINPSModCBase
 	{
 		// Convert.ToString of a Guid is never empty, so only a null or empty codice makes this
 		// return false.
-		if (string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
+		if (uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
 		return true;
 	}
 }

@@ -64,7 +64,7 @@ public abstract class dati_CertifNuoviBase
 		// unassigned DateTime has Year 1, which drToDataField also leaves for a NULL Data or
 		// DataCanc. A null or empty codice fails, including one read back as "" from a NULL
 		// column.
-		if(string.IsNullOrEmpty(Convert.ToString(uid)) || 
+		if(uid == Guid.Empty || 
 			string.IsNullOrEmpty(Convert.ToString(codice))
 			)
 

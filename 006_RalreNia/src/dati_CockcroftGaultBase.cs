@@ -17,7 +17,7 @@ public abstract class dati_CockcroftGaultBase
 	protected bool base_IsValid()
 	{
 		// A Guid always converts to a non-empty string, so only a null or empty codice fails here.
-		if (string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
+		if (uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
 		return true;
 	}
 }

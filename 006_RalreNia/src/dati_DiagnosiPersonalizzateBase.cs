@@ -12,7 +12,7 @@ public abstract class dati_DiagnosiPersonalizzateBase
 
 	protected bool base_IsValid()
 	{
-		if (string.IsNullOrEmpty(Convert.ToString(uid)) )
+		if (uid == Guid.Empty )
 		{
 			return false;
 		}

@@ -23,7 +23,7 @@ using System;
 		/// be empty or null.
 		/// </summary>
 		protected bool base_IsValid() {
-			if (string.IsNullOrEmpty(Convert.ToString(uid)))
+			if (uid == Guid.Empty)
 				return false;
 			if (string.IsNullOrEmpty(Convert.ToString(codicefamiglia)))
 				return false;

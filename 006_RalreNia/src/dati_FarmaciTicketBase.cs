@@ -14,7 +14,7 @@ using System;
 		/// uid is the only field checked; both codes may be left unset.
 		/// </summary>
 		protected bool base_IsValid() {
-			if (string.IsNullOrEmpty(Convert.ToString(uid)))
+			if (uid == Guid.Empty)
 				return false;
 			return true;
 		}

@@ -18,7 +18,7 @@ public abstract class dati_ImmaginiScannerizzateBase
 	protected bool base_IsValid()
 	{
 		// Codice must be non-empty. UID is the key used by save, lookup and delete.
-		if (string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
+		if (uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
 		return true;
 	}
 }

@@ -30,7 +30,7 @@ public abstract class dati_NonAmbulabiliBase {
 		// A Guid always converts to a 36-character string, so only an empty codice makes this
 		// return false, and Guid.Empty passes.
 		if (
-				string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice))
+				uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice))
 
 			) {
 

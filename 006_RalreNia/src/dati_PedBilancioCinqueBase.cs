@@ -50,7 +50,7 @@ public abstract class dati_PedBilancioCinqueBase
         // never be saved as an answer. The free-text fields other than codice, and datacomp, are
         // not checked.
         if (
-            string.IsNullOrEmpty(Convert.ToString(uid)) ||
+            uid == Guid.Empty ||
 			string.IsNullOrEmpty(Convert.ToString(codice)) ||
 			fluoro == 0 ||
 			esamob == 0 ||

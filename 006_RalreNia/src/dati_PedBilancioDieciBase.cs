@@ -59,7 +59,7 @@ public abstract class dati_PedBilancioDieciBase
 	{
 		// 0 means "not answered", so coded answers must use non-zero values. Measurements, notes,
 		// Comune and DataComp are not checked.
-		if(	string.IsNullOrEmpty(Convert.ToString(uid)) ||
+		if(	uid == Guid.Empty ||
 		string.IsNullOrEmpty(Convert.ToString(codice)) ||
 		soffi == 0 ||
 		telarca == 0 ||

@@ -94,7 +94,7 @@ public abstract class dati_PedBilancioOttoBase
     /// </summary>
     protected bool base_IsValid()
     {
-		if (String.IsNullOrEmpty(Convert.ToString(uid)))
+		if (uid == Guid.Empty)
             return false;
 		// A null or empty code fails, and the code is also what base_getList searches on.
 		if (String.IsNullOrEmpty(Convert.ToString(codice)))

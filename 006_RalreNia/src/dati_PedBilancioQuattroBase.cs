@@ -48,7 +48,7 @@ public abstract class dati_PedBilancioQuattroBase {
 	/// measures, percentiles and notes are not checked, so they may be blank.
 	/// </summary>
 	protected bool base_IsValid() {
-		if (String.IsNullOrEmpty(Convert.ToString(uid)) || String.IsNullOrEmpty(Convert.ToString(codice)) || conspe == 0 || ferro == 0 || vitamine == 0 || esamob == 0 || reazionerum == 0 || luci == 0 || strabismo == 0 || ecografia == 0 || svilpsicmot == 0 || autotrasp == 0 || promallseno == 0 || annegamento == 0 || ustioni == 0 || vaccdate == 0 || promalimsana == 0 || conclusione == 0 || ricoveri == 0 || prsoccorso == 0 || fumocasa == 0 || previncidenti == 0 || favolealtavoce == 0) {
+		if (uid == Guid.Empty || String.IsNullOrEmpty(Convert.ToString(codice)) || conspe == 0 || ferro == 0 || vitamine == 0 || esamob == 0 || reazionerum == 0 || luci == 0 || strabismo == 0 || ecografia == 0 || svilpsicmot == 0 || autotrasp == 0 || promallseno == 0 || annegamento == 0 || ustioni == 0 || vaccdate == 0 || promalimsana == 0 || conclusione == 0 || ricoveri == 0 || prsoccorso == 0 || fumocasa == 0 || previncidenti == 0 || favolealtavoce == 0) {
 			return false;
 		}
 		return true;

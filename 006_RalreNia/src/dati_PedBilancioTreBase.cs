@@ -59,7 +59,7 @@ public abstract class dati_PedBilancioTreBase
     /// </summary>
     protected bool base_IsValid()
     {
-        if (string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice)) ||
+        if (uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice)) ||
 		   conspe == 0 || 
 		   svezzamento == 0 || 
 		   ferro == 0 || 

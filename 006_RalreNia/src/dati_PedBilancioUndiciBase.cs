@@ -66,7 +66,7 @@ public abstract class dati_PedBilancioUndiciBase
 	/// </summary>
 	protected bool base_IsValid()
 	{
-		if (   string.IsNullOrEmpty(Convert.ToString(uid))  
+		if (   uid == Guid.Empty  
 			|| string.IsNullOrEmpty(Convert.ToString(codice)) 
 			|| soffi == 0
 			|| telarca == 0

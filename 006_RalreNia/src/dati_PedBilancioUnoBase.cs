@@ -47,7 +47,7 @@ public abstract class dati_PedBilancioUnoBase
 	/// </summary>
 	protected bool base_IsValid()
 	{
-		if (   string.IsNullOrEmpty(Convert.ToString(uid))  
+		if (   uid == Guid.Empty  
 			|| string.IsNullOrEmpty(Convert.ToString(codice)) 
 			|| conspe == 0
 			|| esamob == 0

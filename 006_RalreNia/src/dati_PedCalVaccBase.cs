@@ -274,7 +274,7 @@ public abstract class dati_PedCalVaccBase
             // negatives included. Dates and nome strings are not checked, so they can stay at
             // DateTime.MinValue or null. A Guid always converts to a non-empty string, so the uid
             // test on its own never rejects a record.
-            if ( String.IsNullOrEmpty(Convert.ToString(uid)) ||  String.IsNullOrEmpty(Convert.ToString(codice)) ||  dtp3m == 0 ||  dtp5m == 0 ||  dtp11m == 0 ||  dtp6a == 0 ||  dtp15a == 0 ||  mpr13m == 0 ||  mpr4a == 0 ||  var13m == 0 ||  var4a == 0 ||  var15a == 0 ||  pcv3m == 0 ||  pcv5m == 0 ||  pcv11m == 0 ||  menc13m == 0 ||  menc15a == 0 ||  hpv12a == 0 ||  hpv15a == 0 ||  inf7m == 0 ||  inf11m == 0 ||  inf13m == 0 ||  inf4a == 0 ||  inf6a == 0 ||  rota3m == 0 ||  rota5m == 0 ||  rota6m == 0 ||  rota7m == 0 ||  menb3m == 0 ||  menb5m == 0 ||  menb6m == 0 ||  menb13m == 0 ) {
+            if ( uid == Guid.Empty ||  String.IsNullOrEmpty(Convert.ToString(codice)) ||  dtp3m == 0 ||  dtp5m == 0 ||  dtp11m == 0 ||  dtp6a == 0 ||  dtp15a == 0 ||  mpr13m == 0 ||  mpr4a == 0 ||  var13m == 0 ||  var4a == 0 ||  var15a == 0 ||  pcv3m == 0 ||  pcv5m == 0 ||  pcv11m == 0 ||  menc13m == 0 ||  menc15a == 0 ||  hpv12a == 0 ||  hpv15a == 0 ||  inf7m == 0 ||  inf11m == 0 ||  inf13m == 0 ||  inf4a == 0 ||  inf6a == 0 ||  rota3m == 0 ||  rota5m == 0 ||  rota6m == 0 ||  rota7m == 0 ||  menb3m == 0 ||  menb5m == 0 ||  menb6m == 0 ||  menb13m == 0 ) {
                 return false;
             }
             return true;

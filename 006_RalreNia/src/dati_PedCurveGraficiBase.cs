@@ -33,7 +33,7 @@ public abstract class dati_PedCurveGraficiBase
         /// Data and the measurements are not checked, so zero or negative values pass.
         /// </summary>
         protected bool base_IsValid()  {
-            if ( String.IsNullOrEmpty(Convert.ToString(uid)) ||  String.IsNullOrEmpty(Convert.ToString(codice)) ) {
+            if ( uid == Guid.Empty ||  String.IsNullOrEmpty(Convert.ToString(codice)) ) {
                 return false;
             }
             return true;

@@ -16,7 +16,7 @@ public abstract class dati_PedDieteNuoviBase
     /// </summary>
     protected bool base_IsValid()
 	{
-		if (string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice)))
+		if (uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice)))
 		{
 			return false;
 		}

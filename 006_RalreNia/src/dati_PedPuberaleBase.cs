@@ -27,7 +27,7 @@ public abstract class dati_PedPuberaleBase
 	{
 		// A Guid always converts to a non-empty string, so this returns false only for a null or
 		// empty codice. None of the int fields is checked, and 0 is accepted for each.
-		if (string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice)))
+		if (uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice)))
 		{
 			return false;
 		}

@@ -28,7 +28,7 @@ public abstract class dati_PedScadenzarioBase {
 	/// Only uid is checked here. No other field is validated before a save.
 	/// </summary>
 	protected bool base_IsValid() {
-		if(string.IsNullOrEmpty(Convert.ToString(uid))) {
+		if(uid == Guid.Empty) {
 			return false;
 		}
 							

@@ -62,7 +62,7 @@ public abstract class dati_PedSchedaNeonatologicaBase
 	{
 	    // A Guid always converts to a non-empty string, Guid.Empty included. This means the uid
 	    // test here always passes.
-	    if (string.IsNullOrEmpty(Convert.ToString(uid)) ||
+	    if (uid == Guid.Empty ||
             string.IsNullOrEmpty(Convert.ToString(codice)) ||
             problemigrav == 0 ||
             patologia == 0 ||

@@ -205,7 +205,7 @@ public abstract class dati_PrescrizioniBase
 	{
 		// The item is invalid when pr is 0, when data is still the DateTime default (year 1), or
 		// when codice, tipopresc, codpresc or medpresc is null or empty.
-		if (pr == 0 || string.IsNullOrEmpty(Convert.ToString(codice)) || data.Year == 1 || string.IsNullOrEmpty(Convert.ToString(suggerita)) || string.IsNullOrEmpty(Convert.ToString(integrativa)) || string.IsNullOrEmpty(Convert.ToString(ricovero)) || string.IsNullOrEmpty(Convert.ToString(altre)) || string.IsNullOrEmpty(Convert.ToString(reddito)) || string.IsNullOrEmpty(Convert.ToString(tipopresc)) || string.IsNullOrEmpty(Convert.ToString(codpresc)) || string.IsNullOrEmpty(Convert.ToString(flagstampa)) || string.IsNullOrEmpty(Convert.ToString(medpresc)) || string.IsNullOrEmpty(Convert.ToString(uid)))
+		if (pr == 0 || string.IsNullOrEmpty(Convert.ToString(codice)) || data.Year == 1 || string.IsNullOrEmpty(Convert.ToString(suggerita)) || string.IsNullOrEmpty(Convert.ToString(integrativa)) || string.IsNullOrEmpty(Convert.ToString(ricovero)) || string.IsNullOrEmpty(Convert.ToString(altre)) || string.IsNullOrEmpty(Convert.ToString(reddito)) || string.IsNullOrEmpty(Convert.ToString(tipopresc)) || string.IsNullOrEmpty(Convert.ToString(codpresc)) || string.IsNullOrEmpty(Convert.ToString(flagstampa)) || string.IsNullOrEmpty(Convert.ToString(medpresc)) || uid == Guid.Empty)
 			return false;
 
 

@@ -68,7 +68,7 @@ public abstract class dati_ProtocolliBase
 		{
 			// Only uid is examined here. codicediagnosi, codpresc, tipopresc and both descriptions
 			// may be null or empty and still pass, and reach inserisci or modifica as they are.
-			if (String.IsNullOrEmpty(Convert.ToString(uid)))
+			if (uid == Guid.Empty)
 			{
 				return false;
 			}

@@ -52,7 +52,7 @@ public abstract class dati_ProtocolliDiagnosiBase
 		{
 			// Besides uid, both codicediagnosi and codicediagnosiassociata must be non-empty, and
 			// null and "" are rejected alike. Descrizione is not checked.
-			if (String.IsNullOrEmpty(Convert.ToString(uid)) || String.IsNullOrEmpty(Convert.ToString(codicediagnosi)) || String.IsNullOrEmpty(Convert.ToString(codicediagnosiassociata)))
+			if (uid == Guid.Empty || String.IsNullOrEmpty(Convert.ToString(codicediagnosi)) || String.IsNullOrEmpty(Convert.ToString(codicediagnosiassociata)))
 			{
 				return false;
 			}

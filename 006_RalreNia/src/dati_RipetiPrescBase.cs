@@ -187,7 +187,7 @@ public abstract class dati_RipetiPrescBase
 	protected bool base_IsValid()
 	{
 		// A prescription needs a nonzero pr and a non-empty codice.
-		if(string.IsNullOrEmpty(Convert.ToString(uid)) || pr == 0 || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
+		if(uid == Guid.Empty || pr == 0 || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
 		return true;
 	}
 	

@@ -235,7 +235,7 @@ public abstract class dati_RischioCardioBase
 	{
 		// Measurements, dates and rischio are not checked, so a record with none of them set still
 		// passes.
-		if(string.IsNullOrEmpty(Convert.ToString(uid)) || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
+		if(uid == Guid.Empty || string.IsNullOrEmpty(Convert.ToString(codice))) return false;
 		return true;
 	}
 	

@@ -32,7 +32,7 @@ public abstract class dati_RubricaBase
 	/// </summary>
 	protected bool base_IsValid()
 	{
-			if (string.IsNullOrEmpty(Convert.ToString(uid)) )
+			if (uid == Guid.Empty )
 				return false;
 		return true;
 	}
