@@ -126,12 +126,12 @@ public abstract class AllergieFarmBase
         cmd.Parameters.Add("Immunologiche", SqlDbType.VarChar, int.MaxValue);
         cmd.Parameters.Add("Varie", SqlDbType.VarChar, int.MaxValue);
 
-        cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["CodiceFarmaco"].Value = item.codicefarmaco;
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        cmd.Parameters["CodiceFarmaco"].Value = database.CheckNull(item.codicefarmaco, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-        cmd.Parameters["Avvertenze"].Value = item.avvertenze;
-        cmd.Parameters["Immunologiche"].Value = item.immunologiche;
-        cmd.Parameters["Varie"].Value = item.varie;
+        cmd.Parameters["Avvertenze"].Value = database.CheckNull(item.avvertenze, "-1232356");
+        cmd.Parameters["Immunologiche"].Value = database.CheckNull(item.immunologiche, "-1232356");
+        cmd.Parameters["Varie"].Value = database.CheckNull(item.varie, "-1232356");
 
         return database.Execute(ref cmd) != 0;
 

@@ -134,15 +134,15 @@ public abstract class AnagraficaDiabeticiBase
         cmd.Parameters.Add("StrisceGlicoChetonuria", SqlDbType.Int, 4);
         cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-        cmd.Parameters["UID"].Value = item.uid;
-        cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["Siringhe"].Value = item.siringhe;
-        cmd.Parameters["AghiSiringa"].Value = item.aghisiringa;
-        cmd.Parameters["LancettePungidito"].Value = item.lancettepungidito;
-        cmd.Parameters["StrisceGlicemia"].Value = item.strisceglicemia;
-        cmd.Parameters["StrisceGlicosuria"].Value = item.strisceglicosuria;
-        cmd.Parameters["StrisceChetonuria"].Value = item.striscechetonuria;
-        cmd.Parameters["StrisceGlicoChetonuria"].Value = item.strisceglicochetonuria;
+        cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        cmd.Parameters["Siringhe"].Value = database.CheckNull(item.siringhe, "-1232356");
+        cmd.Parameters["AghiSiringa"].Value = database.CheckNull(item.aghisiringa, "-1232356");
+        cmd.Parameters["LancettePungidito"].Value = database.CheckNull(item.lancettepungidito, "-1232356");
+        cmd.Parameters["StrisceGlicemia"].Value = database.CheckNull(item.strisceglicemia, "-1232356");
+        cmd.Parameters["StrisceGlicosuria"].Value = database.CheckNull(item.strisceglicosuria, "-1232356");
+        cmd.Parameters["StrisceChetonuria"].Value = database.CheckNull(item.striscechetonuria, "-1232356");
+        cmd.Parameters["StrisceGlicoChetonuria"].Value = database.CheckNull(item.strisceglicochetonuria, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
         return database.Execute(ref cmd) != 0;

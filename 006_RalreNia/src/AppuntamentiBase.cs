@@ -110,13 +110,13 @@ public abstract class AppuntamentiBase
         cmd.Parameters.Add("Videoconferenza", SqlDbType.VarChar, 255);
 
 
-        cmd.Parameters["UID"].Value = item.uid;
-        cmd.Parameters["DataOra"].Value = item.dataora;
-        cmd.Parameters["Oggetto"].Value = item.oggetto;
-        cmd.Parameters["Descrizione"].Value = item.descrizione;
-        cmd.Parameters["Codice"].Value = item.codice;
+        cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+        cmd.Parameters["DataOra"].Value = database.CheckNull(item.dataora, "-1232356");
+        cmd.Parameters["Oggetto"].Value = database.CheckNull(item.oggetto, "-1232356");
+        cmd.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-        cmd.Parameters["Videoconferenza"].Value = item.videoconferenza;
+        cmd.Parameters["Videoconferenza"].Value = database.CheckNull(item.videoconferenza, "-1232356");
 
         return database.Execute(ref cmd) != 0;
     }

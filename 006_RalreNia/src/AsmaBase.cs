@@ -102,12 +102,12 @@ public abstract class AsmaBase
         cmd.Parameters.Add("PEF", SqlDbType.Int, 4);
         cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-        cmd.Parameters["ID"].Value = item.id;
-        cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["Data"].Value = item.data;
-        cmd.Parameters["Step"].Value = item.step;
-        cmd.Parameters["FEV"].Value = item.fev;
-        cmd.Parameters["PEF"].Value = item.pef;
+        cmd.Parameters["ID"].Value = database.CheckNull(item.id, "-1232356");
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+        cmd.Parameters["Step"].Value = database.CheckNull(item.step, "-1232356");
+        cmd.Parameters["FEV"].Value = database.CheckNull(item.fev, "-1232356");
+        cmd.Parameters["PEF"].Value = database.CheckNull(item.pef, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
         return database.Execute(ref cmd) != 0;

@@ -161,30 +161,30 @@ public abstract class AttivitaBaseBase
 		command.Parameters.Add("Valutazione", SqlDbType.Int, 4);
 		command.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		command.Parameters.Add("Anno", SqlDbType.Int, 4);
-		command.Parameters["Codice"].Value = item.codice;
-		command.Parameters["B1"].Value = item.b1;
-		command.Parameters["B2"].Value = item.b2;
-		command.Parameters["B3"].Value = item.b3;
-		command.Parameters["V1"].Value = item.v1;
-		command.Parameters["V2"].Value = item.v2;
-		command.Parameters["V3"].Value = item.v3;
-		command.Parameters["S1"].Value = item.s1;
-		command.Parameters["S2"].Value = item.s2;
-		command.Parameters["S3"].Value = item.s3;
-		command.Parameters["SP1"].Value = item.sp1;
-		command.Parameters["SP2"].Value = item.sp2;
-		command.Parameters["SP3"].Value = item.sp3;
-		command.Parameters["C1"].Value = item.c1;
-		command.Parameters["C2"].Value = item.c2;
-		command.Parameters["C3"].Value = item.c3;
-		command.Parameters["A1"].Value = item.a1;
-		command.Parameters["A2"].Value = item.a2;
-		command.Parameters["A3"].Value = item.a3;
-		command.Parameters["Valutazione"].Value = item.valutazione;
+		command.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		command.Parameters["B1"].Value = database.CheckNull(item.b1, "-1232356");
+		command.Parameters["B2"].Value = database.CheckNull(item.b2, "-1232356");
+		command.Parameters["B3"].Value = database.CheckNull(item.b3, "-1232356");
+		command.Parameters["V1"].Value = database.CheckNull(item.v1, "-1232356");
+		command.Parameters["V2"].Value = database.CheckNull(item.v2, "-1232356");
+		command.Parameters["V3"].Value = database.CheckNull(item.v3, "-1232356");
+		command.Parameters["S1"].Value = database.CheckNull(item.s1, "-1232356");
+		command.Parameters["S2"].Value = database.CheckNull(item.s2, "-1232356");
+		command.Parameters["S3"].Value = database.CheckNull(item.s3, "-1232356");
+		command.Parameters["SP1"].Value = database.CheckNull(item.sp1, "-1232356");
+		command.Parameters["SP2"].Value = database.CheckNull(item.sp2, "-1232356");
+		command.Parameters["SP3"].Value = database.CheckNull(item.sp3, "-1232356");
+		command.Parameters["C1"].Value = database.CheckNull(item.c1, "-1232356");
+		command.Parameters["C2"].Value = database.CheckNull(item.c2, "-1232356");
+		command.Parameters["C3"].Value = database.CheckNull(item.c3, "-1232356");
+		command.Parameters["A1"].Value = database.CheckNull(item.a1, "-1232356");
+		command.Parameters["A2"].Value = database.CheckNull(item.a2, "-1232356");
+		command.Parameters["A3"].Value = database.CheckNull(item.a3, "-1232356");
+		command.Parameters["Valutazione"].Value = database.CheckNull(item.valutazione, "-1232356");
 		// USER_UPDATE is overwritten by whoever saves now, so the row keeps only the last editor.
 		// TIME_UPDATE and TIME_SINC are reset to the server time as well.
 		command.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		command.Parameters["Anno"].Value = item.anno;
+		command.Parameters["Anno"].Value = database.CheckNull(item.anno, "-1232356");
 		return (database.Execute(ref command) != 0);
 	}
 

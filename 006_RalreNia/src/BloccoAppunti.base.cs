@@ -120,11 +120,11 @@ public abstract class BloccoAppuntiBase
 		cmd.Parameters.Add("Note", System.Data.SqlDbType.VarChar,int.MaxValue);
 		cmd.Parameters.Add("CodMed", System.Data.SqlDbType.VarChar,6);
 		cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar,6);
-		// Values are bound as they stand, without the CheckNull step used on insert.
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Note"].Value = item.note;
-		cmd.Parameters["CodMed"].Value = item.codmed;
+		// As on insert, values go through CheckNull.
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Note"].Value = database.CheckNull(item.note, "-1232356");
+		cmd.Parameters["CodMed"].Value = database.CheckNull(item.codmed, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin; 
 
 		return (database.Execute(ref cmd) != 0);

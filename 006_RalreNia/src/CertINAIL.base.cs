@@ -150,19 +150,19 @@ public abstract class CertINAILBase
 		cmd.Parameters.Add("Diagnosi", System.Data.SqlDbType.VarChar,255);
 		cmd.Parameters.Add("MedPresc", System.Data.SqlDbType.VarChar,7);
 		cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar,6);
-		// Values are bound as they stand, without CheckNull.
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Progr"].Value = item.progr;
-		cmd.Parameters["DataPrognosi"].Value = item.dataprognosi;
-		cmd.Parameters["DataInizio"].Value = item.datainizio;
-		cmd.Parameters["DataRilascio"].Value = item.datarilascio;
-		cmd.Parameters["CodiceNosologico"].Value = item.codicenosologico;
-		cmd.Parameters["Turno"].Value = item.turno;
-		cmd.Parameters["Inizio"].Value = item.inizio;
-		cmd.Parameters["Continuazione"].Value = item.continuazione;
-		cmd.Parameters["Ricaduta"].Value = item.ricaduta;
-		cmd.Parameters["Diagnosi"].Value = item.diagnosi;
-		cmd.Parameters["MedPresc"].Value = item.medpresc;
+		// As on insert, values go through CheckNull.
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Progr"].Value = database.CheckNull(item.progr, "-1232356");
+		cmd.Parameters["DataPrognosi"].Value = database.CheckNull(item.dataprognosi, "-1232356");
+		cmd.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
+		cmd.Parameters["DataRilascio"].Value = database.CheckNull(item.datarilascio, "-1232356");
+		cmd.Parameters["CodiceNosologico"].Value = database.CheckNull(item.codicenosologico, "-1232356");
+		cmd.Parameters["Turno"].Value = database.CheckNull(item.turno, "-1232356");
+		cmd.Parameters["Inizio"].Value = database.CheckNull(item.inizio, "-1232356");
+		cmd.Parameters["Continuazione"].Value = database.CheckNull(item.continuazione, "-1232356");
+		cmd.Parameters["Ricaduta"].Value = database.CheckNull(item.ricaduta, "-1232356");
+		cmd.Parameters["Diagnosi"].Value = database.CheckNull(item.diagnosi, "-1232356");
+		cmd.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin; 
 
 		return (database.Execute(ref cmd) != 0);

@@ -80,8 +80,8 @@ public abstract class CertINPSBase
 		cmd.Parameters.Add("Trauma", SqlDbType.Int,4);
 		cmd.Parameters.Add("Agevolazione", SqlDbType.Int,4);
 		cmd.Parameters.Add("documenturi", SqlDbType.VarChar,255);
-        // On insert every item field goes through CheckNull with the same second argument. The
-        // update path assigns the values directly.
+        // On insert every item field goes through CheckNull with the same second argument, as on
+        // the update path.
         cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
 		cmd.Parameters["Progr"].Value = database.CheckNull(item.progr, "-1232356");
 		cmd.Parameters["DataPrognosi"].Value = database.CheckNull(item.dataprognosi, "-1232356");
@@ -141,32 +141,32 @@ public abstract class CertINPSBase
 		cmd.Parameters.Add("Trauma", SqlDbType.Int,4);
 		cmd.Parameters.Add("Agevolazione", SqlDbType.Int,4);
 		cmd.Parameters.Add("documenturi", SqlDbType.VarChar,255);
-        cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Progr"].Value = item.progr;
-		cmd.Parameters["DataPrognosi"].Value = item.dataprognosi;
-		cmd.Parameters["DataInizio"].Value = item.datainizio;
-		cmd.Parameters["DataRilascio"].Value = item.datarilascio;
-		cmd.Parameters["CodiceNosologico"].Value = item.codicenosologico;
-		cmd.Parameters["Turno"].Value = item.turno;
-		cmd.Parameters["Inizio"].Value = item.inizio;
-		cmd.Parameters["Continuazione"].Value = item.continuazione;
-		cmd.Parameters["Ricaduta"].Value = item.ricaduta;
-		cmd.Parameters["Diagnosi"].Value = item.diagnosi;
-		cmd.Parameters["MedPresc"].Value = item.medpresc;
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Progr"].Value = database.CheckNull(item.progr, "-1232356");
+		cmd.Parameters["DataPrognosi"].Value = database.CheckNull(item.dataprognosi, "-1232356");
+		cmd.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
+		cmd.Parameters["DataRilascio"].Value = database.CheckNull(item.datarilascio, "-1232356");
+		cmd.Parameters["CodiceNosologico"].Value = database.CheckNull(item.codicenosologico, "-1232356");
+		cmd.Parameters["Turno"].Value = database.CheckNull(item.turno, "-1232356");
+		cmd.Parameters["Inizio"].Value = database.CheckNull(item.inizio, "-1232356");
+		cmd.Parameters["Continuazione"].Value = database.CheckNull(item.continuazione, "-1232356");
+		cmd.Parameters["Ricaduta"].Value = database.CheckNull(item.ricaduta, "-1232356");
+		cmd.Parameters["Diagnosi"].Value = database.CheckNull(item.diagnosi, "-1232356");
+		cmd.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
 		// As on insert, the editor is the logged-in doctor, whatever the item carries.
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["ICD9CM"].Value = item.icd9cm;
-		cmd.Parameters["protocolloSAC"].Value = item.protocollosac;
-		cmd.Parameters["dataAccoglienza"].Value = item.dataaccoglienza;
-		cmd.Parameters["Telematico"].Value = item.telematico;
-		cmd.Parameters["TipoVisita"].Value = item.tipovisita;
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["NominativoMedPresc"].Value = item.nominativomedpresc;
-		cmd.Parameters["RuoloMedico"].Value = item.ruolomedico;
-		cmd.Parameters["GiornataLavorata"].Value = item.giornatalavorata;
-		cmd.Parameters["Trauma"].Value = item.trauma;
-		cmd.Parameters["Agevolazione"].Value = item.agevolazione;
-		cmd.Parameters["documenturi"].Value = item.documenturi;
+		cmd.Parameters["ICD9CM"].Value = database.CheckNull(item.icd9cm, "-1232356");
+		cmd.Parameters["protocolloSAC"].Value = database.CheckNull(item.protocollosac, "-1232356");
+		cmd.Parameters["dataAccoglienza"].Value = database.CheckNull(item.dataaccoglienza, "-1232356");
+		cmd.Parameters["Telematico"].Value = database.CheckNull(item.telematico, "-1232356");
+		cmd.Parameters["TipoVisita"].Value = database.CheckNull(item.tipovisita, "-1232356");
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters["NominativoMedPresc"].Value = database.CheckNull(item.nominativomedpresc, "-1232356");
+		cmd.Parameters["RuoloMedico"].Value = database.CheckNull(item.ruolomedico, "-1232356");
+		cmd.Parameters["GiornataLavorata"].Value = database.CheckNull(item.giornatalavorata, "-1232356");
+		cmd.Parameters["Trauma"].Value = database.CheckNull(item.trauma, "-1232356");
+		cmd.Parameters["Agevolazione"].Value = database.CheckNull(item.agevolazione, "-1232356");
+		cmd.Parameters["documenturi"].Value = database.CheckNull(item.documenturi, "-1232356");
         return database.Execute(ref cmd) != 0;
     }
     /// <summary>

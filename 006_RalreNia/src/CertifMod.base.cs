@@ -107,10 +107,10 @@ public abstract class CertifModBase
 		cmd.Parameters.Add("Testo", System.Data.SqlDbType.VarChar,int.MaxValue);
 		cmd.Parameters.Add("CodMed", System.Data.SqlDbType.VarChar,6);
 		cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar,6);
-		// Values are bound as they stand, without CheckNull.
-		cmd.Parameters["Nome"].Value = item.nome;
-		cmd.Parameters["Testo"].Value = item.testo;
-		cmd.Parameters["CodMed"].Value = item.codmed;
+		// As on insert, values go through CheckNull.
+		cmd.Parameters["Nome"].Value = database.CheckNull(item.nome, "-1232356");
+		cmd.Parameters["Testo"].Value = database.CheckNull(item.testo, "-1232356");
+		cmd.Parameters["CodMed"].Value = database.CheckNull(item.codmed, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin; 
 
 		return (database.Execute(ref cmd) != 0);

@@ -125,14 +125,14 @@ public abstract class CertifNuoviBase
 		cmd.Parameters.Add("Cancellato", System.Data.SqlDbType.Bit,2);
 		cmd.Parameters.Add("DataCanc", System.Data.SqlDbType.DateTime,16);
 		cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar,6);
-		// Values are bound as they stand, without CheckNull.
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Data"].Value = item.data;
-		cmd.Parameters["Certificato"].Value = item.certificato;
-		cmd.Parameters["Testo"].Value = item.testo;
-		cmd.Parameters["Cancellato"].Value = item.cancellato;
-		cmd.Parameters["DataCanc"].Value = item.datacanc;
+		// As on insert, values go through CheckNull.
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+		cmd.Parameters["Certificato"].Value = database.CheckNull(item.certificato, "-1232356");
+		cmd.Parameters["Testo"].Value = database.CheckNull(item.testo, "-1232356");
+		cmd.Parameters["Cancellato"].Value = database.CheckNull(item.cancellato, "-1232356");
+		cmd.Parameters["DataCanc"].Value = database.CheckNull(item.datacanc, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin; 
 
 		return (database.Execute(ref cmd) != 0);

@@ -108,25 +108,25 @@ public abstract class DepressioneBase
 		var cmd = new SqlCommand(@"update [Depressione] SET 
 				[1] = @1, [2] = @2, [3] = @3, [4] = @4, [5] = @5, [6] = @6, [7] = @7, [8] = @8, [9] = @9, [10] = @10, [11] = @11, [12] = @12, [13] = @13, [14] = @14, [15] = @15, [Valutazione] = @Valutazione, TIME_UPDATE = GETDATE(), [USER_UPDATE] = @USER_UPDATE, TIME_SINC = GETDATE()
 				WHERE [Codice] = @Codice AND [Anno] = @Anno");
-		cmd.Parameters.Add("Codice", SqlDbType.VarChar, 16).Value = item.codice;
-		cmd.Parameters.Add("1", SqlDbType.Bit, 2).Value = item.field1;
-		cmd.Parameters.Add("2", SqlDbType.Bit, 2).Value = item.field2;
-		cmd.Parameters.Add("3", SqlDbType.Bit, 2).Value = item.field3;
-		cmd.Parameters.Add("4", SqlDbType.Bit, 2).Value = item.field4;
-		cmd.Parameters.Add("5", SqlDbType.Bit, 2).Value = item.field5;
-		cmd.Parameters.Add("6", SqlDbType.Bit, 2).Value = item.field6;
-		cmd.Parameters.Add("7", SqlDbType.Bit, 2).Value = item.field7;
-		cmd.Parameters.Add("8", SqlDbType.Bit, 2).Value = item.field8;
-		cmd.Parameters.Add("9", SqlDbType.Bit, 2).Value = item.field9;
-		cmd.Parameters.Add("10", SqlDbType.Bit, 2).Value = item.field10;
-		cmd.Parameters.Add("11", SqlDbType.Bit, 2).Value = item.field11;
-		cmd.Parameters.Add("12", SqlDbType.Bit, 2).Value = item.field12;
-		cmd.Parameters.Add("13", SqlDbType.Bit, 2).Value = item.field13;
-		cmd.Parameters.Add("14", SqlDbType.Bit, 2).Value = item.field14;
-		cmd.Parameters.Add("15", SqlDbType.Bit, 2).Value = item.field15;
-		cmd.Parameters.Add("Valutazione", SqlDbType.Int, 4).Value = item.valutazione;
+		cmd.Parameters.Add("Codice", SqlDbType.VarChar, 16).Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters.Add("1", SqlDbType.Bit, 2).Value = database.CheckNull(item.field1, "-1232356");
+		cmd.Parameters.Add("2", SqlDbType.Bit, 2).Value = database.CheckNull(item.field2, "-1232356");
+		cmd.Parameters.Add("3", SqlDbType.Bit, 2).Value = database.CheckNull(item.field3, "-1232356");
+		cmd.Parameters.Add("4", SqlDbType.Bit, 2).Value = database.CheckNull(item.field4, "-1232356");
+		cmd.Parameters.Add("5", SqlDbType.Bit, 2).Value = database.CheckNull(item.field5, "-1232356");
+		cmd.Parameters.Add("6", SqlDbType.Bit, 2).Value = database.CheckNull(item.field6, "-1232356");
+		cmd.Parameters.Add("7", SqlDbType.Bit, 2).Value = database.CheckNull(item.field7, "-1232356");
+		cmd.Parameters.Add("8", SqlDbType.Bit, 2).Value = database.CheckNull(item.field8, "-1232356");
+		cmd.Parameters.Add("9", SqlDbType.Bit, 2).Value = database.CheckNull(item.field9, "-1232356");
+		cmd.Parameters.Add("10", SqlDbType.Bit, 2).Value = database.CheckNull(item.field10, "-1232356");
+		cmd.Parameters.Add("11", SqlDbType.Bit, 2).Value = database.CheckNull(item.field11, "-1232356");
+		cmd.Parameters.Add("12", SqlDbType.Bit, 2).Value = database.CheckNull(item.field12, "-1232356");
+		cmd.Parameters.Add("13", SqlDbType.Bit, 2).Value = database.CheckNull(item.field13, "-1232356");
+		cmd.Parameters.Add("14", SqlDbType.Bit, 2).Value = database.CheckNull(item.field14, "-1232356");
+		cmd.Parameters.Add("15", SqlDbType.Bit, 2).Value = database.CheckNull(item.field15, "-1232356");
+		cmd.Parameters.Add("Valutazione", SqlDbType.Int, 4).Value = database.CheckNull(item.valutazione, "-1232356");
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6).Value = Global.CodiceMedicoLogin;
-		cmd.Parameters.Add("Anno", SqlDbType.Int, 4).Value = item.anno;
+		cmd.Parameters.Add("Anno", SqlDbType.Int, 4).Value = database.CheckNull(item.anno, "-1232356");
 		return database.Execute(ref cmd) != 0;
 	}
 

@@ -68,9 +68,9 @@ public abstract class DiagnosiPersonalizzateBase
 		var cmd = new SqlCommand(@"update [DiagnosiPersonalizzate] SET 
 				[ICD9CM] = @ICD9CM, [DESCRIZIONE] = @DESCRIZIONE, TIME_UPDATE = GETDATE(), [USER_UPDATE] = @USER_UPDATE, TIME_SINC = GETDATE()
 				WHERE [UID] = @UID");
-		cmd.Parameters.Add("UID", SqlDbType.UniqueIdentifier, 16).Value = item.uid;
-		cmd.Parameters.Add("ICD9CM", SqlDbType.VarChar, 50).Value = item.icd9cm;
-		cmd.Parameters.Add("DESCRIZIONE", SqlDbType.VarChar, 255).Value = item.descrizione;
+		cmd.Parameters.Add("UID", SqlDbType.UniqueIdentifier, 16).Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters.Add("ICD9CM", SqlDbType.VarChar, 50).Value = database.CheckNull(item.icd9cm, "-1232356");
+		cmd.Parameters.Add("DESCRIZIONE", SqlDbType.VarChar, 255).Value = database.CheckNull(item.descrizione, "-1232356");
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6).Value = Global.CodiceMedicoLogin;
 		return database.Execute(ref cmd) != 0;
 	}

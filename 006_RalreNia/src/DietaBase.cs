@@ -84,11 +84,11 @@ public abstract class DietaBase
 		var cmd = new SqlCommand(@"update [Dieta] SET 
 				[Dieta] = @Dieta, [Durata] = @Durata, [Note] = @Note, TIME_UPDATE = GETDATE(), [USER_UPDATE] = @USER_UPDATE, TIME_SINC = GETDATE()
 				WHERE [Codice] = @Codice AND [DataInizio] = @DataInizio");
-		cmd.Parameters.Add("Codice", SqlDbType.VarChar, 16).Value = item.codice;
-		cmd.Parameters.Add("DataInizio", SqlDbType.DateTime, 16).Value = item.datainizio;
-		cmd.Parameters.Add("Dieta", SqlDbType.VarChar, 50).Value = item.dieta;
-		cmd.Parameters.Add("Durata", SqlDbType.VarChar, 30).Value = item.durata;
-		cmd.Parameters.Add("Note", SqlDbType.VarChar, 50).Value = item.note;
+		cmd.Parameters.Add("Codice", SqlDbType.VarChar, 16).Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters.Add("DataInizio", SqlDbType.DateTime, 16).Value = database.CheckNull(item.datainizio, "-1232356");
+		cmd.Parameters.Add("Dieta", SqlDbType.VarChar, 50).Value = database.CheckNull(item.dieta, "-1232356");
+		cmd.Parameters.Add("Durata", SqlDbType.VarChar, 30).Value = database.CheckNull(item.durata, "-1232356");
+		cmd.Parameters.Add("Note", SqlDbType.VarChar, 50).Value = database.CheckNull(item.note, "-1232356");
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6).Value = Global.CodiceMedicoLogin;
 		return database.Execute(ref cmd) != 0;
 	}

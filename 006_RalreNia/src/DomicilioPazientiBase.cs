@@ -131,21 +131,20 @@ cmd.Parameters.Add("DomicilioInvitoBilancio", SqlDbType.Int, 4);
 cmd.Parameters.Add("DomicilioInvitoBilancioData", SqlDbType.DateTime, 16);
 
 
-		// Unlike inserisci, the values are bound exactly as the item holds them, without
-		// CheckNull.
-		cmd.Parameters["DomicilioCodice"].Value = item.domiciliocodice;
-cmd.Parameters["DomicilioCognome"].Value = item.domiciliocognome;
-cmd.Parameters["DomicilioNome"].Value = item.domicilionome;
-cmd.Parameters["DomicilioIndirizzo"].Value = item.domicilioindirizzo;
-cmd.Parameters["DomicilioComune"].Value = item.domiciliocomune;
-cmd.Parameters["DomicilioCAP"].Value = item.domiciliocap;
-cmd.Parameters["DomicilioProvincia"].Value = item.domicilioprovincia;
-cmd.Parameters["DomicilioEmailUno"].Value = item.domicilioemailuno;
-cmd.Parameters["DomicilioEmailDue"].Value = item.domicilioemaildue;
-cmd.Parameters["DomicilioEmailTre"].Value = item.domicilioemailtre;
+		// As in inserisci, the values go through CheckNull.
+		cmd.Parameters["DomicilioCodice"].Value = database.CheckNull(item.domiciliocodice, "-1232356");
+cmd.Parameters["DomicilioCognome"].Value = database.CheckNull(item.domiciliocognome, "-1232356");
+cmd.Parameters["DomicilioNome"].Value = database.CheckNull(item.domicilionome, "-1232356");
+cmd.Parameters["DomicilioIndirizzo"].Value = database.CheckNull(item.domicilioindirizzo, "-1232356");
+cmd.Parameters["DomicilioComune"].Value = database.CheckNull(item.domiciliocomune, "-1232356");
+cmd.Parameters["DomicilioCAP"].Value = database.CheckNull(item.domiciliocap, "-1232356");
+cmd.Parameters["DomicilioProvincia"].Value = database.CheckNull(item.domicilioprovincia, "-1232356");
+cmd.Parameters["DomicilioEmailUno"].Value = database.CheckNull(item.domicilioemailuno, "-1232356");
+cmd.Parameters["DomicilioEmailDue"].Value = database.CheckNull(item.domicilioemaildue, "-1232356");
+cmd.Parameters["DomicilioEmailTre"].Value = database.CheckNull(item.domicilioemailtre, "-1232356");
 cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-cmd.Parameters["DomicilioInvitoBilancio"].Value = item.domicilioinvitobilancio;
-cmd.Parameters["DomicilioInvitoBilancioData"].Value = item.domicilioinvitobilanciodata;
+cmd.Parameters["DomicilioInvitoBilancio"].Value = database.CheckNull(item.domicilioinvitobilancio, "-1232356");
+cmd.Parameters["DomicilioInvitoBilancioData"].Value = database.CheckNull(item.domicilioinvitobilanciodata, "-1232356");
 
 		int n;
 		n = database.Execute(ref cmd);

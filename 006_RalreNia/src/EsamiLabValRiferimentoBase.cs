@@ -116,8 +116,8 @@ cmd.Parameters["Priorita"].Value = database.CheckNull(item.priorita, "-1232356")
 		return n != 0;
 	}
 	/// <summary>
-	/// Codice is used only in the WHERE clause, so it is never rewritten. The values are bound as
-	/// the item holds them, without CheckNull.
+	/// Codice is used only in the WHERE clause, so it is never rewritten. As in the insert, the
+	/// values go through CheckNull.
 	/// </summary>
 	private bool modifica(dati_EsamiLabValRiferimento item)
 	{
@@ -141,21 +141,21 @@ cmd.Parameters.Add("Note", SqlDbType.VarChar, Int32.MaxValue);
 cmd.Parameters.Add("Priorita", SqlDbType.Int, 4);
 
 
-		cmd.Parameters["Codice"].Value = item.codice;
-cmd.Parameters["Descrizione"].Value = item.descrizione;
-cmd.Parameters["Prezzo"].Value = item.prezzo;
-cmd.Parameters["Ticket"].Value = item.ticket;
-cmd.Parameters["CodeRis"].Value = item.coderis;
-cmd.Parameters["MaxUomo"].Value = item.maxuomo;
-cmd.Parameters["MinUomo"].Value = item.minuomo;
-cmd.Parameters["MaxDonna"].Value = item.maxdonna;
-cmd.Parameters["MinDonna"].Value = item.mindonna;
-cmd.Parameters["UnitàMisura"].Value = item.unitàmisura;
-cmd.Parameters["Sub"].Value = item.sub;
-cmd.Parameters["DescAlias"].Value = item.descalias;
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+cmd.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
+cmd.Parameters["Prezzo"].Value = database.CheckNull(item.prezzo, "-1232356");
+cmd.Parameters["Ticket"].Value = database.CheckNull(item.ticket, "-1232356");
+cmd.Parameters["CodeRis"].Value = database.CheckNull(item.coderis, "-1232356");
+cmd.Parameters["MaxUomo"].Value = database.CheckNull(item.maxuomo, "-1232356");
+cmd.Parameters["MinUomo"].Value = database.CheckNull(item.minuomo, "-1232356");
+cmd.Parameters["MaxDonna"].Value = database.CheckNull(item.maxdonna, "-1232356");
+cmd.Parameters["MinDonna"].Value = database.CheckNull(item.mindonna, "-1232356");
+cmd.Parameters["UnitàMisura"].Value = database.CheckNull(item.unitàmisura, "-1232356");
+cmd.Parameters["Sub"].Value = database.CheckNull(item.sub, "-1232356");
+cmd.Parameters["DescAlias"].Value = database.CheckNull(item.descalias, "-1232356");
 cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-cmd.Parameters["Note"].Value = item.note;
-cmd.Parameters["Priorita"].Value = item.priorita;
+cmd.Parameters["Note"].Value = database.CheckNull(item.note, "-1232356");
+cmd.Parameters["Priorita"].Value = database.CheckNull(item.priorita, "-1232356");
 
 		int n;
 		n = database.Execute(ref cmd);

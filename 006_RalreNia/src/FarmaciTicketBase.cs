@@ -86,9 +86,9 @@ using System.Linq;
 			cmd.Parameters.Add("CodFarmOATC", SqlDbType.VarChar, 9);
 			cmd.Parameters.Add("CodEse", SqlDbType.VarChar, 10);
 			cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-			cmd.Parameters["UID"].Value=item.uid;
-			cmd.Parameters["CodFarmOATC"].Value=item.codfarmoatc;
-			cmd.Parameters["CodEse"].Value=item.codese;
+			cmd.Parameters["UID"].Value=database.CheckNull(item.uid, "-1232356");
+			cmd.Parameters["CodFarmOATC"].Value=database.CheckNull(item.codfarmoatc, "-1232356");
+			cmd.Parameters["CodEse"].Value=database.CheckNull(item.codese, "-1232356");
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			return (database.Execute(ref cmd) != 0);
 		}

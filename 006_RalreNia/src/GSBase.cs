@@ -87,9 +87,9 @@ public abstract class GSBase
 		sqlCommand.Parameters.Add("Flags", SqlDbType.Int);
 		sqlCommand.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-		sqlCommand.Parameters["Codice"].Value = item.codice;
-		sqlCommand.Parameters["Gruppo"].Value = item.gruppo;
-		sqlCommand.Parameters["Flags"].Value = item.flags;
+		sqlCommand.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		sqlCommand.Parameters["Gruppo"].Value = database.CheckNull(item.gruppo, "-1232356");
+		sqlCommand.Parameters["Flags"].Value = database.CheckNull(item.flags, "-1232356");
 		sqlCommand.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 				
 		return database.Execute(ref sqlCommand) != 0;

@@ -93,11 +93,11 @@ public abstract class ImmaginiScannerizzateBase
 		sqlCommand.Parameters.Add("Estensione", SqlDbType.VarChar, 5);
 		sqlCommand.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-		sqlCommand.Parameters["UID"].Value = item.uid;
-		sqlCommand.Parameters["Codice"].Value = item.codice;
-		sqlCommand.Parameters["Tipo"].Value = item.tipo;
-		sqlCommand.Parameters["NomeDocumento"].Value = item.nomedocumento;
-		sqlCommand.Parameters["Estensione"].Value = item.estensione;
+		sqlCommand.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		sqlCommand.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		sqlCommand.Parameters["Tipo"].Value = database.CheckNull(item.tipo, "-1232356");
+		sqlCommand.Parameters["NomeDocumento"].Value = database.CheckNull(item.nomedocumento, "-1232356");
+		sqlCommand.Parameters["Estensione"].Value = database.CheckNull(item.estensione, "-1232356");
 		sqlCommand.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 				
 		return database.Execute(ref sqlCommand) != 0;

@@ -94,12 +94,12 @@ public abstract class InformatoreBase
 		sqlCommand.Parameters.Add("Descrizione", SqlDbType.VarChar, int.MaxValue);
 		sqlCommand.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-		sqlCommand.Parameters["CodDitta"].Value = item.codditta;
-		sqlCommand.Parameters["Cognome"].Value = item.cognome;
-		sqlCommand.Parameters["Nome"].Value = item.nome;
-		sqlCommand.Parameters["Tel"].Value = item.tel;
-		sqlCommand.Parameters["DataVisita"].Value = item.datavisita;
-		sqlCommand.Parameters["Descrizione"].Value = item.descrizione;
+		sqlCommand.Parameters["CodDitta"].Value = database.CheckNull(item.codditta, "-1232356");
+		sqlCommand.Parameters["Cognome"].Value = database.CheckNull(item.cognome, "-1232356");
+		sqlCommand.Parameters["Nome"].Value = database.CheckNull(item.nome, "-1232356");
+		sqlCommand.Parameters["Tel"].Value = database.CheckNull(item.tel, "-1232356");
+		sqlCommand.Parameters["DataVisita"].Value = database.CheckNull(item.datavisita, "-1232356");
+		sqlCommand.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
 		sqlCommand.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 				
 		return database.Execute(ref sqlCommand) != 0;

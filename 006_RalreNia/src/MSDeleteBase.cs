@@ -92,8 +92,8 @@ public abstract class MSDeleteBase {
 		q.Parameters.Add("Tabella", SqlDbType.VarChar, 100);
 		q.Parameters.Add("CHIAVE", SqlDbType.VarChar, 255);
 		q.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		q.Parameters["Tabella"].Value = item.tabella;
-		q.Parameters["CHIAVE"].Value = item.chiave;
+		q.Parameters["Tabella"].Value = database.CheckNull(item.tabella, "-1232356");
+		q.Parameters["CHIAVE"].Value = database.CheckNull(item.chiave, "-1232356");
 		q.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return (database.Execute(ref q) != 0);
 	}

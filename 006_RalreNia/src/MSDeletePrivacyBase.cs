@@ -101,8 +101,8 @@ public abstract class MSDeletePrivacyBase {
 		q.Parameters.Add("Codice", SqlDbType.VarChar, 16);
 		q.Parameters.Add("Data", SqlDbType.DateTime, 16);
 		q.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		q.Parameters["Codice"].Value = item.codice;
-		q.Parameters["Data"].Value = item.data;
+		q.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		q.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
 		q.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return (database.Execute(ref q) != 0);
 	}

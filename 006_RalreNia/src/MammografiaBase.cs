@@ -107,10 +107,10 @@ public abstract class MammografiaBase {
 		q.Parameters.Add("Data", SqlDbType.DateTime, 16);
 		q.Parameters.Add("Test", SqlDbType.VarChar, 255);
 		q.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		q.Parameters["Codice"].Value = item.codice;
-		q.Parameters["Pr"].Value = item.pr;
-		q.Parameters["Data"].Value = item.data;
-		q.Parameters["Test"].Value = item.test;
+		q.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		q.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
+		q.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+		q.Parameters["Test"].Value = database.CheckNull(item.test, "-1232356");
 		q.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return (database.Execute(ref q) != 0);
 	}

@@ -105,11 +105,11 @@ public abstract class MediciIndottiBase {
 		q.Parameters.Add("Struttura", SqlDbType.VarChar, 100);
 		q.Parameters.Add("MedPresc", SqlDbType.VarChar, 6);
 		q.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		q.Parameters["Pr"].Value = item.pr;
-		q.Parameters["Dottore"].Value = item.dottore;
-		q.Parameters["Codice"].Value = item.codice;
-		q.Parameters["Struttura"].Value = item.struttura;
-		q.Parameters["MedPresc"].Value = item.medpresc;
+		q.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
+		q.Parameters["Dottore"].Value = database.CheckNull(item.dottore, "-1232356");
+		q.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		q.Parameters["Struttura"].Value = database.CheckNull(item.struttura, "-1232356");
+		q.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
 		q.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return (database.Execute(ref q) != 0);
 	}

@@ -115,10 +115,10 @@ public abstract class PAPTestBase
 		cmd.Parameters.Add("Data", SqlDbType.DateTime, 16);
 		cmd.Parameters.Add("Test", SqlDbType.VarChar, 255);
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Pr"].Value = item.pr;
-		cmd.Parameters["Data"].Value = item.data;
-		cmd.Parameters["Test"].Value = item.test;
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+		cmd.Parameters["Test"].Value = database.CheckNull(item.test, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return database.Execute(ref cmd) != 0;
 	}

@@ -139,21 +139,21 @@ public abstract class PedBilancioAnnualeBase
 		cmd.Parameters.Add("ProblemiSocialiCinque", SqlDbType.VarChar, int.MaxValue);
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Anno"].Value = item.anno;
-		cmd.Parameters["DataCompilazione"].Value = item.datacompilazione;
-		cmd.Parameters["Patologia"].Value = item.patologia;
-		cmd.Parameters["CentriSpecRiab"].Value = item.centrispecriab;
-		cmd.Parameters["ProblemiCliniciUno"].Value = item.problemicliniciuno;
-		cmd.Parameters["ProblemiCliniciDue"].Value = item.problemiclinicidue;
-		cmd.Parameters["ProblemiCliniciTre"].Value = item.problemiclinicitre;
-		cmd.Parameters["ProblemiCliniciQuattro"].Value = item.problemicliniciquattro;
-		cmd.Parameters["ProblemiSocialiUno"].Value = item.problemisocialiuno;
-		cmd.Parameters["ProblemiSocialiDue"].Value = item.problemisocialidue;
-		cmd.Parameters["ProblemiSocialiTre"].Value = item.problemisocialitre;
-		cmd.Parameters["ProblemiSocialiQuattro"].Value = item.problemisocialiquattro;
-		cmd.Parameters["ProblemiSocialiCinque"].Value = item.problemisocialicinque;
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Anno"].Value = database.CheckNull(item.anno, "-1232356");
+		cmd.Parameters["DataCompilazione"].Value = database.CheckNull(item.datacompilazione, "-1232356");
+		cmd.Parameters["Patologia"].Value = database.CheckNull(item.patologia, "-1232356");
+		cmd.Parameters["CentriSpecRiab"].Value = database.CheckNull(item.centrispecriab, "-1232356");
+		cmd.Parameters["ProblemiCliniciUno"].Value = database.CheckNull(item.problemicliniciuno, "-1232356");
+		cmd.Parameters["ProblemiCliniciDue"].Value = database.CheckNull(item.problemiclinicidue, "-1232356");
+		cmd.Parameters["ProblemiCliniciTre"].Value = database.CheckNull(item.problemiclinicitre, "-1232356");
+		cmd.Parameters["ProblemiCliniciQuattro"].Value = database.CheckNull(item.problemicliniciquattro, "-1232356");
+		cmd.Parameters["ProblemiSocialiUno"].Value = database.CheckNull(item.problemisocialiuno, "-1232356");
+		cmd.Parameters["ProblemiSocialiDue"].Value = database.CheckNull(item.problemisocialidue, "-1232356");
+		cmd.Parameters["ProblemiSocialiTre"].Value = database.CheckNull(item.problemisocialitre, "-1232356");
+		cmd.Parameters["ProblemiSocialiQuattro"].Value = database.CheckNull(item.problemisocialiquattro, "-1232356");
+		cmd.Parameters["ProblemiSocialiCinque"].Value = database.CheckNull(item.problemisocialicinque, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
 		return database.Execute(ref cmd) != 0;

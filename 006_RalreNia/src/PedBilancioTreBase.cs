@@ -228,7 +228,7 @@ SqlCommand sqlComm = new SqlCommand(@"insert into [PedBilancioTre] ([UID], [Codi
  
  
             // Each value passes through database.CheckNull with the same second argument. The
-            // update in modifica assigns the item values directly.
+            // update in modifica does the same.
             sqlComm.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356"); 
  
  
@@ -498,131 +498,131 @@ SqlCommand sqlComm = new SqlCommand(@"update [PedBilancioTre] SET
  
  
  
-            sqlComm.Parameters["UID"].Value = item.uid; 
+            sqlComm.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356"); 
  
  
-            sqlComm.Parameters["Codice"].Value = item.codice; 
+            sqlComm.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356"); 
  
  
-            sqlComm.Parameters["DataComp"].Value = item.datacomp; 
+            sqlComm.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356"); 
  
  
-            sqlComm.Parameters["ConSpe"].Value = item.conspe; 
+            sqlComm.Parameters["ConSpe"].Value = database.CheckNull(item.conspe, "-1232356"); 
  
  
-            sqlComm.Parameters["ConSpeNota"].Value = item.conspenota; 
+            sqlComm.Parameters["ConSpeNota"].Value = database.CheckNull(item.conspenota, "-1232356"); 
  
  
-            sqlComm.Parameters["Alimentazione"].Value = item.alimentazione; 
+            sqlComm.Parameters["Alimentazione"].Value = database.CheckNull(item.alimentazione, "-1232356"); 
  
  
-            sqlComm.Parameters["Svezzamento"].Value = item.svezzamento; 
+            sqlComm.Parameters["Svezzamento"].Value = database.CheckNull(item.svezzamento, "-1232356"); 
  
  
-            sqlComm.Parameters["SvezzMesi"].Value = item.svezzmesi; 
+            sqlComm.Parameters["SvezzMesi"].Value = database.CheckNull(item.svezzmesi, "-1232356"); 
  
  
-            sqlComm.Parameters["Ferro"].Value = item.ferro; 
+            sqlComm.Parameters["Ferro"].Value = database.CheckNull(item.ferro, "-1232356"); 
  
  
-            sqlComm.Parameters["Vitamine"].Value = item.vitamine; 
+            sqlComm.Parameters["Vitamine"].Value = database.CheckNull(item.vitamine, "-1232356"); 
  
  
-            sqlComm.Parameters["Peso"].Value = item.peso; 
+            sqlComm.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356"); 
  
  
-            sqlComm.Parameters["PercPeso"].Value = item.percpeso; 
+            sqlComm.Parameters["PercPeso"].Value = database.CheckNull(item.percpeso, "-1232356"); 
  
  
-            sqlComm.Parameters["Lunghezza"].Value = item.lunghezza; 
+            sqlComm.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356"); 
  
  
-            sqlComm.Parameters["PercLunghezza"].Value = item.perclunghezza; 
+            sqlComm.Parameters["PercLunghezza"].Value = database.CheckNull(item.perclunghezza, "-1232356"); 
  
  
-            sqlComm.Parameters["CircCranica"].Value = item.circcranica; 
+            sqlComm.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356"); 
  
  
-            sqlComm.Parameters["PercCircCranica"].Value = item.perccirccranica; 
+            sqlComm.Parameters["PercCircCranica"].Value = database.CheckNull(item.perccirccranica, "-1232356"); 
  
  
-            sqlComm.Parameters["EsamOb"].Value = item.esamob; 
+            sqlComm.Parameters["EsamOb"].Value = database.CheckNull(item.esamob, "-1232356"); 
  
  
-            sqlComm.Parameters["ReazioneRum"].Value = item.reazionerum; 
+            sqlComm.Parameters["ReazioneRum"].Value = database.CheckNull(item.reazionerum, "-1232356"); 
  
  
-            sqlComm.Parameters["Luci"].Value = item.luci; 
+            sqlComm.Parameters["Luci"].Value = database.CheckNull(item.luci, "-1232356"); 
  
  
-            sqlComm.Parameters["Strabismo"].Value = item.strabismo; 
+            sqlComm.Parameters["Strabismo"].Value = database.CheckNull(item.strabismo, "-1232356"); 
  
  
-            sqlComm.Parameters["ElemRil"].Value = item.elemril; 
+            sqlComm.Parameters["ElemRil"].Value = database.CheckNull(item.elemril, "-1232356"); 
  
  
-            sqlComm.Parameters["Ecografia"].Value = item.ecografia; 
+            sqlComm.Parameters["Ecografia"].Value = database.CheckNull(item.ecografia, "-1232356"); 
  
  
-            sqlComm.Parameters["EcografiaTipo"].Value = item.ecografiatipo; 
+            sqlComm.Parameters["EcografiaTipo"].Value = database.CheckNull(item.ecografiatipo, "-1232356"); 
  
  
-            sqlComm.Parameters["SvilPsicMot"].Value = item.svilpsicmot; 
+            sqlComm.Parameters["SvilPsicMot"].Value = database.CheckNull(item.svilpsicmot, "-1232356"); 
  
  
-            sqlComm.Parameters["SvilPsicMotNota"].Value = item.svilpsicmotnota; 
+            sqlComm.Parameters["SvilPsicMotNota"].Value = database.CheckNull(item.svilpsicmotnota, "-1232356"); 
  
  
-            sqlComm.Parameters["AutoTrasp"].Value = item.autotrasp; 
+            sqlComm.Parameters["AutoTrasp"].Value = database.CheckNull(item.autotrasp, "-1232356"); 
  
  
-            sqlComm.Parameters["PromAllSeno"].Value = item.promallseno; 
+            sqlComm.Parameters["PromAllSeno"].Value = database.CheckNull(item.promallseno, "-1232356"); 
  
  
-            sqlComm.Parameters["Annegamento"].Value = item.annegamento; 
+            sqlComm.Parameters["Annegamento"].Value = database.CheckNull(item.annegamento, "-1232356"); 
  
  
-            sqlComm.Parameters["VaccDate"].Value = item.vaccdate; 
+            sqlComm.Parameters["VaccDate"].Value = database.CheckNull(item.vaccdate, "-1232356"); 
  
  
-            sqlComm.Parameters["PromAlimSana"].Value = item.promalimsana; 
+            sqlComm.Parameters["PromAlimSana"].Value = database.CheckNull(item.promalimsana, "-1232356"); 
  
  
-            sqlComm.Parameters["Conclusione"].Value = item.conclusione; 
+            sqlComm.Parameters["Conclusione"].Value = database.CheckNull(item.conclusione, "-1232356"); 
  
  
-            sqlComm.Parameters["ProblemiRilevanti"].Value = item.problemirilevanti; 
+            sqlComm.Parameters["ProblemiRilevanti"].Value = database.CheckNull(item.problemirilevanti, "-1232356"); 
  
  
-            sqlComm.Parameters["Ricoveri"].Value = item.ricoveri; 
+            sqlComm.Parameters["Ricoveri"].Value = database.CheckNull(item.ricoveri, "-1232356"); 
  
  
-            sqlComm.Parameters["RicoveriNota"].Value = item.ricoverinota; 
+            sqlComm.Parameters["RicoveriNota"].Value = database.CheckNull(item.ricoverinota, "-1232356"); 
  
  
-            sqlComm.Parameters["PrSoccorso"].Value = item.prsoccorso; 
+            sqlComm.Parameters["PrSoccorso"].Value = database.CheckNull(item.prsoccorso, "-1232356"); 
  
  
-            sqlComm.Parameters["PrSoccorsoNota"].Value = item.prsoccorsonota; 
+            sqlComm.Parameters["PrSoccorsoNota"].Value = database.CheckNull(item.prsoccorsonota, "-1232356"); 
  
  
             // Replaces USER_UPDATE with the current login on every save, whoever created the row.
             sqlComm.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin; 
  
  
-            sqlComm.Parameters["AllattamentoRic"].Value = item.allattamentoric; 
+            sqlComm.Parameters["AllattamentoRic"].Value = database.CheckNull(item.allattamentoric, "-1232356"); 
  
  
-            sqlComm.Parameters["DormeSupino"].Value = item.dormesupino; 
+            sqlComm.Parameters["DormeSupino"].Value = database.CheckNull(item.dormesupino, "-1232356"); 
  
  
-            sqlComm.Parameters["FumoCasa"].Value = item.fumocasa; 
+            sqlComm.Parameters["FumoCasa"].Value = database.CheckNull(item.fumocasa, "-1232356"); 
  
  
-            sqlComm.Parameters["PrevIncidenti"].Value = item.previncidenti; 
+            sqlComm.Parameters["PrevIncidenti"].Value = database.CheckNull(item.previncidenti, "-1232356"); 
  
  
-            sqlComm.Parameters["FavoleAltaVoce"].Value = item.favolealtavoce; 
+            sqlComm.Parameters["FavoleAltaVoce"].Value = database.CheckNull(item.favolealtavoce, "-1232356"); 
  
  
 

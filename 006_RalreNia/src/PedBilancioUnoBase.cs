@@ -155,8 +155,8 @@ public abstract class PedBilancioUnoBase
 	
 	/// <summary>
 	/// Overwrites every column of the row with this UID. UID appears only in the WHERE clause and
-	/// never changes. Returns false when no row matches. Values are assigned as they stand, without
-	/// CheckNull.
+	/// never changes. Returns false when no row matches. As in the insert, values go
+	/// through CheckNull.
 	/// </summary>
 	private bool modifica(dati_PedBilancioUno item)
 	{
@@ -197,38 +197,38 @@ public abstract class PedBilancioUnoBase
 		cmd.Parameters.Add("DormeSupino",SqlDbType.Int,4);
 		cmd.Parameters.Add("FumoCasa",SqlDbType.Int,4);
 
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataComp"].Value = item.datacomp;
-		cmd.Parameters["ConSpe"].Value = item.conspe;
-		cmd.Parameters["ConSpeNota"].Value = item.conspenota;
-		cmd.Parameters["Alimentazione"].Value = item.alimentazione;
-		cmd.Parameters["Peso"].Value = item.peso;
-		cmd.Parameters["PercPeso"].Value = item.percpeso;
-		cmd.Parameters["Lunghezza"].Value = item.lunghezza;
-		cmd.Parameters["PercLunghezza"].Value = item.perclunghezza;
-		cmd.Parameters["CircCranica"].Value = item.circcranica;
-		cmd.Parameters["PercCircCranica"].Value = item.perccirccranica;
-		cmd.Parameters["EsamOb"].Value = item.esamob;
-		cmd.Parameters["ElemRil"].Value = item.elemril;
-		cmd.Parameters["Ortolani"].Value = item.ortolani;
-		cmd.Parameters["Retina"].Value = item.retina;
-		cmd.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-		cmd.Parameters["SvilPsicMotNota"].Value = item.svilpsicmotnota;
-		cmd.Parameters["ReazioneRum"].Value = item.reazionerum;
-		cmd.Parameters["AutoTrasp"].Value = item.autotrasp;
-		cmd.Parameters["PromAllSeno"].Value = item.promallseno;
-		cmd.Parameters["IllCalVacc"].Value = item.illcalvacc;
-		cmd.Parameters["PosSonno"].Value = item.possonno;
-		cmd.Parameters["Conclusione"].Value = item.conclusione;
-		cmd.Parameters["ProblemiRilInt"].Value = item.problemirilint;
-		cmd.Parameters["ProblemiRilCro"].Value = item.problemirilcro;
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
+		cmd.Parameters["ConSpe"].Value = database.CheckNull(item.conspe, "-1232356");
+		cmd.Parameters["ConSpeNota"].Value = database.CheckNull(item.conspenota, "-1232356");
+		cmd.Parameters["Alimentazione"].Value = database.CheckNull(item.alimentazione, "-1232356");
+		cmd.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+		cmd.Parameters["PercPeso"].Value = database.CheckNull(item.percpeso, "-1232356");
+		cmd.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+		cmd.Parameters["PercLunghezza"].Value = database.CheckNull(item.perclunghezza, "-1232356");
+		cmd.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356");
+		cmd.Parameters["PercCircCranica"].Value = database.CheckNull(item.perccirccranica, "-1232356");
+		cmd.Parameters["EsamOb"].Value = database.CheckNull(item.esamob, "-1232356");
+		cmd.Parameters["ElemRil"].Value = database.CheckNull(item.elemril, "-1232356");
+		cmd.Parameters["Ortolani"].Value = database.CheckNull(item.ortolani, "-1232356");
+		cmd.Parameters["Retina"].Value = database.CheckNull(item.retina, "-1232356");
+		cmd.Parameters["SvilPsicMot"].Value = database.CheckNull(item.svilpsicmot, "-1232356");
+		cmd.Parameters["SvilPsicMotNota"].Value = database.CheckNull(item.svilpsicmotnota, "-1232356");
+		cmd.Parameters["ReazioneRum"].Value = database.CheckNull(item.reazionerum, "-1232356");
+		cmd.Parameters["AutoTrasp"].Value = database.CheckNull(item.autotrasp, "-1232356");
+		cmd.Parameters["PromAllSeno"].Value = database.CheckNull(item.promallseno, "-1232356");
+		cmd.Parameters["IllCalVacc"].Value = database.CheckNull(item.illcalvacc, "-1232356");
+		cmd.Parameters["PosSonno"].Value = database.CheckNull(item.possonno, "-1232356");
+		cmd.Parameters["Conclusione"].Value = database.CheckNull(item.conclusione, "-1232356");
+		cmd.Parameters["ProblemiRilInt"].Value = database.CheckNull(item.problemirilint, "-1232356");
+		cmd.Parameters["ProblemiRilCro"].Value = database.CheckNull(item.problemirilcro, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["TestUdito"].Value = item.testudito;
-		cmd.Parameters["SecondoLivello"].Value = item.secondolivello;
-		cmd.Parameters["AllattamentoRic"].Value = item.allattamentoric;
-		cmd.Parameters["DormeSupino"].Value = item.dormesupino;
-		cmd.Parameters["FumoCasa"].Value = item.fumocasa;
+		cmd.Parameters["TestUdito"].Value = database.CheckNull(item.testudito, "-1232356");
+		cmd.Parameters["SecondoLivello"].Value = database.CheckNull(item.secondolivello, "-1232356");
+		cmd.Parameters["AllattamentoRic"].Value = database.CheckNull(item.allattamentoric, "-1232356");
+		cmd.Parameters["DormeSupino"].Value = database.CheckNull(item.dormesupino, "-1232356");
+		cmd.Parameters["FumoCasa"].Value = database.CheckNull(item.fumocasa, "-1232356");
 
 		return database.Execute(ref cmd) != 0;
 	}

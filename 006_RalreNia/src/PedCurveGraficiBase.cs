@@ -93,8 +93,7 @@ using System.Data.SqlClient;
             cmd.Parameters.Add("Torace", SqlDbType.Float, 8);
             cmd.Parameters.Add("Pelvi", SqlDbType.Float, 8);
             
-            // Only the insert path passes values through database.CheckNull; modifica assigns them
-            // directly.
+            // The insert path passes values through database.CheckNull, as modifica does.
             cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
             cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
             cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
@@ -136,19 +135,19 @@ using System.Data.SqlClient;
             cmd.Parameters.Add("Torace", SqlDbType.Float, 8);
             cmd.Parameters.Add("Pelvi", SqlDbType.Float, 8);
 
-            cmd.Parameters["UID"].Value = item.uid;
-            cmd.Parameters["Codice"].Value = item.codice;
-            cmd.Parameters["Data"].Value = item.data;
-            cmd.Parameters["Lunghezza"].Value = item.lunghezza;
-            cmd.Parameters["Peso"].Value = item.peso;
-            cmd.Parameters["Cranica"].Value = item.cranica;
+            cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+            cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+            cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+            cmd.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+            cmd.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+            cmd.Parameters["Cranica"].Value = database.CheckNull(item.cranica, "-1232356");
             cmd.Parameters["USER_UPDATE"].Value =Global.CodiceMedicoLogin;
-            cmd.Parameters["BMI"].Value = item.bmi;
-            cmd.Parameters["Addome"].Value = item.addome;
-            cmd.Parameters["Tronco"].Value = item.tronco;
-            cmd.Parameters["Gamba"].Value = item.gamba;
-            cmd.Parameters["Torace"].Value = item.torace;
-            cmd.Parameters["Pelvi"].Value = item.pelvi;
+            cmd.Parameters["BMI"].Value = database.CheckNull(item.bmi, "-1232356");
+            cmd.Parameters["Addome"].Value = database.CheckNull(item.addome, "-1232356");
+            cmd.Parameters["Tronco"].Value = database.CheckNull(item.tronco, "-1232356");
+            cmd.Parameters["Gamba"].Value = database.CheckNull(item.gamba, "-1232356");
+            cmd.Parameters["Torace"].Value = database.CheckNull(item.torace, "-1232356");
+            cmd.Parameters["Pelvi"].Value = database.CheckNull(item.pelvi, "-1232356");
 
 			return database.Execute(ref cmd) != 0;
 		}

@@ -78,8 +78,7 @@ using System.Data.SqlClient;
             cmd.Parameters.Add("CodMed", SqlDbType.VarChar, 6);
             cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
             
-            // As in PedCurveGraficiBase, only the insert path passes values through
-            // database.CheckNull.
+            // As in modifica, values pass through database.CheckNull.
             cmd.Parameters["Nome"].Value = database.CheckNull(item.nome, "-1232356");
             cmd.Parameters["Testo"].Value = database.CheckNull(item.testo, "-1232356");
             cmd.Parameters["CodMed"].Value = database.CheckNull(item.codmed, "-1232356");
@@ -103,9 +102,9 @@ using System.Data.SqlClient;
             cmd.Parameters.Add("CodMed", SqlDbType.VarChar, 6);
             cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 
-            cmd.Parameters["Nome"].Value = item.nome;
-            cmd.Parameters["Testo"].Value = item.testo;
-            cmd.Parameters["CodMed"].Value = item.codmed;
+            cmd.Parameters["Nome"].Value = database.CheckNull(item.nome, "-1232356");
+            cmd.Parameters["Testo"].Value = database.CheckNull(item.testo, "-1232356");
+            cmd.Parameters["CodMed"].Value = database.CheckNull(item.codmed, "-1232356");
             cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
 			return database.Execute(ref cmd) != 0;

@@ -98,14 +98,14 @@ public abstract class PedPIPBase
 		cmd.Parameters.Add("Risultato", SqlDbType.VarChar, int.MaxValue);
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		cmd.Parameters.Add("DescrizioneDiagnosi", SqlDbType.VarChar, int.MaxValue);
-		cmd.Parameters["ID"].Value = item.id;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Descrizione"].Value = item.descrizione;
-		cmd.Parameters["Data"].Value = item.data;
-		cmd.Parameters["Prezzo"].Value = item.prezzo;
-		cmd.Parameters["Risultato"].Value = item.risultato;
+		cmd.Parameters["ID"].Value = database.CheckNull(item.id,"-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356");
+		cmd.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione,"-1232356");
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data,"-1232356");
+		cmd.Parameters["Prezzo"].Value = database.CheckNull(item.prezzo,"-1232356");
+		cmd.Parameters["Risultato"].Value = database.CheckNull(item.risultato,"-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["DescrizioneDiagnosi"].Value = item.descrizionediagnosi;
+		cmd.Parameters["DescrizioneDiagnosi"].Value = database.CheckNull(item.descrizionediagnosi,"-1232356");
 		return database.Execute(ref cmd) != 0;
 	}
 	private dati_PedPIP drToDataField(DataRow dr)

@@ -85,8 +85,7 @@ public abstract class PedPuberaleBase
 		cmd.Parameters.Add("MENARCA", SqlDbType.Int, 4);
 		cmd.Parameters.Add("NOTE", SqlDbType.VarChar, int.MaxValue);
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		// Here the values pass through database.CheckNull, while modifica assigns the item's
-		// values directly.
+		// Here the values pass through database.CheckNull, as in modifica.
 		cmd.Parameters["UID"].Value = database.CheckNull(item.uid,"-1232356");
 		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356");
 		cmd.Parameters["GMA1"].Value = database.CheckNull(item.gma1,"-1232356");
@@ -138,26 +137,26 @@ public abstract class PedPuberaleBase
 		cmd.Parameters.Add("MENARCA", SqlDbType.Int, 4);
 		cmd.Parameters.Add("NOTE", SqlDbType.VarChar, int.MaxValue);
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["GMA1"].Value = item.gma1;
-		cmd.Parameters["GMA2"].Value = item.gma2;
-		cmd.Parameters["GMA3"].Value = item.gma3;
-		cmd.Parameters["GMA4"].Value = item.gma4;
-		cmd.Parameters["GMM1"].Value = item.gmm1;
-		cmd.Parameters["GMM2"].Value = item.gmm2;
-		cmd.Parameters["GMM3"].Value = item.gmm3;
-		cmd.Parameters["GMM4"].Value = item.gmm4;
-		cmd.Parameters["PBA1"].Value = item.pba1;
-		cmd.Parameters["PBA2"].Value = item.pba2;
-		cmd.Parameters["PBA3"].Value = item.pba3;
-		cmd.Parameters["PBA4"].Value = item.pba4;
-		cmd.Parameters["PBM1"].Value = item.pbm1;
-		cmd.Parameters["PBM2"].Value = item.pbm2;
-		cmd.Parameters["PBM3"].Value = item.pbm3;
-		cmd.Parameters["PBM4"].Value = item.pbm4;
-		cmd.Parameters["MENARCA"].Value = item.menarca;
-		cmd.Parameters["NOTE"].Value = item.note;
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid,"-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356");
+		cmd.Parameters["GMA1"].Value = database.CheckNull(item.gma1,"-1232356");
+		cmd.Parameters["GMA2"].Value = database.CheckNull(item.gma2,"-1232356");
+		cmd.Parameters["GMA3"].Value = database.CheckNull(item.gma3,"-1232356");
+		cmd.Parameters["GMA4"].Value = database.CheckNull(item.gma4,"-1232356");
+		cmd.Parameters["GMM1"].Value = database.CheckNull(item.gmm1,"-1232356");
+		cmd.Parameters["GMM2"].Value = database.CheckNull(item.gmm2,"-1232356");
+		cmd.Parameters["GMM3"].Value = database.CheckNull(item.gmm3,"-1232356");
+		cmd.Parameters["GMM4"].Value = database.CheckNull(item.gmm4,"-1232356");
+		cmd.Parameters["PBA1"].Value = database.CheckNull(item.pba1,"-1232356");
+		cmd.Parameters["PBA2"].Value = database.CheckNull(item.pba2,"-1232356");
+		cmd.Parameters["PBA3"].Value = database.CheckNull(item.pba3,"-1232356");
+		cmd.Parameters["PBA4"].Value = database.CheckNull(item.pba4,"-1232356");
+		cmd.Parameters["PBM1"].Value = database.CheckNull(item.pbm1,"-1232356");
+		cmd.Parameters["PBM2"].Value = database.CheckNull(item.pbm2,"-1232356");
+		cmd.Parameters["PBM3"].Value = database.CheckNull(item.pbm3,"-1232356");
+		cmd.Parameters["PBM4"].Value = database.CheckNull(item.pbm4,"-1232356");
+		cmd.Parameters["MENARCA"].Value = database.CheckNull(item.menarca,"-1232356");
+		cmd.Parameters["NOTE"].Value = database.CheckNull(item.note,"-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return database.Execute(ref cmd) != 0;
 	}

@@ -147,26 +147,26 @@ public abstract class PedVisiteBase
 	    cmd.Parameters.Add("DiagnosiDue", SqlDbType.VarChar, 255);
 	    cmd.Parameters.Add("DiagnosiTre", SqlDbType.VarChar, 255);
 	    cmd.Parameters.Add("Ora", SqlDbType.VarChar, 10);
-	    // Values are assigned without CheckNull, unlike inserisci.
-	    cmd.Parameters["UID"].Value = item.uid;
-	    cmd.Parameters["Codice"].Value = item.codice;
-	    cmd.Parameters["Data"].Value = item.data;
-	    cmd.Parameters["Eta"].Value = item.eta;
-	    cmd.Parameters["Sintomi"].Value = item.sintomi;
-	    cmd.Parameters["Diagnosi"].Value = item.diagnosi;
-	    cmd.Parameters["Terapia"].Value = item.terapia;
-	    cmd.Parameters["Peso"].Value = item.peso;
-	    cmd.Parameters["Altezza"].Value = item.altezza;
-	    cmd.Parameters["CircCranica"].Value = item.circcranica;
-	    cmd.Parameters["BMI"].Value = item.bmi;
+	    // As in inserisci, values go through CheckNull.
+	    cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
+	    cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+	    cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+	    cmd.Parameters["Eta"].Value = database.CheckNull(item.eta, "-1232356");
+	    cmd.Parameters["Sintomi"].Value = database.CheckNull(item.sintomi, "-1232356");
+	    cmd.Parameters["Diagnosi"].Value = database.CheckNull(item.diagnosi, "-1232356");
+	    cmd.Parameters["Terapia"].Value = database.CheckNull(item.terapia, "-1232356");
+	    cmd.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+	    cmd.Parameters["Altezza"].Value = database.CheckNull(item.altezza, "-1232356");
+	    cmd.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356");
+	    cmd.Parameters["BMI"].Value = database.CheckNull(item.bmi, "-1232356");
 	    cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-	    cmd.Parameters["Anamnesi"].Value = item.anamnesi;
-	    cmd.Parameters["Obiettivo"].Value = item.obiettivo;
-	    cmd.Parameters["Conclusioni"].Value = item.conclusioni;
-	    cmd.Parameters["TipoVisita"].Value = item.tipovisita;
-	    cmd.Parameters["DiagnosiDue"].Value = item.diagnosidue;
-	    cmd.Parameters["DiagnosiTre"].Value = item.diagnositre;
-	    cmd.Parameters["Ora"].Value = item.ora;
+	    cmd.Parameters["Anamnesi"].Value = database.CheckNull(item.anamnesi, "-1232356");
+	    cmd.Parameters["Obiettivo"].Value = database.CheckNull(item.obiettivo, "-1232356");
+	    cmd.Parameters["Conclusioni"].Value = database.CheckNull(item.conclusioni, "-1232356");
+	    cmd.Parameters["TipoVisita"].Value = database.CheckNull(item.tipovisita, "-1232356");
+	    cmd.Parameters["DiagnosiDue"].Value = database.CheckNull(item.diagnosidue, "-1232356");
+	    cmd.Parameters["DiagnosiTre"].Value = database.CheckNull(item.diagnositre, "-1232356");
+	    cmd.Parameters["Ora"].Value = database.CheckNull(item.ora, "-1232356");
 
 	    return (database.Execute(ref cmd) != 0);
 	}

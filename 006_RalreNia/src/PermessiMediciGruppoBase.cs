@@ -87,10 +87,10 @@ public abstract class PermessiMediciGruppoBase
 		cmd.Parameters.Add("PermessiDati", SqlDbType.Bit, 2);
 		cmd.Parameters.Add("PermessiRicevuti", SqlDbType.Bit, 2);
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		cmd.Parameters["CodiceMedico"].Value = item.codicemedico;
-		cmd.Parameters["CodiceMedicoGruppo"].Value = item.codicemedicogruppo;
-		cmd.Parameters["PermessiDati"].Value = item.permessidati;
-		cmd.Parameters["PermessiRicevuti"].Value = item.permessiricevuti;
+		cmd.Parameters["CodiceMedico"].Value = database.CheckNull(item.codicemedico, "-1232356");
+		cmd.Parameters["CodiceMedicoGruppo"].Value = database.CheckNull(item.codicemedicogruppo, "-1232356");
+		cmd.Parameters["PermessiDati"].Value = database.CheckNull(item.permessidati, "-1232356");
+		cmd.Parameters["PermessiRicevuti"].Value = database.CheckNull(item.permessiricevuti, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		
 		return database.Execute(ref cmd) != 0;

@@ -100,16 +100,16 @@ public abstract class PiaTerDettBase
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		cmd.Parameters.Add("UM", SqlDbType.VarChar, 30);
 		cmd.Parameters.Add("Fabbisogno", SqlDbType.VarChar, 50);
-		cmd.Parameters["Pr"].Value = item.pr;
-		cmd.Parameters["PianoPr"].Value = item.pianopr;
-		cmd.Parameters["PianoMedPresc"].Value = item.pianomedpresc;
-		cmd.Parameters["IDPresidio"].Value = item.idpresidio;
-		cmd.Parameters["DescPresidio"].Value = item.descpresidio;
-		cmd.Parameters["QuantMax"].Value = item.quantmax;
-		cmd.Parameters["MedPresc"].Value = item.medpresc;
+		cmd.Parameters["Pr"].Value = database.CheckNull(item.pr, "-1232356");
+		cmd.Parameters["PianoPr"].Value = database.CheckNull(item.pianopr, "-1232356");
+		cmd.Parameters["PianoMedPresc"].Value = database.CheckNull(item.pianomedpresc, "-1232356");
+		cmd.Parameters["IDPresidio"].Value = database.CheckNull(item.idpresidio, "-1232356");
+		cmd.Parameters["DescPresidio"].Value = database.CheckNull(item.descpresidio, "-1232356");
+		cmd.Parameters["QuantMax"].Value = database.CheckNull(item.quantmax, "-1232356");
+		cmd.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["UM"].Value = item.um;
-		cmd.Parameters["Fabbisogno"].Value = item.fabbisogno;
+		cmd.Parameters["UM"].Value = database.CheckNull(item.um, "-1232356");
+		cmd.Parameters["Fabbisogno"].Value = database.CheckNull(item.fabbisogno, "-1232356");
 		
 		return database.Execute(ref cmd) != 0;
 		

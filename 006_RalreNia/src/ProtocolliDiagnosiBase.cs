@@ -83,7 +83,7 @@ public abstract class ProtocolliDiagnosiBase
 	///<param name="item">Item ProtocolliDiagnosi</param>
   private bool inserisci(dati_ProtocolliDiagnosi item)
     {
-		// Values pass through database.CheckNull only on insert. Keep the parameters and the SQL
+		// Values pass through database.CheckNull, as on update. Keep the parameters and the SQL
 		// column list in step.
 		System.Data.SqlClient.SqlCommand comando = new System.Data.SqlClient.SqlCommand(@"insert into [ProtocolliDiagnosi] ([UID], [CodiceDiagnosi], [Descrizione], [CodiceDiagnosiAssociata], [TIME_UPDATE], [USER_UPDATE], [TIME_SINC])
 				  VALUES (@UID, @CodiceDiagnosi, @Descrizione, @CodiceDiagnosiAssociata, GETDATE(), @USER_UPDATE, GETDATE())");
@@ -124,10 +124,10 @@ public abstract class ProtocolliDiagnosiBase
 		comando.Parameters.Add("CodiceDiagnosiAssociata", System.Data.SqlDbType.VarChar, 10);
 		comando.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 		// Valori Parametri
-		comando.Parameters["UID"].Value = item.uid; 
-		comando.Parameters["CodiceDiagnosi"].Value = item.codicediagnosi; 
-		comando.Parameters["Descrizione"].Value = item.descrizione; 
-		comando.Parameters["CodiceDiagnosiAssociata"].Value = item.codicediagnosiassociata; 
+		comando.Parameters["UID"].Value = database.CheckNull(item.uid,"-1232356"); 
+		comando.Parameters["CodiceDiagnosi"].Value = database.CheckNull(item.codicediagnosi,"-1232356"); 
+		comando.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione,"-1232356"); 
+		comando.Parameters["CodiceDiagnosiAssociata"].Value = database.CheckNull(item.codicediagnosiassociata,"-1232356"); 
         comando.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         
 		return (database.Execute(ref comando) != 0);

@@ -146,14 +146,14 @@ public abstract class RefertiBase
 		comando.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 		comando.Parameters.Add("Esito", System.Data.SqlDbType.VarChar, 1);
 		// Valori Parametri
-		comando.Parameters["Codice"].Value = item.codice; 
-		comando.Parameters["DataReg"].Value = item.datareg; 
-		comando.Parameters["DataEff"].Value = item.dataeff; 
-		comando.Parameters["Ospedale"].Value = item.ospedale; 
-		comando.Parameters["Referto"].Value = item.referto; 
-		comando.Parameters["MedPresc"].Value = item.medpresc; 
+		comando.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356"); 
+		comando.Parameters["DataReg"].Value = database.CheckNull(item.datareg,"-1232356"); 
+		comando.Parameters["DataEff"].Value = database.CheckNull(item.dataeff,"-1232356"); 
+		comando.Parameters["Ospedale"].Value = database.CheckNull(item.ospedale,"-1232356"); 
+		comando.Parameters["Referto"].Value = database.CheckNull(item.referto,"-1232356"); 
+		comando.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc,"-1232356"); 
         comando.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		comando.Parameters["Esito"].Value = item.esito; 
+		comando.Parameters["Esito"].Value = database.CheckNull(item.esito,"-1232356"); 
         
 		return (database.Execute(ref comando) != 0);
     }

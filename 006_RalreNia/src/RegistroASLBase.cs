@@ -103,8 +103,8 @@ public abstract class RegistroASLBase
 	///<param name="item">Item RegistroASL</param>
   private bool inserisci(dati_RegistroASL item)
     {
-		// All three key parts come from the item. Values go through database.CheckNull here only,
-		// so keep them in step with the SQL column list.
+		// All three key parts come from the item. Values go through database.CheckNull, as on
+		// update, so keep them in step with the SQL column list.
 		System.Data.SqlClient.SqlCommand comando = new System.Data.SqlClient.SqlCommand(@"insert into [RegistroASL] ([Codice], [CodFarm], [DataInizio], [DataFine], [QuantMax], [QuantPresc], [Protocollo], [TIME_UPDATE], [USER_UPDATE], [Ente], [TIME_SINC])
 				  VALUES (@Codice, @CodFarm, @DataInizio, @DataFine, @QuantMax, @QuantPresc, @Protocollo, GETDATE(), @USER_UPDATE, @Ente, GETDATE())");
 		// Parametri
@@ -156,15 +156,15 @@ public abstract class RegistroASLBase
 		comando.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 		comando.Parameters.Add("Ente", System.Data.SqlDbType.VarChar, 100);
 		// Valori Parametri
-		comando.Parameters["Codice"].Value = item.codice; 
-		comando.Parameters["CodFarm"].Value = item.codfarm; 
-		comando.Parameters["DataInizio"].Value = item.datainizio; 
-		comando.Parameters["DataFine"].Value = item.datafine; 
-		comando.Parameters["QuantMax"].Value = item.quantmax; 
-		comando.Parameters["QuantPresc"].Value = item.quantpresc; 
-		comando.Parameters["Protocollo"].Value = item.protocollo; 
+		comando.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356"); 
+		comando.Parameters["CodFarm"].Value = database.CheckNull(item.codfarm,"-1232356"); 
+		comando.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio,"-1232356"); 
+		comando.Parameters["DataFine"].Value = database.CheckNull(item.datafine,"-1232356"); 
+		comando.Parameters["QuantMax"].Value = database.CheckNull(item.quantmax,"-1232356"); 
+		comando.Parameters["QuantPresc"].Value = database.CheckNull(item.quantpresc,"-1232356"); 
+		comando.Parameters["Protocollo"].Value = database.CheckNull(item.protocollo,"-1232356"); 
         comando.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		comando.Parameters["Ente"].Value = item.ente; 
+		comando.Parameters["Ente"].Value = database.CheckNull(item.ente,"-1232356"); 
         
 		return (database.Execute(ref comando) != 0);
     }

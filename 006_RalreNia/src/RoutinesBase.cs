@@ -100,8 +100,8 @@ public abstract class RoutinesBase
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		
 		
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Descrizione"].Value = item.descrizione;
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid,"-1232356");
+		cmd.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione,"-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
         return (database.Execute(ref cmd) != 0);

@@ -87,11 +87,11 @@ public abstract class RubricaBase
 		sql.Parameters.Add("Indirizzo", SqlDbType.VarChar, 255);
 		sql.Parameters.Add("Tel", SqlDbType.VarChar, 50);
 		sql.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		sql.Parameters["UID"].Value = item.uid;
-		sql.Parameters["Nome"].Value = item.nome;
-		sql.Parameters["Cognome"].Value = item.cognome;
-		sql.Parameters["Indirizzo"].Value = item.indirizzo;
-		sql.Parameters["Tel"].Value = item.tel;
+		sql.Parameters["UID"].Value = database.CheckNull( item.uid, "-1232356");
+		sql.Parameters["Nome"].Value = database.CheckNull( item.nome, "-1232356");
+		sql.Parameters["Cognome"].Value = database.CheckNull( item.cognome, "-1232356");
+		sql.Parameters["Indirizzo"].Value = database.CheckNull( item.indirizzo, "-1232356");
+		sql.Parameters["Tel"].Value = database.CheckNull( item.tel, "-1232356");
 		sql.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			if (database.Execute(ref sql) != 0) 
 			{

@@ -83,9 +83,9 @@ public abstract class ScadenzeBase
 		sql.Parameters.Add("MedPresc", SqlDbType.VarChar, 6);
 		sql.Parameters.Add("DataScadenza", SqlDbType.DateTime, 16);
 		sql.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-		sql.Parameters["Pr"].Value = item.pr;
-		sql.Parameters["MedPresc"].Value = item.medpresc;
-		sql.Parameters["DataScadenza"].Value = item.datascadenza;
+		sql.Parameters["Pr"].Value = database.CheckNull( item.pr, "-1232356");
+		sql.Parameters["MedPresc"].Value = database.CheckNull( item.medpresc, "-1232356");
+		sql.Parameters["DataScadenza"].Value = database.CheckNull( item.datascadenza, "-1232356");
 		sql.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			if (database.Execute(ref sql) != 0) 
 			{

@@ -117,16 +117,16 @@ public abstract class SchedaDiabeticaArruolatiBase
 		sql.Parameters.Add("AnnoArruolamento", SqlDbType.Int, 4);
 		sql.Parameters.Add("MeseDisarruolamento", SqlDbType.Int, 4);
 		sql.Parameters.Add("AnnoDisarruolamento", SqlDbType.Int, 4);
-		sql.Parameters["Codice"].Value = item.codice;
-		sql.Parameters["CF"].Value = item.cf;
-		sql.Parameters["Indicatore"].Value = item.indicatore;
-		sql.Parameters["Complicanze"].Value = item.complicanze;
-		sql.Parameters["Arruolato"].Value = item.arruolato;
+		sql.Parameters["Codice"].Value = database.CheckNull( item.codice, "-1232356");
+		sql.Parameters["CF"].Value = database.CheckNull( item.cf, "-1232356");
+		sql.Parameters["Indicatore"].Value = database.CheckNull( item.indicatore, "-1232356");
+		sql.Parameters["Complicanze"].Value = database.CheckNull( item.complicanze, "-1232356");
+		sql.Parameters["Arruolato"].Value = database.CheckNull( item.arruolato, "-1232356");
 		sql.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		sql.Parameters["MeseArruolamento"].Value = item.mesearruolamento;
-		sql.Parameters["AnnoArruolamento"].Value = item.annoarruolamento;
-		sql.Parameters["MeseDisarruolamento"].Value = item.mesedisarruolamento;
-		sql.Parameters["AnnoDisarruolamento"].Value = item.annodisarruolamento;
+		sql.Parameters["MeseArruolamento"].Value = database.CheckNull( item.mesearruolamento, "-1232356");
+		sql.Parameters["AnnoArruolamento"].Value = database.CheckNull( item.annoarruolamento, "-1232356");
+		sql.Parameters["MeseDisarruolamento"].Value = database.CheckNull( item.mesedisarruolamento, "-1232356");
+		sql.Parameters["AnnoDisarruolamento"].Value = database.CheckNull( item.annodisarruolamento, "-1232356");
 			if (database.Execute(ref sql) != 0) 
 			{
 				return true;

@@ -152,17 +152,17 @@ public abstract class SchedaFragilitaFunzionaleBase
 		cmd.Parameters.Add("UtilizzoGabinetto", System.Data.SqlDbType.Int, 4);
 		cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 		cmd.Parameters.Add("CF", System.Data.SqlDbType.VarChar, 16);
-		cmd.Parameters["Codice"].Value = (item.codice);
-		cmd.Parameters["Anno"].Value = (item.anno);
-		cmd.Parameters["Alimentazione"].Value = (item.alimentazione);
-		cmd.Parameters["BagnoDoccia"].Value = (item.bagnodoccia);
-		cmd.Parameters["IgienePersonale"].Value = (item.igienepersonale);
-		cmd.Parameters["Abbigliamento"].Value = (item.abbigliamento);
-		cmd.Parameters["ContinenzaIntestinale"].Value = (item.continenzaintestinale);
-		cmd.Parameters["ContinenzaUrinaria"].Value = (item.continenzaurinaria);
-		cmd.Parameters["UtilizzoGabinetto"].Value = (item.utilizzogabinetto);
+		cmd.Parameters["Codice"].Value = (database.CheckNull(item.codice, "-1232356"));
+		cmd.Parameters["Anno"].Value = (database.CheckNull(item.anno, "-1232356"));
+		cmd.Parameters["Alimentazione"].Value = (database.CheckNull(item.alimentazione, "-1232356"));
+		cmd.Parameters["BagnoDoccia"].Value = (database.CheckNull(item.bagnodoccia, "-1232356"));
+		cmd.Parameters["IgienePersonale"].Value = (database.CheckNull(item.igienepersonale, "-1232356"));
+		cmd.Parameters["Abbigliamento"].Value = (database.CheckNull(item.abbigliamento, "-1232356"));
+		cmd.Parameters["ContinenzaIntestinale"].Value = (database.CheckNull(item.continenzaintestinale, "-1232356"));
+		cmd.Parameters["ContinenzaUrinaria"].Value = (database.CheckNull(item.continenzaurinaria, "-1232356"));
+		cmd.Parameters["UtilizzoGabinetto"].Value = (database.CheckNull(item.utilizzogabinetto, "-1232356"));
 		cmd.Parameters["USER_UPDATE"].Value = (Global.CodiceMedicoLogin);
-		cmd.Parameters["CF"].Value = (item.cf);
+		cmd.Parameters["CF"].Value = (database.CheckNull(item.cf, "-1232356"));
 		return (database.Execute(ref cmd) != 0);
 	}
 

@@ -135,14 +135,14 @@ public abstract class SchedaFragilitaMobilitaBase
 		cmd.Parameters.Add("Scale", System.Data.SqlDbType.Int, 4);
 		cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 		cmd.Parameters.Add("CF", System.Data.SqlDbType.VarChar, 16);
-		cmd.Parameters["Codice"].Value = (item.codice);
-		cmd.Parameters["Anno"].Value = (item.anno);
-		cmd.Parameters["Trasferimento"].Value = (item.trasferimento);
-		cmd.Parameters["Deambulazione"].Value = (item.deambulazione);
-		cmd.Parameters["Carrozzina"].Value = (item.carrozzina);
-		cmd.Parameters["Scale"].Value = (item.scale);
+		cmd.Parameters["Codice"].Value = (database.CheckNull(item.codice, "-1232356"));
+		cmd.Parameters["Anno"].Value = (database.CheckNull(item.anno, "-1232356"));
+		cmd.Parameters["Trasferimento"].Value = (database.CheckNull(item.trasferimento, "-1232356"));
+		cmd.Parameters["Deambulazione"].Value = (database.CheckNull(item.deambulazione, "-1232356"));
+		cmd.Parameters["Carrozzina"].Value = (database.CheckNull(item.carrozzina, "-1232356"));
+		cmd.Parameters["Scale"].Value = (database.CheckNull(item.scale, "-1232356"));
 		cmd.Parameters["USER_UPDATE"].Value = (Global.CodiceMedicoLogin);
-		cmd.Parameters["CF"].Value = (item.cf);
+		cmd.Parameters["CF"].Value = (database.CheckNull(item.cf, "-1232356"));
 		return (database.Execute(ref cmd) != 0);
 	}
 

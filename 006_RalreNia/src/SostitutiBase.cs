@@ -74,14 +74,14 @@ public abstract class SostitutiBase
 			cmd.Parameters.Add("Password", SqlDbType.VarChar, 50);
 			cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 			cmd.Parameters.Add("TipoSostituto", SqlDbType.VarChar, 6);
-			cmd.Parameters["CF"].Value = item.cf;
-			cmd.Parameters["MedPresc"].Value = item.medpresc;
-			cmd.Parameters["Cognome"].Value = item.cognome;
-			cmd.Parameters["Nome"].Value = item.nome;
-			cmd.Parameters["NumOrdine"].Value = item.numordine;
-			cmd.Parameters["Password"].Value = item.password;
+			cmd.Parameters["CF"].Value = database.CheckNull(item.cf, "-1232356");
+			cmd.Parameters["MedPresc"].Value = database.CheckNull(item.medpresc, "-1232356");
+			cmd.Parameters["Cognome"].Value = database.CheckNull(item.cognome, "-1232356");
+			cmd.Parameters["Nome"].Value = database.CheckNull(item.nome, "-1232356");
+			cmd.Parameters["NumOrdine"].Value = database.CheckNull(item.numordine, "-1232356");
+			cmd.Parameters["Password"].Value = database.CheckNull(item.password, "-1232356");
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-			cmd.Parameters["TipoSostituto"].Value = item.tiposostituto;
+			cmd.Parameters["TipoSostituto"].Value = database.CheckNull(item.tiposostituto, "-1232356");
 			return (database.Execute(ref cmd) != 0);
 		}
 		private dati_Sostituti drToDataField(DataRow dr)

@@ -120,13 +120,13 @@ public abstract class TabPatBase
 		cmd.Parameters.Add("USER_UPDATE",SqlDbType.VarChar, 6);
 		cmd.Parameters.Add("GradoParentela",SqlDbType.VarChar, 255);
 		
-        cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Data"].Value = item.data;
-		cmd.Parameters["Pat"].Value = item.pat;
-		cmd.Parameters["cont"].Value = item.cont;
-		cmd.Parameters["Nota"].Value = item.nota;
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+		cmd.Parameters["Pat"].Value = database.CheckNull(item.pat, "-1232356");
+		cmd.Parameters["cont"].Value = database.CheckNull(item.cont, "-1232356");
+		cmd.Parameters["Nota"].Value = database.CheckNull(item.nota, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["GradoParentela"].Value = item.gradoparentela;
+		cmd.Parameters["GradoParentela"].Value = database.CheckNull(item.gradoparentela, "-1232356");
 		
         return database.Execute(ref cmd) != 0;
     }

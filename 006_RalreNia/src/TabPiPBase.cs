@@ -133,15 +133,15 @@ public abstract class TabPiPBase
 		cmd.Parameters.Add("FlagStampa",SqlDbType.Bit, 2);
 		cmd.Parameters.Add("USER_UPDATE",SqlDbType.VarChar, 6);
 		
-        cmd.Parameters["ID"].Value = item.id;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["descrizione"].Value = item.descrizione;
-		cmd.Parameters["data"].Value = item.data;
-		cmd.Parameters["quantita"].Value = item.quantita;
-		cmd.Parameters["Prezzo"].Value = item.prezzo;
-		cmd.Parameters["autorizzazione"].Value = item.autorizzazione;
-		cmd.Parameters["Costo"].Value = item.costo;
-		cmd.Parameters["FlagStampa"].Value = item.flagstampa;
+        cmd.Parameters["ID"].Value = database.CheckNull(item.id, "-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
+		cmd.Parameters["data"].Value = database.CheckNull(item.data, "-1232356");
+		cmd.Parameters["quantita"].Value = database.CheckNull(item.quantita, "-1232356");
+		cmd.Parameters["Prezzo"].Value = database.CheckNull(item.prezzo, "-1232356");
+		cmd.Parameters["autorizzazione"].Value = database.CheckNull(item.autorizzazione, "-1232356");
+		cmd.Parameters["Costo"].Value = database.CheckNull(item.costo, "-1232356");
+		cmd.Parameters["FlagStampa"].Value = database.CheckNull(item.flagstampa, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		
         return database.Execute(ref cmd) != 0;

@@ -105,10 +105,10 @@ public abstract class TunnerBase
         cmd.Parameters.Add( "AltezzaMadre", SqlDbType.Float, 8);
         cmd.Parameters.Add( "USER_UPDATE", SqlDbType.VarChar, 6);
 
-		cmd.Parameters["Codice"].Value = item.codice;
-        cmd.Parameters["FF"].Value = item.ff;
-        cmd.Parameters["AltezzaPadre"].Value = item.altezzapadre;
-        cmd.Parameters["AltezzaMadre"].Value = item.altezzamadre;
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        cmd.Parameters["FF"].Value = database.CheckNull(item.ff, "-1232356");
+        cmd.Parameters["AltezzaPadre"].Value = database.CheckNull(item.altezzapadre, "-1232356");
+        cmd.Parameters["AltezzaMadre"].Value = database.CheckNull(item.altezzamadre, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         return (database.Execute(ref cmd) != 0);	
     }

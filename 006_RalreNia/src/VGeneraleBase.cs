@@ -117,12 +117,12 @@ public abstract class VGeneraleBase
         comm.Parameters.Add("Tipo", SqlDbType.VarChar, 10);
 
 
-        comm.Parameters["Codice"].Value = item.codice;
-        comm.Parameters["Data"].Value = item.data;
-        comm.Parameters["Descr"].Value = item.descr;
-        comm.Parameters["Prog"].Value = item.prog;
+        comm.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        comm.Parameters["Data"].Value = database.CheckNull(item.data, "-1232356");
+        comm.Parameters["Descr"].Value = database.CheckNull(item.descr, "-1232356");
+        comm.Parameters["Prog"].Value = database.CheckNull(item.prog, "-1232356");
         comm.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-        comm.Parameters["Tipo"].Value = item.tipo;
+        comm.Parameters["Tipo"].Value = database.CheckNull(item.tipo, "-1232356");
 
 
 

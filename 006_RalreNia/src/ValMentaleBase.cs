@@ -153,22 +153,22 @@ public abstract class ValMentaleBase
         comm.Parameters.Add("Anno", SqlDbType.Int, 4);
 
 
-        comm.Parameters["Codice"].Value = item.codice;
-        comm.Parameters["1"].Value = item.field1;
-        comm.Parameters["2"].Value = item.field2;
-        comm.Parameters["3"].Value = item.field3;
-        comm.Parameters["4"].Value = item.field4;
-        comm.Parameters["5"].Value = item.field5;
-        comm.Parameters["6"].Value = item.field6;
-        comm.Parameters["7"].Value = item.field7;
-        comm.Parameters["8"].Value = item.field8;
-        comm.Parameters["9"].Value = item.field9;
-        comm.Parameters["10"].Value = item.field10;
-        comm.Parameters["11"].Value = item.field11;
-        comm.Parameters["12"].Value = item.field12;
-        comm.Parameters["Valutazione"].Value = item.valutazione;
+        comm.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+        comm.Parameters["1"].Value = database.CheckNull(item.field1, "-1232356");
+        comm.Parameters["2"].Value = database.CheckNull(item.field2, "-1232356");
+        comm.Parameters["3"].Value = database.CheckNull(item.field3, "-1232356");
+        comm.Parameters["4"].Value = database.CheckNull(item.field4, "-1232356");
+        comm.Parameters["5"].Value = database.CheckNull(item.field5, "-1232356");
+        comm.Parameters["6"].Value = database.CheckNull(item.field6, "-1232356");
+        comm.Parameters["7"].Value = database.CheckNull(item.field7, "-1232356");
+        comm.Parameters["8"].Value = database.CheckNull(item.field8, "-1232356");
+        comm.Parameters["9"].Value = database.CheckNull(item.field9, "-1232356");
+        comm.Parameters["10"].Value = database.CheckNull(item.field10, "-1232356");
+        comm.Parameters["11"].Value = database.CheckNull(item.field11, "-1232356");
+        comm.Parameters["12"].Value = database.CheckNull(item.field12, "-1232356");
+        comm.Parameters["Valutazione"].Value = database.CheckNull(item.valutazione, "-1232356");
         comm.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-        comm.Parameters["Anno"].Value = item.anno;
+        comm.Parameters["Anno"].Value = database.CheckNull(item.anno, "-1232356");
 
 
 

@@ -135,15 +135,15 @@ public abstract class RiassuntoBase
 		cmd.Parameters.Add("Anno", SqlDbType.Int, 4);
 		
 		
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Sintesi"].Value = item.sintesi;
-		cmd.Parameters["SituazioneA"].Value = item.situazionea;
-		cmd.Parameters["SituazioneF"].Value = item.situazionef;
-		cmd.Parameters["SituazioneS"].Value = item.situaziones;
-		cmd.Parameters["SituazioneE"].Value = item.situazionee;
-		cmd.Parameters["Indicazione"].Value = item.indicazione;
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356");
+		cmd.Parameters["Sintesi"].Value = database.CheckNull(item.sintesi,"-1232356");
+		cmd.Parameters["SituazioneA"].Value = database.CheckNull(item.situazionea,"-1232356");
+		cmd.Parameters["SituazioneF"].Value = database.CheckNull(item.situazionef,"-1232356");
+		cmd.Parameters["SituazioneS"].Value = database.CheckNull(item.situaziones,"-1232356");
+		cmd.Parameters["SituazioneE"].Value = database.CheckNull(item.situazionee,"-1232356");
+		cmd.Parameters["Indicazione"].Value = database.CheckNull(item.indicazione,"-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["Anno"].Value = item.anno;
+		cmd.Parameters["Anno"].Value = database.CheckNull(item.anno,"-1232356");
 
         return (database.Execute(ref cmd) != 0);
     }

@@ -124,12 +124,12 @@ public abstract class RipetiPrescBase
 		cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 		
 		
-		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Pr"].Value = item.pr;
-		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["Data"].Value = item.data;
-		cmd.Parameters["TipoPresc"].Value = item.tipopresc;
-		cmd.Parameters["DataScad"].Value = item.datascad;
+		cmd.Parameters["UID"].Value = database.CheckNull(item.uid,"-1232356");
+		cmd.Parameters["Pr"].Value = database.CheckNull(item.pr,"-1232356");
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice,"-1232356");
+		cmd.Parameters["Data"].Value = database.CheckNull(item.data,"-1232356");
+		cmd.Parameters["TipoPresc"].Value = database.CheckNull(item.tipopresc,"-1232356");
+		cmd.Parameters["DataScad"].Value = database.CheckNull(item.datascad,"-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
         return (database.Execute(ref cmd) != 0);

@@ -140,8 +140,8 @@ namespace RalreNia {
 
 		/// <summary>
 		/// Anno and CF select the row and are never changed here. Codice is overwritten, so saving
-		/// with a different codice moves the sheet under it. Values are assigned directly, not
-		/// through CheckNull as in inserisci.
+		/// with a different codice moves the sheet under it. As in inserisci, values go
+		/// through CheckNull.
 		/// </summary>
 		private bool modifica(dati_SchedaFragilitaCognitiva item) {
 			SqlCommand cmd = new SqlCommand(@"update [SchedaFragilitaCognitiva] SET 
@@ -161,20 +161,20 @@ namespace RalreNia {
 			cmd.Parameters.Add("S10", SqlDbType.Int, 4);
 			cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 			cmd.Parameters.Add("CF", SqlDbType.VarChar, 16);
-			cmd.Parameters["Codice"].Value = item.codice;
-			cmd.Parameters["Anno"].Value = item.anno;
-			cmd.Parameters["S1"].Value = item.s1;
-			cmd.Parameters["S2"].Value = item.s2;
-			cmd.Parameters["S3"].Value = item.s3;
-			cmd.Parameters["S4"].Value = item.s4;
-			cmd.Parameters["S5"].Value = item.s5;
-			cmd.Parameters["S6"].Value = item.s6;
-			cmd.Parameters["S7"].Value = item.s7;
-			cmd.Parameters["S8"].Value = item.s8;
-			cmd.Parameters["S9"].Value = item.s9;
-			cmd.Parameters["S10"].Value = item.s10;
+			cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+			cmd.Parameters["Anno"].Value = database.CheckNull(item.anno, "-1232356");
+			cmd.Parameters["S1"].Value = database.CheckNull(item.s1, "-1232356");
+			cmd.Parameters["S2"].Value = database.CheckNull(item.s2, "-1232356");
+			cmd.Parameters["S3"].Value = database.CheckNull(item.s3, "-1232356");
+			cmd.Parameters["S4"].Value = database.CheckNull(item.s4, "-1232356");
+			cmd.Parameters["S5"].Value = database.CheckNull(item.s5, "-1232356");
+			cmd.Parameters["S6"].Value = database.CheckNull(item.s6, "-1232356");
+			cmd.Parameters["S7"].Value = database.CheckNull(item.s7, "-1232356");
+			cmd.Parameters["S8"].Value = database.CheckNull(item.s8, "-1232356");
+			cmd.Parameters["S9"].Value = database.CheckNull(item.s9, "-1232356");
+			cmd.Parameters["S10"].Value = database.CheckNull(item.s10, "-1232356");
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-			cmd.Parameters["CF"].Value = item.cf;
+			cmd.Parameters["CF"].Value = database.CheckNull(item.cf, "-1232356");
 			return database.Execute(ref cmd) != 0;
 		}
 

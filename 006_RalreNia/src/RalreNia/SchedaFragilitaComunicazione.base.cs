@@ -134,8 +134,8 @@ namespace RalreNia {
 
 		/// <summary>
 		/// Rewrites Codice and every rating and flag of the row with this Anno and CF. Those two
-		/// only select the row and are never changed. Values are set directly, not through
-		/// CheckNull as in inserisci.
+		/// only select the row and are never changed. As in inserisci, values go through
+		/// CheckNull.
 		/// </summary>
 		private bool modifica(dati_SchedaFragilitaComunicazione item) {
 			SqlCommand cmd = new SqlCommand(@"update [SchedaFragilitaComunicazione] SET 
@@ -153,18 +153,18 @@ namespace RalreNia {
 			cmd.Parameters.Add("Vista", SqlDbType.Int, 4);
 			cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
 			cmd.Parameters.Add("CF", SqlDbType.VarChar, 16);
-			cmd.Parameters["Codice"].Value = item.codice;
-			cmd.Parameters["Anno"].Value = item.anno;
-			cmd.Parameters["AssistenzaInfermieristica"].Value = item.assistenzainfermieristica;
-			cmd.Parameters["CondizioniSociali"].Value = item.condizionisociali;
-			cmd.Parameters["PericoloFugaAggressivo"].Value = item.pericolofugaaggressivo;
-			cmd.Parameters["SoggettoNecessitaAssistenza"].Value = item.soggettonecessitaassistenza;
-			cmd.Parameters["LinguaggioComprensione"].Value = item.linguaggiocomprensione;
-			cmd.Parameters["LinguaggioProduzione"].Value = item.linguaggioproduzione;
-			cmd.Parameters["Udito"].Value = item.udito;
-			cmd.Parameters["Vista"].Value = item.vista;
+			cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+			cmd.Parameters["Anno"].Value = database.CheckNull(item.anno, "-1232356");
+			cmd.Parameters["AssistenzaInfermieristica"].Value = database.CheckNull(item.assistenzainfermieristica, "-1232356");
+			cmd.Parameters["CondizioniSociali"].Value = database.CheckNull(item.condizionisociali, "-1232356");
+			cmd.Parameters["PericoloFugaAggressivo"].Value = database.CheckNull(item.pericolofugaaggressivo, "-1232356");
+			cmd.Parameters["SoggettoNecessitaAssistenza"].Value = database.CheckNull(item.soggettonecessitaassistenza, "-1232356");
+			cmd.Parameters["LinguaggioComprensione"].Value = database.CheckNull(item.linguaggiocomprensione, "-1232356");
+			cmd.Parameters["LinguaggioProduzione"].Value = database.CheckNull(item.linguaggioproduzione, "-1232356");
+			cmd.Parameters["Udito"].Value = database.CheckNull(item.udito, "-1232356");
+			cmd.Parameters["Vista"].Value = database.CheckNull(item.vista, "-1232356");
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-			cmd.Parameters["CF"].Value = item.cf;
+			cmd.Parameters["CF"].Value = database.CheckNull(item.cf, "-1232356");
 			return database.Execute(ref cmd) != 0;
 		}
 
