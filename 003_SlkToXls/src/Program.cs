@@ -102,14 +102,14 @@ namespace SlkToXls
             //Record di cella?
             if (fields[0] == "C")
             {
-                char stringa1;
+                char tipoCampo;
                 string outDataParameterString;
 
                 for (int i = 1; i < fields.Length; i++)
                 {
-                    stringa1 = char.Parse(fields[i].Substring(0, 1));
+                    tipoCampo = char.Parse(fields[i].Substring(0, 1));
 
-                    switch (stringa1)
+                    switch (tipoCampo)
                     {
                         case 'X':
                             // SYLK counts from 1, so X1 becomes column 0 after the decrement
