@@ -37,7 +37,7 @@ namespace SlkToXls
 
         private static void processFile(string inputFileName, string outputFileName)
         {
-            Workbook excel = new Workbook(); ;
+            Workbook excel = new Workbook();
             Worksheet sheet = new Worksheet("Foglio 1");
 
             // Any exception, such as a non-numeric K value, ends the whole conversion with the
