@@ -1507,7 +1507,6 @@ namespace PridaLix
             ServiceReference3.prestazioniPrescritte prestPresc = new ServiceReference3.prestazioniPrescritte();
             foreach (prescrizione_generica presc in farmaci_prescritti)
             {
-                ServiceReference3.prestazioniPrescritte tPresc3 = prestPresc;
                 ServiceReference3.prestazionePrescritta val = new ServiceReference3.prestazionePrescritta
                 {
                     // in caso di farmaco con indicazione equivalente," metto null come codice per non innescare i controlli sulle note AIFA sul codice farmaco
@@ -1517,7 +1516,7 @@ namespace PridaLix
                     codGruppoEquivalenza = presc.codice_equivalente,
                     notaCUF = presc.codice_nota
                 };
-                tPresc3.Add(val);
+                prestPresc.Add(val);
             }
             return prestPresc;
         }
@@ -1527,7 +1526,6 @@ namespace PridaLix
             ServiceReference3.prestazioniPrescritte prestPresc = new ServiceReference3.prestazioniPrescritte();
             foreach (prescrizione_generica presc in prestazioni_prescritte)
             {
-                ServiceReference3.prestazioniPrescritte tPresc3 = prestPresc;
                 ServiceReference3.prestazionePrescritta val = new ServiceReference3.prestazionePrescritta
                 {
                     codPrestazione = presc.codice,
@@ -1535,7 +1533,7 @@ namespace PridaLix
                     codCatalogoPrescr = presc.codice_catalogo,
                     tipoAccesso = presc.tipo_accesso
                 };
-                tPresc3.Add(val);
+                prestPresc.Add(val);
             }
             return prestPresc;
         }
