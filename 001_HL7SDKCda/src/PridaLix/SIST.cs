@@ -1003,7 +1003,7 @@ namespace PridaLix
 
                         //ora invio tutto
 
-                        string iup_offline = null, protocollo_SAC = null;
+                        string iup = null, protocollo_SAC = null;
                         if (online)
                         {
                             OnLogEvent(new MyEventArgs("Chiamata al servizio chkPrescrizione per CF:" + cf_medico, null, null));
@@ -1039,7 +1039,7 @@ namespace PridaLix
                             //Salvataggio prescrizione
                             if (online)
                             {
-                                iup_offline = last_check_response.IUP;
+                                iup = last_check_response.IUP;
                                 protocollo_SAC = last_check_response.codAutenticazione;
                             }
                             else //offline
@@ -1047,13 +1047,13 @@ namespace PridaLix
                                 // Offline recipes get a locally built IUP and no SAC protocol, so
                                 // the CDA is issued with the "Regione Telbelia" instance instead of
                                 // "MEF".
-                                iup_offline = generaIUPOffline(cod_regionale);
+                                iup = generaIUPOffline(cod_regionale);
                                 protocollo_SAC = null;
                             }
 
                             // The IUP is saved locally before the CDA is built and signed. A later
                             // signing failure therefore leaves the recipe numbered but not queued.
-                            prescrizioni.setNREandProtocolloSAC(cf_paziente, codice.Replace("'", "").Trim(), iup_offline, protocollo_SAC);
+                            prescrizioni.setNREandProtocolloSAC(cf_paziente, codice.Replace("'", "").Trim(), iup, protocollo_SAC);
 
                             string istanza = "Regione Telbelia";
                             if (!string.IsNullOrEmpty(protocollo_SAC))
@@ -1062,7 +1062,7 @@ namespace PridaLix
                             //ora genera e firma il CDA
                             ClinicalDocument doc = null;
 
-                            doc = CdaHelper.generaCda(iup_offline, protocollo_SAC, datapresc, patient, istanza,
+                            doc = CdaHelper.generaCda(iup, protocollo_SAC, datapresc, patient, istanza,
                                 diagnosi, Diagnosi.getICD9CMFromDiagnosi(diagnosi), codice_esenzione, "", prestazioni_KMprescritte, cf_medico, cod_regionale, nome_medico, cognome_medico,
                                 asl_medico, extracod, suggerita, maggior_tutela_privacy, tipo_ricetta, urgenza);
 
@@ -1070,7 +1070,7 @@ namespace PridaLix
                             {
                                 // The unsigned XML stays in coda_invio. Its extension keeps it out
                                 // of the processQueue pattern.
-                                string fileCda = Application.StartupPath + "\\coda_invio\\" + cf_medico + "-" + iup_offline + ".xml";
+                                string fileCda = Application.StartupPath + "\\coda_invio\\" + cf_medico + "-" + iup + ".xml";
                                 doc.Save(fileCda);
 
                                 //firma e crea P7m
@@ -1085,7 +1085,7 @@ namespace PridaLix
                                 // The two flags are encoded in the name because trySendCda reads
                                 // them back from it. Online and offline recipes are both only
                                 // queued here; sending happens in processQueue.
-                                File.WriteAllBytes(Application.StartupPath + "\\coda_invio\\" + cf_medico + "-" + iup_offline + (oscura_dati ? "-S" : "-N") + (oscura_nel_fascicolo ? "-S" : "-N") + ".xml.p7m", signed_cda);
+                                File.WriteAllBytes(Application.StartupPath + "\\coda_invio\\" + cf_medico + "-" + iup + (oscura_dati ? "-S" : "-N") + (oscura_nel_fascicolo ? "-S" : "-N") + ".xml.p7m", signed_cda);
                             }
                         }
                         else
