@@ -651,25 +651,25 @@ namespace PridaLix
                     Va.CodeSystem = "2.16.840.1.113883.5.1070";
                     Va.CodeSystemName = "HL7Substance Admin Substitution";
                     ERmotivo.AsObservation.Value.Add(Va);
-                    HL7SDK.Cda.IEntryRelationship ER_inerno = ERmotivo.AsObservation.EntryRelationship.Append();
-                    ER_inerno.TypeCode = HL7SDK.Cda.x_ActRelationshipEntryRelationship.RSON;
-                    ER_inerno.AsObservation.ClassCode = "OBS";
-                    ER_inerno.AsObservation.MoodCode = HL7SDK.Cda.x_ActMoodDocumentObservation.EVN;
-                    ER_inerno.AsObservation.Code.CodeSystem = "2.16.840.1.113883.2.9.6.1.52";
-                    ER_inerno.AsObservation.Code.Code = lista_farmaci_prescritti[i].motivo_non_sostituibile;
+                    HL7SDK.Cda.IEntryRelationship ER_interno = ERmotivo.AsObservation.EntryRelationship.Append();
+                    ER_interno.TypeCode = HL7SDK.Cda.x_ActRelationshipEntryRelationship.RSON;
+                    ER_interno.AsObservation.ClassCode = "OBS";
+                    ER_interno.AsObservation.MoodCode = HL7SDK.Cda.x_ActMoodDocumentObservation.EVN;
+                    ER_interno.AsObservation.Code.CodeSystem = "2.16.840.1.113883.2.9.6.1.52";
+                    ER_interno.AsObservation.Code.Code = lista_farmaci_prescritti[i].motivo_non_sostituibile;
                     switch (lista_farmaci_prescritti[i].motivo_non_sostituibile)
                     {
                         case "1":
-                            ER_inerno.AsObservation.Code.DisplayName = "Ipersensibilità, intolleranza, interazione o controindicazione ad eccipienti";
+                            ER_interno.AsObservation.Code.DisplayName = "Ipersensibilità, intolleranza, interazione o controindicazione ad eccipienti";
                             break;
                         case "2":
-                            ER_inerno.AsObservation.Code.DisplayName = "Obiettive difficoltà di assunzione";
+                            ER_interno.AsObservation.Code.DisplayName = "Obiettive difficoltà di assunzione";
                             break;
                         case "3":
-                            ER_inerno.AsObservation.Code.DisplayName = "Terapia complessa/Problematiche assistenziali";
+                            ER_interno.AsObservation.Code.DisplayName = "Terapia complessa/Problematiche assistenziali";
                             break;
                         case "4":
-                            ER_inerno.AsObservation.Code.DisplayName = "Non art. 15, comma 11-bis";
+                            ER_interno.AsObservation.Code.DisplayName = "Non art. 15, comma 11-bis";
                             break;
                     }
                 }
@@ -1186,12 +1186,12 @@ namespace PridaLix
             obs.Code.Code = "18630-4";
             obs.Text.Text = diagnosi;
             obs.StatusCode.Code = "completed";
-            HL7SDK.Cda.CE calue = new HL7SDK.Cda.CE();
-            calue.Code = diagnosiICD9DM;
-            calue.CodeSystem = "2.16.840.1.113883.6.2";
-            calue.CodeSystemName = "ICD9CM";
-            calue.DisplayName = diagnosi;
-            obs.Value.Add(calue);
+            HL7SDK.Cda.CE valoreDiagnosi = new HL7SDK.Cda.CE();
+            valoreDiagnosi.Code = diagnosiICD9DM;
+            valoreDiagnosi.CodeSystem = "2.16.840.1.113883.6.2";
+            valoreDiagnosi.CodeSystemName = "ICD9CM";
+            valoreDiagnosi.DisplayName = diagnosi;
+            obs.Value.Add(valoreDiagnosi);
 
             // The shift-worker observation is a second SUBJ relation on the same act. Without
             // turno the act holds only the diagnosis.
@@ -1199,17 +1199,17 @@ namespace PridaLix
             {
                 HL7SDK.Cda.IEntryRelationship ERturnista = E.AsAct.EntryRelationship.Append();
                 ERturnista.TypeCode = HL7SDK.Cda.x_ActRelationshipEntryRelationship.SUBJ;
-                HL7SDK.Cda.IObservation oface = ERturnista.AsObservation;
-                oface.MoodCode = HL7SDK.Cda.x_ActMoodDocumentObservation.EVN;
-                oface.ClassCode = "OBS";
-                oface.Code.Code = "ASSERTION";
-                oface.Code.CodeSystem = "2.16.840.1.113883.5.4";
-                HL7SDK.Cda.CD valueFace = new HL7SDK.Cda.CD();
-                valueFace.Code = "TURN";
-                valueFace.CodeSystem = "2.16.840.1.113883.2.9.6.1.49";
-                valueFace.CodeSystemName = "Tipo Turnista";
-                valueFace.DisplayName = "TURNO SI";
-                oface.Value.Add(valueFace);
+                HL7SDK.Cda.IObservation obsTurnista = ERturnista.AsObservation;
+                obsTurnista.MoodCode = HL7SDK.Cda.x_ActMoodDocumentObservation.EVN;
+                obsTurnista.ClassCode = "OBS";
+                obsTurnista.Code.Code = "ASSERTION";
+                obsTurnista.Code.CodeSystem = "2.16.840.1.113883.5.4";
+                HL7SDK.Cda.CD valoreTurnista = new HL7SDK.Cda.CD();
+                valoreTurnista.Code = "TURN";
+                valoreTurnista.CodeSystem = "2.16.840.1.113883.2.9.6.1.49";
+                valoreTurnista.CodeSystemName = "Tipo Turnista";
+                valoreTurnista.DisplayName = "TURNO SI";
+                obsTurnista.Value.Add(valoreTurnista);
             }
             return cda;
         }
@@ -1415,16 +1415,16 @@ namespace PridaLix
             // nalles numbers the rows. It is reset for each section, and each section uses its own
             // prefix ("all", "farm", "prb"), so row ids never clash across sections.
             Int32 nalles = 0;
-            List<dati_AllergieFarm> claro = new AllergieFarm().getList(paziente_prescrizione.cf);
+            List<dati_AllergieFarm> allergie = new AllergieFarm().getList(paziente_prescrizione.cf);
             string contenuto = "";
-            if (claro.Count != 0)
+            if (allergie.Count != 0)
             {
                 HL7SDK.Cda.StrucDocParagraph farmacologiche = new HL7SDK.Cda.StrucDocParagraph();
                 farmacologiche.Items.Add("Allergie note:");
                 healthCard.Section.Text.Items.Add(farmacologiche);
                 HL7SDK.Cda.StrucDocTable tabalergie = new HL7SDK.Cda.StrucDocTable();
                 HL7SDK.Cda.IStrucDocTbody corporedocumento = tabalergie.Tbody.Append();
-                foreach (dati_AllergieFarm allergia in claro)
+                foreach (dati_AllergieFarm allergia in allergie)
                 {
                     contenuto = "";
                     if (allergia.codicefarmaco != "000000")
