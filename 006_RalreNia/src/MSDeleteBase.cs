@@ -101,8 +101,7 @@ public abstract class MSDeleteBase {
 	dati_MSDelete drToDataField(DataRow dr) {
 
 		// DBNull values in either column come back as "", which IsValid rejects.
-		dati_MSDelete item = new dati_MSDelete() { tabella = dr["Tabella"].ToString(), chiave = dr["CHIAVE"].ToString() };
-		return item;
+		return new dati_MSDelete() { tabella = dr["Tabella"].ToString(), chiave = dr["CHIAVE"].ToString() };
 	}
 
 	protected bool base_Salva(dati_MSDelete item) {
