@@ -316,7 +316,7 @@ namespace DorvoNor
             this.button2.TabIndex = 54;
             this.button2.Text = "MODIFICA";
             this.button2.UseVisualStyleBackColor = true;
-            this.button2.Click += new System.EventHandler(this.button3_Click);
+            this.button2.Click += new System.EventHandler(this.button2_Click);
             // 
             // pnlMinore
             // 

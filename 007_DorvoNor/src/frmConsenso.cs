@@ -113,7 +113,7 @@ namespace DorvoNor
         }
 
         // modifica alimentazione e consultazione
-        private void button3_Click(object sender, EventArgs e)
+        private void button2_Click(object sender, EventArgs e)
         {
             // Both edit panels sit at the same position, so opening one disables both MODIFICA
             // buttons and only one panel is open at a time.
