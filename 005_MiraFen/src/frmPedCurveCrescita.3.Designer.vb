@@ -1,4 +1,0 @@
-Partial Class frmPedCurveCrescita
-    Inherits System.Windows.Forms.Form
-
-End Class
