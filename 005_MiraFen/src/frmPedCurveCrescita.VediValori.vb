@@ -25,35 +25,35 @@ Partial Public Class frmPedCurveCrescita
         Dim Tronco As String
         Dim Gamba As String
         Dim Addome As String
-        Dim TesO As Integer
-        Dim LungO As Integer
-        Dim CranicaO As Integer
-        Dim BMIO As Integer
-        Dim GambaO As Integer
+        Dim GraficoLunghezza As Integer
+        Dim GraficoBMI As Integer
+        Dim GraficoPeso As Integer
+        Dim GraficoCranica As Integer
+        Dim GraficoPesoAltezza As Integer
 
-        Dim PelviO As Integer
-        Dim ToracicaO As Integer
-        Dim TroncoO As Integer
-        Dim AddomeO As Integer
-        Dim GambaA As Integer
-        Dim TesA As Integer
-        Dim PolmS As Integer
-        Dim PolmI As Integer
+        Dim GraficoPelvi As Integer
+        Dim GraficoTorace As Integer
+        Dim GraficoTronco As Integer
+        Dim GraficoAddome As Integer
+        Dim GraficoGamba As Integer
+        Dim GraficoVelocitaCranica As Integer
+        Dim GraficoVelocitaPeso As Integer
+        Dim GraficoVelocitaAltezza As Integer
 
-        Dim ECranicaO As Integer
-        Dim EPelviO As Integer
-        Dim EToracicaO As Integer
-        Dim ETroncoO As Integer
-        Dim EAddomeO As Integer
+        Dim NumeroCurveCranica As Integer
+        Dim NumeroCurveLunghezza As Integer
+        Dim NumeroCurveBMI As Integer
+        Dim NumeroCurvePeso As Integer
+        Dim NumeroCurvePesoAltezza As Integer
 
-        Dim EAddomeA As Integer
-        Dim ETroncoA As Integer
-        Dim EToracicaA As Integer
-        Dim EPelviA As Integer
-        Dim EGambaA As Integer
-        Dim EPolmS As Integer
-        Dim EPolmI As Integer
-        Dim ETesA As Integer
+        Dim NumeroCurveAddome As Integer
+        Dim NumeroCurveTronco As Integer
+        Dim NumeroCurveTorace As Integer
+        Dim NumeroCurvePelvi As Integer
+        Dim NumeroCurveGamba As Integer
+        Dim NumeroCurveVelocitaPeso As Integer
+        Dim NumeroCurveVelocitaAltezza As Integer
+        Dim NumeroCurveVelocitaCranica As Integer
 
         Dim BBBB As Boolean
         Dim Perc As Double
@@ -69,100 +69,98 @@ Partial Public Class frmPedCurveCrescita
                     ' charts. For CDC, WHO and ALTRI the "M" code is even and the other is the
                     ' next odd number.
                     If MDIMenuold.lblSesso.Text = "M" Then
-                        TesO = 500
-                        CranicaO = 502
-                        BMIO = 506
-                        LungO = 504
-                        GambaO = 510
+                        GraficoLunghezza = 500
+                        GraficoPeso = 502
+                        GraficoCranica = 506
+                        GraficoBMI = 504
+                        GraficoPesoAltezza = 510
                     Else
-                        TesO = 501
-                        CranicaO = 503
-                        BMIO = 507
-                        LungO = 505
-                        GambaO = 511
+                        GraficoLunghezza = 501
+                        GraficoPeso = 503
+                        GraficoCranica = 507
+                        GraficoBMI = 505
+                        GraficoPesoAltezza = 511
                     End If
-                    ' The E values go in the last argument of CalcoloPercentile. The standard
-                    ' branch uses ETroncoO for weight, EPelviO for length, ECranicaO for head,
-                    ' EToracicaO for BMI and EAddomeO for weight-for-height.
-                    EPelviO = 11
-                    ETroncoO = 11
-                    ECranicaO = 9
-                    EToracicaO = 11
-                    EAddomeO = 11
+                    ' The NumeroCurve values go in the last argument of CalcoloPercentile.
+                    NumeroCurveLunghezza = 11
+                    NumeroCurvePeso = 11
+                    NumeroCurveCranica = 9
+                    NumeroCurveBMI = 11
+                    NumeroCurvePesoAltezza = 11
                 Case "WHO"
                     If MDIMenuold.lblSesso.Text = "M" Then
-                        TesO = 400
-                        CranicaO = 402
-                        BMIO = 406
-                        LungO = 404
-                        GambaO = 410
+                        GraficoLunghezza = 400
+                        GraficoPeso = 402
+                        GraficoCranica = 406
+                        GraficoBMI = 404
+                        GraficoPesoAltezza = 410
                     Else
-                        TesO = 401
-                        CranicaO = 403
-                        BMIO = 407
-                        LungO = 405
-                        GambaO = 411
+                        GraficoLunghezza = 401
+                        GraficoPeso = 403
+                        GraficoCranica = 407
+                        GraficoBMI = 405
+                        GraficoPesoAltezza = 411
                     End If
-                    EPelviO = 11
-                    ETroncoO = 11
-                    ECranicaO = 9
-                    EToracicaO = 11
-                    EAddomeO = 11
-                ' Only this case sets AddomeO through TesA and the E...A values, which the second
-                ' display branch reads. A standard that reaches that branch without passing here
-                ' uses 0 for those codes.
+                    NumeroCurveLunghezza = 11
+                    NumeroCurvePeso = 11
+                    NumeroCurveCranica = 9
+                    NumeroCurveBMI = 11
+                    NumeroCurvePesoAltezza = 11
+                ' Only this case sets the Grafico and NumeroCurve values of Addome through the
+                ' velocities, which the second display branch reads. A standard that reaches that
+                ' branch without passing here uses 0 for those codes.
                 Case "ALTRI"
 
                     If MDIMenuold.lblSesso.Text = "M" Then
-                        AddomeO = 608
-                        TroncoO = 604
-                        ToracicaO = 606
-                        PelviO = 610
-                        GambaA = 602
-                        PolmS = 810
-                        PolmI = 812
-                        TesA = 814
+                        GraficoAddome = 608
+                        GraficoTronco = 604
+                        GraficoTorace = 606
+                        GraficoPelvi = 610
+                        GraficoGamba = 602
+                        GraficoVelocitaPeso = 810
+                        GraficoVelocitaAltezza = 812
+                        GraficoVelocitaCranica = 814
 
                     Else
-                        AddomeO = 609
-                        TroncoO = 605
-                        ToracicaO = 607
-                        PelviO = 611
-                        GambaA = 603
-                        PolmS = 811
-                        PolmI = 813
-                        TesA = 815
+                        GraficoAddome = 609
+                        GraficoTronco = 605
+                        GraficoTorace = 607
+                        GraficoPelvi = 611
+                        GraficoGamba = 603
+                        GraficoVelocitaPeso = 811
+                        GraficoVelocitaAltezza = 813
+                        GraficoVelocitaCranica = 815
                     End If
-                    EAddomeA = 9
-                    ETroncoA = 9
-                    EToracicaA = 7
-                    EPelviA = 7
-                    EGambaA = 7
-                    EPolmS = 9
-                    EPolmI = 9
-                    ETesA = 5
+                    NumeroCurveAddome = 9
+                    NumeroCurveTronco = 9
+                    NumeroCurveTorace = 7
+                    NumeroCurvePelvi = 7
+                    NumeroCurveGamba = 7
+                    NumeroCurveVelocitaPeso = 9
+                    NumeroCurveVelocitaAltezza = 9
+                    NumeroCurveVelocitaCranica = 5
                 Case Else
-                    ' Here the two sexes differ by 100 instead of 1, and GambaO takes the same
-                    ' codes as WHO.
+                    ' Here the two sexes differ by 100 instead of 1, and GraficoPesoAltezza takes the
+                    ' same codes as WHO.
                     If MDIMenuold.lblSesso.Text = "M" Then
-                        TesO = 705
-                        CranicaO = 706
-                        BMIO = 707
-                        LungO = 708
-                        GambaO = 410
+                        GraficoLunghezza = 705
+                        GraficoPeso = 706
+                        GraficoCranica = 707
+                        GraficoBMI = 708
+                        GraficoPesoAltezza = 410
                     Else
 
-                        TesO = 805
-                        CranicaO = 806
-                        BMIO = 807
-                        LungO = 808
-                        GambaO = 411
+                        GraficoLunghezza = 805
+                        GraficoPeso = 806
+                        GraficoCranica = 807
+                        GraficoBMI = 808
+                        GraficoPesoAltezza = 411
                     End If
-                    EPelviO = 9
-                    ETroncoO = 9
-                    ECranicaO = 9
-                    EToracicaO = 9
-                    EAddomeO = 11
+                    NumeroCurveLunghezza = 9
+                    NumeroCurvePeso = 9
+                    NumeroCurveCranica = 9
+                    NumeroCurveBMI = 9
+                    NumeroCurvePesoAltezza = 11
 
             End Select
             ' Clear removes both items and columns, so the columns are rebuilt on every call
@@ -302,10 +300,7 @@ Partial Public Class frmPedCurveCrescita
                             ' empty result must show as a blank, not as the previous row's
                             ' percentile.
                             Peso = ""
-                            ' Chart variables pair with measurements by position, not by name:
-                            ' weight uses CranicaO, length TesO, head BMIO, BMI LungO and
-                            ' weight-for-height GambaO.
-                            Call CalcoloPercentile(CranicaO, Format(dbRead("Peso"), "##,#0.00"), Peso, UUU, BBBB, Perc, Perc1, ETroncoO)
+                            Call CalcoloPercentile(GraficoPeso, Format(dbRead("Peso"), "##,#0.00"), Peso, UUU, BBBB, Perc, Perc1, NumeroCurvePeso)
 
                             If Peso <> "" Then
                                 OraP.SubItems.Add(Peso)
@@ -320,7 +315,7 @@ Partial Public Class frmPedCurveCrescita
                         If Not IsDBNull(dbRead("Peso")) Then
                             ' Calcola50Perc takes the percentile text just written to Peso, so it
                             ' must stay after the weight lookup.
-                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), CInt(CranicaO), "Peso", Peso, CInt(Giorni) + 2))
+                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), CInt(GraficoPeso), "Peso", Peso, CInt(Giorni) + 2))
                         Else
                             OraP.SubItems.Add("")
                         End If
@@ -328,7 +323,7 @@ Partial Public Class frmPedCurveCrescita
                         If Not IsDBNull(dbRead("Lunghezza")) Then
                             OraP.SubItems.Add(IIf(CStr(dbRead("Lunghezza")) = "", 0, Format(dbRead("Lunghezza"), "##,#0.00")))
                             Lungh = ""
-                            Call CalcoloPercentile(TesO, Format(dbRead("Lunghezza"), "##,#0.00"), Lungh, UUU, BBBB, Perc, Perc1, EPelviO)
+                            Call CalcoloPercentile(GraficoLunghezza, Format(dbRead("Lunghezza"), "##,#0.00"), Lungh, UUU, BBBB, Perc, Perc1, NumeroCurveLunghezza)
 
                             If Lungh <> "" Then
                                 OraP.SubItems.Add(Lungh)
@@ -342,7 +337,7 @@ Partial Public Class frmPedCurveCrescita
                             OraP.SubItems.Add("")
                         End If
                         If Not IsDBNull(dbRead("Lunghezza")) Then
-                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), CInt(TesO), "Lunghezza", Lungh, CInt(Giorni) + 2))
+                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), CInt(GraficoLunghezza), "Lunghezza", Lungh, CInt(Giorni) + 2))
                         Else
                             OraP.SubItems.Add("")
                         End If
@@ -351,7 +346,7 @@ Partial Public Class frmPedCurveCrescita
                         If Not IsDBNull(dbRead("Cranica")) Then
                             OraP.SubItems.Add(IIf(CStr(dbRead("Cranica")) = "", 0, Format(dbRead("Cranica"), "##,#0.00")))
                             Cranica = ""
-                            Call CalcoloPercentile(BMIO, Format(dbRead("Cranica"), "##,#0.00"), Cranica, UUU, BBBB, Perc, Perc1, ECranicaO)
+                            Call CalcoloPercentile(GraficoCranica, Format(dbRead("Cranica"), "##,#0.00"), Cranica, UUU, BBBB, Perc, Perc1, NumeroCurveCranica)
                             If Cranica <> "" Then
                                 OraP.SubItems.Add(Cranica)
 
@@ -372,7 +367,7 @@ Partial Public Class frmPedCurveCrescita
                             Sulla = IIf(CStr(Sulla) = "", "Null", Sulla)
                             OraP.SubItems.Add(Sulla)
                             Test = ""
-                            Call CalcoloPercentile(LungO, Format(Sulla, "##,#0.00"), Test, UUU, BBBB, Perc, Perc1, EToracicaO)
+                            Call CalcoloPercentile(GraficoBMI, Format(Sulla, "##,#0.00"), Test, UUU, BBBB, Perc, Perc1, NumeroCurveBMI)
                             If Test <> "" Then
                                 OraP.SubItems.Add(Test)
 
@@ -386,23 +381,23 @@ Partial Public Class frmPedCurveCrescita
                         '****************P/A
                         If Not IsDBNull(dbRead("Peso")) And Not IsDBNull(dbRead("Lunghezza")) Then
                             PA = ""
-                            ' Weight-for-height is looked up only above a minimum size. For GambaO
-                            ' 510 or 511, weight must exceed 8 and length 77; otherwise weight
-                            ' must exceed 5 and length 65. Below that, PA stays empty and the
-                            ' column gets a blank.
-                            Select Case GambaO
+                            ' Weight-for-height is looked up only above a minimum size. For
+                            ' GraficoPesoAltezza 510 or 511, weight must exceed 8 and length 77;
+                            ' otherwise weight must exceed 5 and length 65. Below that, PA stays
+                            ' empty and the column gets a blank.
+                            Select Case GraficoPesoAltezza
                                 Case 510, 511
                                     If (Format(CDbl(dbRead("Peso")), "##,#0.00") > 8) And (Format(CDbl(dbRead("Lunghezza")), "##,#0.00") > 77) Then
 
                                         ' The fourth argument here is the length, not the age
                                         ' index UUU, so this lookup is keyed on length.
-                                        Call CalcoloPercentile(GambaO, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, EAddomeO)
+                                        Call CalcoloPercentile(GraficoPesoAltezza, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, NumeroCurvePesoAltezza)
 
                                     End If
                                 Case Else
                                     If (Format(CDbl(dbRead("Peso")), "##,#0.00") > 5) And (Format(CDbl(dbRead("Lunghezza")), "##,#0.00") > 65) Then
 
-                                        Call CalcoloPercentile(GambaO, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, EAddomeO)
+                                        Call CalcoloPercentile(GraficoPesoAltezza, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, NumeroCurvePesoAltezza)
 
                                     End If
                             End Select
@@ -432,14 +427,14 @@ Partial Public Class frmPedCurveCrescita
                         OraP.SubItems.Add("")
                         OraP.SubItems.Add("")
 
-                        '****************AddomeO
+                        '****************Addome
 
                         If Not IsDBNull(dbRead("Addome")) Then
                             ' Each of these measurements adds two subitems, value and percentile,
                             ' even when the stored value is null.
                             OraP.SubItems.Add(IIf(CStr(dbRead("Addome")) = "", 0, Format(dbRead("Addome"), "##,#0.00")))
                             Addome = ""
-                            Call CalcoloPercentile(AddomeO, Format(dbRead("Addome"), "##,#0.00"), Addome, UUU, BBBB, Perc, Perc1, EAddomeA)
+                            Call CalcoloPercentile(GraficoAddome, Format(dbRead("Addome"), "##,#0.00"), Addome, UUU, BBBB, Perc, Perc1, NumeroCurveAddome)
                             If Addome <> "" Then
                                 OraP.SubItems.Add(Addome)
 
@@ -452,12 +447,12 @@ Partial Public Class frmPedCurveCrescita
                         End If
 
 
-                        '****************TroncoO
+                        '****************Tronco
 
                         If Not IsDBNull(dbRead("Tronco")) Then
                             OraP.SubItems.Add(IIf(CStr(dbRead("Tronco")) = "", 0, Format(dbRead("Tronco"), "##,#0.00")))
                             Tronco = ""
-                            Call CalcoloPercentile(TroncoO, Format(dbRead("Tronco"), "##,#0.00"), Tronco, UUU, BBBB, Perc, Perc1, ETroncoA)
+                            Call CalcoloPercentile(GraficoTronco, Format(dbRead("Tronco"), "##,#0.00"), Tronco, UUU, BBBB, Perc, Perc1, NumeroCurveTronco)
 
                             If Tronco <> "" Then
                                 OraP.SubItems.Add(Tronco)
@@ -474,7 +469,7 @@ Partial Public Class frmPedCurveCrescita
                         If Not IsDBNull(dbRead("Gamba")) Then
                             OraP.SubItems.Add(IIf(CStr(dbRead("Gamba")) = "", 0, Format(dbRead("Gamba"), "##,#0.00")))
                             Gamba = ""
-                            Call CalcoloPercentile(GambaA, Format(dbRead("Gamba"), "##,#0.00"), Gamba, UUU, BBBB, Perc, Perc1, EGambaA)
+                            Call CalcoloPercentile(GraficoGamba, Format(dbRead("Gamba"), "##,#0.00"), Gamba, UUU, BBBB, Perc, Perc1, NumeroCurveGamba)
                             If Gamba <> "" Then
                                 OraP.SubItems.Add(Gamba)
 
@@ -486,12 +481,12 @@ Partial Public Class frmPedCurveCrescita
                             OraP.SubItems.Add("")
                         End If
 
-                        '****************ToracicaO
+                        '****************Torace
                         If Not IsDBNull(dbRead("Torace")) Then
                             OraP.SubItems.Add(IIf(CStr(dbRead("Torace")) = "", 0, Format(dbRead("Torace"), "##,#0.00")))
                             Torace = ""
 
-                            Call CalcoloPercentile(ToracicaO, Format(dbRead("Torace"), "##,#0.00"), Torace, UUU, BBBB, Perc, Perc1, EToracicaA)
+                            Call CalcoloPercentile(GraficoTorace, Format(dbRead("Torace"), "##,#0.00"), Torace, UUU, BBBB, Perc, Perc1, NumeroCurveTorace)
                             If Torace <> "" Then
                                 OraP.SubItems.Add(Torace)
 
@@ -503,11 +498,11 @@ Partial Public Class frmPedCurveCrescita
                             OraP.SubItems.Add("")
                         End If
 
-                        '****************PelviO
+                        '****************Pelvi
                         If Not IsDBNull(dbRead("Pelvi")) Then
                             OraP.SubItems.Add(IIf(CStr(dbRead("Pelvi")) = "", 0, Format(dbRead("Pelvi"), "##,#0.00")))
                             Pelvi = ""
-                            Call CalcoloPercentile(PelviO, Format(dbRead("Pelvi"), "##,#0.00"), Pelvi, UUU, BBBB, Perc, Perc1, EPelviA)
+                            Call CalcoloPercentile(GraficoPelvi, Format(dbRead("Pelvi"), "##,#0.00"), Pelvi, UUU, BBBB, Perc, Perc1, NumeroCurvePelvi)
                             If Pelvi <> "" Then
                                 OraP.SubItems.Add(Pelvi)
 
