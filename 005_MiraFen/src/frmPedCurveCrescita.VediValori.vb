@@ -3,9 +3,9 @@ Partial Public Class frmPedCurveCrescita
     Inherits System.Windows.Forms.Form
 
     Private Sub VediValori(ByVal Standard As String)
-        Dim Sulla As Double
-        Dim UUU As Integer
-        Dim OraP As ListViewItem
+        Dim ValoreBMI As Double
+        Dim EtaMesi As Integer
+        Dim Riga As ListViewItem
 
         Dim Anni As Integer
         Dim Mesi As Integer
@@ -16,7 +16,7 @@ Partial Public Class frmPedCurveCrescita
 
         Dim Lungh As String
 
-        Dim Test As String
+        Dim PercentileBMI As String
         Dim PA As String
         Dim Cranica As String
 
@@ -55,7 +55,7 @@ Partial Public Class frmPedCurveCrescita
         Dim NumeroCurveVelocitaAltezza As Integer
         Dim NumeroCurveVelocitaCranica As Integer
 
-        Dim BBBB As Boolean
+        Dim Stampa As Boolean
         Dim Perc As Double
         Dim Perc1 As Double
 
@@ -273,7 +273,7 @@ Partial Public Class frmPedCurveCrescita
             Do While dbRead.Read
 
                 ' The first column and the item Tag both hold the visit date as dd/MM/yyyy.
-                OraP = lstDatiCurve.Items.Add(Trim(Format(dbRead("Data"), "dd/MM/yyyy")))
+                Riga = lstDatiCurve.Items.Add(Trim(Format(dbRead("Data"), "dd/MM/yyyy")))
 
                 ' Fills Anni, Mesi and Giorni from the birth date to this visit; Giorni is later
                 ' passed on to Calcola50Perc.
@@ -281,11 +281,11 @@ Partial Public Class frmPedCurveCrescita
                 ' Prematuro is True only while CalcoloPercentileEta runs; the percentile lookups
                 ' later in the row see it False.
                 Prematuro = True
-                ' UUU is the age index passed to every CalcoloPercentile call in this row except
+                ' EtaMesi is the age index passed to every CalcoloPercentile call in this row except
                 ' weight-for-height. The visit date goes in as text with apostrophes removed.
-                UUU = CalcoloPercentileEta(Replace(CStr(CDate(dbRead("Data"))), "'", ""), MyID, 0)
+                EtaMesi = CalcoloPercentileEta(Replace(CStr(CDate(dbRead("Data"))), "'", ""), MyID, 0)
                 Prematuro = False
-                OraP.SubItems.Add(Anni & "a," & Mesi & "m," & Giorni & "g")
+                Riga.SubItems.Add(Anni & "a," & Mesi & "m," & Giorni & "g")
                 ' Every branch must add the same subitems in the order the columns were built
                 ' above. The standard branch fills Peso through P/A (11 subitems). The other
                 ' branch pads those 11 with blanks before Addome, so each value lands under its
@@ -295,67 +295,67 @@ Partial Public Class frmPedCurveCrescita
                         If Not IsDBNull(dbRead("Peso")) Then
                             ' A stored empty string shows as 0; any other value shows with two
                             ' decimals.
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Peso")) = "", 0, Format(dbRead("Peso"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Peso")) = "", 0, Format(dbRead("Peso"), "##,#0.00")))
                             ' Reset before each lookup because the variable lives across rows. An
                             ' empty result must show as a blank, not as the previous row's
                             ' percentile.
                             Peso = ""
-                            Call CalcoloPercentile(GraficoPeso, Format(dbRead("Peso"), "##,#0.00"), Peso, UUU, BBBB, Perc, Perc1, NumeroCurvePeso)
+                            Call CalcoloPercentile(GraficoPeso, Format(dbRead("Peso"), "##,#0.00"), Peso, EtaMesi, Stampa, Perc, Perc1, NumeroCurvePeso)
 
                             If Peso <> "" Then
-                                OraP.SubItems.Add(Peso)
+                                Riga.SubItems.Add(Peso)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
                         If Not IsDBNull(dbRead("Peso")) Then
                             ' Calcola50Perc takes the percentile text just written to Peso, so it
                             ' must stay after the weight lookup.
-                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), CInt(GraficoPeso), "Peso", Peso, CInt(Giorni) + 2))
+                            Riga.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), CInt(GraficoPeso), "Peso", Peso, CInt(Giorni) + 2))
                         Else
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
                         '****************LUNGHEZZA
                         If Not IsDBNull(dbRead("Lunghezza")) Then
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Lunghezza")) = "", 0, Format(dbRead("Lunghezza"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Lunghezza")) = "", 0, Format(dbRead("Lunghezza"), "##,#0.00")))
                             Lungh = ""
-                            Call CalcoloPercentile(GraficoLunghezza, Format(dbRead("Lunghezza"), "##,#0.00"), Lungh, UUU, BBBB, Perc, Perc1, NumeroCurveLunghezza)
+                            Call CalcoloPercentile(GraficoLunghezza, Format(dbRead("Lunghezza"), "##,#0.00"), Lungh, EtaMesi, Stampa, Perc, Perc1, NumeroCurveLunghezza)
 
                             If Lungh <> "" Then
-                                OraP.SubItems.Add(Lungh)
+                                Riga.SubItems.Add(Lungh)
 
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
                         If Not IsDBNull(dbRead("Lunghezza")) Then
-                            OraP.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), CInt(GraficoLunghezza), "Lunghezza", Lungh, CInt(Giorni) + 2))
+                            Riga.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), CInt(GraficoLunghezza), "Lunghezza", Lungh, CInt(Giorni) + 2))
                         Else
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
 
                         '****************Cranica
                         If Not IsDBNull(dbRead("Cranica")) Then
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Cranica")) = "", 0, Format(dbRead("Cranica"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Cranica")) = "", 0, Format(dbRead("Cranica"), "##,#0.00")))
                             Cranica = ""
-                            Call CalcoloPercentile(GraficoCranica, Format(dbRead("Cranica"), "##,#0.00"), Cranica, UUU, BBBB, Perc, Perc1, NumeroCurveCranica)
+                            Call CalcoloPercentile(GraficoCranica, Format(dbRead("Cranica"), "##,#0.00"), Cranica, EtaMesi, Stampa, Perc, Perc1, NumeroCurveCranica)
                             If Cranica <> "" Then
-                                OraP.SubItems.Add(Cranica)
+                                Riga.SubItems.Add(Cranica)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
                         '****************BMI
                         If Not IsDBNull(dbRead("Peso")) And Not IsDBNull(dbRead("Lunghezza")) Then
@@ -363,20 +363,20 @@ Partial Public Class frmPedCurveCrescita
                             ' centimetres become metres. For example, 12 and 85 give 12 / (0.85 ×
                             ' 0.85) = 16.61 after rounding to two decimals. It runs only when both
                             ' weight and length are present.
-                            Sulla = CDbl(Format(CDbl(dbRead("Peso")) / ((CDbl(dbRead("Lunghezza")) / 100) * (CDbl(dbRead("Lunghezza")) / 100)), "##,#0.00"))
-                            Sulla = IIf(CStr(Sulla) = "", "Null", Sulla)
-                            OraP.SubItems.Add(Sulla)
-                            Test = ""
-                            Call CalcoloPercentile(GraficoBMI, Format(Sulla, "##,#0.00"), Test, UUU, BBBB, Perc, Perc1, NumeroCurveBMI)
-                            If Test <> "" Then
-                                OraP.SubItems.Add(Test)
+                            ValoreBMI = CDbl(Format(CDbl(dbRead("Peso")) / ((CDbl(dbRead("Lunghezza")) / 100) * (CDbl(dbRead("Lunghezza")) / 100)), "##,#0.00"))
+                            ValoreBMI = IIf(CStr(ValoreBMI) = "", "Null", ValoreBMI)
+                            Riga.SubItems.Add(ValoreBMI)
+                            PercentileBMI = ""
+                            Call CalcoloPercentile(GraficoBMI, Format(ValoreBMI, "##,#0.00"), PercentileBMI, EtaMesi, Stampa, Perc, Perc1, NumeroCurveBMI)
+                            If PercentileBMI <> "" Then
+                                Riga.SubItems.Add(PercentileBMI)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
                         '****************P/A
                         If Not IsDBNull(dbRead("Peso")) And Not IsDBNull(dbRead("Lunghezza")) Then
@@ -390,132 +390,132 @@ Partial Public Class frmPedCurveCrescita
                                     If (Format(CDbl(dbRead("Peso")), "##,#0.00") > 8) And (Format(CDbl(dbRead("Lunghezza")), "##,#0.00") > 77) Then
 
                                         ' The fourth argument here is the length, not the age
-                                        ' index UUU, so this lookup is keyed on length.
-                                        Call CalcoloPercentile(GraficoPesoAltezza, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, NumeroCurvePesoAltezza)
+                                        ' index EtaMesi, so this lookup is keyed on length.
+                                        Call CalcoloPercentile(GraficoPesoAltezza, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), Stampa, Perc, Perc1, NumeroCurvePesoAltezza)
 
                                     End If
                                 Case Else
                                     If (Format(CDbl(dbRead("Peso")), "##,#0.00") > 5) And (Format(CDbl(dbRead("Lunghezza")), "##,#0.00") > 65) Then
 
-                                        Call CalcoloPercentile(GraficoPesoAltezza, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), BBBB, Perc, Perc1, NumeroCurvePesoAltezza)
+                                        Call CalcoloPercentile(GraficoPesoAltezza, Format(CDbl(dbRead("Peso")), "##,#0.00"), PA, Format(CDbl(dbRead("Lunghezza")), "##,#0.00"), Stampa, Perc, Perc1, NumeroCurvePesoAltezza)
 
                                     End If
                             End Select
                             If PA <> "" Then
-                                OraP.SubItems.Add(PA)
+                                Riga.SubItems.Add(PA)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
 
 
                     ' Standards other than TANNER, WHO and CDC leave the first 11 measurement
                     ' columns blank so that Addome lines up under its header.
                     Case Else
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
-                        OraP.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
+                        Riga.SubItems.Add("")
 
                         '****************Addome
 
                         If Not IsDBNull(dbRead("Addome")) Then
                             ' Each of these measurements adds two subitems, value and percentile,
                             ' even when the stored value is null.
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Addome")) = "", 0, Format(dbRead("Addome"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Addome")) = "", 0, Format(dbRead("Addome"), "##,#0.00")))
                             Addome = ""
-                            Call CalcoloPercentile(GraficoAddome, Format(dbRead("Addome"), "##,#0.00"), Addome, UUU, BBBB, Perc, Perc1, NumeroCurveAddome)
+                            Call CalcoloPercentile(GraficoAddome, Format(dbRead("Addome"), "##,#0.00"), Addome, EtaMesi, Stampa, Perc, Perc1, NumeroCurveAddome)
                             If Addome <> "" Then
-                                OraP.SubItems.Add(Addome)
+                                Riga.SubItems.Add(Addome)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
 
 
                         '****************Tronco
 
                         If Not IsDBNull(dbRead("Tronco")) Then
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Tronco")) = "", 0, Format(dbRead("Tronco"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Tronco")) = "", 0, Format(dbRead("Tronco"), "##,#0.00")))
                             Tronco = ""
-                            Call CalcoloPercentile(GraficoTronco, Format(dbRead("Tronco"), "##,#0.00"), Tronco, UUU, BBBB, Perc, Perc1, NumeroCurveTronco)
+                            Call CalcoloPercentile(GraficoTronco, Format(dbRead("Tronco"), "##,#0.00"), Tronco, EtaMesi, Stampa, Perc, Perc1, NumeroCurveTronco)
 
                             If Tronco <> "" Then
-                                OraP.SubItems.Add(Tronco)
+                                Riga.SubItems.Add(Tronco)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
                         '****************Gamba
 
                         If Not IsDBNull(dbRead("Gamba")) Then
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Gamba")) = "", 0, Format(dbRead("Gamba"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Gamba")) = "", 0, Format(dbRead("Gamba"), "##,#0.00")))
                             Gamba = ""
-                            Call CalcoloPercentile(GraficoGamba, Format(dbRead("Gamba"), "##,#0.00"), Gamba, UUU, BBBB, Perc, Perc1, NumeroCurveGamba)
+                            Call CalcoloPercentile(GraficoGamba, Format(dbRead("Gamba"), "##,#0.00"), Gamba, EtaMesi, Stampa, Perc, Perc1, NumeroCurveGamba)
                             If Gamba <> "" Then
-                                OraP.SubItems.Add(Gamba)
+                                Riga.SubItems.Add(Gamba)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
 
                         '****************Torace
                         If Not IsDBNull(dbRead("Torace")) Then
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Torace")) = "", 0, Format(dbRead("Torace"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Torace")) = "", 0, Format(dbRead("Torace"), "##,#0.00")))
                             Torace = ""
 
-                            Call CalcoloPercentile(GraficoTorace, Format(dbRead("Torace"), "##,#0.00"), Torace, UUU, BBBB, Perc, Perc1, NumeroCurveTorace)
+                            Call CalcoloPercentile(GraficoTorace, Format(dbRead("Torace"), "##,#0.00"), Torace, EtaMesi, Stampa, Perc, Perc1, NumeroCurveTorace)
                             If Torace <> "" Then
-                                OraP.SubItems.Add(Torace)
+                                Riga.SubItems.Add(Torace)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
 
                         '****************Pelvi
                         If Not IsDBNull(dbRead("Pelvi")) Then
-                            OraP.SubItems.Add(IIf(CStr(dbRead("Pelvi")) = "", 0, Format(dbRead("Pelvi"), "##,#0.00")))
+                            Riga.SubItems.Add(IIf(CStr(dbRead("Pelvi")) = "", 0, Format(dbRead("Pelvi"), "##,#0.00")))
                             Pelvi = ""
-                            Call CalcoloPercentile(GraficoPelvi, Format(dbRead("Pelvi"), "##,#0.00"), Pelvi, UUU, BBBB, Perc, Perc1, NumeroCurvePelvi)
+                            Call CalcoloPercentile(GraficoPelvi, Format(dbRead("Pelvi"), "##,#0.00"), Pelvi, EtaMesi, Stampa, Perc, Perc1, NumeroCurvePelvi)
                             If Pelvi <> "" Then
-                                OraP.SubItems.Add(Pelvi)
+                                Riga.SubItems.Add(Pelvi)
 
                             Else
-                                OraP.SubItems.Add("")
+                                Riga.SubItems.Add("")
                             End If
                         Else
-                            OraP.SubItems.Add("")
-                            OraP.SubItems.Add("")
+                            Riga.SubItems.Add("")
+                            Riga.SubItems.Add("")
                         End If
 
                 End Select
-                OraP.Tag = Trim(Format(dbRead("Data"), "dd/MM/yyyy"))
+                Riga.Tag = Trim(Format(dbRead("Data"), "dd/MM/yyyy"))
                 ' Lets the form repaint between rows while the reader stays open.
                 Application.DoEvents()
             Loop
