@@ -12,9 +12,9 @@ Partial Public Class frmPedCurveCrescita
     ''' </summary>
     Private Sub GeneraGrafico(intervallo As Integer, Standard As String, TipoGrafico As Integer)
         Try
-            Dim titolografico As String
-            Dim TitoloY As String = ""
-            Dim TitoloX As String = ""
+            Dim ColonnaMisura As String
+            Dim TitoloGrafico As String = ""
+            Dim TitoloAsseY As String = ""
             Dim TitoloAsseX As String = ""
             Dim StadStringa As String = ""
             Dim XminPer As Integer
@@ -46,11 +46,11 @@ Partial Public Class frmPedCurveCrescita
             Dim coloreSerieValori As System.Drawing.Color
             Dim coloreSerieCurva As System.Drawing.Color
 
-            Dim passopercentili As Double = 1
-            Dim PecentualeProporzioneMedico As Double = 1
+            Dim IntervalloAsseX As Double = 1
+            Dim IntervalloAsseY As Double = 1
             Dim XMINValori As Integer = 0
             Dim XMAXValori As Integer = 0
-            Dim YMAXValori As Integer
+            Dim NumeroCurve As Integer
             Dim TipoPer As Integer
             Dim SerieCurva As String = ""
             Dim Titolo As String = ""
@@ -58,8 +58,7 @@ Partial Public Class frmPedCurveCrescita
             Dim conn As SqlConnection = New SqlConnection(ConnStrDatiBase)
             ' XminPer and XmaxPer bound the reference and measurement queries, while XMINValori
             ' and XMAXValori bound only the visible X axis and can be narrower: range 2 with a
-            ' head-circumference type shows 25–36 while querying 25–60. passopercentili becomes
-            ' the X axis interval and PecentualeProporzioneMedico the Y axis interval.
+            ' head-circumference type shows 25–36 while querying 25–60.
             Select Case intervallo
                 Case 0
                     XminPer = -2
@@ -67,13 +66,13 @@ Partial Public Class frmPedCurveCrescita
                     XPassoGrafico = 1
                     XMINValori = -2
                     XMAXValori = 24
-                    passopercentili = 2
+                    IntervalloAsseX = 2
                     ' Types 0, 3 and 20 are the height-for-age charts; they get a Y grid step of
                     ' 2, the others 1.
                     If TipoGrafico = 20 Or TipoGrafico = 3 Or TipoGrafico = 0 Then
-                        PecentualeProporzioneMedico = 2
+                        IntervalloAsseY = 2
                     Else
-                        PecentualeProporzioneMedico = 1
+                        IntervalloAsseY = 1
                     End If
                     TitoloAsseX = "Età [mesi]"
                 Case 1 '0-3 anni
@@ -81,11 +80,11 @@ Partial Public Class frmPedCurveCrescita
                     XmaxPer = 36
                     XMINValori = -2
                     XMAXValori = 36
-                    passopercentili = 2
+                    IntervalloAsseX = 2
                     If TipoGrafico = 20 Or TipoGrafico = 3 Or TipoGrafico = 0 Then
-                        PecentualeProporzioneMedico = 2
+                        IntervalloAsseY = 2
                     Else
-                        PecentualeProporzioneMedico = 1
+                        IntervalloAsseY = 1
                     End If
                     XPassoGrafico = 1
                     TitoloAsseX = "Età [mesi]"
@@ -101,8 +100,8 @@ Partial Public Class frmPedCurveCrescita
                         XMINValori = 25
                         XMAXValori = 60
                     End If
-                    passopercentili = 2
-                    PecentualeProporzioneMedico = 1
+                    IntervalloAsseX = 2
+                    IntervalloAsseY = 1
                     XPassoGrafico = 1
                     TitoloAsseX = "Età [mesi]"
                 Case 3 '5-18 anni
@@ -110,12 +109,12 @@ Partial Public Class frmPedCurveCrescita
                     XmaxPer = 216
                     XMINValori = 60
                     XMAXValori = 216
-                    passopercentili = 12
+                    IntervalloAsseX = 12
                     ' Types 22, 5 and 2 are the BMI charts: Y step 2; all other types step 4.
                     If TipoGrafico = 22 Or TipoGrafico = 5 Or TipoGrafico = 2 Then
-                        PecentualeProporzioneMedico = 2
+                        IntervalloAsseY = 2
                     Else
-                        PecentualeProporzioneMedico = 4
+                        IntervalloAsseY = 4
                     End If
                     XPassoGrafico = 12
                     TitoloAsseX = "Età [mesi]"
@@ -127,19 +126,19 @@ Partial Public Class frmPedCurveCrescita
                     If TipoGrafico = 19 Or TipoGrafico = 6 Or TipoGrafico = 17 Then
                         XMINValori = 0
                         XMAXValori = 36
-                        passopercentili = 1
+                        IntervalloAsseX = 1
                     Else
                         XMINValori = 0
                         XMAXValori = 216
-                        passopercentili = 12
+                        IntervalloAsseX = 12
                     End If
                     If TipoGrafico = 22 Or TipoGrafico = 5 Or TipoGrafico = 2 Then
-                        PecentualeProporzioneMedico = 2
+                        IntervalloAsseY = 2
                     Else
                         If TipoGrafico = 19 Or TipoGrafico = 6 Or TipoGrafico = 17 Then
-                            PecentualeProporzioneMedico = 1
+                            IntervalloAsseY = 1
                         Else
-                            PecentualeProporzioneMedico = 4
+                            IntervalloAsseY = 4
                         End If
                     End If
                     XPassoGrafico = 12
@@ -155,15 +154,15 @@ Partial Public Class frmPedCurveCrescita
                     Select Case cmbPeriodo.SelectedIndex
                         Case 0
                             XPassoGrafico = 1
-                            passopercentili = 1
-                            PecentualeProporzioneMedico = 2
+                            IntervalloAsseX = 1
+                            IntervalloAsseY = 2
                             XMINValori = XminPer
                             XMAXValori = XmaxPer
                             TitoloAsseX = "Età [mesi]"
                         Case 1
                             XPassoGrafico = 12
-                            passopercentili = 12
-                            PecentualeProporzioneMedico = 2
+                            IntervalloAsseX = 12
+                            IntervalloAsseY = 2
                             XMINValori = XminPer * 12
                             XMAXValori = XmaxPer * 12
                             TitoloAsseX = "Età [mesi]"
@@ -171,15 +170,14 @@ Partial Public Class frmPedCurveCrescita
             End Select
             '
             Select Case TipoGrafico
-                ' Each case sets titolografico, which later becomes a column name in the
-                ' PedCurveGrafici query and must match one; YMAXValori; the titles (TitoloY is the
-                ' chart text, TitoloX the Y-axis title); and a TipoPer code chosen by sex that
-                ' selects the reference rows.
+                ' Each case sets ColonnaMisura, which later becomes a column name in the
+                ' PedCurveGrafici query and must match one; NumeroCurve; the titles; and a TipoPer
+                ' code chosen by sex that selects the reference rows.
                 Case 0
-                    titolografico = "Lunghezza"
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Età - Altezza"
-                    TitoloX = "Altezza [cm]"
+                    ColonnaMisura = "Lunghezza"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Età - Altezza"
+                    TitoloAsseY = "Altezza [cm]"
                     ' Any label text other than "M" selects the second code of the pair.
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 400
@@ -191,10 +189,10 @@ Partial Public Class frmPedCurveCrescita
                     ' unchanged.
                     Standard = "WHO"
                 Case 1
-                    titolografico = "Peso"
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Età - Peso"
-                    TitoloX = "Peso [Kg]"
+                    ColonnaMisura = "Peso"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Età - Peso"
+                    TitoloAsseY = "Peso [Kg]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 402
                     Else
@@ -202,10 +200,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "WHO"
                 Case 2
-                    titolografico = "BMI"
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Età - BMI"
-                    TitoloX = "BMI [indice di massa corporea]"
+                    ColonnaMisura = "BMI"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Età - BMI"
+                    TitoloAsseY = "BMI [indice di massa corporea]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 404
                     Else
@@ -213,10 +211,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "WHO"
                 Case 17
-                    titolografico = "Cranica"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Circ. Cranica"
-                    TitoloX = "Circ. Cranica [cm]"
+                    ColonnaMisura = "Cranica"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Circ. Cranica"
+                    TitoloAsseY = "Circ. Cranica [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 406
                     Else
@@ -228,13 +226,13 @@ Partial Public Class frmPedCurveCrescita
                 ' months, so the measurement query takes every visit up to 216 months whichever
                 ' range was chosen. The X-axis title becomes height.
                 Case 16
-                    titolografico = "Lunghezza"
-                    YMAXValori = 11
+                    ColonnaMisura = "Lunghezza"
+                    NumeroCurve = 11
                     XminPer = 0
                     XmaxPer = 216
-                    TitoloY = "Curva Crescita Rapporto Peso/Altezza 65 - 120 cm"
+                    TitoloGrafico = "Curva Crescita Rapporto Peso/Altezza 65 - 120 cm"
                     TitoloAsseX = "Altezza [cm]"
-                    TitoloX = "Peso [Kg]"
+                    TitoloAsseY = "Peso [Kg]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 410
                     Else
@@ -243,10 +241,10 @@ Partial Public Class frmPedCurveCrescita
                     Standard = "WHO"
 
                 Case 3
-                    titolografico = "Lunghezza"
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Età - Altezza"
-                    TitoloX = "Altezza [cm]"
+                    ColonnaMisura = "Lunghezza"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Età - Altezza"
+                    TitoloAsseY = "Altezza [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 500
                     Else
@@ -254,10 +252,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "CDC"
                 Case 4
-                    titolografico = "Peso"
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Età - Peso"
-                    TitoloX = "Peso [Kg]"
+                    ColonnaMisura = "Peso"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Età - Peso"
+                    TitoloAsseY = "Peso [Kg]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 502
                     Else
@@ -265,10 +263,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "CDC"
                 Case 5
-                    titolografico = "BMI"
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Età - BMI"
-                    TitoloX = "BMI (indice di massa corporea)"
+                    ColonnaMisura = "BMI"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Età - BMI"
+                    TitoloAsseY = "BMI (indice di massa corporea)"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 504
                     Else
@@ -276,10 +274,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "CDC"
                 Case 6
-                    titolografico = "Cranica"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Circ. Cranica"
-                    TitoloX = "Circ. Cranica [cm]"
+                    ColonnaMisura = "Cranica"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Circ. Cranica"
+                    TitoloAsseY = "Circ. Cranica [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 506
                     Else
@@ -287,13 +285,13 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "CDC"
                 Case 15
-                    titolografico = "Lunghezza"
+                    ColonnaMisura = "Lunghezza"
                     XminPer = 0
                     XmaxPer = 216
-                    YMAXValori = 11
-                    TitoloY = "Curva Crescita Rapporto Peso/Altezza 77 - 122 cm"
+                    NumeroCurve = 11
+                    TitoloGrafico = "Curva Crescita Rapporto Peso/Altezza 77 - 122 cm"
                     TitoloAsseX = "Altezza [cm]"
-                    TitoloX = "Peso [Kg]"
+                    TitoloAsseY = "Peso [Kg]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 510
                     Else
@@ -301,10 +299,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "CDC"
                 Case 20
-                    titolografico = "Lunghezza"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Altezza"
-                    TitoloX = "Altezza [cm]"
+                    ColonnaMisura = "Lunghezza"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Altezza"
+                    TitoloAsseY = "Altezza [cm]"
 
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 705
@@ -314,10 +312,10 @@ Partial Public Class frmPedCurveCrescita
                     Standard = "TANNER"
 
                 Case 21
-                    titolografico = "Peso"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Peso"
-                    TitoloX = "Peso [Kg]"
+                    ColonnaMisura = "Peso"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Peso"
+                    TitoloAsseY = "Peso [Kg]"
 
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 706
@@ -327,10 +325,10 @@ Partial Public Class frmPedCurveCrescita
                     Standard = "TANNER"
 
                 Case 19
-                    titolografico = "Cranica"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Circ. Cranica"
-                    TitoloX = "Circ. Cranica [cm]"
+                    ColonnaMisura = "Cranica"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Circ. Cranica"
+                    TitoloAsseY = "Circ. Cranica [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 707
                     Else 'F
@@ -339,10 +337,10 @@ Partial Public Class frmPedCurveCrescita
                     Standard = "TANNER"
 
                 Case 22
-                    titolografico = "BMI"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - BMI"
-                    TitoloX = "BMI (indice di massa corporea)"
+                    ColonnaMisura = "BMI"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - BMI"
+                    TitoloAsseY = "BMI (indice di massa corporea)"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 708
                     Else 'F
@@ -352,13 +350,13 @@ Partial Public Class frmPedCurveCrescita
 
                 ' Uses the same TipoPer codes as type 16, so it draws the same reference rows.
                 Case 18
-                    titolografico = "Lunghezza"
-                    YMAXValori = 11
+                    ColonnaMisura = "Lunghezza"
+                    NumeroCurve = 11
                     XminPer = 0
                     XmaxPer = 216
-                    TitoloY = "Curva Crescita Rapporto Peso/Altezza 65 - 120 cm"
+                    TitoloGrafico = "Curva Crescita Rapporto Peso/Altezza 65 - 120 cm"
                     TitoloAsseX = "Altezza [cm]"
-                    TitoloX = "Peso [Kg]"
+                    TitoloAsseY = "Peso [Kg]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 410
                     Else
@@ -367,10 +365,10 @@ Partial Public Class frmPedCurveCrescita
                     Standard = "TANNER"
 
                 Case 7
-                    titolografico = "Gamba"
-                    YMAXValori = 7
-                    TitoloY = "Curva Crescita Età - Gamba"
-                    TitoloX = "Gamba [cm]"
+                    ColonnaMisura = "Gamba"
+                    NumeroCurve = 7
+                    TitoloGrafico = "Curva Crescita Età - Gamba"
+                    TitoloAsseY = "Gamba [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 602
                     Else
@@ -378,10 +376,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "ALTRI"
                 Case 8
-                    titolografico = "Tronco"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Tronco"
-                    TitoloX = "Tronco [cm]"
+                    ColonnaMisura = "Tronco"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Tronco"
+                    TitoloAsseY = "Tronco [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 604
                     Else
@@ -389,10 +387,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "ALTRI"
                 Case 9
-                    titolografico = "Torace"
-                    YMAXValori = 7
-                    TitoloY = "Curva Crescita Età - Torace"
-                    TitoloX = "Torace [cm]"
+                    ColonnaMisura = "Torace"
+                    NumeroCurve = 7
+                    TitoloGrafico = "Curva Crescita Età - Torace"
+                    TitoloAsseY = "Torace [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 606
                     Else
@@ -400,10 +398,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "ALTRI"
                 Case 10
-                    titolografico = "Addome"
-                    YMAXValori = 9
-                    TitoloY = "Curva Crescita Età - Addome"
-                    TitoloX = "Addome [cm]"
+                    ColonnaMisura = "Addome"
+                    NumeroCurve = 9
+                    TitoloGrafico = "Curva Crescita Età - Addome"
+                    TitoloAsseY = "Addome [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 608
                     Else
@@ -411,10 +409,10 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "ALTRI"
                 Case 11
-                    titolografico = "Pelvi"
-                    YMAXValori = 7
-                    TitoloY = "Curva Crescita Età - Pelvi"
-                    TitoloX = "Pelvi [cm]"
+                    ColonnaMisura = "Pelvi"
+                    NumeroCurve = 7
+                    TitoloGrafico = "Curva Crescita Età - Pelvi"
+                    TitoloAsseY = "Pelvi [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 610
                     Else
@@ -424,12 +422,12 @@ Partial Public Class frmPedCurveCrescita
                 Case 12
                     ' Velocity types 12–14 also set Titolo for the missing-birth-value message and
                     ' SerieCurva, the PedSchedaNeonatologica column that holds the birth value.
-                    titolografico = "Peso"
-                    YMAXValori = 9
+                    ColonnaMisura = "Peso"
+                    NumeroCurve = 9
                     Titolo = "valore del Peso"
                     SerieCurva = "PesoNasc"
-                    TitoloY = "Curva Crescita Velocità Peso"
-                    TitoloX = "Differenza Peso [gr]"
+                    TitoloGrafico = "Curva Crescita Velocità Peso"
+                    TitoloAsseY = "Differenza Peso [gr]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 810
                     Else
@@ -437,12 +435,12 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "ALTRI"
                 Case 13
-                    titolografico = "Lunghezza"
-                    YMAXValori = 9
+                    ColonnaMisura = "Lunghezza"
+                    NumeroCurve = 9
                     Titolo = "valore dell'Altezza"
                     SerieCurva = "Lunghezza"
-                    TitoloY = "Curva Crescita Velocità Altezza"
-                    TitoloX = "Differenza Altezza [cm]"
+                    TitoloGrafico = "Curva Crescita Velocità Altezza"
+                    TitoloAsseY = "Differenza Altezza [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 812
                     Else
@@ -450,13 +448,13 @@ Partial Public Class frmPedCurveCrescita
                     End If
                     Standard = "ALTRI"
                 Case 14
-                    titolografico = "Cranica"
-                    YMAXValori = 5
+                    ColonnaMisura = "Cranica"
+                    NumeroCurve = 5
                     Titolo = "valore della Circonferenza Cranica"
                     SerieCurva = "CircCranica"
 
-                    TitoloY = "Curva Crescita Velocità Circonferenza Cranica"
-                    TitoloX = "Circonferenza Cranica [cm]"
+                    TitoloGrafico = "Curva Crescita Velocità Circonferenza Cranica"
+                    TitoloAsseY = "Circonferenza Cranica [cm]"
                     If MDIMenuold.lblSesso.Text = "M" Then
                         TipoPer = 814
                     Else
@@ -466,7 +464,7 @@ Partial Public Class frmPedCurveCrescita
             End Select
             ' Titolo is empty for every type except 12–14, and the message is shown only in that
             ' branch.
-            Dim MessaggeroErrore As String = "Attenzione: Non è possibile visualizzare l'andamento della curva se non viene valorizzato il " & Titolo & " alla nascita." & vbCrLf &
+            Dim MessaggioErrore As String = "Attenzione: Non è possibile visualizzare l'andamento della curva se non viene valorizzato il " & Titolo & " alla nascita." & vbCrLf &
                         "Il valore può essere inserito o nella scheda di dimissione alla nascita, oppure in un qualsiasi bilancio di salute."
             '
             '
@@ -476,11 +474,10 @@ Partial Public Class frmPedCurveCrescita
             '           ASSEGNAZIONI SERIE PERCENTILE
             '
             '** CHART PERCENTILI
-            Select Case YMAXValori
-                ' YMAXValori works as a curve-count selector, not an axis value: 11 means nine
-                ' percentile series, 9 seven, 7 five, 5 three. It picks the legend labels here,
-                ' the series built later, the top column for the Y range, and is passed on to
-                ' CalcoloPercentile.
+            Select Case NumeroCurve
+                ' NumeroCurve 11 means nine percentile series, 9 seven, 7 five, 5 three. It picks
+                ' the legend labels here, the series built later, the top column for the Y range,
+                ' and is passed on to CalcoloPercentile.
                 Case 11
                     Select Case TipoGrafico
                         ' Legend texts for the nine WHO-type curves; series n shows column Percn
@@ -636,24 +633,24 @@ Partial Public Class frmPedCurveCrescita
                 ' block, so its axis bounds and interval steps replace those set there.
                 YminPer = 8
                 YmaxPer = 32
-                PecentualeProporzioneMedico = 1
-                passopercentili = 1
+                IntervalloAsseY = 1
+                IntervalloAsseX = 1
                 XMINValori = 77
                 XMAXValori = 121
                 '
             ElseIf TipoGrafico = 16 Then
                 YminPer = 5
                 YmaxPer = 30
-                PecentualeProporzioneMedico = 1
-                passopercentili = 2
+                IntervalloAsseY = 1
+                IntervalloAsseX = 2
                 XMINValori = 65
                 XMAXValori = 120
                 '
             ElseIf TipoGrafico = 18 Then
                 YminPer = 5
                 YmaxPer = 30
-                PecentualeProporzioneMedico = 1
-                passopercentili = 2
+                IntervalloAsseY = 1
+                IntervalloAsseX = 2
                 XMINValori = 65
                 XMAXValori = 120
             Else 'TUTTI GLI ALTRI GRAFICI
@@ -672,11 +669,11 @@ Partial Public Class frmPedCurveCrescita
                     YminPer = 0
                 End If
                 conn.Open()
-                ' & binds looser than -, so with YMAXValori 11 this reads column Perc9, the
+                ' & binds looser than -, so with NumeroCurve 11 this reads column Perc9, the
                 ' highest of the nine curves; 9 reads Perc7, 7 reads Perc5, 5 reads Perc3.
-                ' YMAXValori must therefore stay two more than the number of PercN columns drawn
+                ' NumeroCurve must therefore stay two more than the number of PercN columns drawn
                 ' for the chart type.
-                Dim RitornoDato1 As String = PrendiCampo("datibase.dbo.PedCurveCrescita", "Perc" & YMAXValori - 2, "TipoPerc =" & TipoPer & " and eta >= " & XminPer & " and eta <= " & XmaxPer & " order by perc" & YMAXValori - 2 & " desc", conn)
+                Dim RitornoDato1 As String = PrendiCampo("datibase.dbo.PedCurveCrescita", "Perc" & NumeroCurve - 2, "TipoPerc =" & TipoPer & " and eta >= " & XminPer & " and eta <= " & XmaxPer & " order by perc" & NumeroCurve - 2 & " desc", conn)
                 conn.Close()
                 If RitornoDato1 <> "" Then
                     YmaxPer = CInt(RitornoDato1) + 1
@@ -699,15 +696,15 @@ Partial Public Class frmPedCurveCrescita
             ChartSerie.ChartAreas.Clear()
             ChartSerie.Legends.Clear()
 
-            Dim myChatArea As New ChartArea
+            Dim myChartArea As New ChartArea
             Dim myLegend As New Legend
             Controls.Add(ChartSerie)
             ChartSerie.Name = "ChartSerie"
             ChartSerie.TabIndex = 0
-            ChartSerie.Text = TitoloY
+            ChartSerie.Text = TitoloGrafico
 
-            myChatArea.Name = "ChartAreaSerie"
-            ChartSerie.ChartAreas.Add(myChatArea)
+            myChartArea.Name = "ChartAreaSerie"
+            ChartSerie.ChartAreas.Add(myChartArea)
 
             myLegend.Name = "LegendSerie"
             myLegend.ItemColumnSeparator = LegendSeparatorStyle.GradientLine
@@ -715,21 +712,20 @@ Partial Public Class frmPedCurveCrescita
             myLegend.ItemColumnSpacing = 350
             ChartSerie.Legends.Add(myLegend)
 
-            ' TitoloX holds the measurement title and goes on the Y axis; TitoloAsseX goes on X.
-            myChatArea.AxisY.Title = TitoloX
-            myChatArea.AxisY.TextOrientation = TextOrientation.Rotated270
-            myChatArea.AxisX.Title = TitoloAsseX
+            myChartArea.AxisY.Title = TitoloAsseY
+            myChartArea.AxisY.TextOrientation = TextOrientation.Rotated270
+            myChartArea.AxisX.Title = TitoloAsseX
 
             ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Minimum = XMINValori
             ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Maximum = XMAXValori
             ChartSerie.ChartAreas("ChartAreaSerie").AxisY.Minimum = YminPer
             ChartSerie.ChartAreas("ChartAreaSerie").AxisY.Maximum = YmaxPer
-            ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Interval = passopercentili 'gestione scala percentili
-            ChartSerie.ChartAreas("ChartAreaSerie").AxisY.Interval = PecentualeProporzioneMedico 'gestione scala medico prova unita di posizione
+            ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Interval = IntervalloAsseX 'gestione scala percentili
+            ChartSerie.ChartAreas("ChartAreaSerie").AxisY.Interval = IntervalloAsseY 'gestione scala medico prova unita di posizione
 
             '' ASSEGNAZIONE SERIE AL GRAFICO
-            Select Case YMAXValori
-                ' The number of series follows YMAXValori as above. Only Series1 names the area
+            Select Case NumeroCurve
+                ' The number of series follows NumeroCurve as above. Only Series1 names the area
                 ' and legend; the later series are added while ChartAreaSerie and LegendSerie are
                 ' the only area and legend.
                 Case 11
@@ -1009,9 +1005,9 @@ Partial Public Class frmPedCurveCrescita
                      "FROM PedCurveGrafici where Codice = @Codice and datediff(month,@DataNascita,Data) >= " & XminPer & " and datediff(month,@DataNascita,Data) <= " & XmaxPer & " order by data"
             ElseIf TipoGrafico = 15 Or TipoGrafico = 16 Or TipoGrafico = 18 Then
                 'grafici rapporto peso altezza
-                StadStringa = "SELECT " & titolografico & " , peso,data,datediff(month,@DataNascita,Data) as eta FROM PedCurveGrafici where Codice = @Codice and datediff(month,@DataNascita,Data) >= " & XminPer & " and datediff(month,@DataNascita,Data) <= " & XmaxPer & " order by data"
+                StadStringa = "SELECT " & ColonnaMisura & " , peso,data,datediff(month,@DataNascita,Data) as eta FROM PedCurveGrafici where Codice = @Codice and datediff(month,@DataNascita,Data) >= " & XminPer & " and datediff(month,@DataNascita,Data) <= " & XmaxPer & " order by data"
             Else
-                StadStringa = "SELECT " & titolografico & ", datediff(month,@DataNascita,Data) as eta,data FROM PedCurveGrafici where Codice = @Codice and datediff(month,@DataNascita,Data) >= " & XminPer & " and datediff(month,@DataNascita,Data) <= " & XmaxPer & " order by data"
+                StadStringa = "SELECT " & ColonnaMisura & ", datediff(month,@DataNascita,Data) as eta,data FROM PedCurveGrafici where Codice = @Codice and datediff(month,@DataNascita,Data) >= " & XminPer & " and datediff(month,@DataNascita,Data) <= " & XmaxPer & " order by data"
             End If
             '
             '
@@ -1064,7 +1060,7 @@ Partial Public Class frmPedCurveCrescita
                             ' Column 0 is the height and column 1 the weight here. The weight is
                             ' passed as text with two decimals in the current culture, e.g. 12.346
                             ' becomes 12.35, or 12,35 under an Italian culture.
-                            CalcoloPercentile(TipoPer, Format(myReader(1), "##,#0.00"), StringaPercentile, myReader(0), False, 0, 0, YMAXValori)
+                            CalcoloPercentile(TipoPer, Format(myReader(1), "##,#0.00"), StringaPercentile, myReader(0), False, 0, 0, NumeroCurve)
                             ChartSerie.Series("SeriesValori").Points(k).ToolTip = StringaPercentile
                             ChartSerie.Series("SeriesValori").Points(k).Label = myReader(0)
                             ChartSerie.Series("SeriesValoriCurva").Points.AddXY(myReader(0), myReader(1))
@@ -1091,7 +1087,7 @@ Partial Public Class frmPedCurveCrescita
                     ' and nothing more is plotted. An empty birth value makes CInt throw, which
                     ' ends in the Catch.
                     If ConteggioRecord = 1 And CInt(ValoreRitornoDato) = 0 Then
-                        MsgBox(MessaggeroErrore, MsgBoxStyle.Critical)
+                        MsgBox(MessaggioErrore, MsgBoxStyle.Critical)
                         Exit Sub
                     Else
                         If TipoGrafico = 13 Or TipoGrafico = 14 Then
@@ -1131,7 +1127,7 @@ Partial Public Class frmPedCurveCrescita
                         If CDbl(myReader("eta")) > 0 And CDbl(myReader(0)) > 0 Then
                             ' The value goes to CalcoloPercentile as two-decimal text in the
                             ' current culture, with the age in months.
-                            CalcoloPercentile(TipoPer, Format(myReader(0), "##,#0.00"), StringaPercentile, myReader("eta"), False, 0, 0, YMAXValori)
+                            CalcoloPercentile(TipoPer, Format(myReader(0), "##,#0.00"), StringaPercentile, myReader("eta"), False, 0, 0, NumeroCurve)
                             ChartSerie.Series("SeriesValori").Points(k).ToolTip = StringaPercentile
                             ChartSerie.Series("SeriesValori").Points(k).Label = myReader(0)
                             ChartSerie.Series("SeriesValoriCurva").Points.AddXY(myReader("eta"), myReader(0))
