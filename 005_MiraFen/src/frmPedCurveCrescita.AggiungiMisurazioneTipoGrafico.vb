@@ -12,7 +12,7 @@ Partial Public Class frmPedCurveCrescita
     Private Sub cmdAggiungi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAggiungi.Click
         Try
             Dim cmdmia As New SqlCommand
-            Dim tmp As String
+            Dim ValoreBMI As String
             If txtLung.Text = "" Then
                 MsgBox("Inserire la lunghezza!", MsgBoxStyle.Critical)
                 txtLung.Focus()
@@ -26,14 +26,14 @@ Partial Public Class frmPedCurveCrescita
             ' DateDiff in months counts calendar-month boundaries crossed, not completed months.
             ' From 0 to 36 inclusive BMI is stored as NULL, and it is computed only after that.
             If DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) >= 0 And DateDiff(DateInterval.Month, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) <= 36 Then
-                tmp = "Null"
+                ValoreBMI = "Null"
             Else
                 ' BMI is weight divided by length in metres squared. For example, 18 and 105 give
                 ' 18 / (1.05 * 1.05) = 16.33. Format rounds to two decimals in the current
-                ' culture, so tmp can hold a comma decimal that ValoreParametro later turns into a
-                ' dot.
-                tmp = CDbl(Format(CDbl(txtPeso.Text) / ((CDbl(txtLung.Text) / 100) * (CDbl(txtLung.Text) / 100)), "##,#0.00"))
-                tmp = IIf(tmp = "", "Null", CDbl(tmp))
+                ' culture, so ValoreBMI can hold a comma decimal that ValoreParametro later turns
+                ' into a dot.
+                ValoreBMI = CDbl(Format(CDbl(txtPeso.Text) / ((CDbl(txtLung.Text) / 100) * (CDbl(txtLung.Text) / 100)), "##,#0.00"))
+                ValoreBMI = IIf(ValoreBMI = "", "Null", CDbl(ValoreBMI))
             End If
             ' Empty optional girths are replaced with the literal text "Null", which
             ' ValoreParametro turns into DBNull. The boxes keep showing "Null" until PulisciCampi
@@ -92,7 +92,7 @@ Partial Public Class frmPedCurveCrescita
                     .Parameters.AddWithValue("@gamba", ValoreParametro(txtGamba.Text))
                     .Parameters.AddWithValue("@torace", ValoreParametro(txtTorace.Text))
                     .Parameters.AddWithValue("@pelvi", ValoreParametro(txtPelvi.Text))
-                    .Parameters.AddWithValue("@bmi", ValoreParametro(tmp))
+                    .Parameters.AddWithValue("@bmi", ValoreParametro(ValoreBMI))
                     .Parameters.AddWithValue("@data", CStr(Me.DTData.Value.Date))
                     .Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))
                     .ExecuteNonQuery()
@@ -115,7 +115,7 @@ Partial Public Class frmPedCurveCrescita
                     .Parameters.AddWithValue("@peso", ValoreParametro(txtPeso.Text))
                     .Parameters.AddWithValue("@cranica", ValoreParametro(txtCranica.Text))
                     .Parameters.AddWithValue("@utente", DecodeCodMed())
-                    .Parameters.AddWithValue("@bmi", ValoreParametro(tmp))
+                    .Parameters.AddWithValue("@bmi", ValoreParametro(ValoreBMI))
                     .Parameters.AddWithValue("@addome", ValoreParametro(txtAddome.Text))
                     .Parameters.AddWithValue("@tronco", ValoreParametro(txtTronco.Text))
                     .Parameters.AddWithValue("@gamba", ValoreParametro(txtGamba.Text))

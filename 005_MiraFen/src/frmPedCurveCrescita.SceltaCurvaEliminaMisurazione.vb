@@ -54,10 +54,10 @@ Partial Public Class frmPedCurveCrescita
     End Sub
     Private Sub lstDatiCurve_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstDatiCurve.DoubleClick
         Try
-            Dim adapter As New SqlCommand
+            Dim comando As New SqlCommand
             ' A timeout of 0 lets the command wait with no time limit.
-            adapter.CommandTimeout = 0
-            adapter.Connection = sqlconnDB
+            comando.CommandTimeout = 0
+            comando.Connection = sqlconnDB
             Dim r As MsgBoxResult = MsgBox("Si desidera eliminare la misurazione?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Conferma eliminazione")
             If r = MsgBoxResult.Yes Then
                 ' Needs a selected row, since SelectedItems(0) throws otherwise. The log entry is
@@ -65,10 +65,10 @@ Partial Public Class frmPedCurveCrescita
                 WriteLog("D", "PedCurveGrafici", "Codice=" & MyID & " and Data='" & lstDatiCurve.SelectedItems(0).Text & "'", "")
                 ' Matches on patient code and date only, so every row of this patient with that
                 ' date is removed.
-                adapter.CommandText = "DELETE FROM PedCurveGrafici WHERE Codice=@Codice AND Data=@Data"
-                adapter.Parameters.AddWithValue("@Codice", Replace(MyID, "'", ""))
-                adapter.Parameters.AddWithValue("@Data", lstDatiCurve.SelectedItems(0).Text)
-                adapter.ExecuteNonQuery()
+                comando.CommandText = "DELETE FROM PedCurveGrafici WHERE Codice=@Codice AND Data=@Data"
+                comando.Parameters.AddWithValue("@Codice", Replace(MyID, "'", ""))
+                comando.Parameters.AddWithValue("@Data", lstDatiCurve.SelectedItems(0).Text)
+                comando.ExecuteNonQuery()
                 ' The list and chart are reloaded from the database so they no longer show the
                 ' deleted row.
                 VediValori(CurvePerentili.Standard)
