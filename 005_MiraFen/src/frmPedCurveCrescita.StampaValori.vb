@@ -36,24 +36,23 @@ Partial Public Class frmPedCurveCrescita
             Table.HorizontalAlignment = Element.ALIGN_CENTER
             ' Borderless full-width spacer, reused between the header blocks.
             Dim table_Empty_row As New PdfPCell(New Phrase(""))
-            table_Empty_row.HorizontalAlignment = 0
-            table_Empty_row.Border = 0
+            table_Empty_row.HorizontalAlignment = Element.ALIGN_LEFT
+            table_Empty_row.Border = PdfPCell.NO_BORDER
             table_Empty_row.Colspan = 13
             Table.AddCell(table_Empty_row)
 
 
             Dim Testata As New PdfPCell(New Phrase("Valori Misure: " & MDIMenuold.lblPaziente.Text & " - Codice Fiscale: " & Replace(indir.MyID, "'", "") & vbCrLf & "Data di nascita:" & MDIMenuold.lblDataNascita.Text & " - Età: " & MDIMenuold.lblEta.Text & " - Sesso: " & MDIMenuold.lblSesso.Text & vbCrLf & "Indirizzo: " & MDIMenuold.lblIndirizzo.Text))
-            ' 0 is left alignment, 1 is center.
-            Testata.HorizontalAlignment = 0
-            Testata.Border = 0
+            Testata.HorizontalAlignment = Element.ALIGN_LEFT
+            Testata.Border = PdfPCell.NO_BORDER
             Testata.Colspan = 13
             Table.AddCell(Testata)
             Table.AddCell(table_Empty_row)
             Table.AddCell(table_Empty_row)
 
             Dim Testata_camp As New PdfPCell(New Phrase("Standard: " & CurvePerentili.Standard))
-            Testata_camp.HorizontalAlignment = 1
-            Testata_camp.Border = 0
+            Testata_camp.HorizontalAlignment = Element.ALIGN_CENTER
+            Testata_camp.Border = PdfPCell.NO_BORDER
             Testata_camp.Colspan = 13
             Table.AddCell(Testata_camp)
 

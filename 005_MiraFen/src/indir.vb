@@ -486,31 +486,31 @@ Module indir
         Dim ShellErr As String
         On Error Resume Next
         Select Case r
-            Case Is <= &H20
+            Case Is <= HINSTANCE_ERROR
                 Select Case r
-                    Case &H2&
+                    Case SE_ERR_FNF
                         ShellErr = "File non trovato"
-                    Case &H3&
+                    Case SE_ERR_PNF
                         ShellErr = "Percorso non trovato"
-                    Case &H5&
+                    Case SE_ERR_ACCESSDENIED
                         ShellErr = "Accesso negato"
-                    Case &H8&
+                    Case SE_ERR_OOM
                         ShellErr = "Memoria esaurita"
-                    Case &H20&
+                    Case SE_ERR_DLLNOTFOUND
                         ShellErr = "DLL non trovata"
-                    Case &H1A&
+                    Case SE_ERR_SHARE
                         ShellErr = "Violazione di condivisione."
-                    Case &H1B&
+                    Case SE_ERR_ASSOCINCOMPLETE
                         ShellErr = "Associazione file incompleta o errata"
-                    Case &H1C&
+                    Case SE_ERR_DDETIMEOUT
                         ShellErr = "Tempo DDE esaurito"
-                    Case &H1D&
+                    Case SE_ERR_DDEFAIL
                         ShellErr = "Transazione DDE fallita"
-                    Case &H1E&
+                    Case SE_ERR_DDEBUSY
                         ShellErr = "DDE occupato"
-                    Case &H1F&
+                    Case SE_ERR_NOASSOC
                         ShellErr = "Nessuna associazione per il file"
-                    Case &HB&
+                    Case ERROR_BAD_FORMAT
                         ShellErr = "File Exe non valido"
                     Case Else
                         ShellErr = ""
