@@ -315,7 +315,7 @@ Partial Public Class frmPedCurveCrescita
                         If Not IsDBNull(dbRead("Peso")) Then
                             ' Calcola50Perc takes the percentile text just written to Peso, so it
                             ' must stay after the weight lookup.
-                            Riga.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), CInt(GraficoPeso), "Peso", Peso, CInt(Giorni) + 2))
+                            Riga.SubItems.Add(Calcola50Perc(Format(dbRead("Peso"), "##,#0.00"), GraficoPeso, "Peso", Peso, Giorni + 2))
                         Else
                             Riga.SubItems.Add("")
                         End If
@@ -337,7 +337,7 @@ Partial Public Class frmPedCurveCrescita
                             Riga.SubItems.Add("")
                         End If
                         If Not IsDBNull(dbRead("Lunghezza")) Then
-                            Riga.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), CInt(GraficoLunghezza), "Lunghezza", Lungh, CInt(Giorni) + 2))
+                            Riga.SubItems.Add(Calcola50Perc(Format(dbRead("Lunghezza"), "##,#0.00"), GraficoLunghezza, "Lunghezza", Lungh, Giorni + 2))
                         Else
                             Riga.SubItems.Add("")
                         End If
