@@ -1,4 +1,4 @@
-' Batch of paper prescriptions sent by InvioTelematico (Form1.2.vb) as backup\invio.xml inside the uploaded zip:
+' Batch of paper prescriptions sent by InvioTelematico (Form1.InvioTelematico.vb) as backup\invio.xml inside the uploaded zip:
 ' a header (Testata) and either cancelled prescriptions (RicettaC) or issued ones (RicettaI), in XmlSerializer form.
 
 ''' <summary>
