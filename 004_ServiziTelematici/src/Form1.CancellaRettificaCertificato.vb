@@ -236,7 +236,7 @@ Partial Public Class Form1
 
                 ' The HTTP property is added inside the OperationContextScope, so the
                 ' Authorization header goes only with the call made while this scope is current.
-                Using nuovoScopeIM As New System.ServiceModel.OperationContextScope(DirectCast(wmsIM.InnerChannel, System.ServiceModel.IContextChannel))
+                Using nuovoScopeIM As New System.ServiceModel.OperationContextScope(wmsIM.InnerChannel)
 
                     Dim httpRequestProperty As New System.ServiceModel.Channels.HttpRequestMessageProperty()
                     System.ServiceModel.OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, httpRequestProperty)
@@ -420,7 +420,7 @@ Partial Public Class Form1
                 wmsIM.ClientCredentials.UserName.UserName = USER_NAME
                 wmsIM.ClientCredentials.UserName.Password = PASSWORD
 
-                Using nuovoScopeIM As New System.ServiceModel.OperationContextScope(DirectCast(wmsIM.InnerChannel, System.ServiceModel.IContextChannel))
+                Using nuovoScopeIM As New System.ServiceModel.OperationContextScope(wmsIM.InnerChannel)
 
                     Dim httpRequestProperty As New System.ServiceModel.Channels.HttpRequestMessageProperty()
                     System.ServiceModel.OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, httpRequestProperty)

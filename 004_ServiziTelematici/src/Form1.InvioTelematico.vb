@@ -57,7 +57,7 @@ Partial Public Class Form1
         Do While rs.Read
             ' A null or empty DBNAME means the doctor's database is on the server in gPercorso.
             If Not IsDBNull(rs.Item("DBNAME")) Then
-                If CType(rs.Item("DBNAME"), Object) <> "" Then
+                If rs.Item("DBNAME") <> "" Then
                     DBN = CType(rs.Item("DBNAME"), String)
                 Else
                     DBN = gPercorso
@@ -70,7 +70,7 @@ Partial Public Class Form1
             Try
                 ' gConnessioneDB is switched to each doctor's database in turn; its starting value
                 ' was saved in ConnStringMemo and is restored at the end.
-                gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=PASSWORD_PLACEHOLDER; Data Source= " & DBN & "; Initial Catalog=DB" & CType(rs.Item("CODMED"), Object) & ";Connection Timeout=300"
+                gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=PASSWORD_PLACEHOLDER; Data Source= " & DBN & "; Initial Catalog=DB" & rs.Item("CODMED") & ";Connection Timeout=300"
                 Connessione.ConnectionString = gConnessioneDB
                 Connessione.Open()
                 Connessione3.ConnectionString = gConnessioneDB
@@ -206,7 +206,7 @@ Partial Public Class Form1
                     ' as the swa_encoder_soap_attachment message property. That property and the
                     ' Basic Authorization header have to be added inside this scope, before the
                     ' call, to go out with this request.
-                    Using newScope1 As New OperationContextScope(CType(pRicette.InnerChannel, IContextChannel))
+                    Using newScope1 As New OperationContextScope(pRicette.InnerChannel)
                         Dim requestMessageProperty1 As New HttpRequestMessageProperty()
                         OperationContext.Current.OutgoingMessageProperties.Add(HttpRequestMessageProperty.Name, requestMessageProperty1)
                         Dim encoding1 As New ASCIIEncoding()
@@ -534,7 +534,7 @@ Partial Public Class Form1
 
                     ' As for cancellations, the header and the zip bytes must be attached within
                     ' the scope before inviaFileSanita is called.
-                    Using newScope As New OperationContextScope(CType(pRicette.InnerChannel, IContextChannel))
+                    Using newScope As New OperationContextScope(pRicette.InnerChannel)
                         Dim requestMessageProperty As New HttpRequestMessageProperty()
                         OperationContext.Current.OutgoingMessageProperties.Add(HttpRequestMessageProperty.Name, requestMessageProperty)
                         Dim encoding As New ASCIIEncoding()

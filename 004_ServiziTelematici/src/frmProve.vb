@@ -35,7 +35,7 @@ Public Class frmProve
         ' The scope makes this client's channel the current OperationContext on this thread. The
         ' HTTP header property added inside it applies only to calls made before the Using ends,
         ' so the service call must stay inside.
-        Using ocs As New OperationContextScope(CType(Client.InnerChannel, IContextChannel))
+        Using ocs As New OperationContextScope(Client.InnerChannel)
             Dim requestMessage As New System.ServiceModel.Channels.HttpRequestMessageProperty()
 
             OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, requestMessage)
@@ -134,7 +134,7 @@ Public Class frmProve
         Client.ClientCredentials.UserName.UserName = gCodIdentificativo
         Client.ClientCredentials.UserName.Password = gPassword
 
-        Using ocs As New OperationContextScope(CType(Client.InnerChannel, IContextChannel))
+        Using ocs As New OperationContextScope(Client.InnerChannel)
             Dim requestMessage As New System.ServiceModel.Channels.HttpRequestMessageProperty()
 
             OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, requestMessage)
@@ -178,7 +178,7 @@ Public Class frmProve
         Client.ClientCredentials.UserName.UserName = gCodIdentificativo
         Client.ClientCredentials.UserName.Password = gPassword
 
-        Using ocs As New OperationContextScope(CType(Client.InnerChannel, IContextChannel))
+        Using ocs As New OperationContextScope(Client.InnerChannel)
             Dim requestMessage As New System.ServiceModel.Channels.HttpRequestMessageProperty()
 
             OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, requestMessage)
@@ -226,7 +226,7 @@ Public Class frmProve
         Client.ClientCredentials.UserName.Password = gPassword
 
 
-        Using ocs As New OperationContextScope(CType(Client.InnerChannel, IContextChannel))
+        Using ocs As New OperationContextScope(Client.InnerChannel)
             Dim requestMessage As New System.ServiceModel.Channels.HttpRequestMessageProperty()
 
             OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, requestMessage)
@@ -370,7 +370,7 @@ Public Class frmProve
         Client.ClientCredentials.UserName.UserName = gCodIdentificativo
         Client.ClientCredentials.UserName.Password = gPassword
 
-        Using ocs As New OperationContextScope(CType(Client.InnerChannel, IContextChannel))
+        Using ocs As New OperationContextScope(Client.InnerChannel)
             Dim requestMessage As New System.ServiceModel.Channels.HttpRequestMessageProperty()
 
             OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, requestMessage)
@@ -444,7 +444,7 @@ Public Class frmProve
         Client.ClientCredentials.UserName.UserName = gCodIdentificativo
         Client.ClientCredentials.UserName.Password = gPassword
 
-        Using ocs As New OperationContextScope(CType(Client.InnerChannel, IContextChannel))
+        Using ocs As New OperationContextScope(Client.InnerChannel)
             Dim requestMessage As New System.ServiceModel.Channels.HttpRequestMessageProperty()
 
             OperationContext.Current.OutgoingMessageProperties.Add(System.ServiceModel.Channels.HttpRequestMessageProperty.Name, requestMessage)
