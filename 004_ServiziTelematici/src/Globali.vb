@@ -267,9 +267,7 @@ Module Globali
 #End Region
 
     Public Function CheckApice(ByVal stringa As String) As String
-        Dim stringaok As String
-        stringaok = Replace(stringa, "'", "''")
-        Return stringaok
+        Return Replace(stringa, "'", "''")
     End Function
 
     Public Function PrendiCampoNumero(ByVal tabella As String, campo As String, ByVal where As String, ByVal db As SqlConnection) As Long

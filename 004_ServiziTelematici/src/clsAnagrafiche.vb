@@ -149,8 +149,7 @@ Public Class clsAnagrafiche
         Dim bytesToEncrypt As Byte() = System.Text.Encoding.UTF8.GetBytes(toEncrypt)
         ' False selects PKCS#1 v1.5 padding, which limits input to key bytes minus 11, such as 245
         ' bytes for a 2048-bit key.
-        Dim enc As Byte() = objKey.Encrypt(bytesToEncrypt, False)
-        Return enc
+        Return objKey.Encrypt(bytesToEncrypt, False)
     End Function
 
     ''' <summary>

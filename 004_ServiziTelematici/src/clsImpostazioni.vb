@@ -5,7 +5,6 @@ Public Class clsImpostazioni
 
 	Public Function GetImp(ByVal key As String, ByVal tipo As impostazioni) As String
 		Dim arryItem
-		Dim risultato As String
 		Dim retvalue As String
 		If tipo = impostazioni.SuFile Then
 			On Error Resume Next
@@ -16,8 +15,7 @@ Public Class clsImpostazioni
 			Err.Clear()
 			Return retvalue
 		Else
-			risultato = PrendiCampo("Impostazioni", "Valore", "Chiave='" & Replace(key, "'", "''") & "'")
-			Return risultato
+			Return PrendiCampo("Impostazioni", "Valore", "Chiave='" & Replace(key, "'", "''") & "'")
 		End If
 	End Function
 	Public Function MessaggioFine()

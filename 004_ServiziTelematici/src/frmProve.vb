@@ -409,9 +409,7 @@ Public Class frmProve
     ''' picks the wrong parts or throws ArgumentOutOfRangeException.
     ''' </summary>
     Private Function FormattaDataWebServices(Data As String) As String
-        Dim Stringa As String
-        Stringa = Trim(Data.Substring(6, 4) & "/" & Data.Substring(3, 2) & "/" & Data.Substring(0, 2))
-        Return Stringa
+        Return Trim(Data.Substring(6, 4) & "/" & Data.Substring(3, 2) & "/" & Data.Substring(0, 2))
 
     End Function
 
@@ -421,9 +419,7 @@ Public Class frmProve
     ''' ArgumentOutOfRangeException.
     ''' </summary>
     Private Function FormattaDataView(Data As String) As String
-        Dim Stringa As String
-        Stringa = Trim(Data.Substring(8, 2) & "/" & Data.Substring(5, 2) & "/" & Data.Substring(0, 4))
-        Return Stringa
+        Return Trim(Data.Substring(8, 2) & "/" & Data.Substring(5, 2) & "/" & Data.Substring(0, 4))
 
     End Function
 
