@@ -503,11 +503,11 @@ Partial Public Class Form1
                             If remote Is Nothing Then
                                 getRemoteService()
                             End If
-                            Dim mal, ric As Boolean
+                            Dim oscuraDati, maggiorTutelaPrivacy As Boolean
                             ' Any value other than "NO" counts as True for these two flags.
-                            If gParamatriRicetta(5).ToString = "NO" Then mal = False Else mal = True
-                            If gParamatriRicetta(6).ToString = "NO" Then ric = False Else ric = True
-                            remote.callRegistraCertificatoNelFSE(CStr(oReaderII.Item("Codice")), CInt(oReaderII.Item("Progr")), gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & CStr(gAslNum), Medico, sorgenteDB, mal, ric, True, False)
+                            If gParamatriRicetta(5).ToString = "NO" Then oscuraDati = False Else oscuraDati = True
+                            If gParamatriRicetta(6).ToString = "NO" Then maggiorTutelaPrivacy = False Else maggiorTutelaPrivacy = True
+                            remote.callRegistraCertificatoNelFSE(CStr(oReaderII.Item("Codice")), CInt(oReaderII.Item("Progr")), gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & CStr(gAslNum), Medico, sorgenteDB, oscuraDati, maggiorTutelaPrivacy, True, False)
                             End
                         End If
                     End If

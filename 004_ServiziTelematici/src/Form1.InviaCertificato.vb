@@ -204,8 +204,8 @@ Partial Public Class Form1
                             Comm1.ExecuteNonQuery()
                             connection.Close()
 
-                            Dim pAccettaEsenzioni As Boolean
-                            Dim pCopiaFarm As Boolean
+                            Dim pOscuraDati As Boolean
+                            Dim pMaggiorTutelaPrivacy As Boolean
 
                             ' Registration in the regional health record runs only for region code
                             ' "160". The remote service is created on first use.
@@ -217,22 +217,22 @@ Partial Public Class Form1
                                 ' Only the exact text "NO" turns an option off. An empty or any
                                 ' other value counts as on.
                                 If gParamatriRicetta(5).ToString() = "NO" Then
-                                    pAccettaEsenzioni = False
+                                    pOscuraDati = False
                                 Else
-                                    pAccettaEsenzioni = True
+                                    pOscuraDati = True
                                 End If
 
                                 If gParamatriRicetta(6).ToString() = "NO" Then
-                                    pCopiaFarm = False
+                                    pMaggiorTutelaPrivacy = False
                                 Else
-                                    pCopiaFarm = True
+                                    pMaggiorTutelaPrivacy = True
                                 End If
 
                                 ' End stops the whole process right after this call. Later checked
                                 ' rows are not sent, and the caller's refresh and message never
                                 ' run.
                                 remote.callRegistraCertificatoNelFSE(vCognome, vProgr, gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & gAslNum, Medico,
-                                                                    sorgenteDB, pAccettaEsenzioni, pCopiaFarm,
+                                                                    sorgenteDB, pOscuraDati, pMaggiorTutelaPrivacy,
                                                                     True,
                                                                     False)
                                 End

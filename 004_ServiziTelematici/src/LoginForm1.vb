@@ -145,11 +145,11 @@ Public Class LoginForm1
             If Mid(My.Application.CommandLineArgs(0), 8, 14) = "RicetteSingole" Then
                 gParamatriRicetta = Split(My.Application.CommandLineArgs(0), "|")
                 Try
-                    Dim Prestazione, idRicetta, MHS, Stampa As Boolean
-                    If gParamatriRicetta(6).ToString = "NO" Then Prestazione = False Else Prestazione = True
-                    If gParamatriRicetta(4).ToString = "NO" Then MHS = False Else MHS = True
-                    If gParamatriRicetta(7).ToString = "NO" Then idRicetta = False Else idRicetta = True
-                    If gParamatriRicetta(8).ToString = "NO" Then Stampa = False Else Stampa = True
+                    Dim EscludiDiagnosi, MaggiorTutelaPrivacy, OscuraDati, OscuraNelFascicolo As Boolean
+                    If gParamatriRicetta(6).ToString = "NO" Then EscludiDiagnosi = False Else EscludiDiagnosi = True
+                    If gParamatriRicetta(4).ToString = "NO" Then OscuraDati = False Else OscuraDati = True
+                    If gParamatriRicetta(7).ToString = "NO" Then MaggiorTutelaPrivacy = False Else MaggiorTutelaPrivacy = True
+                    If gParamatriRicetta(8).ToString = "NO" Then OscuraNelFascicolo = False Else OscuraNelFascicolo = True
                     If IsMacchinaServer() = False Then
                         lblAttendere.Text = "Attendere operazione in corso......" & vbCrLf & "(verificare eventuali messaggi sul computer doce è installata la pennetta per la firma digitale.)"
                         lblAttendere.Refresh()
@@ -159,7 +159,7 @@ Public Class LoginForm1
                     Me.EsitoSIST = remote.callPrescrizione(Replace(gParamatriRicetta(3).ToString, "'", ""), gParamatriRicetta(2).ToString, gCodMed, _
                                                             gCodIdentificativo, gNomeMedico, gCognomeMedico, _
                                                            gCodReg & Replace(gAslNum, "'", ""), _
-                                                           gParamatriRicetta(5).ToString, gPercorso, MHS, idRicetta, Stampa, False, Prestazione)
+                                                           gParamatriRicetta(5).ToString, gPercorso, OscuraDati, MaggiorTutelaPrivacy, OscuraNelFascicolo, False, EscludiDiagnosi)
                     If EsitoSIST <> "" Then MsgBox(EsitoSIST, MsgBoxStyle.Critical, Nothing)
                     End
                 Catch ex As Exception
