@@ -17,10 +17,10 @@ Partial Public Class Form1
         Cursor = Cursors.WaitCursor
         Try
             Dim lItem As ListViewItem
-            Dim vDiagnosi, vDataRilascio, vCognome, vCodiceFisale, vCF As String
+            Dim vDiagnosi, vDataRilascio, vCF, vCodiceFisale, vNominativo As String
             Dim vIndirizzo, vCAP, vNumeroCivico, vCodiceCatastale As String
             Dim vCognomeRep, vIndirizzoRep, vCapRep, vNumeroCivicoRep, vCodiceCatastaleRep As String
-            Dim vAslResidenza, vConnDB, vProgr As String
+            Dim vSorgente, vConnDB, vProgr As String
             Dim Rif, DataDa, DataA, RagioneCert, Descr_Malattia As String
 
             For Each lItem In lstView.Items
@@ -59,11 +59,11 @@ Partial Public Class Form1
                     vNumeroCivicoRep = NumeroCivico(lItem.SubItems(23).Text)
                     vCodiceCatastaleRep = lItem.SubItems(25).Text
 
-                    vAslResidenza = lItem.SubItems(17).Text
+                    vSorgente = lItem.SubItems(17).Text
                     vConnDB = lItem.SubItems(18).Text
                     vProgr = lItem.SubItems(16).Text
-                    vCognome = lItem.SubItems(6).Text
-                    vCF = lItem.SubItems(0).Text
+                    vCF = lItem.SubItems(6).Text
+                    vNominativo = lItem.SubItems(0).Text
 
                     Dim client As New wsCertificatiINPS.CertificatiMediciClient
                     Dim newRequest As New wsCertificatiINPS.invioMalattiaRequest
@@ -185,7 +185,7 @@ Partial Public Class Form1
                             ' each row, so each row can go to a different database. For example,
                             ' column 18 "5" gives catalog "DB5". gConnessioneDB keeps the last
                             ' row's value after this method ends.
-                            gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=DB_PASSWORD; Data Source= " & vAslResidenza &
+                            gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=DB_PASSWORD; Data Source= " & vSorgente &
                                 "; Initial Catalog=DB" & vConnDB & ";Connection Timeout=300"
 
                             connection.ConnectionString = gConnessioneDB
@@ -199,7 +199,7 @@ Partial Public Class Form1
                             ' The receipt date is stored as dd/MM/yyyy text, not as a date
                             ' parameter.
                             Comm1.Parameters.AddWithValue("@dataAccoglienza", Format(v_Out.ricevutaOkInvioMalattia.dataRicezione, "dd/MM/yyyy"))
-                            Comm1.Parameters.AddWithValue("@Codice", vCognome)
+                            Comm1.Parameters.AddWithValue("@Codice", vCF)
                             Comm1.Parameters.AddWithValue("@Progr", vProgr)
                             Comm1.ExecuteNonQuery()
                             connection.Close()
@@ -231,7 +231,7 @@ Partial Public Class Form1
                                 ' End stops the whole process right after this call. Later checked
                                 ' rows are not sent, and the caller's refresh and message never
                                 ' run.
-                                remote.callRegistraCertificatoNelFSE(vCognome, vProgr, gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & gAslNum, Medico,
+                                remote.callRegistraCertificatoNelFSE(vCF, vProgr, gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & gAslNum, Medico,
                                                                     sorgenteDB, pOscuraDati, pMaggiorTutelaPrivacy,
                                                                     True,
                                                                     False)
