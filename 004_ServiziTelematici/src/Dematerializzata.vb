@@ -163,7 +163,7 @@ Module Dematerializzata
                     ConnTipologia = New SqlClient.SqlConnection
                     ConnTipologia.ConnectionString = gConnessioneDB
                     ConnTipologia.Open()
-                    Dim TipologiaPaziente As String = PrendiCampo("Prescrizioni", "Ricetta", "CodbarreUno ='" & NumBarreUno & "' and CodbarreDue ='" & NumBarreDue & "' AND CODICE=" & CodicePaziente, ConnTipologia)
+                    Dim ProgRicetta As String = PrendiCampo("Prescrizioni", "Ricetta", "CodbarreUno ='" & NumBarreUno & "' and CodbarreDue ='" & NumBarreDue & "' AND CODICE=" & CodicePaziente, ConnTipologia)
                     ConnTipologia.Close()
 
                     Dim Comm As New SqlClient.SqlCommand("INSERT INTO PrescCancellate SELECT * FROM Prescrizioni WHERE CodbarreUno = @CodBarreUno and CodbarreDue = @CodBarreDue AND CODICE=" & CodicePaziente, ConnCodici)
@@ -176,8 +176,8 @@ Module Dematerializzata
                     Comm1.Parameters.AddWithValue("@CodBarreDue", NumBarreDue)
                     Comm1.ExecuteNonQuery()
 
-                    If TipologiaPaziente <> "" Then
-                        Dim Comm2 As New SqlClient.SqlCommand("DELETE FROM Ricette WHERE prog =" & TipologiaPaziente, ConnCodici)
+                    If ProgRicetta <> "" Then
+                        Dim Comm2 As New SqlClient.SqlCommand("DELETE FROM Ricette WHERE prog =" & ProgRicetta, ConnCodici)
                         Comm2.ExecuteNonQuery()
                     End If
 

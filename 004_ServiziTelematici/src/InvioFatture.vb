@@ -128,24 +128,24 @@ Module InvioFatture
 
 
                             Dim j As Integer
-                            Dim i_codiceCivico() As Object
+                            Dim i_codice() As Object
                             Dim i_descrizione() As Object
                             Dim i_tipo() As Object
                             Dim ErrMess As Boolean
                             Dim SRritornaErrore As String
                             Dim count As Integer = res.inserimentoDocumentoSpesaResponse.listaMessaggi.Length()
-                            ReDim i_codiceCivico(res.inserimentoDocumentoSpesaResponse.listaMessaggi.Length - 1)
+                            ReDim i_codice(res.inserimentoDocumentoSpesaResponse.listaMessaggi.Length - 1)
                             ReDim i_descrizione(res.inserimentoDocumentoSpesaResponse.listaMessaggi.Length - 1)
                             ReDim i_tipo(res.inserimentoDocumentoSpesaResponse.listaMessaggi.Length - 1)
                             For j = 0 To count - 1
-                                i_codiceCivico(j) = res.inserimentoDocumentoSpesaResponse.listaMessaggi(j).codice
+                                i_codice(j) = res.inserimentoDocumentoSpesaResponse.listaMessaggi(j).codice
                                 i_descrizione(j) = res.inserimentoDocumentoSpesaResponse.listaMessaggi(j).descrizione
                                 i_tipo(j) = res.inserimentoDocumentoSpesaResponse.listaMessaggi(j).tipo
                                 ' Only messages of type "E" are collected. Other message types are
                                 ' ignored.
                                 If i_tipo(j) = "E" Then
                                     ErrMess = True
-                                    SRritornaErrore = SRritornaErrore & vbCrLf & i_codiceCivico(j) & " - " & i_descrizione(j)
+                                    SRritornaErrore = SRritornaErrore & vbCrLf & i_codice(j) & " - " & i_descrizione(j)
                                 End If
                             Next
 

@@ -43,8 +43,8 @@ Public Class clsEsenzioni
                 ' The Basic Authorization header must be added inside the OperationContextScope so
                 ' that it travels with the call below.
                 OperationContext.Current.OutgoingMessageProperties.Add(HttpRequestMessageProperty.Name, httpRequestMessageProperty)
-                Dim ototo As New System.Text.ASCIIEncoding()
-                httpRequestMessageProperty.Headers.Add(Net.HttpRequestHeader.Authorization, "Basic " + Convert.ToBase64String(ototo.GetBytes(gCodIdentificativo + ":" + gPassword)))
+                Dim ascii As New System.Text.ASCIIEncoding()
+                httpRequestMessageProperty.Headers.Add(Net.HttpRequestHeader.Authorization, "Basic " + Convert.ToBase64String(ascii.GetBytes(gCodIdentificativo + ":" + gPassword)))
 
 
                 Dim Lista_1 As New wsEsentiReddito.ListaEsentiRedditoDTO
