@@ -784,7 +784,7 @@ Module Dematerializzata
                 Dim writFile As New FileStream(My.Application.Info.DirectoryPath & fileoutput, FileMode.Create, FileAccess.Write, FileShare.None)
                 Dim writer As PdfWriter = PdfWriter.GetInstance(Document1, writFile)
                 If PasswordOwner <> "12345678" Then
-                    writer.SetEncryption(True, passwordUser, PasswordOwner.ToString, 16)
+                    writer.SetEncryption(True, passwordUser, PasswordOwner.ToString, PdfWriter.AllowCopy)
                 End If
                 Document1.Open()
                 For nIncr = 1 To UBound(Promemoria)
@@ -812,7 +812,7 @@ Module Dematerializzata
             Dim writFile As New FileStream(My.Application.Info.DirectoryPath & fileoutput, FileMode.Create, FileAccess.Write, FileShare.None)
             Dim writer As PdfWriter = PdfWriter.GetInstance(Document1, writFile)
             If PasswordOwner <> "12345678" Then
-                writer.SetEncryption(True, passwordUser, PasswordOwner.ToString, 16)
+                writer.SetEncryption(True, passwordUser, PasswordOwner.ToString, PdfWriter.AllowCopy)
             End If
             Document1.Open()
             Dim MyImage As iTextSharp.text.Image
