@@ -227,7 +227,7 @@ Partial Public Class frmUpgrade
     End Sub
 
     Public Function RichiediConnessione() As Boolean
-        If (InternetAutodial(1, 0) Or InternetAutodial(2, 0)) <> 0 Then
+        If (InternetAutodial(INTERNET_AUTODIAL_FORCE_ONLINE, 0) Or InternetAutodial(INTERNET_AUTODIAL_FORCE_UNATTENDED, 0)) <> 0 Then
             Return True
         Else
             Return False
