@@ -162,7 +162,7 @@ Partial Module NetMedica
                         " datibase.dbo.Diagnosi Diagnosi " & _
                         " WHERE Problemi.IdPat = Diagnosi.codice " & _
                         " and Diagnosi.Diagnosi = @patologia " & _
-                        " and Problemi.ID = '" & Replace(System.Convert.ToString(codiceassistito), "'", "''") & "'", riga("diagnosingresso").ToString, objConn)
+                        " and Problemi.ID = '" & Replace(codiceassistito, "'", "''") & "'", riga("diagnosingresso").ToString, objConn)
                     ' No match comes back as DBNull, whose text is empty, so the column keeps its
                     ' blank default.
                     If Not DatatableICDingresso.Rows.Count <= 0 AndAlso Not DatatableICDingresso.Rows(0).Item(0) Is Nothing AndAlso Not DatatableICDingresso.Rows(0).Item(0).ToString = "" Then
@@ -181,7 +181,7 @@ Partial Module NetMedica
                         " datibase.dbo.Diagnosi Diagnosi " & _
                         " WHERE Problemi.IdPat = Diagnosi.codice " & _
                         " and Diagnosi.Diagnosi = @patologia " & _
-                        " and Problemi.ID = '" & Replace(System.Convert.ToString(codiceassistito), "'", "''") & "'", riga("diagnosidimiss").ToString, objConn)
+                        " and Problemi.ID = '" & Replace(codiceassistito, "'", "''") & "'", riga("diagnosidimiss").ToString, objConn)
                     If Not DatatableICDdiagnosidimiss.Rows.Count <= 0 AndAlso Not DatatableICDdiagnosidimiss.Rows(0).Item(0) Is Nothing AndAlso Not DatatableICDdiagnosidimiss.Rows(0).Item(0).ToString = "" Then
                         riga("id_problemadimissione") = DatatableICDdiagnosidimiss.Rows(0).Item(0).ToString
                     End If

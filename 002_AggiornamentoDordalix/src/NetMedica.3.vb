@@ -200,7 +200,7 @@ Partial Module NetMedica
 
                 ' Selezione della ultima SchedeGI pre relase 4.0
                 Dim CmdSchedaGI As New SqlClient.SqlCommand("SELECT TOP 1 * FROM SchedeGIDiabete GI WHERE GI.CF =  @codiceassistito and DataCompilazione<'01/01/2015' ORDER BY DATACOMPILAZIONE DESC", objConn)
-                CmdSchedaGI.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
+                CmdSchedaGI.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
                 Dim DrSchedaGI As SqlClient.SqlDataReader
                 ' ExecuteReader does not open objConn, and the Fill above leaves the connection in
                 ' the state it found it. So this branch requires the caller to pass objConn
@@ -549,7 +549,7 @@ Partial Module NetMedica
                         ' The diagnosis text is passed as a parameter, so quotes in a description
                         ' do not break the statement.
                         cmdProblemi.Parameters.AddWithValue("@patologia", drTemp("diagnosi").ToString())
-                        cmdProblemi.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
+                        cmdProblemi.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
                         dtProblemi = New DataTable
                         Dim daProblemi As New SqlClient.SqlDataAdapter(cmdProblemi)
                         daProblemi.Fill(dtProblemi)

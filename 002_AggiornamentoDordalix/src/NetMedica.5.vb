@@ -31,7 +31,7 @@ Partial Module NetMedica
                             " from " & DatabaseMedico & ".dbo.Pressione pressione " & _
                             " WHERE codice = @codiceassistito", objConn)
                 ' A Nothing code is sent as an empty string.
-                oSqlCmdGrigliaRiferimenti.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
+                oSqlCmdGrigliaRiferimenti.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
                 Dim oSDaGrigliaRiferimenti As New SqlDataAdapter(oSqlCmdGrigliaRiferimenti)
                 oSDaGrigliaRiferimenti.Fill(dtrMonitoraggio)
             ElseIf TipoInvio = "SCHEDEGI" Then
@@ -53,14 +53,14 @@ Partial Module NetMedica
                             "'" & indir.id_usr_agg & "' as id_usr_agg " & _
                             " from " & DatabaseMedico & ".dbo.Pressione pressione " & _
                             " WHERE codice = @codiceassistito ORDER BY DATA DESC", objConn)
-                oSqlCmdGrigliaRiferimenti.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
+                oSqlCmdGrigliaRiferimenti.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
                 Dim oSDaGrigliaRiferimenti As New SqlDataAdapter(oSqlCmdGrigliaRiferimenti)
                 oSDaGrigliaRiferimenti.Fill(dtrMonitoraggio)
                 ' SchedeGIDiabete is not prefixed with DatabaseMedico, so it resolves in the
                 ' connection's current database. '01/01/2015' reads the same in day/month and
                 ' month/day order.
                 Dim cmdMea As New SqlCommand("SELECT TOP 1 * FROM SchedeGIDiabete GI WHERE GI.CF =  @codiceassistito and DataCompilazione<'01/01/2015' ORDER BY DATACOMPILAZIONE DESC", objConn)
-                cmdMea.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
+                cmdMea.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
                 ' ExecuteReader needs objConn already open.
                 Dim dtrMea As SqlDataReader = cmdMea.ExecuteReader
                 While dtrMea.Read

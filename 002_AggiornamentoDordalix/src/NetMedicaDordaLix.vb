@@ -44,8 +44,8 @@ Partial Module NetMedica
                                             & " and Problemi.ID = @codiceassistito", objConn)
                 ' Nothing arguments are sent as "", so every parameter has a value. AddWithValue
                 ' sends a String as nvarchar.
-                sqlCmd_Ps.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
-                sqlCmd_Ps.Parameters.AddWithValue("@datains", If(CStr(datains), ""))
+                sqlCmd_Ps.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
+                sqlCmd_Ps.Parameters.AddWithValue("@datains", If(datains, ""))
                 sqlCmd_Ps.Parameters.AddWithValue("@id_usr_agg", If(id_usr_agg, ""))
 
                 sqlDad_Ps = New SqlDataAdapter(sqlCmd_Ps)
@@ -73,8 +73,8 @@ Partial Module NetMedica
                                             & " where Problemi.IdPat = Diagnosi.codice " _
                                             & " and Problemi.ID = @codiceassistito" _
                                             & " AND LEFT(Problemi.IdPat, 3) = '250'", objConn)
-                sqlCmd_Ps02.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
-                sqlCmd_Ps02.Parameters.AddWithValue("@datains", If(CStr(datains), ""))
+                sqlCmd_Ps02.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
+                sqlCmd_Ps02.Parameters.AddWithValue("@datains", If(datains, ""))
                 sqlCmd_Ps02.Parameters.AddWithValue("@id_usr_agg", If(id_usr_agg, ""))
 
                 sqlDad_Ps02 = New SqlDataAdapter(sqlCmd_Ps02)
@@ -167,8 +167,8 @@ Partial Module NetMedica
                                             & " datibase.dbo.Diagnosi Diagnosi " _
                                             & " where TabPat.Pat = Diagnosi.codice " _
                                             & " and TabPat.Codice = @codiceassistito", objConn)
-                sqlCmd_PatFam.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
-                sqlCmd_PatFam.Parameters.AddWithValue("@datains", If(CStr(datains), ""))
+                sqlCmd_PatFam.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
+                sqlCmd_PatFam.Parameters.AddWithValue("@datains", If(datains, ""))
                 sqlCmd_PatFam.Parameters.AddWithValue("@id_usr_agg", If(id_usr_agg, ""))
 
                 sqlDad_PatFam = New SqlDataAdapter(sqlCmd_PatFam)
@@ -207,8 +207,8 @@ Partial Module NetMedica
                                             & " where TabPat.Pat = Diagnosi.codice " _
                                             & " and TabPat.Codice = @codiceassistito" _
                                             & " AND 1=2", objConn)
-                sqlCmd_PatFam02.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
-                sqlCmd_PatFam02.Parameters.AddWithValue("@datains", If(CStr(datains), ""))
+                sqlCmd_PatFam02.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
+                sqlCmd_PatFam02.Parameters.AddWithValue("@datains", If(datains, ""))
                 sqlCmd_PatFam02.Parameters.AddWithValue("@id_usr_agg", If(id_usr_agg, ""))
 
                 sqlDad_PatFam02 = New SqlDataAdapter(sqlCmd_PatFam02)
@@ -291,8 +291,8 @@ Partial Module NetMedica
                                             & " from " & DatabaseMedico & ".dbo. PiaTer PIANO, " & DatabaseMedico & ".dbo.PiaTerDett DETT " _
                                             & " WHERE PIANO.Pr = DETT.PianoPr " _
                                             & " AND PIANO.ID = @codiceassistito", objConn)
-                sqlCmd_Scad.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
-                sqlCmd_Scad.Parameters.AddWithValue("@datains", If(CStr(datains), ""))
+                sqlCmd_Scad.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
+                sqlCmd_Scad.Parameters.AddWithValue("@datains", If(datains, ""))
                 sqlCmd_Scad.Parameters.AddWithValue("@id_usr_agg", If(id_usr_agg, ""))
 
                 sqlDad_Scad = New SqlDataAdapter(sqlCmd_Scad)
@@ -337,8 +337,8 @@ Partial Module NetMedica
                                            & " from " & DatabaseMedico & ".dbo. PiaTer PIANO, " & DatabaseMedico & ".dbo.PiaTerDett DETT " _
                                            & " WHERE PIANO.Pr = DETT.PianoPr " _
                                            & " AND PIANO.ID = @codiceassistito AND 1=2", objConn)
-                sqlCmd_Scad02.Parameters.AddWithValue("@codiceassistito", If(Convert.ToString(codiceassistito), ""))
-                sqlCmd_Scad02.Parameters.AddWithValue("@datains", If(CStr(datains), ""))
+                sqlCmd_Scad02.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
+                sqlCmd_Scad02.Parameters.AddWithValue("@datains", If(datains, ""))
                 sqlCmd_Scad02.Parameters.AddWithValue("@id_usr_agg", If(id_usr_agg, ""))
 
                 sqlDad_Scad02 = New SqlDataAdapter(sqlCmd_Scad02)

@@ -400,7 +400,7 @@ Partial Public Class frmUpgrade
                                 ' The send starts one month before the last DataAgg, so the last
                                 ' month is sent again. For example, a DataAgg of 15/03 gives
                                 ' 15/02. If there are several rows, the last row read wins.
-                                Dim dt As Date = Convert.ToDateTime(DateAdd(DateInterval.Month, -1, mReader("DataAgg")))
+                                Dim dt As Date = DateAdd(DateInterval.Month, -1, mReader("DataAgg"))
                                 ' The ":" in the format follows the culture's time separator, so
                                 ' the Replace keeps the text as hh:mm:ss whatever the regional
                                 ' settings are.

@@ -23,7 +23,7 @@ Partial Public Class frmUpgrade
         Try
             Dim paziente As New paziente
             AssegnaSingolaRigaOggetto(ds.Tables("anagrafica"), paziente)
-            Return CType(paziente, paziente)
+            Return paziente
         Catch ex As Exception
             MsgBox("Errore:" & ex.Message)
         End Try
@@ -39,7 +39,7 @@ Partial Public Class frmUpgrade
                 If ds.Tables("esenzione").Rows.Count > 0 Then
                     Dim esenzione As New esenzione
                     AssegnaSingolaRigaOggetto(ds.Tables("esenzione"), esenzione)
-                    Return CType(esenzione, esenzione)
+                    Return esenzione
                 End If
             End If
         Catch ex As Exception
@@ -141,7 +141,6 @@ Partial Public Class frmUpgrade
             ' parsed with the current culture.
             If memberinfo(0).ToString.StartsWith("System.DateTime") Then
                 Valore = Date.Parse(Valore)
-                Valore = Convert.ToDateTime(Valore)
             End If
             ' Non-string values bound for a String member are turned to text and trimmed.
             If Not Valore.GetType.Name = "String" And memberinfo(0).ToString.StartsWith("System.String") Then

@@ -236,28 +236,28 @@ Partial Public Class frmUpgrade
                     ' A full send reads a two-year window, from DataAgg up to DataAgg plus two
                     ' years. The dd/MM/yyyy string drops the time, and SQL Server parses it with
                     ' its own date format setting.
-                    cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(DataAgg).ToString("dd/MM/yyyy") & "') AND TIME_UPDATE < CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(myDate).ToString("dd/MM/yyyy") & "')", objConn)
+                    cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & DataAgg.ToString("dd/MM/yyyy") & "') AND TIME_UPDATE < CONVERT(SMALLDATETIME,'" & myDate.ToString("dd/MM/yyyy") & "')", objConn)
                     DBAn = cmdAn.ExecuteReader
 
-                ElseIf Convert.ToDateTime(DataAgg) > Convert.ToDateTime(Date.Now) Then
-                    DataAgg = Convert.ToDateTime(Date.Now)
+                ElseIf DataAgg > Date.Now Then
+                    DataAgg = Date.Now
                     If CodiceMedico = CodiceMedicoGruppo Then
-                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(DataAgg).ToString("dd/MM/yyyy") & "')", objConn)
+                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & DataAgg.ToString("dd/MM/yyyy") & "')", objConn)
                         DBAn = cmdAn.ExecuteReader
                     Else
                         ' Members other than the group owner skip rows whose USER_UPDATE is the
                         ' group code. Rows with a NULL USER_UPDATE are also skipped, because <>
                         ' never matches NULL.
-                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(DataAgg).ToString("dd/MM/yyyy") & "') AND USER_UPDATE <> @CodiceMedicoGruppo", objConn)
+                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & DataAgg.ToString("dd/MM/yyyy") & "') AND USER_UPDATE <> @CodiceMedicoGruppo", objConn)
                         cmdAn.Parameters.AddWithValue("@CodiceMedicoGruppo", If(CodiceMedicoGruppo, ""))
                         DBAn = cmdAn.ExecuteReader
                     End If
                 Else
                     If CodiceMedico = CodiceMedicoGruppo Then
-                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(DataAgg).ToString("dd/MM/yyyy") & "')", objConn)
+                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & DataAgg.ToString("dd/MM/yyyy") & "')", objConn)
                         DBAn = cmdAn.ExecuteReader
                     Else
-                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(DataAgg).ToString("dd/MM/yyyy") & "') AND USER_UPDATE <> @CodiceMedicoGruppo", objConn)
+                        cmdAn = New SqlCommand("Select * From [" & tabella & "] where TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & DataAgg.ToString("dd/MM/yyyy") & "') AND USER_UPDATE <> @CodiceMedicoGruppo", objConn)
                         cmdAn.Parameters.AddWithValue("@CodiceMedicoGruppo", If(CodiceMedicoGruppo, ""))
                         DBAn = cmdAn.ExecuteReader
                     End If
