@@ -418,11 +418,7 @@ Partial Module NetMedica
             Return Nothing
         End If
 
-        Dim data_finale As String
-
-        data_finale = anno + "-" + mese + "-" + giorno
-
-        Return data_finale
+        Return anno + "-" + mese + "-" + giorno
 
     End Function
 

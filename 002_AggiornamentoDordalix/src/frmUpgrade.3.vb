@@ -320,11 +320,9 @@ Partial Public Class frmUpgrade
     Private Function dsDeCompress(ByVal MyBinaryData As Byte()) As DataSet
         Try
             Dim ms As System.IO.MemoryStream = New System.IO.MemoryStream(MyBinaryData)
-            Dim dsRisultato As DataSet
             Dim xm As XmlSerializer = New XmlSerializer(GetType(DataSet))
             Dim unzipper As GZipStream = New GZipStream(ms, CompressionMode.Decompress)
-            dsRisultato = CType(xm.Deserialize(unzipper), DataSet)
-            Return dsRisultato
+            Return CType(xm.Deserialize(unzipper), DataSet)
         Catch ex As Exception
             MsgBox(InserisciLog(ex.Message), MsgBoxStyle.Critical)
             End

@@ -191,7 +191,6 @@ Partial Public Class frmUpgrade
         'verifiche: prende la data-> se la data di update è minore ma ce ne è una superiore, allora elimina
 
         Try
-            Dim tabellatemp = tabella
             Dim DR As DataRow
             Dim cmd As New SqlCommand
             Dim sqltemp As SqlConnection
@@ -201,7 +200,7 @@ Partial Public Class frmUpgrade
             cmd.Connection = sqltemp
             cmd.CommandTimeout = 0
 
-            For Each DR In tabellatemp.Rows
+            For Each DR In tabella.Rows
                 If Not PrendiCampo("MSDelete", "TIME_UPDATE", "TABELLA='" & DR(0).ToString.Replace("'", "''") & "' AND CHIAVE = '" & DR(1).ToString.Replace("'", "''") & "'", sqltemp) = "" Then
                     If Convert.ToDateTime(DR(2)) > Convert.ToDateTime(PrendiCampo("MSDelete", "TIME_UPDATE", "TABELLA='" & DR(0).ToString.Replace("'", "''") & "' AND CHIAVE = '" & DR(1).ToString.Replace("'", "''") & "'", sqltemp)) Then
                         cmd.CommandText = "DELETE DB" & CodiceMedico & ".DBO.[" & DR(0).ToString & "] WHERE " & DR(1).ToString
