@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 
 Public Class frmDatiFatturazione
 
-    Private Sub cmdPagPre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEsciFatt.Click
+    Private Sub cmdEsciFatt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEsciFatt.Click
 
         Me.Close()
 
