@@ -180,21 +180,21 @@ Partial Public Class frmUpgrade
 
 
         If My.Application.CommandLineArgs.Count > 0 Then
-            Dim NomeTab As String, URLAFT As String, TkAFT As String, AnnoAFT As String
+            Dim NomeTab As String, CodicePazienteAFT As String, CodiceMedicoAFT As String, CodiceMedicoTitolareAFT As String
             NomeTab = ""
-            URLAFT = ""
-            TkAFT = ""
-            AnnoAFT = ""
+            CodicePazienteAFT = ""
+            CodiceMedicoAFT = ""
+            CodiceMedicoTitolareAFT = ""
             Dim ParamAFT As Object
             Dim DataUltimaTransAFT As DateTime
-            ' AFT fields in order: table name, URL, token, year, last-transaction date.
+            ' AFT fields in order: table name, patient code, doctor code, owning doctor code, last-transaction date.
             If Mid(My.Application.CommandLineArgs.Item(0), 2, 3) = "AFT" Then
                 ParamAFT = Split(My.Application.CommandLineArgs.Item(0), "|")
                 If UBound(ParamAFT) > 0 Then
                     NomeTab = ParamAFT(1)
-                    URLAFT = ParamAFT(2)
-                    TkAFT = ParamAFT(3)
-                    AnnoAFT = ParamAFT(4)
+                    CodicePazienteAFT = ParamAFT(2)
+                    CodiceMedicoAFT = ParamAFT(3)
+                    CodiceMedicoTitolareAFT = ParamAFT(4)
                     Dim dt As DateTime
                     dt = Convert.ToDateTime(ParamAFT(5))
                     ' In cultures whose time separator is ".", the ":" in this format string comes
@@ -236,22 +236,22 @@ Partial Public Class frmUpgrade
             If Mid(My.Application.CommandLineArgs.Item(0), 2, 3) = "AFT" Then
                 If NomeTab = "CartellaClinicaAFT" Then
 
-                    RiceviDatidalServerAFT(NomeTab, URLAFT, TkAFT, AnnoAFT, DataUltimaTransAFT)
+                    RiceviDatidalServerAFT(NomeTab, CodicePazienteAFT, CodiceMedicoAFT, CodiceMedicoTitolareAFT, DataUltimaTransAFT)
 
                 End If
 
 
                 If NomeTab = "AnagraficaAFT" Then
-                    Dim TabelleAFT As Object
+                    Dim MediciAFT As Object
                     ' Element 0 of the "+"-separated list is skipped. Each later piece goes in the
-                    ' token position, one call per piece. For example, "a+b+c" makes two calls,
+                    ' doctor code position, one call per piece. For example, "a+b+c" makes two calls,
                     ' with b and c. Nothing is called unless there are at least two pieces.
-                    TabelleAFT = Split(TkAFT, "+")
-                    If UBound(TabelleAFT) > 0 Then
+                    MediciAFT = Split(CodiceMedicoAFT, "+")
+                    If UBound(MediciAFT) > 0 Then
                         Dim xAFT As Integer
-                        For xAFT = 1 To UBound(TabelleAFT)
+                        For xAFT = 1 To UBound(MediciAFT)
 
-                            RiceviDatidalServerAFT(NomeTab, URLAFT, TabelleAFT(xAFT), AnnoAFT, DataUltimaTransAFT)
+                            RiceviDatidalServerAFT(NomeTab, CodicePazienteAFT, MediciAFT(xAFT), CodiceMedicoTitolareAFT, DataUltimaTransAFT)
                         Next
                     End If
                 End If
