@@ -63,16 +63,16 @@ Partial Public Class frmUpgrade
 
                     Dim Y As Integer
                     Dim indice As Integer
-                    Dim giorni As Integer
+                    Dim anni As Integer
 
                     indice = 1
-                    giorni = CInt(DateDiff(DateInterval.Year, CDate(dataInvio), Now.Date))
+                    anni = CInt(DateDiff(DateInterval.Year, CDate(dataInvio), Now.Date))
 
-                    For Y = 0 To giorni Step 2
+                    For Y = 0 To anni Step 2
 
-                        InviaDatialServer(DateAdd(DateInterval.Year, Y, CDate(dataInvio)), True, indice, giorni + 2)
+                        InviaDatialServer(DateAdd(DateInterval.Year, Y, CDate(dataInvio)), True, indice, anni + 2)
                         indice = indice + 1
-                        RiceviDatidalServer(DateAdd(DateInterval.Year, Y, CDate(dataInvio)), True, indice, giorni + 2)
+                        RiceviDatidalServer(DateAdd(DateInterval.Year, Y, CDate(dataInvio)), True, indice, anni + 2)
                         indice = indice + 1
 
                     Next
