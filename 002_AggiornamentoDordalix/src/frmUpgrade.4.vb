@@ -5,7 +5,7 @@ Partial Public Class frmUpgrade
 
     Private Sub RiceviDatiMediciGruppo()
 
-        Dim CodiciSelezionatiGruppo As String = ""
+        Dim DataUltimaPrescrizioneServer As String = ""
         Dim DataAgg As String = ""
         Dim DataUltimaPrescrizione As String = ""
         Dim NomeMedicoGruppo As String = ""
@@ -61,14 +61,14 @@ leggi:
 
             For Each DataPresc In ListaCount
 
-                CodiciSelezionatiGruppo = DataPresc.DataPresc
+                DataUltimaPrescrizioneServer = DataPresc.DataPresc
                 'Ultima Prescrizione locale (DB dordalix)
                 DataUltimaPrescrizione = DataUltimaPrescrizioneLocal(DataPresc.CodMedico)
                 'Se é la prima volta che accetta le prescrizioni restituisce "01/01/1980"
                 'Se ha delle prescrizioni e sono aggiornate resituisce quella più recente. 
                 'Se ha delle prescrizione che devono arrivare da altri medici, restituisce una data più vecchia dell'ultima prescrizione.
 
-                If CodiciSelezionatiGruppo = "01/01/1980" And DataUltimaPrescrizione = "01/01/1980" Then
+                If DataUltimaPrescrizioneServer = "01/01/1980" And DataUltimaPrescrizione = "01/01/1980" Then
                     'Dialog Syncronize
                     MostraFrmGruppo = True
                 End If
@@ -76,7 +76,7 @@ leggi:
                 ' DateDiff counts month boundaries crossed, not elapsed months. For example, local
                 ' 31/01 and server 01/03 give 2 and ask for synchronization, while 31/01 and 01/02
                 ' give 1 and do not.
-                If DateDiff(DateInterval.Month, Convert.ToDateTime(DataUltimaPrescrizione), Convert.ToDateTime(CodiciSelezionatiGruppo)) > 1 Then
+                If DateDiff(DateInterval.Month, Convert.ToDateTime(DataUltimaPrescrizione), Convert.ToDateTime(DataUltimaPrescrizioneServer)) > 1 Then
                     MostraFrmGruppo = True
                 End If
 
