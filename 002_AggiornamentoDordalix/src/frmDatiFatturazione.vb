@@ -184,7 +184,7 @@ Public Class frmDatiFatturazione
 
         ' Declared as Object, so InviaDati is bound at run time and a wrong argument list only
         ' fails when the call runs.
-        Dim ClientTest As Object = New ProgressClient
+        Dim client As Object = New ProgressClient
 
         Dim DS As New DataSet
 
@@ -229,7 +229,7 @@ Public Class frmDatiFatturazione
         ' it starts with "*M01_DigitSite_", followed by eight date digits.
         Dim hash As String = indir.Crypt("*" & CodiceMedico & "_DigitSite_" & Today.ToString("ddMMyyyy"), "CRYPT_KEY_PLACEHOLDER")
 
-        Dim Risposta As String = ClientTest.InviaDati(VERSIONI, CodiceMedico, CodiceMedicoGruppo, byt, hash, InviaTutto)
+        Dim Risposta As String = client.InviaDati(VERSIONI, CodiceMedico, CodiceMedicoGruppo, byt, hash, InviaTutto)
     End Function
 
     Private Function dsCompress(ByVal MyDataSet As DataSet) As Byte()

@@ -67,7 +67,7 @@ Partial Public Class frmUpgrade
 
     Public Function InviaDati(ByVal Versioni As Integer, ByVal DataAgg As Date, ByVal CodiceMedico As String, ByVal CodiceMedicoGruppo As String, ByVal InviaTutto As Boolean, ByVal Passo As Integer, ByVal NumeroPassi As Integer)
         Dim ris As String
-        Dim ServerSearch As Object = New ProgressClient
+        Dim client As Object = New ProgressClient
         ris = ""
         Dim ds As New DataSet()
         Dim objCMD As New SqlCommand
@@ -149,9 +149,9 @@ Partial Public Class frmUpgrade
                     Comprimi = dsCompress(ds)
                     PBScarico.Value = 0
                     Application.DoEvents()
-                    ServerSearch.Progress = PBScarico
-                    ServerSearch.ProgressDelegate = New UpdateDelegate(AddressOf Me.myUpdateDelegate)
-                    ServerSearch.Timeout = -1
+                    client.Progress = PBScarico
+                    client.ProgressDelegate = New UpdateDelegate(AddressOf Me.myUpdateDelegate)
+                    client.Timeout = -1
                     ' The token combines the doctor code with today's date as ddMMyyyy. It changes
                     ' each day and depends on the local clock.
                     NewCrypt = Crypt("*" & CodiceMedico & "_ValnoLor_" & Today.ToString("ddMMyyyy"), "CRYPT_KEY_PLACEHOLDER")
@@ -169,15 +169,15 @@ Partial Public Class frmUpgrade
                     ' the last table read.
                     TabellaErrore = ""
 
-                    ris = ServerSearch.InviaDati(Versioni, CodiceMedico, CodiceMedicoGruppo, Comprimi, NewCrypt, InviaTutto)
+                    ris = client.InviaDati(Versioni, CodiceMedico, CodiceMedicoGruppo, Comprimi, NewCrypt, InviaTutto)
 
                 Else
                     Comprimi = dsCompress(ds)
                     PBScarico.Value = 0
                     Application.DoEvents()
-                    ServerSearch.Progress = PBScarico
-                    ServerSearch.ProgressDelegate = New UpdateDelegate(AddressOf Me.myUpdateDelegate)
-                    ServerSearch.Timeout = -1
+                    client.Progress = PBScarico
+                    client.ProgressDelegate = New UpdateDelegate(AddressOf Me.myUpdateDelegate)
+                    client.Timeout = -1
                     NewCrypt = Crypt("*" & CodiceMedico & "_ValnoLor_" & Today.ToString("ddMMyyyy"), "CRYPT_KEY_PLACEHOLDER")
                     If NumeroPassi = 1 Then
                         lblStat.Text = "Invio dati in corso. Non interrompere. L'interruzione forzata potrebbe comportare la perdita dei dati!"
@@ -187,7 +187,7 @@ Partial Public Class frmUpgrade
                     Application.DoEvents()
                     If DataAgg = CDate("01/01/1980 12:12:12") Then InviaTutto = True
 
-                    ris = ServerSearch.InviaDati(Versioni, CodiceMedico, CodiceMedicoGruppo, Comprimi, NewCrypt, InviaTutto)
+                    ris = client.InviaDati(Versioni, CodiceMedico, CodiceMedicoGruppo, Comprimi, NewCrypt, InviaTutto)
 
                 End If
             End If

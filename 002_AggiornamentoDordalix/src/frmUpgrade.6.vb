@@ -50,7 +50,7 @@ Partial Public Class frmUpgrade
     Private Sub RiceviDatidalServerAFT(ByVal ValoreAFT As String, ByVal CodicePazienteAFT As String, ByVal CodiceMedicoAFT As String, ByVal CodiceMedicoTitolareAFT As String, ByVal DataScaricoAFT As Date)
         Dim DatiScaricati As Byte()
         Dim DatiDS As DataSet
-        Dim Progress As Object = New ProgressClient
+        Dim client As Object = New ProgressClient
         Me.Cursor = Cursors.WaitCursor
         lblStat.Text = "Elaborazione in corso... Attendere: l'operazione impiega alcuni minuti, non interrompere"
         PBScarico.Value() = 0
@@ -62,12 +62,12 @@ Partial Public Class frmUpgrade
         sqltemp.Open()
         vers = indir.PrendiCampo("VERSION", "NUMERO", "1=1", sqltemp)
         sqltemp.Close()
-        Progress.Progress = PBScarico
-        Progress.ProgressDelegate = New UpdateDelegate(AddressOf myUpdateDelegate)
-        Progress.Timeout = -1
+        client.Progress = PBScarico
+        client.ProgressDelegate = New UpdateDelegate(AddressOf myUpdateDelegate)
+        client.Timeout = -1
         Dim stringakrypt = indir.Crypt("*" & CodiceMedicoTitolareAFT & "_ValnoLor_" & Today.ToString("ddMMyyyy"), "<CRYPT_KEY>")
         Try
-            DatiScaricati = Progress.AggMediciAFT(vers, DataScaricoAFT, CodiceMedicoTitolareAFT, CodiceMedicoAFT, ValoreAFT, stringakrypt, CodicePazienteAFT)
+            DatiScaricati = client.AggMediciAFT(vers, DataScaricoAFT, CodiceMedicoTitolareAFT, CodiceMedicoAFT, ValoreAFT, stringakrypt, CodicePazienteAFT)
 
         Catch
             Me.Cursor = Cursors.Default
