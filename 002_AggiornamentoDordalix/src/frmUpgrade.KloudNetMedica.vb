@@ -201,8 +201,8 @@ Partial Public Class frmUpgrade
             Dim dataTabellaPazienti As DataTable
             Dim DataOldInvioNetMedica As DateTime
             Dim dataattuale As DateTime
-            Dim cartella As [utente]
-            Dim cartella2 As FIMMGwsdl
+            Dim utenteNetMedica As [utente]
+            Dim servizioNetMedica As FIMMGwsdl
             Dim token As String
             Dim limite As Integer
             Dim j As Boolean
@@ -232,7 +232,7 @@ Partial Public Class frmUpgrade
             End If
 
 
-            cartella2 = New FIMMGwsdl
+            servizioNetMedica = New FIMMGwsdl
             ' Only SCHEDEGI and ARRUOLATI use the forms key. Every other type uses the records
             ' key.
             If tipo = "SCHEDEGI" Or tipo = "ARRUOLATI" Then
@@ -240,15 +240,15 @@ Partial Public Class frmUpgrade
             Else
                 gCartella = "YOUR_NETMEDICA_KEY_CARTELLA"
             End If
-            cartella = cartella2.login(gCodIdentificativo, gPassword, gCartella)
-            token = cartella.token
+            utenteNetMedica = servizioNetMedica.login(gCodIdentificativo, gPassword, gCartella)
+            token = utenteNetMedica.token
             keycartella = gCartella
-            id_usr_agg = cartella.id_utente
+            id_usr_agg = utenteNetMedica.id_utente
             ' Quotes are doubled because these values end up inside SQL string literals.
-            nome_medico = Replace(cartella.nome, "'", "''")
-            cognome_medico = Replace(cartella.cognome, "'", "''")
-            professione_medico = Replace(cartella.professione, "'", "''")
-            CF = cartella.cf
+            nome_medico = Replace(utenteNetMedica.nome, "'", "''")
+            cognome_medico = Replace(utenteNetMedica.cognome, "'", "''")
+            professione_medico = Replace(utenteNetMedica.professione, "'", "''")
+            CF = utenteNetMedica.cf
             dataTabellaPazienti = New DataTable
             dataTabellaPazienti = Elencopazienti(dataattuale, CStr(DataOldInvioNetMedica), tipo, objConn)
             paziente = ""
@@ -295,7 +295,7 @@ Partial Public Class frmUpgrade
 
 
                     Appresponse = New pazientiSmall
-                    Appresponse = cartella2.search_pazienti_small(token, keycartella, "", "", "", "RSSMRA80A01Z", "", "AND", cartella.utentisel)
+                    Appresponse = servizioNetMedica.search_pazienti_small(token, keycartella, "", "", "", "RSSMRA80A01Z", "", "AND", utenteNetMedica.utentisel)
 
                     ' Only the first match is used. No match throws, and the Catch then stops the
                     ' run for all remaining patients.
@@ -328,31 +328,31 @@ Partial Public Class frmUpgrade
     Private Sub LeggiCartellaClinica(ByVal IDPaziente As String, ByVal token As String, ByVal keycartella As String)
         Dim b As Integer
         Dim c As Integer
-        Dim IdCartella As cartelle
-        Dim cartella As FIMMGwsdl = New FIMMGwsdl()
+        Dim cartellePaziente As cartelle
+        Dim servizioNetMedica As FIMMGwsdl = New FIMMGwsdl()
 
-        IdCartella = New cartelle
-        IdCartella = cartella.search(token, keycartella, IDPaziente)
-        Dim cod_aic, cod_n_ricetta, cod_nota_cns, cod_certificato, Dte_prescrizione, dta_prvalue, dsc_tipo_doc As String
+        cartellePaziente = New cartelle
+        cartellePaziente = servizioNetMedica.search(token, keycartella, IDPaziente)
+        Dim cod_aic, cod_esenzione, cod_atc, cod_icd9_prescr, Dte_prescrizione, posologia, num_confezioni As String
 
 
-        For b = 0 To IdCartella.idcartelle(0).allergie.idallergie.Length - 1
+        For b = 0 To cartellePaziente.idcartelle(0).allergie.idallergie.Length - 1
 
         Next
-        For c = 0 To IdCartella.idcartelle(0).farmaci.idfarmaci.Length - 1
-            Dim dsc_espl_to_farm, dsc_eta_inizio_prescr, dsc_diagnosi_note As String
+        For c = 0 To cartellePaziente.idcartelle(0).farmaci.idfarmaci.Length - 1
+            Dim dsc_espl_to_farm, dsc_note, dsc_diagnosi_note As String
 
 
-            cod_aic = IdCartella.idcartelle(0).farmaci.idfarmaci(c).codaic
-            cod_nota_cns = IdCartella.idcartelle(0).farmaci.idfarmaci(c).codatc
-            cod_n_ricetta = IdCartella.idcartelle(0).farmaci.idfarmaci(c).codese
-            cod_certificato = IdCartella.idcartelle(0).farmaci.idfarmaci(c).codicd9prescr
-            Dte_prescrizione = IdCartella.idcartelle(0).farmaci.idfarmaci(c).dataprescr
-            dsc_diagnosi_note = IdCartella.idcartelle(0).farmaci.idfarmaci(c).descrdiagnosi
-            dsc_espl_to_farm = IdCartella.idcartelle(0).farmaci.idfarmaci(c).descrfarm
-            dsc_eta_inizio_prescr = IdCartella.idcartelle(0).farmaci.idfarmaci(c).note
-            dsc_tipo_doc = IdCartella.idcartelle(0).farmaci.idfarmaci(c).numconf
-            dta_prvalue = IdCartella.idcartelle(0).farmaci.idfarmaci(c).posologia
+            cod_aic = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).codaic
+            cod_atc = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).codatc
+            cod_esenzione = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).codese
+            cod_icd9_prescr = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).codicd9prescr
+            Dte_prescrizione = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).dataprescr
+            dsc_diagnosi_note = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).descrdiagnosi
+            dsc_espl_to_farm = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).descrfarm
+            dsc_note = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).note
+            num_confezioni = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).numconf
+            posologia = cartellePaziente.idcartelle(0).farmaci.idfarmaci(c).posologia
 
         Next
 
