@@ -25,9 +25,10 @@ Public Class Ambiente
     Public Shared ReadOnly Radice As String = TrovaRadice()
 
     Public Sub New()
-        ' Under Mono the program's WCF requests now and then waited out their 60 s timeout on a connection the stand-in
-        ' had already closed (in about a third of the runs); sent without "Expect: 100-continue", none did in eight runs.
-        ServicePointManager.Expect100Continue = False
+        ' Under Mono a WCF call made from a window now and then waited out its 60 s timeout with its answer already
+        ' received: Mono's HTTP client posts its continuation to the window thread's synchronization context, which the
+        ' call blocks. The test thread opens the program's windows without installing that context.
+        System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
         Catalogo("datibase", "datibase.sql")
         Catalogo("DB" & CodMed, "medico.sql")
         Esegui("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM = @c; DELETE FROM Impostazioni WHERE CodMed = @c; DELETE FROM pwd WHERE CodMed = @c; " &
