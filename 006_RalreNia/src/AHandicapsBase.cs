@@ -125,9 +125,9 @@ public abstract class AHandicapsBase
         cmd.Parameters["Codice"].Value = item.codice;
         cmd.Parameters["ILavoro"].Value = item.ilavoro;
         cmd.Parameters["IGuerra"].Value = item.iguerra;
-        cmd.Parameters["MProf"].Value = (object)item.mprof ?? DBNull.Value;
-        cmd.Parameters["ICivile"].Value = (object)item.icivile ?? DBNull.Value;
-        cmd.Parameters["AHandicaps"].Value = (object)item.ahandicaps ?? DBNull.Value;
+        cmd.Parameters["MProf"].Value = database.CheckNull(item.mprof, "-1232356");
+        cmd.Parameters["ICivile"].Value = database.CheckNull(item.icivile, "-1232356");
+        cmd.Parameters["AHandicaps"].Value = database.CheckNull(item.ahandicaps, "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 
         return database.Execute(ref cmd) != 0;

@@ -108,16 +108,16 @@ public abstract class FriedwaldBase
         cmd.Parameters.Add("ColHDL", SqlDbType.VarChar, 15);
         cmd.Parameters.Add("Trigliceridi", SqlDbType.VarChar, 15);
         cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
-        // Unlike inserisci, the values here are assigned without CheckNull; a null text is stored as NULL.
+        // As in inserisci, the text values go through CheckNull, so a null text is stored as NULL.
         cmd.Parameters["UID"].Value = item.uid;
-        cmd.Parameters["Codice"].Value = (object)item.codice ?? DBNull.Value;
-        cmd.Parameters["Valore"].Value = (object)item.valore ?? DBNull.Value;
-        cmd.Parameters["DataColTotale"].Value = (object)item.datacoltotale ?? DBNull.Value;
-        cmd.Parameters["DataColHDL"].Value = (object)item.datacolhdl ?? DBNull.Value;
-        cmd.Parameters["DataTrigliceridi"].Value = (object)item.datatrigliceridi ?? DBNull.Value;
-        cmd.Parameters["ColTotale"].Value = (object)item.coltotale ?? DBNull.Value;
-        cmd.Parameters["ColHDL"].Value = (object)item.colhdl ?? DBNull.Value;
-        cmd.Parameters["Trigliceridi"].Value = (object)item.trigliceridi ?? DBNull.Value;
+        cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, defaultOutput: "-1232356");
+        cmd.Parameters["Valore"].Value = database.CheckNull(item.valore, defaultOutput: "-1232356");
+        cmd.Parameters["DataColTotale"].Value = database.CheckNull(item.datacoltotale, defaultOutput: "-1232356");
+        cmd.Parameters["DataColHDL"].Value = database.CheckNull(item.datacolhdl, defaultOutput: "-1232356");
+        cmd.Parameters["DataTrigliceridi"].Value = database.CheckNull(item.datatrigliceridi, defaultOutput: "-1232356");
+        cmd.Parameters["ColTotale"].Value = database.CheckNull(item.coltotale, defaultOutput: "-1232356");
+        cmd.Parameters["ColHDL"].Value = database.CheckNull(item.colhdl, defaultOutput: "-1232356");
+        cmd.Parameters["Trigliceridi"].Value = database.CheckNull(item.trigliceridi, defaultOutput: "-1232356");
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		return (database.Execute(ref cmd) != 0);
     }

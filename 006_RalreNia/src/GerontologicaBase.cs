@@ -177,8 +177,8 @@ public abstract class GerontologicaBase
         cmd.Parameters.Add("USER_UPDATE", SqlDbType.VarChar, 6);
         cmd.Parameters.Add("DataCompilazione", SqlDbType.DateTime, 16);
         cmd.Parameters.Add("Anno", SqlDbType.Int, 4);
-        // Unlike inserisci, the values here are assigned as they are, without CheckNull; an unset
-        // DataCompilazione goes in as NULL.
+        // Unlike inserisci, the values here are assigned as they are; only DataCompilazione goes
+        // through CheckNull, so an unset one goes in as NULL.
         cmd.Parameters["Codice"].Value = item.codice;
         cmd.Parameters["Problemi"].Value = item.problemi;
         cmd.Parameters["Terapie"].Value = item.terapie;
@@ -207,7 +207,7 @@ public abstract class GerontologicaBase
         cmd.Parameters["PDCInd"].Value = item.pdcind;
         cmd.Parameters["PDCTel"].Value = item.pdctel;
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-        cmd.Parameters["DataCompilazione"].Value = item.datacompilazione == default(DateTime) ? (object)System.DBNull.Value : item.datacompilazione;
+        cmd.Parameters["DataCompilazione"].Value = database.CheckNull(item.datacompilazione, defaultOutput: "-1232356");
         cmd.Parameters["Anno"].Value = item.anno;
 		return (database.Execute(ref cmd) != 0);
     }

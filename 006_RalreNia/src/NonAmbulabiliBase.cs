@@ -115,8 +115,8 @@ public abstract class NonAmbulabiliBase {
 		q.Parameters.Add("Accessi", SqlDbType.VarChar, 20);
 		q.Parameters["UID"].Value = item.uid;
 		q.Parameters["Codice"].Value = item.codice;
-		q.Parameters["DataInizio"].Value = item.datainizio == DateTime.MinValue ? (object)DBNull.Value : item.datainizio;
-		q.Parameters["DataFine"].Value = item.datafine == DateTime.MinValue ? (object)DBNull.Value : item.datafine;
+		q.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
+		q.Parameters["DataFine"].Value = database.CheckNull(item.datafine, "-1232356");
 		q.Parameters["Protocollo"].Value = item.protocollo;
 		q.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		q.Parameters["Tipo"].Value = item.tipo;

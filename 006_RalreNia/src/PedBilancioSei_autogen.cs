@@ -185,8 +185,8 @@ public abstract class PedBilancioSeiBase
 
 		/// <summary>
 		/// Overwrites every column of the row whose UID matches, so fields left at their defaults
-		/// on the item replace stored values. Unlike the insert, the values are assigned from the
-		/// item without CheckNull.
+		/// on the item replace stored values. Text values and the date go through CheckNull as in the
+		/// insert; the others are assigned from the item as they are.
 		/// </summary>
 		private bool modifica(dati_PedBilancioSei item)
 		{
@@ -236,19 +236,19 @@ public abstract class PedBilancioSeiBase
 
 				c.Parameters["UID"].Value = item.uid;
 				c.Parameters["Codice"].Value = item.codice;
-				c.Parameters["DataComp"].Value = item.datacomp == DateTime.MinValue ? (object)DBNull.Value : item.datacomp;
-				c.Parameters["AlimSpec"].Value = (object)item.alimspec ?? DBNull.Value;
+				c.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
+				c.Parameters["AlimSpec"].Value = database.CheckNull(item.alimspec, "-1232356");
 				c.Parameters["Fluoro"].Value = item.fluoro;
-				c.Parameters["Peso"].Value = (object)item.peso ?? DBNull.Value;
-				c.Parameters["PercPeso"].Value = (object)item.percpeso ?? DBNull.Value;
-				c.Parameters["Lunghezza"].Value = (object)item.lunghezza ?? DBNull.Value;
-				c.Parameters["PercLunghezza"].Value = (object)item.perclunghezza ?? DBNull.Value;
-				c.Parameters["CircCranica"].Value = (object)item.circcranica ?? DBNull.Value;
-				c.Parameters["PercCircCranica"].Value = (object)item.perccirccranica ?? DBNull.Value;
+				c.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+				c.Parameters["PercPeso"].Value = database.CheckNull(item.percpeso, "-1232356");
+				c.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+				c.Parameters["PercLunghezza"].Value = database.CheckNull(item.perclunghezza, "-1232356");
+				c.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356");
+				c.Parameters["PercCircCranica"].Value = database.CheckNull(item.perccirccranica, "-1232356");
 				c.Parameters["EsamOb"].Value = item.esamob;
-				c.Parameters["ElemRil"].Value = (object)item.elemril ?? DBNull.Value;
+				c.Parameters["ElemRil"].Value = database.CheckNull(item.elemril, "-1232356");
 				c.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-				c.Parameters["SvilPsicMotNota"].Value = (object)item.svilpsicmotnota ?? DBNull.Value;
+				c.Parameters["SvilPsicMotNota"].Value = database.CheckNull(item.svilpsicmotnota, "-1232356");
 				c.Parameters["Amici"].Value = item.amici;
 				c.Parameters["Mani"].Value = item.mani;
 				c.Parameters["AutoTrasp"].Value = item.autotrasp;
@@ -258,13 +258,13 @@ public abstract class PedBilancioSeiBase
 				c.Parameters["PromAlimSana"].Value = item.promalimsana;
 				c.Parameters["IgieneOrale"].Value = item.igieneorale;
 				c.Parameters["Conclusione"].Value = item.conclusione;
-				c.Parameters["ProblemiRilevanti"].Value = (object)item.problemirilevanti ?? DBNull.Value;
+				c.Parameters["ProblemiRilevanti"].Value = database.CheckNull(item.problemirilevanti, "-1232356");
 				c.Parameters["Ricoveri"].Value = item.ricoveri;
-				c.Parameters["RicoveriNota"].Value = (object)item.ricoverinota ?? DBNull.Value;
+				c.Parameters["RicoveriNota"].Value = database.CheckNull(item.ricoverinota, "-1232356");
 				c.Parameters["PrSoccorso"].Value = item.prsoccorso;
-				c.Parameters["PrSoccorsoNota"].Value = (object)item.prsoccorsonota ?? DBNull.Value;
-				c.Parameters["Cons1"].Value = (object)item.cons1 ?? DBNull.Value;
-				c.Parameters["Cons2"].Value = (object)item.cons2 ?? DBNull.Value;
+				c.Parameters["PrSoccorsoNota"].Value = database.CheckNull(item.prsoccorsonota, "-1232356");
+				c.Parameters["Cons1"].Value = database.CheckNull(item.cons1, "-1232356");
+				c.Parameters["Cons2"].Value = database.CheckNull(item.cons2, "-1232356");
 				// As on insert, the user recorded is the current login.
 				c.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 				c.Parameters["FumoCasa"].Value = item.fumocasa;

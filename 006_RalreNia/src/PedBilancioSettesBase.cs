@@ -192,7 +192,7 @@ public abstract class PedBilancioSetteBase
 		cmd.Parameters.Add("Spazzolino", SqlDbType.Int, 4);
 		cmd.Parameters.Add("TempiTVPC", SqlDbType.Int, 4);
 		// Every value on the insert path goes through database.CheckNull with the same second
-		// argument. The update path assigns the item's values directly, null text and an unset date as NULL.
+		// argument. The update path does so for its text values and the date only.
 		cmd.Parameters["UID"].Value = database.CheckNull(item.uid, "-1232356");
 		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
 		cmd.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
@@ -288,27 +288,27 @@ public abstract class PedBilancioSetteBase
 		cmd.Parameters.Add("PrevIncidenti", SqlDbType.Int, 4);
 		cmd.Parameters.Add("Spazzolino", SqlDbType.Int, 4);
 		cmd.Parameters.Add("TempiTVPC", SqlDbType.Int, 4);
-		// Values go in without a CheckNull step. A null text field and an unset date
-		// (DateTime.MinValue) are sent as NULL.
+		// Text values and the date go through CheckNull, so a null text field and an unset date
+		// (DateTime.MinValue) are sent as NULL; the other values go in as they are.
 		cmd.Parameters["UID"].Value = item.uid;
-		cmd.Parameters["Codice"].Value = (object)item.codice ?? DBNull.Value;
-		cmd.Parameters["DataComp"].Value = item.datacomp == DateTime.MinValue ? (object)DBNull.Value : item.datacomp;
-		cmd.Parameters["AlimSpec"].Value = (object)item.alimspec ?? DBNull.Value;
+		cmd.Parameters["Codice"].Value = database.CheckNull(item.codice, "-1232356");
+		cmd.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
+		cmd.Parameters["AlimSpec"].Value = database.CheckNull(item.alimspec, "-1232356");
 		cmd.Parameters["Fluoro"].Value = item.fluoro;
-		cmd.Parameters["Peso"].Value = (object)item.peso ?? DBNull.Value;
-		cmd.Parameters["PercPeso"].Value = (object)item.percpeso ?? DBNull.Value;
-		cmd.Parameters["Lunghezza"].Value = (object)item.lunghezza ?? DBNull.Value;
-		cmd.Parameters["PercLunghezza"].Value = (object)item.perclunghezza ?? DBNull.Value;
-		cmd.Parameters["CircCranica"].Value = (object)item.circcranica ?? DBNull.Value;
-		cmd.Parameters["PercCircCranica"].Value = (object)item.perccirccranica ?? DBNull.Value;
-		cmd.Parameters["Pressione"].Value = (object)item.pressione ?? DBNull.Value;
+		cmd.Parameters["Peso"].Value = database.CheckNull(item.peso, "-1232356");
+		cmd.Parameters["PercPeso"].Value = database.CheckNull(item.percpeso, "-1232356");
+		cmd.Parameters["Lunghezza"].Value = database.CheckNull(item.lunghezza, "-1232356");
+		cmd.Parameters["PercLunghezza"].Value = database.CheckNull(item.perclunghezza, "-1232356");
+		cmd.Parameters["CircCranica"].Value = database.CheckNull(item.circcranica, "-1232356");
+		cmd.Parameters["PercCircCranica"].Value = database.CheckNull(item.perccirccranica, "-1232356");
+		cmd.Parameters["Pressione"].Value = database.CheckNull(item.pressione, "-1232356");
 		cmd.Parameters["EsamOb"].Value = item.esamob;
 		cmd.Parameters["Sneller"].Value = item.sneller;
 		cmd.Parameters["Cover"].Value = item.cover;
 		cmd.Parameters["Lang"].Value = item.lang;
-		cmd.Parameters["ElemRil"].Value = (object)item.elemril ?? DBNull.Value;
+		cmd.Parameters["ElemRil"].Value = database.CheckNull(item.elemril, "-1232356");
 		cmd.Parameters["SvilPsicMot"].Value = item.svilpsicmot;
-		cmd.Parameters["SvilPsicMotNota"].Value = (object)item.svilpsicmotnota ?? DBNull.Value;
+		cmd.Parameters["SvilPsicMotNota"].Value = database.CheckNull(item.svilpsicmotnota, "-1232356");
 		cmd.Parameters["AutoTrasp"].Value = item.autotrasp;
 		cmd.Parameters["Annegamento"].Value = item.annegamento;
 		cmd.Parameters["Ustioni"].Value = item.ustioni;
@@ -319,13 +319,13 @@ public abstract class PedBilancioSetteBase
 		cmd.Parameters["Fisica"].Value = item.fisica;
 		cmd.Parameters["TV"].Value = item.tv;
 		cmd.Parameters["Conclusione"].Value = item.conclusione;
-		cmd.Parameters["ProblemiRilevanti"].Value = (object)item.problemirilevanti ?? DBNull.Value;
+		cmd.Parameters["ProblemiRilevanti"].Value = database.CheckNull(item.problemirilevanti, "-1232356");
 		cmd.Parameters["Ricoveri"].Value = item.ricoveri;
-		cmd.Parameters["RicoveriNota"].Value = (object)item.ricoverinota ?? DBNull.Value;
+		cmd.Parameters["RicoveriNota"].Value = database.CheckNull(item.ricoverinota, "-1232356");
 		cmd.Parameters["PrSoccorso"].Value = item.prsoccorso;
-		cmd.Parameters["PrSoccorsoNota"].Value = (object)item.prsoccorsonota ?? DBNull.Value;
-		cmd.Parameters["Cons1"].Value = (object)item.cons1 ?? DBNull.Value;
-		cmd.Parameters["Cons2"].Value = (object)item.cons2 ?? DBNull.Value;
+		cmd.Parameters["PrSoccorsoNota"].Value = database.CheckNull(item.prsoccorsonota, "-1232356");
+		cmd.Parameters["Cons1"].Value = database.CheckNull(item.cons1, "-1232356");
+		cmd.Parameters["Cons2"].Value = database.CheckNull(item.cons2, "-1232356");
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 		cmd.Parameters["FumoCasa"].Value = item.fumocasa;
 		cmd.Parameters["PrevIncidenti"].Value = item.previncidenti;

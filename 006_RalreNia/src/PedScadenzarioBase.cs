@@ -138,10 +138,10 @@ public abstract class PedScadenzarioBase {
 		tmpCmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar,6);
 		tmpCmd.Parameters.Add("NumeroPeriodo", System.Data.SqlDbType.Int,4);
 		tmpCmd.Parameters.Add("Attiva", System.Data.SqlDbType.Bit,2);
-		// These values are assigned directly, unlike the CheckNull path used for insert.
+		// These values are assigned directly, unlike the CheckNull path used for insert, except the two dates.
 		tmpCmd.Parameters["UID"].Value = item.uid;
-		tmpCmd.Parameters["DataApertura"].Value = item.dataapertura == DateTime.MinValue ? (object)DBNull.Value : item.dataapertura;
-		tmpCmd.Parameters["DataChiusura"].Value = item.datachiusura == DateTime.MinValue ? (object)DBNull.Value : item.datachiusura;
+		tmpCmd.Parameters["DataApertura"].Value = database.CheckNull(item.dataapertura, "-1232356");
+		tmpCmd.Parameters["DataChiusura"].Value = database.CheckNull(item.datachiusura, "-1232356");
 		tmpCmd.Parameters["Sezione"].Value = item.sezione;
 		tmpCmd.Parameters["Descrizione"].Value = item.descrizione;
 		tmpCmd.Parameters["CodDescrizione"].Value = item.coddescrizione;

@@ -114,10 +114,10 @@ namespace RalreNia
 			cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 			cmd.Parameters["CodicePrest"].Value = item.codiceprest;
 			cmd.Parameters["CodiceCateg"].Value = item.codicecateg;
-			cmd.Parameters["Descrizione"].Value = (object)item.descrizione ?? DBNull.Value;
-			cmd.Parameters["TARIFFA"].Value = (object)item.tariffa ?? DBNull.Value;
-			cmd.Parameters["DescAlias"].Value = (object)item.descalias ?? DBNull.Value;
-			cmd.Parameters["Note"].Value = (object)item.note ?? DBNull.Value;
+			cmd.Parameters["Descrizione"].Value = database.CheckNull(item.descrizione, "-1232356");
+			cmd.Parameters["TARIFFA"].Value = database.CheckNull(item.tariffa, "-1232356");
+			cmd.Parameters["DescAlias"].Value = database.CheckNull(item.descalias, "-1232356");
+			cmd.Parameters["Note"].Value = database.CheckNull(item.note, "-1232356");
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			return (database.Execute(ref cmd) != 0);
 		}

@@ -129,10 +129,10 @@ namespace RalreNia
 			cmd.Parameters.Add("USER_UPDATE", System.Data.SqlDbType.VarChar, 6);
 			cmd.Parameters["Pr"].Value = item.pr;
 			cmd.Parameters["ID"].Value = item.id;
-			cmd.Parameters["IDPat"].Value = (object)item.idpat ?? DBNull.Value;
-			cmd.Parameters["DataInizio"].Value = item.datainizio == DateTime.MinValue ? (object)DBNull.Value : item.datainizio;
-			cmd.Parameters["DataFine"].Value = item.datafine == DateTime.MinValue ? (object)DBNull.Value : item.datafine;
-			cmd.Parameters["Nota"].Value = (object)item.nota ?? DBNull.Value;
+			cmd.Parameters["IDPat"].Value = database.CheckNull(item.idpat, "-1232356");
+			cmd.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
+			cmd.Parameters["DataFine"].Value = database.CheckNull(item.datafine, "-1232356");
+			cmd.Parameters["Nota"].Value = database.CheckNull(item.nota, "-1232356");
 			cmd.Parameters["MedPresc"].Value = item.medpresc;
 			cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
 			return (database.Execute(ref cmd) != 0);

@@ -190,8 +190,8 @@ public abstract class SchedaTumoriBase
 		cmd.Parameters.Add("Zona", System.Data.SqlDbType.VarChar, 10);
 		cmd.Parameters["RevAnno"].Value = item.revanno;
 		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataComp"].Value = item.datacomp == DateTime.MinValue ? (object)DBNull.Value : item.datacomp;
-		cmd.Parameters["DataDiagnosi"].Value = item.datadiagnosi == DateTime.MinValue ? (object)DBNull.Value : item.datadiagnosi;
+		cmd.Parameters["DataComp"].Value = database.CheckNull(item.datacomp, "-1232356");
+		cmd.Parameters["DataDiagnosi"].Value = database.CheckNull(item.datadiagnosi, "-1232356");
 		cmd.Parameters["IDPat"].Value = item.idpat;
 		cmd.Parameters["SedeNeoplasia"].Value = item.sedeneoplasia;
 		cmd.Parameters["TipoTumore"].Value = item.tipotumore;

@@ -260,11 +260,11 @@ public abstract class SchedeReportisticaDiabetologicaBase
         sqlCmd.Parameters["HB"].Value = item.hb;
         sqlCmd.Parameters["LDL"].Value = item.ldl;
         sqlCmd.Parameters["CircAdd"].Value = item.circadd;
-        sqlCmd.Parameters["DataPT"].Value = item.datapt == DateTime.MinValue ? (object)DBNull.Value : item.datapt;
-        sqlCmd.Parameters["DataRPT"].Value = item.datarpt == DateTime.MinValue ? (object)DBNull.Value : item.datarpt;
-        sqlCmd.Parameters["DataHB"].Value = item.datahb == DateTime.MinValue ? (object)DBNull.Value : item.datahb;
-        sqlCmd.Parameters["DataLDL"].Value = item.dataldl == DateTime.MinValue ? (object)DBNull.Value : item.dataldl;
-        sqlCmd.Parameters["DataCircAdd"].Value = item.datacircadd == DateTime.MinValue ? (object)DBNull.Value : item.datacircadd;
+        sqlCmd.Parameters["DataPT"].Value = database.CheckNull(item.datapt, "-1232356");
+        sqlCmd.Parameters["DataRPT"].Value = database.CheckNull(item.datarpt, "-1232356");
+        sqlCmd.Parameters["DataHB"].Value = database.CheckNull(item.datahb, "-1232356");
+        sqlCmd.Parameters["DataLDL"].Value = database.CheckNull(item.dataldl, "-1232356");
+        sqlCmd.Parameters["DataCircAdd"].Value = database.CheckNull(item.datacircadd, "-1232356");
         sqlCmd.Parameters["CF"].Value = item.cf;
 
         return database.Execute(ref sqlCmd) != 0;

@@ -205,29 +205,29 @@ public abstract class SchedeReportisticaIpertensioneBase
 		cmd.Parameters.Add("F9", SqlDbType.Bit, 2);
 		cmd.Parameters.Add("CF", SqlDbType.VarChar, 16);
 		
-		// Values go in as held on the item, with null text and an unset date sent as NULL, without
-		// the CheckNull mapping that inserisci applies.
+		// Text values and the date go through CheckNull as in inserisci, so null text and an unset
+		// date are sent as NULL; the other values go in as held on the item.
 		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataCompilazione"].Value = item.datacompilazione == DateTime.MinValue ? (object)DBNull.Value : item.datacompilazione;
+		cmd.Parameters["DataCompilazione"].Value = database.CheckNull(item.datacompilazione, "-1232356");
 		cmd.Parameters["Anno"].Value = item.anno;
 		cmd.Parameters["Revisione"].Value = item.revisione;
 		cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
-		cmd.Parameters["ICD9CM"].Value = (object)item.icd9cm ?? DBNull.Value;
+		cmd.Parameters["ICD9CM"].Value = database.CheckNull(item.icd9cm, "-1232356");
 		cmd.Parameters["FUMO"].Value = item.fumo;
-		cmd.Parameters["BMI"].Value = (object)item.bmi ?? DBNull.Value;
-		cmd.Parameters["Pmax"].Value = (object)item.pmax ?? DBNull.Value;
-		cmd.Parameters["Pmin"].Value = (object)item.pmin ?? DBNull.Value;
-		cmd.Parameters["LDL"].Value = (object)item.ldl ?? DBNull.Value;
-		cmd.Parameters["Creatinina"].Value = (object)item.creatinina ?? DBNull.Value;
-		cmd.Parameters["DataECG"].Value = (object)item.dataecg ?? DBNull.Value;
-		cmd.Parameters["ColTotale"].Value = (object)item.coltotale ?? DBNull.Value;
-		cmd.Parameters["ColHDL"].Value = (object)item.colhdl ?? DBNull.Value;
-		cmd.Parameters["Trigliceridi"].Value = (object)item.trigliceridi ?? DBNull.Value;
-		cmd.Parameters["Creatininemia"].Value = (object)item.creatininemia ?? DBNull.Value;
-		cmd.Parameters["Glicemia"].Value = (object)item.glicemia ?? DBNull.Value;
-		cmd.Parameters["Potassiemia"].Value = (object)item.potassiemia ?? DBNull.Value;
+		cmd.Parameters["BMI"].Value = database.CheckNull(item.bmi, "-1232356");
+		cmd.Parameters["Pmax"].Value = database.CheckNull(item.pmax, "-1232356");
+		cmd.Parameters["Pmin"].Value = database.CheckNull(item.pmin, "-1232356");
+		cmd.Parameters["LDL"].Value = database.CheckNull(item.ldl, "-1232356");
+		cmd.Parameters["Creatinina"].Value = database.CheckNull(item.creatinina, "-1232356");
+		cmd.Parameters["DataECG"].Value = database.CheckNull(item.dataecg, "-1232356");
+		cmd.Parameters["ColTotale"].Value = database.CheckNull(item.coltotale, "-1232356");
+		cmd.Parameters["ColHDL"].Value = database.CheckNull(item.colhdl, "-1232356");
+		cmd.Parameters["Trigliceridi"].Value = database.CheckNull(item.trigliceridi, "-1232356");
+		cmd.Parameters["Creatininemia"].Value = database.CheckNull(item.creatininemia, "-1232356");
+		cmd.Parameters["Glicemia"].Value = database.CheckNull(item.glicemia, "-1232356");
+		cmd.Parameters["Potassiemia"].Value = database.CheckNull(item.potassiemia, "-1232356");
 		cmd.Parameters["Ricoveri"].Value = item.ricoveri;
-		cmd.Parameters["EsameUrine"].Value = (object)item.esameurine ?? DBNull.Value;
+		cmd.Parameters["EsameUrine"].Value = database.CheckNull(item.esameurine, "-1232356");
 		cmd.Parameters["F0"].Value = item.f0;
 		cmd.Parameters["F1"].Value = item.f1;
 		cmd.Parameters["F2"].Value = item.f2;

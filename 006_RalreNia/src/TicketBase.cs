@@ -144,8 +144,8 @@ public abstract class TicketBase
         cmd.Parameters.Add( "UtenteInserimento", SqlDbType.VarChar, 255);
         cmd.Parameters.Add( "Note", SqlDbType.VarChar, int.MaxValue);
 
-		// Values are assigned as they are, without the CheckNull wrapping used in inserisci; an unset
-		// DataInizio is sent as NULL.
+		// Values are assigned as they are, without the CheckNull wrapping used in inserisci, except
+		// DataInizio: an unset one is sent as NULL.
 		cmd.Parameters["Codice"].Value = item.codice;
         cmd.Parameters["Pr"].Value = item.pr;
         cmd.Parameters["Patologia"].Value = item.patologia;
@@ -155,7 +155,7 @@ public abstract class TicketBase
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         cmd.Parameters["Tipo"].Value = item.tipo;
         cmd.Parameters["Reddito"].Value = item.reddito;
-        cmd.Parameters["DataInizio"].Value = item.datainizio == DateTime.MinValue ? (object)DBNull.Value : item.datainizio;
+        cmd.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
         cmd.Parameters["UtenteInserimento"].Value = item.utenteinserimento;
         cmd.Parameters["Note"].Value = item.note;
         return (database.Execute(ref cmd) != 0);	

@@ -139,7 +139,7 @@ public abstract class TicketCancellatiBase
         cmd.Parameters.Add( "DataCancellazione", SqlDbType.DateTime, 16);
         cmd.Parameters.Add( "UID", SqlDbType.UniqueIdentifier, 16);
 
-		// Values go in without CheckNull; unset DataInizio and DataCancellazione go in as NULL.
+		// Values go in without CheckNull, except DataInizio and DataCancellazione: unset, they go in as NULL.
 		cmd.Parameters["Codice"].Value = item.codice;
         cmd.Parameters["Pr"].Value = item.pr;
         cmd.Parameters["Patologia"].Value = item.patologia;
@@ -149,10 +149,10 @@ public abstract class TicketCancellatiBase
         cmd.Parameters["USER_UPDATE"].Value = Global.CodiceMedicoLogin;
         cmd.Parameters["Tipo"].Value = item.tipo;
         cmd.Parameters["Reddito"].Value = item.reddito;
-        cmd.Parameters["DataInizio"].Value = item.datainizio == DateTime.MinValue ? (object)DBNull.Value : item.datainizio;
+        cmd.Parameters["DataInizio"].Value = database.CheckNull(item.datainizio, "-1232356");
         cmd.Parameters["UtenteInserimento"].Value = item.utenteinserimento;
         cmd.Parameters["UtenteCancellazione"].Value = item.utentecancellazione;
-        cmd.Parameters["DataCancellazione"].Value = item.datacancellazione == DateTime.MinValue ? (object)DBNull.Value : item.datacancellazione;
+        cmd.Parameters["DataCancellazione"].Value = database.CheckNull(item.datacancellazione, "-1232356");
         cmd.Parameters["UID"].Value = item.uid;
         return (database.Execute(ref cmd) != 0);	
     }

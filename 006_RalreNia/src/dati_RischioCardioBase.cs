@@ -147,13 +147,13 @@ public abstract class RischioCardioBase
 		
 		cmd.Parameters["UID"].Value = item.uid;
 		cmd.Parameters["Codice"].Value = item.codice;
-		cmd.Parameters["DataArchivio"].Value = item.dataarchivio == DateTime.MinValue ? (object)DBNull.Value : item.dataarchivio;
+		cmd.Parameters["DataArchivio"].Value = database.CheckNull(item.dataarchivio, "-1232356");
 		cmd.Parameters["pressione"].Value = item.pressione;
-		cmd.Parameters["DataPressione"].Value = item.datapressione == DateTime.MinValue ? (object)DBNull.Value : item.datapressione;
+		cmd.Parameters["DataPressione"].Value = database.CheckNull(item.datapressione, "-1232356");
 		cmd.Parameters["colesterolototale"].Value = item.colesterolototale;
-		cmd.Parameters["DataColTot"].Value = item.datacoltot == DateTime.MinValue ? (object)DBNull.Value : item.datacoltot;
+		cmd.Parameters["DataColTot"].Value = database.CheckNull(item.datacoltot, "-1232356");
 		cmd.Parameters["colesterolohdl"].Value = item.colesterolohdl;
-		cmd.Parameters["DataColHDL"].Value = item.datacolhdl == DateTime.MinValue ? (object)DBNull.Value : item.datacolhdl;
+		cmd.Parameters["DataColHDL"].Value = database.CheckNull(item.datacolhdl, "-1232356");
 		cmd.Parameters["fumo"].Value = item.fumo;
 		cmd.Parameters["ipertensione"].Value = item.ipertensione;
 		cmd.Parameters["rischio"].Value = item.rischio;
