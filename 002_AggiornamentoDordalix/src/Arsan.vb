@@ -86,6 +86,7 @@ Module Arsan
 
         rs = objCmd.ExecuteReader
 
+        Try
         Do While rs.Read
 
             relevation.citizenId = IDPaziente
@@ -223,7 +224,7 @@ Module Arsan
                     If Not IsDBNull(rs("ColTotale")) Then
                         If rs("ColTotale") <> "" Then
                             relevation.colesteroloTot = CInt(rs("ColTotale"))
-                            relevation.colesteroloLDL_date = rs("DataCompilazione")
+                            relevation.colesteroloTot_date = rs("DataCompilazione")
                         End If
                     End If
 
@@ -318,6 +319,9 @@ Module Arsan
             End Select
 
         Loop
+        Finally
+            rs.Close()
+        End Try
 
         'Invio Scheda
         Dim authToken As New it.bralalio.di.airRelevation.authorizationToken()
@@ -397,7 +401,7 @@ Module Arsan
 
         cost = a * eta + b * Pressione + c * colest + d * hdl + f * IIf(Fumo, 1, 0) + g * IIf(DIABETE, 1, 0) + h * IIf(trattato, 1, 0) - mediabeta
 
-        Return 1 - incBeta ^ cost
+        Return 1 - incBeta ^ Math.Exp(cost)
     End Function
 
     'Rischio Cardiovascolare
@@ -411,6 +415,7 @@ Module Arsan
 
         Stringa = "Data Source=" & PathDB & ";Initial Catalog=DB" & CodiceMedico & ";Persist Security Info=True;User ID=sa;Password=YOUR_DB_PASSWORD;Connection Timeout=600"
         CnAzione = New SqlClient.SqlConnection(Stringa)
+        Try
         CnAzione.Open()
 
         'Rischio Cardiovascolare
@@ -512,7 +517,7 @@ Module Arsan
 
         'Ricerca Diabetici
         CnAzione.Open()
-        cmdCardDiab = New SqlClient.SqlCommand("SELECT TOP 1 * FROM " & DatabaseMedico & ".DBO.Ticket WHERE Codice=@Codice  AND (Scadenza >= CONVERT(SMALLDATETIME,'" & Format(Today.Date, "dd/MM/yyyy") & "') OR Scadenza Is Null) AND left(Codese,3)='013'", CnAzione)
+        cmdCardDiab = New SqlClient.SqlCommand("SELECT TOP 1 * FROM " & DatabaseMedico & ".DBO.Ticket WHERE Codice=@Codice  AND (Scadenza >= CONVERT(SMALLDATETIME,'" & Format(Today.Date, "yyyyMMdd") & "') OR Scadenza Is Null) AND left(Codese,3)='013'", CnAzione)
         cmdCardDiab.Parameters.AddWithValue("@Codice", If(codpaz, ""))
         rsCardDiab = cmdCardDiab.ExecuteReader
 
@@ -524,7 +529,9 @@ Module Arsan
 
         rsCardDiab.Close()
         rsCardDiab = Nothing
+        Finally
         CnAzione.Close()
+        End Try
 
         CnAzione = Nothing
 
@@ -658,7 +665,7 @@ Module Arsan
 
             result = patientDataWS.doWriteAnagraficData(authToken, gCodIdentificativo, NuovoPaziente)
 
-            If Not IsNothing(result) And result.result = True Then
+            If Not IsNothing(result) AndAlso result.result = True Then
                 citizenId = result.citizenId
 
                 Dim AnnoArruoalmento As Integer = 0
