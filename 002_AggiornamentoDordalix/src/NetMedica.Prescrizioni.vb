@@ -206,6 +206,7 @@ Partial Module NetMedica
                 ' the state it found it. So this branch requires the caller to pass objConn
                 ' already open.
                 DrSchedaGI = CmdSchedaGI.ExecuteReader()
+                Try
                 Do While DrSchedaGI.Read()
                     ' Each non-null date column on the form adds one row, dated with that column's
                     ' value. Exams get tipoprest L and visits get S, matching the codes the query
@@ -515,9 +516,12 @@ Partial Module NetMedica
                     End If
 
                 Loop
+                Finally
                 ' The reader has to be closed before objConn runs the diagnosis lookups below.
                 ' While it is open, the connection cannot execute another command.
                 DrSchedaGI.Close()
+                objConnMedico.Close()
+                End Try
                 objConnMedico = Nothing
                 DrSchedaGI = Nothing
             End If
