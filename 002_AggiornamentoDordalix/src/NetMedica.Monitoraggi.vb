@@ -63,6 +63,7 @@ Partial Module NetMedica
                 cmdMea.Parameters.AddWithValue("@codiceassistito", If(codiceassistito, ""))
                 ' ExecuteReader needs objConn already open.
                 Dim dtrMea As SqlDataReader = cmdMea.ExecuteReader
+                Try
                 While dtrMea.Read
                     ' The row is skipped if any of the four fields is null.
                     If Not IsDBNull(dtrMea("Peso")) And Not IsDBNull(dtrMea("Altezza")) And Not IsDBNull(dtrMea("CircAdd")) And Not IsDBNull(dtrMea("Pressione")) Then
@@ -111,9 +112,11 @@ Partial Module NetMedica
                         dtrMonitoraggio.Rows.Add(drwNewRow)
                     End If
                 End While
+                Finally
                 ' The reader must be closed before this connection runs another command.
                 dtrMea.Close()
                 dtrMea = Nothing
+                End Try
             End If
             dtrMonitoraggio.TableName = "monitoraggio"
         Catch
