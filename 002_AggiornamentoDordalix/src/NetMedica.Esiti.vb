@@ -47,7 +47,7 @@ Partial Module NetMedica
                                     " convert(char(10),Referti.DataEff,126) as dataesito," & _
                                     " '' as valoreesito,  " & _
                                     " '' as umesito,  " & _
-                                    " CAST(Referti.Referto as varchar) + " & _
+                                    " CAST(Referti.Referto as varchar(max)) + " & _
                                     " CASE WHEN Referti.Ospedale IS NOT NULL AND Referti.Ospedale <> '' THEN ' Ospedale: ' + Referti.Ospedale ELSE '' END as note,  " & _
                                     "'" & indir.datains & "' as datains, " & _
                                     "'" & indir.datains & "' as dataup, " & _
