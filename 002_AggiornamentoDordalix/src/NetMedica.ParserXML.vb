@@ -564,6 +564,7 @@ Friend Class ScaricaURL
         ' GetResponse throws a WebException for an HTTP error status or a connection failure, so
         ' no text is returned in those cases.
         risponde = osr_file.GetResponse
+        Try
 
         Dim Size As Integer = 0
         ' New Byte(128) gives indices 0 to 128, which is 129 bytes. Each Read asks for at most
@@ -574,14 +575,20 @@ Friend Class ScaricaURL
         ' means the stream is finished.
         Size = StreamToRead.Read(Buffer, 0, 128)
         Dim Reader As New System.Text.StringBuilder("")
+        Dim Decodifica As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
+        Dim Caratteri As Char() = New Char(System.Text.Encoding.UTF8.GetMaxCharCount(129)) {}
         Do Until Size = 0
-            ' ASCII decoding turns every byte above 127 into "?", so accented or UTF-8 text is not
-            ' kept intact. Each byte decodes on its own, so a read boundary never splits a
-            ' character.
-            Reader.Append(System.Text.Encoding.ASCII.GetString(Buffer, 0, Size))
+            ' UTF-8 decoding keeps accented text intact. The decoder holds back bytes of a
+            ' character that a read boundary splits, and finishes it on the next read.
+            Reader.Append(Caratteri, 0, Decodifica.GetChars(Buffer, 0, Size, Caratteri, 0))
             Size = StreamToRead.Read(Buffer, 0, 128)
         Loop
+        Reader.Append(Caratteri, 0, Decodifica.GetChars(Buffer, 0, 0, Caratteri, 0, True))
         Return Reader.ToString
+        Finally
+            ' Closing the response also closes its stream and frees the connection.
+            risponde.Close()
+        End Try
     End Function
 
     ''' <summary>
