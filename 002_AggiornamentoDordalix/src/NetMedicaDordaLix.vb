@@ -11,8 +11,8 @@ Partial Module NetMedica
                             ByVal TipoInvio As String, _
                                   ByVal objConn As SqlConnection) As DataTable
 
-        ' Returns the patient's problems as the table "patologia". TUTTI, ARRUOLATI and SCHEDEGI
-        ' all run the first query. Any other TipoInvio runs no query and returns an empty, named
+        ' Returns the patient's problems as the table "patologia". TUTTI and ARRUOLATI run the
+        ' first query, SCHEDEGI the second. Any other TipoInvio runs no query and returns an empty, named
         ' table with no columns. On error it shows a message box and returns Nothing, so callers
         ' must test for Nothing.
         Dim dtb_Ps As New DataTable
@@ -22,7 +22,7 @@ Partial Module NetMedica
             Dim sqlCmd_Ps As SqlCommand
             Dim sqlDad_Ps As SqlDataAdapter
 
-            If TipoInvio = "TUTTI" Or TipoInvio = "ARRUOLATI" Or TipoInvio = "SCHEDEGI" Then
+            If TipoInvio = "TUTTI" Or TipoInvio = "ARRUOLATI" Then
                 ' Style 126 cut to char(10) gives dates as yyyy-mm-dd text, for example
                 ' "2019-03-05", and a NULL date stays NULL. The inner join keeps only problems
                 ' whose IdPat matches a Diagnosi code. datains and dataup both take @datains.
@@ -434,7 +434,7 @@ Partial Module NetMedica
             da.SelectCommand.Parameters.Add(parameter)
             da.Fill(DatTab)
         Catch ex As Exception
-            EseguiqueryPar = Nothing
+            DatTab = Nothing
         End Try
 
         Return DatTab
