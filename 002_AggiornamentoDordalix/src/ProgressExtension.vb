@@ -64,12 +64,14 @@ Public Class ProgressExtension
                         m_newStream.Write(m_bufferIn, 0, len)
                         ' Int truncates and CInt below rounds: 8150 of 8192 bytes gives 99 on the
                         ' label but 100 for the bar.
-                        frmUpgrade.lblStat.Text = "Download dati: " & Int(CDbl(m_TotalCount) / CDbl(m_TotalSize) * 100.0) & "%"
-                        frmUpgrade.myUpdateDelegate(CInt((CDbl(m_TotalCount) / CDbl(m_TotalSize)) * 100))
+                        If m_TotalSize > 0 Then
+                            frmUpgrade.lblStat.Text = "Download dati: " & Int(CDbl(m_TotalCount) / CDbl(m_TotalSize) * 100.0) & "%"
+                            frmUpgrade.myUpdateDelegate(CInt((CDbl(m_TotalCount) / CDbl(m_TotalSize)) * 100))
+                        End If
                         Application.DoEvents()
                     Catch
                         m_newStream.Seek(0, SeekOrigin.Begin)
-                        Exit While
+                        Throw
                     End Try
                 End While
                 Exit Select
