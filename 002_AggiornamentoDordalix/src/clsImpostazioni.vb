@@ -39,6 +39,7 @@ Public Class clsImpostazioni
 
         ' Nothing is written unless dordalix.ini already exists.
         If Dir(My.Application.Info.DirectoryPath & "\dordalix.ini", FileAttribute.Normal) = "" Then
+            SW.Close()
             Exit Sub
         End If
 
@@ -51,6 +52,7 @@ Public Class clsImpostazioni
         Next
 
         sw2.Close()
+        SW.Close()
 
     End Sub
 
