@@ -109,6 +109,7 @@ Public Class frmDatiFatturazione
 
             'AGGIORNO CF SUI DATIBASE
             indir.sqlconn = New SqlConnection(indir.ConnStrDatiBase)
+            Try
             indir.sqlconn.Open()
 
             Dim sqlCom = New SqlCommand("UPDATE [ANAGRAFICA STUDIO] SET CF = @CF WHERE CODICEM = @CodiceM", indir.sqlconn)
@@ -118,7 +119,9 @@ Public Class frmDatiFatturazione
             sqlCom.Parameters.AddWithValue("@CodiceM", If(indir.CodiceMedico, ""))
             sqlCom.ExecuteScalar()
 
+            Finally
             indir.sqlconn.Close()
+            End Try
 
         End If
 
@@ -132,7 +135,7 @@ Public Class frmDatiFatturazione
             'AGGIORNO PIVA SU DATIBASE
             If chkNoIVA.Checked = False And ValidaPartitaIva(txtIVA.Text) = True Then
 
-                Dim sqlconn = New SqlConnection(indir.ConnStrDatiBase)
+                Using sqlconn = New SqlConnection(indir.ConnStrDatiBase)
                 sqlconn.Open()
 
                 ' Deleting before inserting leaves a single PIVA row for this CODMED.
@@ -146,7 +149,7 @@ Public Class frmDatiFatturazione
                 sqlComInsertIVA.Parameters.AddWithValue("@CodMed", If(indir.CodiceMedico, ""))
                 sqlComInsertIVA.ExecuteScalar()
 
-                sqlconn.Close()
+                End Using
             End If
         End If
 
@@ -189,7 +192,7 @@ Public Class frmDatiFatturazione
         Dim DS As New DataSet
 
         Dim conStr As String = "Data Source=" & indir.PathDB & ";Initial Catalog=Datibase;Persist Security Info=True;User ID=sa;Password=PASSWORD_PLACEHOLDER"
-        Dim Conn As New SqlConnection(conStr)
+        Using Conn As New SqlConnection(conStr)
         Conn.Open()
 
         ' prendo i dati di anagrafica studio
@@ -217,7 +220,7 @@ Public Class frmDatiFatturazione
         dt1.Load(dr2)
         DS.Tables.Add(dt1)
         dr2.Close()
-        Conn.Close()
+        End Using
 
         ' The dataset sent always holds two tables; the second has no columns and no rows.
         Dim dt2 As New DataTable("Vuota")
