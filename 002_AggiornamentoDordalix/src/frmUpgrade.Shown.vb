@@ -53,22 +53,31 @@ Partial Public Class frmUpgrade
             ' The download is synchronous on the UI thread. Disabling the list blocks further
             ' double-clicks until it finishes.
             lstFatture.Enabled = False
-            FileCaricato = myWebClient.DownloadData("https://portal.example/" & lstFatture.SelectedItems(0).Tag)
-            myString = System.Text.Encoding.ASCII.GetString(FileCaricato)
+            Dim intFileNum As Short = 0
+            Try
+                FileCaricato = myWebClient.DownloadData("https://portal.example/" & lstFatture.SelectedItems(0).Tag)
+                myString = System.Text.Encoding.ASCII.GetString(FileCaricato)
 
-            ' Every invoice is written to the same file, named after CodiceMedico, so each
-            ' download replaces the previous one.
-            Dim FileFattura As String = My.Application.Info.DirectoryPath & "\docs\" & CodiceMedico & ".jpg"
-            Dim intFileNum As Short = FreeFile()
+                ' Every invoice is written to the same file, named after CodiceMedico, so each
+                ' download replaces the previous one.
+                Dim FileFattura As String = My.Application.Info.DirectoryPath & "\docs\" & CodiceMedico & ".jpg"
+                intFileNum = FreeFile()
 
-            FileOpen(intFileNum, FileFattura, OpenMode.Binary)
+                If System.IO.File.Exists(FileFattura) Then
+                    Kill(FileFattura)
+                End If
+                FileOpen(intFileNum, FileFattura, OpenMode.Binary)
 
-            Dim strFileContent As String = Space(FileLen(FileFattura))
-            FilePut(intFileNum, FileCaricato)
+                Dim strFileContent As String = Space(FileLen(FileFattura))
+                FilePut(intFileNum, FileCaricato)
+            Finally
+                If intFileNum <> 0 Then
+                    FileClose(intFileNum)
+                End If
+                myWebClient.Dispose()
+                lstFatture.Enabled = True
+            End Try
 
-            FileClose(intFileNum)
-
-            lstFatture.Enabled = True
             frmFatture.Show()
 
 
