@@ -75,8 +75,8 @@ Partial Public Class frmUpgrade
 
         Dim dc As DataColumn
         Dim valorecolonna As Object
-        Try
-            For Each dc In Row.Table.Columns
+        For Each dc In Row.Table.Columns
+            Try
                 valorecolonna = Row(dc)
                 If LCase(dc.ColumnName) = "sesso" Then
                     Dim s As New sesso
@@ -121,10 +121,10 @@ Partial Public Class frmUpgrade
                 If Not valorecolonna.GetType.ToString = "System.DBNull" And Not valorecolonna.ToString = "" Then
                     AssegnaValoreProprietaOggetto(dc.ColumnName, valorecolonna, Oggetto)
                 End If
-            Next
-        Catch ex As Exception
-            MsgBox("Errore:" & dc.ColumnName & " " & valorecolonna & " " & ex.Message)
-        End Try
+            Catch ex As Exception
+                MsgBox("Errore:" & dc.ColumnName & " " & valorecolonna & " " & ex.Message)
+            End Try
+        Next
 
 
     End Sub
@@ -184,6 +184,7 @@ Partial Public Class frmUpgrade
         StringaConnessione = "Data Source=" & indir.PathDB & ";Initial Catalog=DB" & indir.CodiceMedico & ";Persist Security Info=True;User ID=sa;Password=<db_password>;Connection Timeout=600"
         Dim conn As New SqlConnection(StringaConnessione)
         conn.Open()
+        Try
 
         Dim dtInizio As DateTime = DateTime.Now
         Dim ultimaElaborazione As DateTime = "01/01/1980 12:12:12"
@@ -192,9 +193,6 @@ Partial Public Class frmUpgrade
         Arsan.LoginArsan(conn)
         Dim TABELLA As String = "SCHEDEGI"
 
-        'creazione md5 hash password
-        Arsan.gPassword = Arsan.CalculateMD5Hash(Arsan.gPassword).ToLower
-
         Arsan.relevationYear = Arsan.gAnno
 
         ' End terminates the whole application, not just this routine.
@@ -202,6 +200,9 @@ Partial Public Class frmUpgrade
             MessageBox.Show("username e/o password non valiti", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End
         End If
+
+        'creazione md5 hash password
+        Arsan.gPassword = Arsan.CalculateMD5Hash(Arsan.gPassword).ToLower
         Arsan.patientDataWS = New it.bralalio.di.air.PatientDataService()
         Arsan.relevationServiceWS = New it.bralalio.di.airRelevation.RelevationService()
 
@@ -241,8 +242,10 @@ Partial Public Class frmUpgrade
 
         ' Runs once, after every patient in the list has been processed.
         AggiornaDataARSAN(TABELLA, conn)
-        conn.Close()
-        conn = Nothing
+        Finally
+            conn.Close()
+            conn = Nothing
+        End Try
         lblStat.Text = "Operazione Completata!"
 
         PBScarico.Value = 0
@@ -259,6 +262,7 @@ Partial Public Class frmUpgrade
         Dim TABELLA As String = "SCHEDEGI"
         Dim dt As New DataTable
         dt = Arsan.ElencoPazientiArsan(TABELLA, conn)
+        conn.Close()
 
     End Sub
 
