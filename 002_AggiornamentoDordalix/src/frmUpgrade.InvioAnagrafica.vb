@@ -113,7 +113,7 @@ Partial Public Class frmUpgrade
                 Application.DoEvents()
             Else
                 Cursor = Cursors.Default
-                MsgBox("Invio non riuscito: " & Err.Description)
+                MsgBox("Invio non riuscito: il servizio ha risposto " & risposta)
                 End
             End If
         Catch
@@ -189,7 +189,7 @@ Partial Public Class frmUpgrade
                 MsgBox("Invio non riuscito: " & Err.Description)
                 End
             Else
-                MessaggioErrore(TabellaErrore, Err.Description, CodiceMedicoGruppo)
+                MessaggioErrore(TabellaErrore, Err.Description, CodiceMedicoGruppoCF)
                 End
             End If
         End Try
