@@ -110,8 +110,8 @@ Partial Public Class frmUpgrade
             Dim trovato As Boolean
             trovato = False
             For Each Tabelle In ds.Tables
-                If Tabelle.Rows.Count > 0 Then
-                    If controllaTabella(Tabelle.TableName, "ESAMI") = False Then trovato = True
+                If Tabelle.Rows.Count > 0 AndAlso controllaTabella(Tabelle.TableName, "ESAMI") = False Then
+                    trovato = True
                     Exit For
                 End If
             Next
@@ -193,8 +193,8 @@ Partial Public Class frmUpgrade
             End If
             If ris = "KO" Then
                 Me.Cursor = Cursors.Default
-                MsgBox("Invio non riuscito: " & MyTabella & " - " & Err.Description)
-                MsgBox(InserisciLog(MyTabella & " - " & Err.Description), MsgBoxStyle.Critical)
+                MsgBox("Invio non riuscito: " & MyTabella & " - il server ha risposto KO")
+                MsgBox(InserisciLog(MyTabella & " - il server ha risposto KO"), MsgBoxStyle.Critical)
                 End
             End If
         Catch ex As Exception
@@ -286,6 +286,7 @@ Partial Public Class frmUpgrade
                 Next
                 schemaTab.Close()
                 ' The primary key is copied from the table's key columns.
+                If Key(0) Is Nothing Then ReDim Key(-1)
                 TabAn.PrimaryKey = Key
                 ds.Tables.Add(TabAn)
             End If
