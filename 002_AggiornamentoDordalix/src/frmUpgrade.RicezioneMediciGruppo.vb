@@ -12,6 +12,7 @@ Partial Public Class frmUpgrade
 
 
         Dim i As Integer
+        Dim DateAggMedici() As String
 
         Try
 
@@ -22,6 +23,7 @@ Partial Public Class frmUpgrade
             If UBound(CodiceMedicoGruppo) > 0 Then
 
                 ListaCount = New Collection
+                ReDim DateAggMedici(UBound(CodiceMedicoGruppo))
                 For i = 1 To UBound(CodiceMedicoGruppo)
 
                     ' The connection is opened for each doctor and closed at leggi, which the
@@ -53,6 +55,7 @@ Partial Public Class frmUpgrade
                     ' using the current culture's date format.
                     RiceviDataUltimaPrescrizionedalServer(CodiceMedicoGruppo(i), DataAgg.ToString())
 leggi:
+                    DateAggMedici(i) = DataAgg
                     sqlconn.Close()
 
                 Next
@@ -93,7 +96,7 @@ leggi:
 
                     For i = 1 To UBound(CodiceMedicoGruppo)
 
-                        Dim DataAggiornamento As String = AggiornaMediciGruppodalServer(CodiceMedicoGruppo(i), DataAgg.ToString(), False, 1, 1)
+                        Dim DataAggiornamento As String = AggiornaMediciGruppodalServer(CodiceMedicoGruppo(i), DateAggMedici(i), False, 1, 1)
                         ' The date is written back only when the download did not end with "KO".
                         If Errore <> "KO" Then
                             UpdateDataAgg(CodiceMedicoGruppo(i), DataAggiornamento)
