@@ -175,6 +175,8 @@ Partial Public Class frmUpgrade
                                     sqlconn9.Close()
 
                                     sqlconn9 = Nothing
+                                Else
+                                    sqlconn9.Close()
                                 End If
                             Else
                                 If indir.CodiceMedico = CodiceMedicoGruppo And tb.TableName = "KAPPAWEB" Then
