@@ -161,7 +161,7 @@ Partial Public Class frmUpgrade
         sql = New SqlConnection("Data Source=" & indir.PathDB & ";Initial Catalog=DB" & indir.CodiceMedico & ";Persist Security Info=True;User ID=sa;Password=<DB_PASSWORD>;Connection Timeout=600")
         sql.Open()
 
-        dataTableTabelle = sql.GetSchema("MetaDataCollections")
+        dataTableTabelle = sql.GetSchema("Tables")
         For intiterator = 0 To dataTableTabelle.Rows.Count - 1
             MsgBox(dataTableTabelle.Rows(intiterator)("TABLE_NAME").ToString)
         Next
