@@ -204,6 +204,7 @@ Partial Public Class frmUpgrade
 
                 If dtsFatture.Tables(6).TableName = "CFGruppo" Then
                     Dim nRowCFG As Integer = 0
+                    Indir.sqlconn.Open()
                     For Each dtrCFG As DataRow In dtsFatture.Tables("CFGruppo").Rows
                         Dim cfgsql As New SqlCommand("UPDATE Gruppi SET CF = @CF WHERE CodMedOwn = @CodMedOwn AND CodMed = @CodMed", Indir.sqlconn)
                         cfgsql.Parameters.AddWithValue("@CF", dtsFatture.Tables(6).Rows(nRowCFG).Item(0).ToString)
@@ -212,6 +213,7 @@ Partial Public Class frmUpgrade
                         cfgsql.ExecuteScalar()
                         nRowCFG = nRowCFG + 1
                     Next
+                    Indir.sqlconn.Close()
                 End If
 
 
@@ -245,7 +247,7 @@ Partial Public Class frmUpgrade
                     If dtsFatture.Tables(8).TableName = "Comunicazioni" Then
                         Dim messcomunicaz As String = ""
                         For Each dtrComun As DataRow In dtsFatture.Tables("Comunicazioni").Rows
-                            messcomunicaz += vbCrLf
+                            messcomunicaz = vbCrLf
                             messcomunicaz += dtrComun(1).ToString.Substring(0, 10)
                             messcomunicaz += vbCrLf & vbCrLf
                             messcomunicaz += dtrComun(6).ToString
@@ -258,6 +260,7 @@ Partial Public Class frmUpgrade
                         Indir.NominativoFattura = dtsFatture.Tables(5).Rows(0).Item(0).ToString
                         Indir.CF = dtsFatture.Tables(5).Rows(0).Item(1).ToString
                         Indir.PIVA = dtsFatture.Tables(5).Rows(0).Item(2).ToString
+                        Indir.sqlconn.Open()
                         If Indir.PrendiCampo("impostazioni", "valore", "CodMed='" & Replace(Indir.CodiceMedico, "'", "''") & "' and chiave ='PIVA'", Indir.sqlconn) = "" Then
                             Dim pivasql As New SqlCommand("INSERT INTO IMPOSTAZIONI VALUES ('PIVA',@Valore,@CodMed)", Indir.sqlconn)
                             pivasql.Parameters.AddWithValue("@Valore", Indir.PIVA)
@@ -269,6 +272,7 @@ Partial Public Class frmUpgrade
                             pivasql.Parameters.AddWithValue("@CodMed", Indir.CodiceMedico)
                             pivasql.ExecuteScalar()
                         End If
+                        Indir.sqlconn.Close()
                         Indir.NoPIVA = CBool(dtsFatture.Tables(5).Rows(0).Item(3))
                         Indir.IndirizzoFattura = dtsFatture.Tables(5).Rows(0).Item(4).ToString
                         Indir.CapFattura = dtsFatture.Tables(5).Rows(0).Item(5).ToString
@@ -364,8 +368,8 @@ Partial Public Class frmUpgrade
             lblProgDisp.Text = "N/D"
             lblFarmDisp.Text = "N/D"
             lblProgDisp.Tag = "N/D"
+            btnKloud.Visible = True
         End If
-        btnKloud.Visible = True
 
     End Sub
 
