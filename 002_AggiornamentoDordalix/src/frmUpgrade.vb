@@ -28,22 +28,22 @@ Partial Public Class frmUpgrade
     Dim DataServer As Date
 
     ''' <summary>
-    ''' Hangs up a connection opened by InternetAutodial. dwReserved, here and in InternetAutodial,
-    ''' must be zero.
+    ''' Hangs up a connection opened by InternetAutodial. dwReserved must be zero; InternetAutodial's
+    ''' hwndParent is a window handle, zero for none.
     ''' </summary>
-    Private Declare Function InternetAutodialHangup Lib "wininet.dll" (ByVal dwReserved As Long) As Long
-    Private Declare Function InternetAutodial Lib "wininet.dll" (ByVal dwflags As Long, ByVal dwReserved As Long) As Long
+    Private Declare Function InternetAutodialHangup Lib "wininet.dll" (ByVal dwReserved As Integer) As Integer
+    Private Declare Function InternetAutodial Lib "wininet.dll" (ByVal dwflags As Integer, ByVal hwndParent As IntPtr) As Integer
     ''' <summary>
     ''' dwflags is ByRef because the function writes the connection-type flags into it. A zero
     ''' return means no connection is present.
     ''' </summary>
-    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef dwflags As Long, ByVal dwReserved As Long) As Long
+    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef dwflags As Integer, ByVal dwReserved As Integer) As Integer
     ''' <summary>
     ''' The String goes ByVal as an ANSI buffer the function writes into, so lpBuffer must already
     ''' hold at least nSize characters. The return is the count written, the size needed when nSize
     ''' is too small, or 0 on failure, and the text should be cut to that count.
     ''' </summary>
-    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
+    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Integer) As Integer
     Private Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
