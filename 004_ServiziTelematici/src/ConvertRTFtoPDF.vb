@@ -14,6 +14,9 @@ Module ConvertRTFtoPDF
 			Dim folder = My.Application.Info.DirectoryPath + "\backup\" & nomefile
 			Dim PdfPath = IO.Path.ChangeExtension(folder, ".pdf")
 			Dim ret = f.RtfToPdfConvertFile(folder, PdfPath)
+			If ret <> 0 Then
+				Throw New IO.IOException("RTF to PDF conversion failed (code " & ret.ToString() & "): " & folder)
+			End If
 		End If
 
 	End Sub
