@@ -161,7 +161,7 @@ Module Dematerializzata
                     ConnCodici.Open()
                     'la query potrebbero tornare più tipologie, prendo LA VALUE DEL PRIMO RECORD
                     ConnTipologia = New SqlClient.SqlConnection
-                    ConnTipologia.ConnectionString = gConnessioneDB
+                    ConnTipologia.ConnectionString = ConnCodici.ConnectionString
                     ConnTipologia.Open()
                     Dim ProgRicetta As String = PrendiCampo("Prescrizioni", "Ricetta", "CodbarreUno ='" & NumBarreUno & "' and CodbarreDue ='" & NumBarreDue & "' AND CODICE=" & CodicePaziente, ConnTipologia)
                     ConnTipologia.Close()
@@ -194,12 +194,12 @@ Module Dematerializzata
     End Sub
 
     Public Sub InvioRicettaDematerializzataFarmaci(ListaRicette As String, CodicePaziente As String, OscuraDati As String, CodiceConnessione As String, DiagnosiStampa As String)
+        Dim ConnRicettaN As New SqlClient.SqlConnection
+        Dim ConnPresc As New SqlClient.SqlConnection
+        Dim ConnPrescN As New SqlClient.SqlConnection
+        Dim ConnUltInt As New SqlClient.SqlConnection
+        Dim ConnPrescritta As New SqlClient.SqlConnection
         Try
-            Dim ConnRicettaN As New SqlClient.SqlConnection
-            Dim ConnPresc As New SqlClient.SqlConnection
-            Dim ConnPrescN As New SqlClient.SqlConnection
-            Dim ConnUltInt As New SqlClient.SqlConnection
-            Dim ConnPrescritta As New SqlClient.SqlConnection
             ConnRicettaN.ConnectionString = "Persist Security Info=True; User ID=sa;Password=<password>; Data Source= " & gPercorso & "; Initial Catalog=datibase"
             Dim StringaDB As String
             Dim Tipo As String
@@ -365,6 +365,8 @@ Module Dematerializzata
                                         Case Else
                                             Richiesta.codiceAss = Convert.ToBase64String(EncryptData(Replace(CodicePaziente, "'", "")))
                                     End Select
+                                Else
+                                    Richiesta.codiceAss = Convert.ToBase64String(EncryptData(Replace(CodicePaziente, "'", "")))
                                 End If
                                 If IsDBNull(MyReaderTipologia.Item("Cognome")) = False And IsDBNull(MyReaderTipologia.Item("Nome")) = False Then
                                     Cognome = MyReaderTipologia.Item("Cognome") & " " & MyReaderTipologia.Item("Nome")
@@ -549,7 +551,7 @@ Module Dematerializzata
                         elenco(i).quantita = MyReaderPrescrizione.Item("Quantità")
                     End If
                     If IsDBNull(MyReaderPrescrizione.Item("CodiceExtra")) = False Then
-                        elenco(i).motivazNote = Mid(MyReaderPrescrizione.Item("CodiceExtra"), 2, Len(MyReaderPrescrizione.Item("CodiceExtra")) - 1)
+                        elenco(i).motivazNote = Mid(MyReaderPrescrizione.Item("CodiceExtra"), 2)
                     End If
 
                     Richiesta.ElencoDettagliPrescrizioni = elenco
@@ -647,6 +649,11 @@ Module Dematerializzata
             ConnUltInt = Nothing
             ConnRicettaN = Nothing
         Catch ex As Exception
+            If ConnPresc IsNot Nothing Then ConnPresc.Close()
+            If ConnPrescN IsNot Nothing Then ConnPrescN.Close()
+            If ConnPrescritta IsNot Nothing Then ConnPrescritta.Close()
+            If ConnUltInt IsNot Nothing Then ConnUltInt.Close()
+            If ConnRicettaN IsNot Nothing Then ConnRicettaN.Close()
             MsgBox("Errore invio:" & ex.ToString, MsgBoxStyle.Critical, messaggioSistemaTS)
         End Try
     End Sub
@@ -1085,6 +1092,7 @@ Module Dematerializzata
                 Dim Prescrizioneapparecchio As Boolean = False
                 While MyReaderPrescrizione.Read
                     elenco(i) = New wsdemInvioPrescritto.dettaglioPrescrizioneType()
+                    Prescrizioneapparecchio = False
                     If IsDBNull(MyReaderPrescrizione.Item("CodPresc")) = False Then
                         Dim CodicePrest As String = ""
                         If IsDBNull(MyReaderPrescrizione.Item("TipoPresc")) = False Then
