@@ -54,6 +54,12 @@ Partial Public Class Form1
                 Return ex.Message
             End If
 
+        Finally
+            If t.State = CommunicationState.Faulted Then
+                t.Abort()
+            Else
+                t.Close()
+            End If
         End Try
 
     End Function
@@ -69,7 +75,10 @@ Partial Public Class Form1
         Dim Record As wsStatoInviiSintetico.ElencoStatoInviiRecord
         Dim dto As wsStatoInviiSintetico.ElencoSinteticoStatoInviiDTO
 
-        Call elencoSintetico(Format(CDate("01" & "/" & Month(dtaStato.Value) & "/" & Year(dtaStato.Value)), "dd/MM/yyyy"), dto)
+        Dim esito As String = elencoSintetico(Format(CDate("01" & "/" & Month(dtaStato.Value) & "/" & Year(dtaStato.Value)), "dd/MM/yyyy"), dto)
+        If esito <> "OK" Then
+            MsgBox(esito, MsgBoxStyle.Critical)
+        End If
 
         lstView.Items.Clear()
         Dim stato() As String = {"", "Da elaborare", "Elaborato con successo", "Elaborato con errori", "Elaborato con presenza di errori scartanti", "Elaborato e Completamente scartato", "", "", "", "", "", "", "", "", "", ""}
@@ -129,7 +138,15 @@ Partial Public Class Form1
             Dim dto As wsStatoInviiCompleto.ElencoAnaliticoEsitoRicetteDTO
             Dim Record As wsStatoInviiCompleto.ElencoEsitoRicetteRecord
 
-            dto = chiama.visualizzaElencoStatoRicette(mydto)
+            Try
+                dto = chiama.visualizzaElencoStatoRicette(mydto)
+            Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                GroupBox3.Enabled = True
+                GroupBox4.Enabled = True
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+                Return
+            End Try
             lstView.Items.Clear()
 
             If dto.elencoEsitoRicetteRecords IsNot Nothing Then
