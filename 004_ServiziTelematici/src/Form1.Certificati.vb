@@ -94,7 +94,7 @@ Partial Public Class Form1
         lstView.CheckBoxes = True
 
         If Dir(My.Application.Info.DirectoryPath & "\dordalix.ini") <> "" Then
-            Dim objF As StreamReader
+            Dim objF As StreamReader = Nothing
             Try
                 Dim Ln As String
                 Dim kyResults As Object
@@ -113,7 +113,7 @@ Partial Public Class Form1
             Catch ex As Exception
 
             Finally
-                objF.Close()
+                If objF IsNot Nothing Then objF.Close()
             End Try
         End If
 
@@ -128,14 +128,14 @@ Partial Public Class Form1
             If UBound(codicepz) > 1 Then
                 sel = codicepz(2)
 
-                If codicepz(3) <> "" And codicepz(3) <> gCodMed Then
+                If UBound(codicepz) > 2 AndAlso codicepz(3) <> "" AndAlso codicepz(3) <> gCodMed Then
                     GruppoMedico = codicepz(3)
                 Else
                     GruppoMedico = gCodMed
                 End If
             End If
 
-            If codicepz(4) <> "" Then
+            If UBound(codicepz) > 3 AndAlso codicepz(4) <> "" Then
                 IstanzaSQLName = codicepz(4)
                 IstanzaSQLDati = codicepz(4)
             End If
@@ -146,6 +146,7 @@ Partial Public Class Form1
         conn2.ConnectionString = "Persist Security Info=True; User ID=sa;Password=<password>; Data Source =" & IstanzaSQLName & _
             "; Initial Catalog=Datibase;Connection Timeout=300"
         conn2.Open()
+        Try
 
         conn1.ConnectionString = "Persist Security Info=True; User ID=sa;Password=<password>; Data Source = " & IstanzaSQLName & _
             "; Initial Catalog=Datibase;Connection Timeout=300"
@@ -206,6 +207,7 @@ Partial Public Class Form1
                 esito = True
 
             Catch ex As Exception
+                conn.Close()
                 MsgBox("Attenzione: il Computer del Dottore : " & myReader("MEDICO") & " risulta essere spento, " & _
                        "per l'invio di eventuali certificati effettuati sugli assistiti di tale medico è neccessario accendere il computer del dott. " & myReader("MEDICO") & " e riavviare la procedura d'invio.", MsgBoxStyle.Information)
                 esito = False
@@ -291,6 +293,8 @@ Partial Public Class Form1
                         itmX.SubItems.Add("C")
                     ElseIf rsCOMUNI("Ricaduta") = True Then
                         itmX.SubItems.Add("R")
+                    Else
+                        itmX.SubItems.Add("")
                     End If
 
                     If IsDBNull(rsCOMUNI("ICD9CM")) Then
@@ -386,7 +390,7 @@ Partial Public Class Form1
                         itmX.SubItems.Add("")
                     End If
 
-                    If IsDBNull(rsCOMUNI("ProtocolloSAC")) Then
+                    If IsDBNull(rsCOMUNI("ProtocolloSAC")) OrElse Trim(rsCOMUNI("ProtocolloSAC")) = "" Then
                         itmX.ForeColor = Color.Blue
                         itmX.SubItems.Item(1).ForeColor = Color.Blue
                         itmX.SubItems.Item(2).ForeColor = Color.Blue
@@ -397,7 +401,7 @@ Partial Public Class Form1
 
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("ProtocolloSAC")) And IsDBNull(rsCOMUNI("DataAccoglienza")) Then
+                    If Not IsDBNull(rsCOMUNI("ProtocolloSAC")) AndAlso Trim(rsCOMUNI("ProtocolloSAC")) <> "" AndAlso IsDBNull(rsCOMUNI("DataAccoglienza")) Then
                         itmX.ForeColor = Color.ForestGreen
                         itmX.SubItems.Item(1).ForeColor = Color.ForestGreen
                         itmX.SubItems.Item(2).ForeColor = Color.ForestGreen
@@ -413,8 +417,10 @@ Partial Public Class Form1
             End If
 
         Loop
+        Finally
         conn1.Close()
         conn2.Close()
+        End Try
 
         If TipoInvio = "InvioIndiretto" Then
             Button7.Enabled = True
