@@ -45,6 +45,7 @@ Partial Public Class Form1
         Cursor = Cursors.WaitCursor
 
         Dim elenco As New wsElencoRicettari.ElencoRicettariClient
+        Try
         Dim envIn As New wsElencoRicettari.ElencoRicettariDTO
         Dim envOut As wsElencoRicettari.ElencoRicettariDTO
 
@@ -94,13 +95,19 @@ Partial Public Class Form1
 
         End Using
 
-
-        Cursor = Cursors.Default
+        Finally
+            Cursor = Cursors.Default
+            Try
+                elenco.Close()
+            Catch
+                elenco.Abort()
+            End Try
+        End Try
 
     End Sub
 
     Private Function NumRicette() As Integer
-        Dim conn As New SqlClient.SqlConnection
+        Using conn As New SqlClient.SqlConnection
 
         conn.ConnectionString = gConnessioneDB
         conn.Open()
@@ -113,6 +120,7 @@ Partial Public Class Form1
         conn.Close()
 
         Return NumRic
+        End Using
 
     End Function
     Private Function NumRicetteDelete() As Integer
@@ -130,7 +138,7 @@ Partial Public Class Form1
 
     End Function
     Private Function NumCertINPSRettifica(ByVal TipoInvio As String, ByVal Codice As String) As Integer
-        Dim conn As New SqlClient.SqlConnection
+        Using conn As New SqlClient.SqlConnection
 
         conn.ConnectionString = gConnessioneDB
         conn.Open()
@@ -146,10 +154,11 @@ Partial Public Class Form1
         conn.Close()
 
         Return NumCert
+        End Using
 
     End Function
     Private Function NumCertINPS() As Integer
-        Dim conn As New SqlClient.SqlConnection
+        Using conn As New SqlClient.SqlConnection
 
         conn.ConnectionString = gConnessioneDB
         conn.Open()
@@ -161,10 +170,11 @@ Partial Public Class Form1
         conn.Close()
 
         Return NumCert
+        End Using
 
     End Function
     Private Function NumCertINPSCancellati(ByVal TipoInvio As String, ByVal Codice As String) As Integer
-        Dim conn As New SqlClient.SqlConnection
+        Using conn As New SqlClient.SqlConnection
 
         conn.ConnectionString = gConnessioneDB
         conn.Open()
@@ -180,6 +190,7 @@ Partial Public Class Form1
         conn.Close()
 
         Return NumCert
+        End Using
 
     End Function
 
