@@ -8,8 +8,8 @@ Module InvioFatture
     ''' Entries after the first two in the pipe-separated list are "progressivo/anno" pairs.
     ''' </summary>
     Public Sub InviaFatture(ListaFatture As String)
+        Dim conn As New SqlClient.SqlConnection
         Try
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = gConnessioneDB
             conn.Open()
             Dim vListaFatture = Split(ListaFatture, "|")
@@ -36,6 +36,8 @@ Module InvioFatture
                     CodiceFiscale = ""
                     PIVAFat = ""
                     Importo = 0
+                    Data = Nothing
+                    DataAccoglimento = Nothing
                     Progressivo = lf(0)
                     Anno = lf(1)
                     ' Zero or negative values skip the invoice silently.
@@ -176,6 +178,7 @@ Module InvioFatture
 
 
                         End Using
+                        servizio730p.Close()
                     End If
                 Next
                 conn.Close()
@@ -186,6 +189,10 @@ Module InvioFatture
         Catch ex As Exception
             ' Any exception ends the whole run. Invoices already sent keep their saved protocol.
             MsgBox(ex.Message)
+        Finally
+            If conn IsNot Nothing Then
+                conn.Close()
+            End If
         End Try
     End Sub
 
