@@ -26,6 +26,7 @@ Public Class LoginForm1
         gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=YOUR_DB_PASSWORD; Data Source= " & gPercorso & ";Initial Catalog=datibase;Connection Timeout=300"
         ConnectionString.ConnectionString = gConnessioneDB
         ConnectionString.Open()
+        Try
         gCodIdentificativo = UsernameTextBox.Text
         gPassword = PasswordTextBox.Text
         gNickName = txtNickname.Text
@@ -35,11 +36,12 @@ Public Class LoginForm1
         gCodReg = PrendiCampo("[Anagrafica Studio]", "REGIONE", "CodiceM = '" & TestoSql(gCodMed) & "'", ConnectionString)
         Dim appoggio1
         appoggio1 = Split(PrendiCampo("[Anagrafica Studio]", "Nominativo", "CodiceM = '" & TestoSql(gCodMed) & "'", ConnectionString), " ")
+        gNomeMedico = ""
         If UBound(appoggio1) = 1 Then
             gCognomeMedico = appoggio1(0)
             gNomeMedico = appoggio1(1)
         Else
-            If Len(appoggio1(0)) <= 5 Then
+            If Len(appoggio1(0)) <= 5 AndAlso UBound(appoggio1) > 0 Then
                 gCognomeMedico = appoggio1(0) & " " & appoggio1(1)
                 For i = 2 To UBound(appoggio1)
                     gNomeMedico = gNomeMedico & " " & appoggio1(i)
@@ -319,7 +321,7 @@ Public Class LoginForm1
                 Dim ParamatriFile
                 Dim NomeFile As String
                 ParamatriFile = Split(My.Application.CommandLineArgs(0), "|")
-                If UBound(ParamatriFile) > 0 Then
+                If UBound(ParamatriFile) > 1 Then
                     NomeFile = ParamatriFile(2)
                     ConvertireRTFtoPDF(NomeFile)
                 End If
@@ -349,6 +351,9 @@ Public Class LoginForm1
             End If
             Me.Visible = False
         End If
+        Finally
+            ConnectionString.Close()
+        End Try
     End Sub
 
     Public Function EncryptData(ByVal toEncrypt As String) As Byte()
@@ -429,6 +434,7 @@ Public Class LoginForm1
             If FileSystem.Dir(My.Application.Info.DirectoryPath & "\medico.ini", vbNormal) <> "" Then
                 Dim reader As StreamReader = File.OpenText(My.Application.Info.DirectoryPath & "\medico.ini")
                 gCodMed = reader.ReadToEnd()
+                reader.Close()
             End If
         End If
 
@@ -593,6 +599,7 @@ Public Class LoginForm1
             End If
             '===================================================================================
         End If
+        ConnectionString.Close()
 
     End Sub
     Private Sub PasswordTextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles PasswordTextBox.TextChanged
