@@ -23,6 +23,8 @@ Public Class clsEsenzioni
         Dim assisteLista As clsEsenzione
         Dim assistenomefile As String
         Dim assistecodiceFiscale As String
+        Dim righe As New Dictionary(Of String, Integer)
+        Dim riga As Integer
 
         Try
             Lista = New Collection
@@ -78,6 +80,16 @@ Public Class clsEsenzioni
                     ' A SYLK text file is written first and converted to .xls once the loop ends.
                     Dim SW As New StreamWriter(My.Application.Info.DirectoryPath & "\Lista_MEF.slk", True)
 
+                    ' The SYLK header and column titles are written once, in row 1.
+                    SW.WriteLine("ID;PWXL;N;E")
+
+                    SW.WriteLine("C;Y1;X1;K""Nome""")
+                    SW.WriteLine("C;Y1;X2;K""Cognome""")
+                    SW.WriteLine("C;Y1;X3;K""Codice Fiscale""")
+                    SW.WriteLine("C;Y1;X4;K""Esenzione""")
+                    SW.WriteLine("C;Y1;X5;K""Data Inizio""")
+                    SW.WriteLine("C;Y1;X6;K""Data Fine""")
+
                     For i = 0 To contaElementi - 1
                         assistenomefile = ""
                         assistecodiceFiscale = ""
@@ -132,7 +144,13 @@ Public Class clsEsenzioni
 
 
                             If aggiungiLista Then
-                                contadata = contadata + 1
+                                If righe.ContainsKey(assistenomefile) Then
+                                    riga = righe(assistenomefile)
+                                Else
+                                    contadata = contadata + 1
+                                    riga = contadata + 1
+                                    righe.Add(assistenomefile, riga)
+                                End If
 
                                 assisteSingleEsenzione = New clsEsenzione
 
@@ -151,29 +169,19 @@ Public Class clsEsenzioni
 
                                 Lista.Add(assisteSingleEsenzione, assistenomefile)
 
-                                ' The SYLK header and column titles are written again before every
-                                ' data row and always target row 1.
-                                SW.WriteLine("ID;PWXL;N;E")
-
-                                SW.WriteLine("C;Y1;X1;K""Nome""")
-                                SW.WriteLine("C;Y1;X2;K""Cognome""")
-                                SW.WriteLine("C;Y1;X3;K""Codice Fiscale""")
-                                SW.WriteLine("C;Y1;X4;K""Esenzione""")
-                                SW.WriteLine("C;Y1;X5;K""Data Inizio""")
-                                SW.WriteLine("C;Y1;X6;K""Data Fine""")
-
-                                ' The data row is contadata + 1, so the first kept exemption lands
-                                ' on row 2 under the header in row 1.
-                                SW.WriteLine("C;Y" & contadata + 1 & ";X1;K""" & Trim(Lista_1.assistitiEsenti(i).nome) & """")
-                                SW.WriteLine("C;Y" & contadata + 1 & ";X2;K""" & Trim(Lista_1.assistitiEsenti(i).cognome) & """")
-                                SW.WriteLine("C;Y" & contadata + 1 & ";X3;K""" & Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) & """")
-                                SW.WriteLine("C;Y" & contadata + 1 & ";X4;K""" & assistecodiceFiscale & """")
-                                SW.WriteLine("C;Y" & contadata + 1 & ";X5;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataDa.ToString.Substring(0, 10))) & """")
+                                ' The data row is riga: a new key gets contadata + 1, so the first
+                                ' kept exemption lands on row 2 under the header in row 1, and a
+                                ' replaced entry reuses the row of the entry it replaces.
+                                SW.WriteLine("C;Y" & riga & ";X1;K""" & Trim(Lista_1.assistitiEsenti(i).nome) & """")
+                                SW.WriteLine("C;Y" & riga & ";X2;K""" & Trim(Lista_1.assistitiEsenti(i).cognome) & """")
+                                SW.WriteLine("C;Y" & riga & ";X3;K""" & Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) & """")
+                                SW.WriteLine("C;Y" & riga & ";X4;K""" & assistecodiceFiscale & """")
+                                SW.WriteLine("C;Y" & riga & ";X5;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataDa.ToString.Substring(0, 10))) & """")
 
                                 If Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(6, 4)) = "9999" Then
-                                    SW.WriteLine("C;Y" & contadata + 1 & ";X6;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
+                                    SW.WriteLine("C;Y" & riga & ";X6;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
                                 Else
-                                    SW.WriteLine("C;Y" & contadata + 1 & ";X6;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
+                                    SW.WriteLine("C;Y" & riga & ";X6;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
                                 End If
                             End If
                         End If
