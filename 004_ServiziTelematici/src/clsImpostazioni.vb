@@ -32,6 +32,7 @@ Public Class clsImpostazioni
 
 			Try
 				arryItem = colLocImp(key)
+			Catch
 			Finally
 				If Not IsArray(arryItem) Then
 					ReDim arryRighe(1)
@@ -48,14 +49,19 @@ Public Class clsImpostazioni
 		Else
 
 			comando = New SqlClient.SqlCommand
+			Dim trans As SqlClient.SqlTransaction = Nothing
 			Try
 				comando.Connection = db
+				trans = db.BeginTransaction()
+				comando.Transaction = trans
 				comando.CommandText = "DELETE FROM Impostazioni WHERE Chiave='" & Replace(key, "'", "''") & "'"
 				comando.ExecuteNonQuery()
 				comando.CommandText = "INSERT INTO Impostazioni VALUES ('" & Replace(key, "'", "''") & "','" & Replace(value, "'", "''") & "')"
 
 				comando.ExecuteNonQuery()
+				trans.Commit()
 			Catch ex
+				If Not trans Is Nothing AndAlso Not trans.Connection Is Nothing Then trans.Rollback()
 				MessageBox.Show(ex.Message)
 			End Try
 			comando = Nothing
@@ -93,15 +99,20 @@ Public Class clsImpostazioni
 			Do
 				riga = myReader.ReadLine
 				If Not riga Is Nothing Then
-					testo = Split(riga, "=")
+					testo = Split(riga, "=", 2)
 
-					colLocImp.Add(testo, testo(0))
+					Try
+						colLocImp.Add(testo, testo(0))
+					Catch dup As ArgumentException
+					End Try
 				End If
 			Loop While Not riga Is Nothing
 			myReader.Close()
 			myReader = Nothing
 		Catch ex As Exception
 			MessageBox.Show(ex.Message)
+		Finally
+			If Not myReader Is Nothing Then myReader.Close()
 		End Try
 	End Sub
 	Private Function PrendiCampo(ByVal tabella As String, ByVal campo As String, ByVal where As String) As String
