@@ -131,7 +131,7 @@ Public Class frmAnagrafica
 
                 objAssistito = CType(objAssistiti.ListaAnagrafica.Item(Trim(rsAssistiti("CF"))), clsAnagrafica)
                 ' Trovato cerca una data di fine diversa
-                If Not IsDBNull(rsAssistiti("DataFine")) And Trim(rsAssistiti("DataFine")) <> "" Then
+                If Not IsDBNull(rsAssistiti("DataFine")) AndAlso Trim(rsAssistiti("DataFine")) <> "" Then
                     ' FineAss is read as yyyy-mm-dd, taking characters 9-10 as day, 6-7 as month
                     ' and 1-4 as year, to build ddmmyyyy like the local DataFine. For example,
                     ' '9999-12-31' becomes '31129999', which this form treats as an open-ended
@@ -185,6 +185,8 @@ Public Class frmAnagrafica
                             If Trim(Mid(rsAssistiti("DataFine").ToString, 1, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 3, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 5, 4)) <> "//" Then
                                 If Trim(Mid(rsAssistiti("DataFine").ToString, 1, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 3, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 5, 4)) > Today Then
                                     objItem.SubItems.Add(Trim(Mid(rsAssistiti("DataFine").ToString, 1, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 3, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 5, 4)))
+                                Else
+                                    objItem.SubItems.Add("")
                                 End If
                             Else
                                 objItem.SubItems.Add("")
@@ -630,10 +632,10 @@ Public Class frmAnagrafica
 
         ' controllare se la checkedlist contiene azioni checked
 
-        On Error Resume Next
+        On Error GoTo ErroreEsegui
 
-        ' From here on, a failing statement is skipped. An error on one item does not stop the
-        ' remaining items, and the final message appears in either case.
+        ' From here on, a failing statement stops the remaining items, and an error message is
+        ' shown instead of the final message.
         If lstAnagrafica.Items.Count > 0 Then
             Dim strAzioni
 
@@ -841,7 +843,7 @@ Public Class frmAnagrafica
                                 ' text instead of being passed as parameters. In a custom format
                                 ' ':' stands for the culture's time separator, so a culture that
                                 ' uses '.' gets it turned back into ':'.
-                                Dim objCmdMEF As SqlClient.SqlCommand = New System.Data.SqlClient.SqlCommand("INSERT INTO [Anagrafica Pazienti] VALUES(@Codice, @Tipologia, @CodReg, @AslNum, @DsNum, '-1', @CF, @Cognome, @Nome, '" & etaPaziente & "', '', '" & sesso & "', '  ', @AslNum, @CodMed, @DataInizio, @DataFine, '12', '10', '     ', @DataNascita, " & 1 & ", '', " & IIf(statoOp = "TMP", 1, 0) & ",0,0, @LuogoNascita, @DsNum,'','','','','',0,Null,Null,'',0,Null,'" & System.DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss").Replace(".", ":") & "',@CodiceMedicoUtilizzatore,0,0,0,0,0,0,'',''," & NPColl & ",'SSN','','','','',Null,'','')", cnsMEF3)
+                                Dim objCmdMEF As SqlClient.SqlCommand = New System.Data.SqlClient.SqlCommand("INSERT INTO [Anagrafica Pazienti] VALUES(@Codice, @Tipologia, @CodReg, @AslNum, @DsNum, '-1', @CF, @Cognome, @Nome, '" & etaPaziente & "', '', '" & sesso & "', '  ', @AslNum, @CodMed, @DataInizio, @DataFine, '12', '10', '     ', @DataNascita, " & 1 & ", '', " & IIf(statoOp = "TMP", 1, 0) & ",0,0, @LuogoNascita, @DsNum,'','','','','',0,Null,Null,'',0,Null,'" & System.DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "',@CodiceMedicoUtilizzatore,0,0,0,0,0,0,'',''," & NPColl & ",'SSN','','','','',Null,'','')", cnsMEF3)
                                 ' ValoreTesto goes through Convert.ToString, so a Nothing value is
                                 ' stored as an empty string rather than passed as a null
                                 ' parameter.
@@ -877,12 +879,27 @@ Public Class frmAnagrafica
         objAssistito = Nothing
         objAssistiti = Nothing
 
-        ' Switching back to Tutti rebuilds the list through btnTutti_CheckedChanged only when
-        ' another mode was selected. If Tutti was already checked, the list is not rebuilt.
-        btnTutti.Checked = True
+        ' Switching back to Tutti rebuilds the list through btnTutti_CheckedChanged when another
+        ' mode was selected. If Tutti was already checked, the list is rebuilt directly.
+        If btnTutti.Checked Then
+            CaricaDati("Tutti")
+        Else
+            btnTutti.Checked = True
+        End If
         lblAttendere.Text = ""
         lblAttendere.Refresh()
         MsgBox("Operazione completata!", MsgBoxStyle.Information)
+        Exit Sub
+
+ErroreEsegui:
+        MsgBox("Errore durante l'esecuzione delle operazioni: " & Err.Description, MsgBoxStyle.Critical)
+        If btnTutti.Checked Then
+            CaricaDati("Tutti")
+        Else
+            btnTutti.Checked = True
+        End If
+        lblAttendere.Text = ""
+        lblAttendere.Refresh()
 
     End Sub
     ''' <summary>
