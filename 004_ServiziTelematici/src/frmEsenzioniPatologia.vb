@@ -199,7 +199,7 @@ Public Class frmEsenzioniPatologia
 
                                 itm1.Checked = True
                             End If
-                            itm1.Tag = "EsenzioneAssente" & "-" & Trim(dtr.Item("CF")) & "-" & codiceEsenzioneP
+                            itm1.Tag = "EsenzioneAssente" & "-" & Trim(dtr.Item("CF")) & "-" & codiceEsenzioneP & "-" & Trim(dtr.Item("Codice"))
                         End If
                         connessioneTmp.Close()
                     End If
@@ -257,6 +257,9 @@ Public Class frmEsenzioniPatologia
                         Select Case tmp(0)
                             Case "AggiungiEsenzione"
                                 If CDate(lstEsenzioniPatologia.Items(i).SubItems(4).Text) <= Date.Today Then
+                                    connessione.Open()
+                                    Dim codicePaziente As String = LeggiCampo("SELECT A.Codice FROM [anagrafica pazienti] AS A WHERE A.CF=@p0 AND (((A.cessato=0 and A.trasferito=0 and A.deceduto=0) AND A.Tipologia='ASS') OR (A.Tipologia='TMP' AND CASE WHEN  ((A.DataFine IS NULL) OR (A.DataFine='') OR Right(DataFine,4)='3000' OR Right(DataFine,4)='9999') THEN '01/01/2070' ELSE SUBSTRING(A.DataFine,1,2) +  '/' + SUBSTRING(A.DataFine,3,2) +  '/' + SUBSTRING(A.DataFine,5,4) END > CONVERT(SMALLDATETIME,GETDATE())))", connessione, Trim(tmp(1)))
+                                    connessione.Close()
 
                                     tagP = Split(lstEsenzioniPatologia.Items(i).Tag, ".")
                                     If Esci = True Then
@@ -267,7 +270,7 @@ Public Class frmEsenzioniPatologia
                                         connessioneDB.Open()
                                         Dim esci1 = Split(TagCommando, "-")
                                         Dim cmdDelete As New SqlCommand("DELETE FROM TICKET WHERE CODICE= @Codice AND CODESE like @CodEse + '%'", connessioneDB)
-                                        cmdDelete.Parameters.AddWithValue("@Codice", tmp(1))
+                                        cmdDelete.Parameters.AddWithValue("@Codice", codicePaziente)
                                         cmdDelete.Parameters.AddWithValue("@CodEse", esci1(2))
                                         cmdDelete.ExecuteNonQuery()
                                         connessioneDB.Close()
@@ -310,7 +313,7 @@ Public Class frmEsenzioniPatologia
                                     connessione.Open()
                                     Dim esenzionereddito As Boolean = False
                                     If Val(LeggiCampo("SELECT COUNT(CODICE) FROM TICKET WHERE CODICE=@p0 AND (Scadenza > getdate() OR Scadenza is null) AND SUBSTRING(CODESE,1,1)='E'",
-                                                             connessione, Trim(tmp(1)))) > 0 Then
+                                                             connessione, codicePaziente)) > 0 Then
                                         esenzionereddito = True
                                     Else
                                         esenzionereddito = False
@@ -319,14 +322,14 @@ Public Class frmEsenzioniPatologia
                                     connessioneDB.Open()
                                     If esenzionereddito = True Then
                                         Dim cmdInserisci As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & numero1 & ",@Codice,'" & CheckApice(Ticket) & "','31/12/3000',@NuovoCod,@NuovoCod,'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "',@UserUpdate,'P','R',@DataInizio,'" & codMed & "',Null)", connessioneDB)
-                                        cmdInserisci.Parameters.AddWithValue("@Codice", tmp(1))
+                                        cmdInserisci.Parameters.AddWithValue("@Codice", codicePaziente)
                                         cmdInserisci.Parameters.AddWithValue("@NuovoCod", NuovoCod)
                                         cmdInserisci.Parameters.AddWithValue("@UserUpdate", CodiceMedicoUtilizzatore)
                                         cmdInserisci.Parameters.AddWithValue("@DataInizio", lstEsenzioniPatologia.Items(i).SubItems(4).Text)
                                         cmdInserisci.ExecuteNonQuery()
                                     Else
                                         Dim cmdInserisci As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & numero1 & ",@Codice,'" & CheckApice(Ticket) & "','31/12/3000',@NuovoCod,@NuovoCod,'" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "',@UserUpdate,'P',Null,@DataInizio,'" & codMed & "',Null)", connessioneDB)
-                                        cmdInserisci.Parameters.AddWithValue("@Codice", tmp(1))
+                                        cmdInserisci.Parameters.AddWithValue("@Codice", codicePaziente)
                                         cmdInserisci.Parameters.AddWithValue("@NuovoCod", NuovoCod)
                                         cmdInserisci.Parameters.AddWithValue("@UserUpdate", CodiceMedicoUtilizzatore)
                                         cmdInserisci.Parameters.AddWithValue("@DataInizio", lstEsenzioniPatologia.Items(i).SubItems(4).Text)
@@ -341,7 +344,7 @@ Public Class frmEsenzioniPatologia
                                 connParamentri.Open()
                                 Dim cmdupdSp As New SqlClient.SqlCommand("UPDATE TICKET SET SCADENZA = '" & DateAdd("d", -1, Date.Today) & "', Time_Update =GETDATE() WHERE CODESE = @CodEse AND Codice =  @Codice", connParamentri)
                                 cmdupdSp.Parameters.AddWithValue("@CodEse", Me.lstEsenzioniPatologia.Items(i).SubItems(2).Text)
-                                cmdupdSp.Parameters.AddWithValue("@Codice", tmp(1))
+                                cmdupdSp.Parameters.AddWithValue("@Codice", tmp(4))
                                 cmdupdSp.ExecuteNonQuery()
                                 connParamentri.Close()
                         End Select
