@@ -74,6 +74,7 @@ Public Class frmNRE
     ''' </summary>
     Private Sub ListaNRE(CFAss As String, DataDal As Date, DataAl As Date, Tipo As String, Esito As String)
 
+        Dim wsc As ServiziTelematici.wsdemInterrogaNRE.interrogaNreUtilizzatiPTClient = Nothing
         Try
 
             ' The service call blocks the UI thread, so Refresh repaints the message before the
@@ -89,7 +90,7 @@ Public Class frmNRE
 
 
             ' Richiamo la funzione di interrogaNreUtilizzati richiamo la WS proxy 
-            Dim wsc As New ServiziTelematici.wsdemInterrogaNRE.interrogaNreUtilizzatiPTClient()
+            wsc = New ServiziTelematici.wsdemInterrogaNRE.interrogaNreUtilizzatiPTClient()
             Dim request As New ServiziTelematici.wsdemInterrogaNRE.InterrogaNreUtilRichiesta()
 
 
@@ -163,9 +164,9 @@ Public Class frmNRE
                 ' Array lista Comunicazioni
                 myTester = New wsdemInterrogaNRE.InterrogaNreUtilRicevuta
                 myTester.ElencoComunicazioni = response.ElencoComunicazioni
-                Dim count2 = myTester.ElencoComunicazioni.Length
-                Dim z4() As Object = New [Object](myTester.ElencoComunicazioni.Length - 1) {}  ' codice errore
-                Dim z5() As Object = New [Object](myTester.ElencoComunicazioni.Length - 1) {}  ' messaggio errore
+                Dim count2 = If(myTester.ElencoComunicazioni Is Nothing, 0, myTester.ElencoComunicazioni.Length)
+                Dim z4() As Object = New [Object](count2 - 1) {}  ' codice errore
+                Dim z5() As Object = New [Object](count2 - 1) {}  ' messaggio errore
                 For i = 0 To count2 - 1
                     z4(i) = myTester.ElencoComunicazioni(i).codice
                     z5(i) = myTester.ElencoComunicazioni(i).messaggio
@@ -174,11 +175,11 @@ Public Class frmNRE
                 ' Array degli ErroriRicetta
                 myTester = New wsdemInterrogaNRE.InterrogaNreUtilRicevuta
                 myTester.ElencoErroriRicette = response.ElencoErroriRicette
-                Dim count3 = myTester.ElencoErroriRicette.Length
-                Dim z10() As Object = New [Object](myTester.ElencoErroriRicette.Length - 1) {}  ' codEsito
-                Dim z11() As Object = New [Object](myTester.ElencoErroriRicette.Length - 1) {}  ' esito
-                Dim z12() As Object = New [Object](myTester.ElencoErroriRicette.Length - 1) {}  ' progPresc
-                Dim z13() As Object = New [Object](myTester.ElencoErroriRicette.Length - 1) {}  ' tipoErrore
+                Dim count3 = If(myTester.ElencoErroriRicette Is Nothing, 0, myTester.ElencoErroriRicette.Length)
+                Dim z10() As Object = New [Object](count3 - 1) {}  ' codEsito
+                Dim z11() As Object = New [Object](count3 - 1) {}  ' esito
+                Dim z12() As Object = New [Object](count3 - 1) {}  ' progPresc
+                Dim z13() As Object = New [Object](count3 - 1) {}  ' tipoErrore
                 For i = 0 To count3 - 1
                     z10(i) = myTester.ElencoErroriRicette(i).codEsito
                     z11(i) = myTester.ElencoErroriRicette(i).esito
@@ -187,6 +188,7 @@ Public Class frmNRE
                 Next
 
             End Using
+            wsc.Close()
 
             lblAttendere.Text = ""
             lblAttendere.Refresh()
@@ -195,6 +197,7 @@ Public Class frmNRE
             Application.UseWaitCursor = False
 
         Catch ex As Exception
+            If wsc IsNot Nothing Then wsc.Abort()
             lblAttendere.Text = ""
             Application.UseWaitCursor = False
             MsgBox("Errore Consultazione:" & ex.ToString)
