@@ -117,6 +117,7 @@ Public Class frmProve
             End If
 
         End Using
+        Client.Close()
 
     End Sub
 
@@ -162,6 +163,7 @@ Public Class frmProve
             Dim DescrizioneEsito As String = blkResType.descrizioneEsito
 
         End Using
+        Client.Close()
 
     End Sub
 
@@ -208,6 +210,7 @@ Public Class frmProve
             Dim DescrizioneEsito As String = blkResType.descrizioneEsito
 
         End Using
+        Client.Close()
 
     End Sub
 
@@ -308,9 +311,13 @@ Public Class frmProve
                 ' "ListaTest" makes double-click offer cancellation of the selected test.
                 lstViewProve.Tag = "ListaTest"
                 Label2.Text = lstViewProve.Items.Count
+            Else
+                lstViewProve.Clear()
+                Label2.Text = lstViewProve.Items.Count
             End If
 
         End Using
+        Client.Close()
 
     End Sub
 
@@ -337,8 +344,8 @@ Public Class frmProve
             End If
 
             If lstViewProve.Tag = "ListaPersonale" Then
-                ' Panel1 collects the test date. Button11 reads the person again from the current
-                ' selection, so the selection must not change while the panel is open.
+                ' Panel1 collects the test date. Button11 uses the fiscal code kept in Panel1.Tag.
+                Panel1.Tag = lstViewProve.SelectedItems(0).SubItems(1).Text
                 Panel1.Visible = True
                 Label1.Text = lstViewProve.SelectedItems(0).Text & " - " & lstViewProve.SelectedItems(0).SubItems(1).Text
             End If
@@ -386,7 +393,7 @@ Public Class frmProve
             blkReqType.idUtenteRichiedente = gCodIdentificativo
             blkReqType.cfMedicoTitolare = gCodIdentificativo
             blkReqType.pinCodeUtente = Convert.ToBase64String(EncryptData("1234567890"))
-            blkReqType.cfAssistito = Convert.ToBase64String(EncryptData(lstViewProve.SelectedItems(0).SubItems(1).Text))
+            blkReqType.cfAssistito = Convert.ToBase64String(EncryptData(CStr(Panel1.Tag)))
             blkReqType.dataEsecuzioneTestSierologico = FormattaDataWebServices(DateTimePicker1.Value)
 
             blkResType = Client.inserimentoTestSierologico(blkReqType)
@@ -397,6 +404,7 @@ Public Class frmProve
             Dim DescrizioneEsito As String = blkResType.descrizioneEsito
 
         End Using
+        Client.Close()
 
         ' This line runs only if the call returned. An exception leaves the panel open.
         Panel1.Visible = False
@@ -467,6 +475,7 @@ Public Class frmProve
             Dim DescrizioneEsito As String = blkResType.descrizioneEsito
 
         End Using
+        Client.Close()
 
     End Sub
 
@@ -516,11 +525,11 @@ Public Class frmProve
 
         Sw = New IO.StreamWriter(My.Application.Info.DirectoryPath & "\Lista.slk", True)
 
+        ' "ID" must be the first SYLK record.
+        Sw.WriteLine("ID;PWXL;N;E")
         If lstViewProve.Tag = "ListaPersonale" Then
-            ' "ID" must be the first SYLK record. This record and the titles in row 1 are written
-            ' only for the staff listing.
-            Sw.WriteLine("ID;PWXL;N;E")
-            Sw.WriteLine("C;Y1;X1;K" & Chr(34) & "Nominativo")
+            ' The titles in row 1 are written only for the staff listing.
+            Sw.WriteLine("C;Y1;X1;K" & Chr(34) & "Nominativo" & Chr(34))
             Sw.WriteLine("C;Y1;X2;K" & Chr(34) & "Codice Fiscale" & Chr(34))
             Sw.WriteLine("C;Y1;X3;K" & Chr(34) & "Data ultimo aggiornamento" & Chr(34))
 
