@@ -94,7 +94,13 @@ Public Class frmTestSierlogici
             richiesta.cfMedicoTitolare = CFMedicoTitolare
             richiesta.pinCodeUtente = Convert.ToBase64String(EncryptData(gPincode))
 
-            ricevuta = client.elencoPersonaleIstruzione(richiesta)
+            Try
+                ricevuta = client.elencoPersonaleIstruzione(richiesta)
+                client.Close()
+            Catch
+                client.Abort()
+                Throw
+            End Try
 
             Dim protocolloTransazione As String
             Dim timestamp As String
@@ -326,7 +332,10 @@ Public Class frmTestSierlogici
                 InserisciTestAnagrafica(CodiceAssistito)
             End If
 
+            Dim DataPrecedente As Date = dtaInsert.Value
+            dtaInsert.Value = CDate(lstViewTestSierologici.SelectedItems(0).SubItems(3).Text)
             InseriscTestDB(esito, CodiceAssistito, protocolloTransazione)
+            dtaInsert.Value = DataPrecedente
         End If
 
         cn2.Close()
@@ -476,7 +485,13 @@ Public Class frmTestSierlogici
             richiesta.cfAssistito = Convert.ToBase64String(EncryptData(CodiceFiscale))
             richiesta.protocolloTransazione = ProtocolloTransizione
 
-            ricevuta = client.cancellazioneTestSierologico(richiesta)
+            Try
+                ricevuta = client.cancellazioneTestSierologico(richiesta)
+                client.Close()
+            Catch
+                client.Abort()
+                Throw
+            End Try
 
             Dim protocolloTransazione As String
             Dim timestamp As String
@@ -514,12 +529,13 @@ Public Class frmTestSierlogici
         Dim protocolloTransazione As String
         Dim esito As String
 
-        Call ControlloPresenzaTestSielogico()
+        If rbtRifiuta.Checked Then Call ControlloPresenzaTestSielogico()
 
         If rbtNegativo.Checked Then
             protocolloTransazione = InserisciTestSierologico(CodiceAssistitoInsert, FormattaDataWebServices(dtaInsert.Value))
 
             If protocolloTransazione <> "" Then
+                Call ControlloPresenzaTestSielogico()
                 esito = "NEGATIVO"
                 Call InseriscTestDB(11, CodiceAssistitoInsert, protocolloTransazione)
 
@@ -531,6 +547,7 @@ Public Class frmTestSierlogici
             protocolloTransazione = InserisciTestSierologico(CodiceAssistitoInsert, FormattaDataWebServices(dtaInsert.Value))
 
             If protocolloTransazione <> "" Then
+                Call ControlloPresenzaTestSielogico()
                 esito = "POSITIVO"
 
                 If rbtIGG.Checked = False And rbtIGM.Checked = False And rbtIGGIGM.Checked = False Then
@@ -695,18 +712,18 @@ Public Class frmTestSierlogici
             cnPaz = Nothing
 
             cnTEST.Open()
-            Dim CodiceIstatRes As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "codiceistatasl", "codiceISTAT='" & IndirizzoResidenza & "'", cnTEST)
+            Dim CodiceIstatRes As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "codiceistatasl", "codiceISTAT='" & CheckApice(IndirizzoResidenza) & "'", cnTEST)
             cnTEST.Close()
             cnTEST.Open()
-            Dim ProvNasc As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "descrizioneprovincia", "codiceISTAT='" & IndirizzoResidenza & "'", cnTEST)
+            Dim ProvNasc As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "descrizioneprovincia", "codiceISTAT='" & CheckApice(IndirizzoResidenza) & "'", cnTEST)
             cnTEST.Close()
             'ricerca comune di residenza
             cnTEST.Open()
-            Dim ComuneNasc As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "comune", "codiceISTAT='" & IndirizzoResidenza & "'", cnTEST)
+            Dim ComuneNasc As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "comune", "codiceISTAT='" & CheckApice(IndirizzoResidenza) & "'", cnTEST)
             cnTEST.Close()
             'ricerca provincia di nascita
             cnTEST.Open()
-            Dim ProvRes As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "descrizioneprovincia", "comune='" & LuogoNascita & "'", cnTEST)
+            Dim ProvRes As String = PrendiCampo("datibase.dbo.[Codice Fiscale]", "descrizioneprovincia", "comune='" & CheckApice(LuogoNascita) & "'", cnTEST)
             cnTEST.Close()
 
             RtfCert = Replace((RtfCert), "%RESIDENZA%", IndirizzoNascita & " a " & ComuneNasc & " (" & ProvNasc & ")")
@@ -747,7 +764,7 @@ Public Class frmTestSierlogici
             count += 1
             If (count < iTopMargin) Then line = streamToPrint.ReadLine()
         End While
-        If (line <> Nothing) Then
+        If (streamToPrint.Peek() <> -1) Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
@@ -858,7 +875,13 @@ Public Class frmTestSierlogici
             richiesta.dataDa = DataDA
             richiesta.dataA = DataA
 
-            ricevuta = client.elencoTestSierologici(richiesta)
+            Try
+                ricevuta = client.elencoTestSierologici(richiesta)
+                client.Close()
+            Catch
+                client.Abort()
+                Throw
+            End Try
 
             Dim protocolloTransazione As String
             Dim timestamp As String
@@ -1010,7 +1033,13 @@ Public Class frmTestSierlogici
             richiesta.cfAssistito = Convert.ToBase64String(EncryptData(CodiceAssistito))
             richiesta.dataEsecuzioneTestSierologico = DataTest
 
-            ricevuta = client.inserimentoTestSierologico(richiesta)
+            Try
+                ricevuta = client.inserimentoTestSierologico(richiesta)
+                client.Close()
+            Catch
+                client.Abort()
+                Throw
+            End Try
 
             Dim protocolloTransazione As String
             Dim timestamp As String
