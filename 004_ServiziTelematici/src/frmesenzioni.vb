@@ -364,7 +364,7 @@ Public Class frmesenzioni
                                         ' The expiry saved when the row was listed (str(3))
                                         ' selects the exact row. Rows at or beyond the 31/12/3000
                                         ' no-expiry value are matched too.
-                                        Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET SCADENZA = '" & SqlTesto(esens.DataFine) & "', Time_Update =GETDATE() WHERE CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(str(1)) & "' and (scadenza='" & SqlTesto(str(3)) & "' or scadenza>='31/12/3000')", cC)
+                                        Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET SCADENZA = '" & SqlTesto(esens.DataFine) & "', Time_Update =GETDATE() WHERE CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "' and (scadenza='" & SqlTesto(str(3)) & "' or scadenza>='31/12/3000')", cC)
                                         cm.ExecuteNonQuery()
                                         cC.Close()
                                     End If
@@ -375,11 +375,11 @@ Public Class frmesenzioni
                                         cC.Open()
                                         Dim Min As Integer
                                         'Verifico se esiste già una  seconda esenzione identica: in questo caso la cancello!
-                                        Min = PrendiCampo("Ticket", "count(*)", "CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(str(1)) & "' and (scadenza='" & SqlTesto(str(3)) & "')", cC)
+                                        Min = PrendiCampo("Ticket", "count(*)", "CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "' and (scadenza='" & SqlTesto(str(3)) & "')", cC)
                                         cC.Close()
                                         If Min > 1 Then
                                             cC.Open()
-                                            Dim cm_del As New SqlClient.SqlCommand("DELETE FROM TICKET WHERE CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(str(1)) & "' and (scadenza='" & SqlTesto(str(3)) & "')", cC)
+                                            Dim cm_del As New SqlClient.SqlCommand("DELETE TOP (" & CStr(Min - 1) & ") FROM TICKET WHERE CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "' and (scadenza='" & SqlTesto(str(3)) & "')", cC)
                                             cm_del.ExecuteNonQuery()
                                             cC.Close()
                                         End If
@@ -388,7 +388,7 @@ Public Class frmesenzioni
                                         ' The expiry becomes yesterday, written as the current
                                         ' culture's short date text. For example, a run on the
                                         ' 15th writes the 14th.
-                                        Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET SCADENZA = '" & DateAdd("d", -1, Date.Today) & "', Time_Update =GETDATE() WHERE CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(str(1)) & "' and (scadenza='" & SqlTesto(str(3)) & "')", cC)
+                                        Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET SCADENZA = '" & DateAdd("d", -1, Date.Today) & "', Time_Update =GETDATE() WHERE CODESE = '" & SqlTesto(str(2)) & "' AND Codice =  '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "' and (scadenza='" & SqlTesto(str(3)) & "')", cC)
                                         cm.ExecuteNonQuery()
                                         cC.Close()
                                     End If
@@ -426,16 +426,16 @@ Public Class frmesenzioni
                                         If str(2) = "E18" Or str(2) = "L03" Or str(2) = "L04" Or Mid(str(2), 1, 1) = "A" Or Mid(str(2), 1, 1) = "D" Then
                                             ' In a custom .NET format, ":" and "/" stand for the
                                             ' culture's time and date separators, hence the
-                                            ' replace for cultures that use ".". "hh" is a 12-hour
-                                            ' hour, so 15:30 is written as 03:30.
-                                            Dim cm1 As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & CStr(pr) & ",'" & SqlTesto(str(1)) & "','" & CheckApice(codiceministeriale) & "','" & SqlTesto(esens.DataFine) & "','" & SqlTesto(str(2)) & "','" & SqlTesto(str(2)) & "','" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss").Replace(".", ":") & "','" & SqlTesto(CodiceMedicoUtilizzatore) & "','P',Null,'" & SqlTesto(esens.DataInizio) & "','" & note & "',Null)", cC)
+                                            ' replace for cultures that use ".". "HH" is a 24-hour
+                                            ' hour, so 15:30 is written as 15:30.
+                                            Dim cm1 As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & CStr(pr) & ",'" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "','" & CheckApice(codiceministeriale) & "','" & SqlTesto(esens.DataFine) & "','" & SqlTesto(str(2)) & "','" & SqlTesto(str(2)) & "','" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "','" & SqlTesto(CodiceMedicoUtilizzatore) & "','P',Null,'" & SqlTesto(esens.DataInizio) & "','" & note & "',Null)", cC)
                                             cm1.ExecuteNonQuery()
                                         Else
                                             If Strings.Left(esens.codiceEsenzione, 1) = "E" Then
-                                                Dim cm1 As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & CStr(pr) & ",'" & SqlTesto(str(1)) & "','" & CheckApice(codiceministeriale) & "','" & SqlTesto(esens.DataFine) & "','" & SqlTesto(str(2)) & "','" & SqlTesto(str(2)) & "','" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss").Replace(".", ":") & "','" & SqlTesto(CodiceMedicoUtilizzatore) & "','A',Null,'" & SqlTesto(esens.DataInizio) & "','" & note & "',Null)", cC)
+                                                Dim cm1 As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & CStr(pr) & ",'" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "','" & CheckApice(codiceministeriale) & "','" & SqlTesto(esens.DataFine) & "','" & SqlTesto(str(2)) & "','" & SqlTesto(str(2)) & "','" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "','" & SqlTesto(CodiceMedicoUtilizzatore) & "','A',Null,'" & SqlTesto(esens.DataInizio) & "','" & note & "',Null)", cC)
                                                 cm1.ExecuteNonQuery()
                                             Else
-                                                Dim cm1 As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & CStr(pr) & ",'" & SqlTesto(str(1)) & "','" & CheckApice(codiceministeriale) & "','31/12/3000','" & SqlTesto(str(2)) & "','" & SqlTesto(str(2)) & "','" & Date.Now.ToString("dd/MM/yyyy hh:mm:ss").Replace(".", ":") & "','" & SqlTesto(CodiceMedicoUtilizzatore) & "','A',Null,'" & SqlTesto(esens.DataInizio) & "','" & note & "',Null)", cC)
+                                                Dim cm1 As New SqlClient.SqlCommand("INSERT INTO TICKET(PR,Codice,Patologia,Scadenza,Numero,CodEse,Time_Update,User_Update,Tipo,Reddito,DataInizio,UtenteInserimento,Note) VALUES(" & CStr(pr) & ",'" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "','" & CheckApice(codiceministeriale) & "','31/12/3000','" & SqlTesto(str(2)) & "','" & SqlTesto(str(2)) & "','" & Date.Now.ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "','" & SqlTesto(CodiceMedicoUtilizzatore) & "','A',Null,'" & SqlTesto(esens.DataInizio) & "','" & note & "',Null)", cC)
                                                 cm1.ExecuteNonQuery()
                                             End If
                                         End If
@@ -458,10 +458,10 @@ Public Class frmesenzioni
                                         ' exemption no longer applies, so REDDITO is cleared
                                         ' instead of set.
                                         If CDate(esens.DataFine) <= Date.Today Then
-                                            Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = '', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(str(1)) & "'", cC1)
+                                            Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = '', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "'", cC1)
                                             cm.ExecuteNonQuery()
                                         Else
-                                            Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = 'R', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(str(1)) & "'", cC1)
+                                            Dim cm As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = 'R', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "'", cC1)
                                             cm.ExecuteNonQuery()
                                         End If
                                         cC1.Close()
@@ -470,7 +470,7 @@ Public Class frmesenzioni
                                         cC1.ConnectionString = gConnessioneDB
                                         cC1.Open()
                                         esens = esenzs.Lista.Item(str(1) & "-" & str(2))
-                                        Dim cm1 As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = '', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(str(1)) & "'", cC1)
+                                        Dim cm1 As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = '', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "'", cC1)
                                         cm1.ExecuteNonQuery()
                                         cC1.Close()
                                     Case "AggiungiEsenzione"
@@ -478,7 +478,7 @@ Public Class frmesenzioni
                                         cC1.ConnectionString = gConnessioneDB
                                         cC1.Open()
                                         esens = esenzs.Lista.Item(str(1) & "-" & str(2))
-                                        Dim cm1 As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = 'R', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(str(1)) & "'", cC1)
+                                        Dim cm1 As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = 'R', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "'", cC1)
                                         cm1.ExecuteNonQuery()
                                         cC1.Close()
                                     ' Clears REDDITO on all of the patient's Tipo 'P' rows.
@@ -486,7 +486,7 @@ Public Class frmesenzioni
                                         Dim cC1 As New SqlClient.SqlConnection
                                         cC1.ConnectionString = gConnessioneDB
                                         cC1.Open()
-                                        Dim cm1 As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = '', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(str(1)) & "'", cC1)
+                                        Dim cm1 As New SqlClient.SqlCommand("UPDATE TICKET SET REDDITO = '', Time_Update =GETDATE() WHERE TIPO = 'P' AND CODICE = '" & SqlTesto(mydatareaderDatibase.Item("CODICE")) & "'", cC1)
                                         cm1.ExecuteNonQuery()
                                         cC1.Close()
                                 End Select
@@ -502,11 +502,14 @@ Public Class frmesenzioni
         cConn = Nothing
         esens = Nothing
 
-        ' This reloads the list through btnTutti_CheckedChanged only if another option was
-        ' selected. If Tutti was already on, no event fires and the list keeps its rows. The
-        ' reload reads the old esenzs, which is replaced on the next line.
-        btnTutti.Checked = True
+        ' The ministry list is rebuilt first, then the list reloads: directly if Tutti is
+        ' already on, otherwise through btnTutti_CheckedChanged.
         esenzs = New clsEsenzioni
+        If btnTutti.Checked Then
+            CaricaDati()
+        Else
+            btnTutti.Checked = True
+        End If
         lblAttendere.Text = ""
         lblAttendere.Refresh()
         MsgBox("Operazione completata!", MsgBoxStyle.Information)
@@ -616,6 +619,8 @@ Public Class frmesenzioni
             proc.StartInfo.Verb = "Print"
             proc.Start()
 
+        Else
+            DestinationFile.Close()
         End If
         lblAttendere.Text = ""
         lblAttendere.Refresh()
@@ -709,6 +714,8 @@ Public Class frmesenzioni
             proc.StartInfo.Verb = "Print"
             proc.Start()
 
+        Else
+            DestinationFile.Close()
         End If
         lblAttendere.Text = ""
         lblAttendere.Refresh()
