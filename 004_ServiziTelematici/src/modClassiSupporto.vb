@@ -67,8 +67,16 @@ Public Class clsEsenzioniPatologia
 						System.IO.File.Delete(My.Application.Info.DirectoryPath + "\Lista_MEF_Patologia.xls")
 					End If
 					Dim sw As New IO.StreamWriter(My.Application.Info.DirectoryPath + "\Lista_MEF_Patologia.slk", True)
+					sw.WriteLine("ID;PWXL;N;E")
+					sw.WriteLine("C;Y1;X1;K""Nome""")
+					sw.WriteLine("C;Y1;X2;K""Cognome""")
+					sw.WriteLine("C;Y1;X3;K""Codice Fiscale""")
+					sw.WriteLine("C;Y1;X4;K""Esenzione""")
+					sw.WriteLine("C;Y1;X5;K""Data Inizio""")
+					sw.WriteLine("C;Y1;X6;K""Data Fine""")
+					cont = 0
 
-					For i = 0 To cont - 1
+					For i = 0 To risultatoDTO.assistitiEsenti.Length - 1
 						OK_DA_SCRIVERE = False
 						PAG_NUM_PATO = ""
 						COD_ESE_PATO = ""
@@ -122,13 +130,6 @@ Public Class clsEsenzioniPatologia
 										End If
 
 										ListaPatologia.Add(IstanzaESENZIONIPATOLOGIA, PAG_NUM_PATO)
-										sw.WriteLine("ID;PWXL;N;E")
-										sw.WriteLine("C;Y1;X1;K""Nome")
-										sw.WriteLine("C;Y1;X2;K""Cognome""")
-										sw.WriteLine("C;Y1;X3;K""Codice Fiscale""")
-										sw.WriteLine("C;Y1;X4;K""Esenzione""")
-										sw.WriteLine("C;Y1;X5;K""Data Inizio""")
-										sw.WriteLine("C;Y1;X6;K""Data Fine""")
 
 										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X1;K""" & Trim(risultatoDTO.assistitiEsenti(i).nome) & """")
 										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X2;K""" & Trim(risultatoDTO.assistitiEsenti(i).cognome) & """")
@@ -147,6 +148,7 @@ Public Class clsEsenzioniPatologia
 							End If
 						End If
 					Next
+					sw.WriteLine("E")
 					sw.Close()
 					IstanzaESENZIONIPATOLOGIA = Nothing
 
