@@ -25,7 +25,7 @@ Public Class frmEsiti
             Dim strappoArg As Object = Split(My.Application.CommandLineArgs.Item(0), "|")
             If UBound(strappoArg) > 0 Then
                 indir.MyID = strappoArg(1)
-                indir.gDataServer = strappoArg(2)
+                If UBound(strappoArg) > 1 Then indir.gDataServer = strappoArg(2)
             End If
 
             If indir.MyID = "" Then End
@@ -322,7 +322,7 @@ Public Class frmEsiti
                     Else
                         lstItm.SubItems.Add("NO")
                     End If
-                    lstItm.SubItems.Add(sqlDs("UID").GetType.ToString)
+                    lstItm.SubItems.Add(sqlDs("UID").ToString)
                     If strCodice <> "" Then
                         lstItm.SubItems.Add(strCodice)
                     Else
@@ -354,7 +354,7 @@ Public Class frmEsiti
                         lstItm.SubItems(5).ForeColor = Color.FromArgb(244, 67, 54)
                         lstItm.SubItems(6).ForeColor = Color.FromArgb(244, 67, 54)
                     Else
-                        Select Case sqlDs.Item("Esito")
+                        Select Case If(IsDBNull(sqlDs.Item("Esito")), "", sqlDs.Item("Esito").ToString())
                             Case "?"
                                 lstItm.ForeColor = Color.FromArgb(244, 67, 54)
                                 lstItm.SubItems(1).ForeColor = Color.FromArgb(244, 67, 54)
@@ -684,7 +684,7 @@ Public Class frmEsiti
             DataAdapter.AcceptChangesDuringUpdate = True
 
             sqlCmdBldr.GetUpdateCommand()
-            sqlCmdBldr.GetInsertCommand()
+            DataAdapter.InsertCommand = sqlCmdBldr.GetInsertCommand()
 
             DataAdapter.Update(DataSet, tabella)
             DataSet.AcceptChanges()
