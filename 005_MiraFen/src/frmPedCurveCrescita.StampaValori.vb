@@ -12,7 +12,7 @@ Partial Public Class frmPedCurveCrescita
             ' points.
             Dim doc As New Document(PageSize.A4.Rotate(), 2.0F, 2.0F, 30.0F, 10.0F)
             ' Each export overwrites test.pdf in the program folder. FileShare.None fails if
-            ' another process still holds the file, and the catch then ends the program.
+            ' another process still holds the file, and the catch then reports the error.
             Dim file As New System.IO.FileStream(My.Application.Info.DirectoryPath & "\test.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             Dim writer As PdfWriter = PdfWriter.GetInstance(doc, file)
 
@@ -109,9 +109,9 @@ Partial Public Class frmPedCurveCrescita
             StartDoc(My.Application.Info.DirectoryPath & "\test.pdf")
 
         Catch exc As Exception
-            ' End terminates the whole application after the message.
+            ' Only the export is abandoned after the message.
             MsgBox(exc.Message)
-            End
+            Exit Sub
         End Try
     End Sub
 
