@@ -70,18 +70,20 @@ Partial Public Class frmPedCurveCrescita
             ' Heart-rate ranges use today's date, not the measurement date, and are set even when
             ' no weight/height values came back. DateDiff returns whole numbers, so the four bands
             ' cover every age.
-            If DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) < 2 Then
+            Dim xEta As Long = DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today)
+            If DateAdd(DateInterval.Year, xEta, CDate(MDIMenuold.lblDataNascita.Text)) > Date.Today Then xEta -= 1
+            If xEta < 2 Then
                 txtFCMin.Text = 110
                 txtFCMax.Text = 160
 
-            ElseIf DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) >= 2 And DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) <= 5 Then
+            ElseIf xEta >= 2 And xEta <= 5 Then
                 txtFCMin.Text = 95
                 txtFCMax.Text = 140
-            ElseIf DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) >= 6 And DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) <= 12 Then
+            ElseIf xEta >= 6 And xEta <= 12 Then
                 txtFCMin.Text = 80
                 txtFCMax.Text = 120
 
-            ElseIf DateDiff(DateInterval.Year, CDate(MDIMenuold.lblDataNascita.Text), Date.Today) > 12 Then
+            ElseIf xEta > 12 Then
                 txtFCMin.Text = 60
                 txtFCMax.Text = 100
 
