@@ -134,9 +134,9 @@ Partial Public Class frmPedCurveCrescita
             Call TipoGraficoDaCostruire(Standard)
             Call GeneraGrafico(1, Standard, TipoGrafico)
         Catch ex As Exception
-            ' End terminates the whole application after the message, not just this handler.
+            ' After the message only this handler is left; the application keeps running.
             MsgBox(ex.Message)
-            End
+            Exit Sub
         End Try
     End Sub
 
