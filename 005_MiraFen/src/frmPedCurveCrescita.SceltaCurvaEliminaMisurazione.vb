@@ -74,7 +74,7 @@ Partial Public Class frmPedCurveCrescita
                 VediValori(CurvePerentili.Standard)
                 VediValori(CurvePerentili.Standard)
                 TipoGraficoDaCostruire(CurvePerentili.Standard)
-                GeneraGrafico(1, CurvePerentili.Standard, TipoGrafico)
+                GeneraGrafico(Intervallo, CurvePerentili.Standard, TipoGrafico)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
