@@ -348,9 +348,12 @@ Module indir
                 Dim sCommand1 As New SqlClient.SqlCommand
                 sCommand1.CommandTimeout = 0
                 sCommand1.Connection = sqlconn
-                sCommand1.CommandText = "update datibase.dbo.[Anagrafica studio] set Regione='150'"
+                sCommand1.CommandText = "update datibase.dbo.[Anagrafica studio] set Regione='150' WHERE CodiceM=@CodiceM"
+                sCommand1.Parameters.AddWithValue("@CodiceM", gCodMED)
                 sCommand1.ExecuteNonQuery()
-            Else
+                gMedico.Regione = "150"
+            End If
+            If gMedico.Regione <> "" Then
                 Select Case gMedico.Regione
                     Case "150"
                         gMedico.RegioneTXT = "REGIONE CAMPANIA"
@@ -572,6 +575,7 @@ Module indir
             ParamPrimoAccesso = CInt(PrendiCampo("Prescrizioni", "count(*)", "1=1", ConnessioneAccessoPrecendente))
             PrescrizioniVariate = CInt(PrendiCampo("Prescrizioni", "count(*)", "TIME_UPDATE >= CONVERT(SMALLDATETIME,'" & Convert.ToDateTime(DateAdd(DateInterval.Day, -7, DataConfronto)).ToString("dd/MM/yyyy HH:mm:ss").Replace(".", ":") & "')", ConnessioneAccessoPrecendente))
             If PrescrizioniVariate > 0 Then PercentualePrescrizioniInvio = CInt((100 * PrescrizioniVariate) / ParamPrimoAccesso)
+            ConnessioneAccessoPrecendente.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
             End
