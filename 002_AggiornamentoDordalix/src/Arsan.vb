@@ -371,11 +371,14 @@ Module Arsan
         Dim CnAzione As New SqlClient.SqlConnection(Stringa)
 
         CnAzione.Open()
+        Try
 
         eta = PrendiCampo(DatabaseMedico & ".DBO.[Anagrafica Pazienti]", "[Età]", "codice='" & Replace(codpaz, "'", "''") & "'", CnAzione)
         Sesso = PrendiCampo(DatabaseMedico & ".DBO.[Anagrafica Pazienti]", "[Sesso]", "codice='" & Replace(codpaz, "'", "''") & "'", CnAzione)
 
+        Finally
         CnAzione.Close()
+        End Try
 
         If Sesso = "M" Then
             a = 0.076
