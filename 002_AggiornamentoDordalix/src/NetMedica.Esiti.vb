@@ -158,7 +158,7 @@ Partial Module NetMedica
           ' This reader keeps objConn busy until it is closed. It must be closed before
           ' PrendiCampo below runs another command on the same connection.
           objDr = objCmd2.ExecuteReader
-
+          Try
           While objDr.Read()
             ' Each non-null field on the form becomes one row with a fixed exam code and
             ' description. These rows have no prescription id and no unit. dataesito is set to
@@ -324,9 +324,11 @@ Partial Module NetMedica
               datatableoutput.Rows.Add(drg10)
             End If
           End While
+          Finally
           ' The reader has to be closed before the enrolment checks further down, because they
           ' reuse objConn.
           objDr.Close()
+          End Try
           objDr = Nothing
         End If
       End If
