@@ -196,19 +196,19 @@ Public Class frmDatiFatturazione
         Conn.Open()
 
         ' prendo i dati di anagrafica studio
-        Dim da2 As New SqlCommand("SELECT @Nominativo, @Indirizzo, @Cap, @Citta, @CF, @PIVA, @NoIVA, @Studio, @Cellulare, @Altro, @Email FROM [Anagrafica Studio] WHERE CodiceM = @CodiceM", Conn)
-        da2.Parameters.AddWithValue("@Nominativo", txtNominativoFatt.Text)
-        da2.Parameters.AddWithValue("@Indirizzo", txtIndirizzoFatt.Text)
-        da2.Parameters.AddWithValue("@Cap", txtCapFattura.Text)
-        da2.Parameters.AddWithValue("@Citta", txtCittaFattura.Text)
-        da2.Parameters.AddWithValue("@CF", txtCF.Text)
-        da2.Parameters.AddWithValue("@PIVA", txtIVA.Text)
-        da2.Parameters.AddWithValue("@NoIVA", CStr(chkNoIVA.Checked))
-        da2.Parameters.AddWithValue("@Studio", txtStudio.Text)
-        da2.Parameters.AddWithValue("@Cellulare", txtCellulare.Text)
-        da2.Parameters.AddWithValue("@Altro", txtAltro.Text)
-        da2.Parameters.AddWithValue("@Email", txtEmail.Text)
-        da2.Parameters.AddWithValue("@CodiceM", If(CodiceMedico, ""))
+        Dim cmdStudio As New SqlCommand("SELECT @Nominativo, @Indirizzo, @Cap, @Citta, @CF, @PIVA, @NoIVA, @Studio, @Cellulare, @Altro, @Email FROM [Anagrafica Studio] WHERE CodiceM = @CodiceM", Conn)
+        cmdStudio.Parameters.AddWithValue("@Nominativo", txtNominativoFatt.Text)
+        cmdStudio.Parameters.AddWithValue("@Indirizzo", txtIndirizzoFatt.Text)
+        cmdStudio.Parameters.AddWithValue("@Cap", txtCapFattura.Text)
+        cmdStudio.Parameters.AddWithValue("@Citta", txtCittaFattura.Text)
+        cmdStudio.Parameters.AddWithValue("@CF", txtCF.Text)
+        cmdStudio.Parameters.AddWithValue("@PIVA", txtIVA.Text)
+        cmdStudio.Parameters.AddWithValue("@NoIVA", CStr(chkNoIVA.Checked))
+        cmdStudio.Parameters.AddWithValue("@Studio", txtStudio.Text)
+        cmdStudio.Parameters.AddWithValue("@Cellulare", txtCellulare.Text)
+        cmdStudio.Parameters.AddWithValue("@Altro", txtAltro.Text)
+        cmdStudio.Parameters.AddWithValue("@Email", txtEmail.Text)
+        cmdStudio.Parameters.AddWithValue("@CodiceM", If(CodiceMedico, ""))
 
         ' preparo la prima tabella del dataset
         Dim dt1 As New DataTable("Fatturazione")
@@ -216,7 +216,7 @@ Public Class frmDatiFatturazione
         ' The SELECT returns the values typed on the form as its columns, one row for each
         ' Anagrafica Studio row whose CodiceM matches; with no match the Fatturazione table is
         ' empty.
-        Dim dr2 As SqlDataReader = da2.ExecuteReader()
+        Dim dr2 As SqlDataReader = cmdStudio.ExecuteReader()
         dt1.Load(dr2)
         DS.Tables.Add(dt1)
         dr2.Close()
