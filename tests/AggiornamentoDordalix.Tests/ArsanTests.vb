@@ -60,6 +60,19 @@ Public Class ArsanTests
         f.Dispose()
     End Sub
 
+    ''' <summary>The cardiovascular risk of the yearly and start-up forms, for a 45-year-old man (pressure 120, cholesterol 180,
+    ''' HDL 60) whose score falls below the mean: 1 - 0.953 ^ exp(score - mean), a small positive fraction.</summary>
+    <Fact>
+    Public Sub Arsan_RischioCardiovascolare_SottoLaMediaRestaPositivo()
+        Dim cod = MedicoConScheda()
+        Ambiente.Esegui("DB" & cod, "UPDATE [Anagrafica Pazienti] SET [Età] = '45' WHERE Codice = '" & Paziente & "'", cod)
+        ' the window reads dordalix.ini and medico.ini: the server and the doctor whose catalog holds the age
+        Using f As New AggiornamentoDordalix.frmUpgrade()
+            Dim rischio = CDbl(Ambiente.Programma.GetType("AggiornamentoDordalix.Arsan").GetMethod("GetRischioIndiv").Invoke(Nothing, New Object() {Paziente, 120, False, 180, False, 60, False}))
+            Assert.Equal(0.013, Math.Round(rischio, 3))
+        End Using
+    End Sub
+
     ''' <summary>Without the ARSAN credentials the services refuse: their errors are shown, and the form that could not be
     ''' sent is written to ErroreArsan.ini beside the program.</summary>
     <Fact>
