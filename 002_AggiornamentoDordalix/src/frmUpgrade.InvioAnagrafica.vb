@@ -171,7 +171,7 @@ Partial Public Class frmUpgrade
                 Application.DoEvents()
             ElseIf risposta = "KO" Then
                 Cursor = Cursors.Default
-                MsgBox("Invio non riuscito: " & Err.Description)
+                MsgBox("Invio non riuscito: il servizio ha risposto " & risposta)
                 End
             ElseIf Mid(risposta, 1, 18) = "AnagraficaGruppoKO" Then
                 Cursor = Cursors.Default
@@ -255,7 +255,7 @@ Partial Public Class frmUpgrade
                 Application.DoEvents()
             ElseIf risposta = "KO" Then
                 Cursor = Cursors.Default
-                MsgBox("Invio non riuscito: " & Err.Description)
+                MsgBox("Invio non riuscito: il servizio ha risposto " & risposta)
                 End
             ElseIf risposta = "AnagraficaKO" Then
                 Cursor = Cursors.Default
