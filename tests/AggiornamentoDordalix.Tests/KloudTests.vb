@@ -58,6 +58,24 @@ Public Class KloudTests
         Assert.Equal("ROSSI", Gruppo.Esegui(Gruppo.Server2, "DB" & a, "SELECT Cognome FROM [Anagrafica Pazienti] WHERE Codice = @c", Paziente))
     End Sub
 
+    ''' <summary>A's changes since his last Kloud are in an exam table first (by name) and then in another: all are sent.</summary>
+    <Fact>
+    Public Sub Kloud_ModificheAncheInUnaTabellaEsami_SonoInviateTutte()
+        Dim b = Gruppo.NuovoMedico()
+        Dim a = Ambiente.NuovoMedico()
+        Dim uid = Guid.NewGuid().ToString()
+        Gruppo.Esegui(Ambiente.Server, "DB" & a,
+            "INSERT INTO EsamiLabValRiferimento (Codice, Descrizione, TIME_UPDATE, USER_UPDATE) VALUES ('90271', 'GLUCOSIO', GETDATE(), @c); " &
+            "INSERT INTO Prescrizioni (UID, Pr, Codice, Data, Quantità, TipoPresc, CodPresc, Descrizione, TIME_UPDATE, USER_UPDATE) " &
+            "VALUES ('" & uid & "', 1, '" & Paziente & "', GETDATE(), 1, 'F', '039798032', 'FARMACO DEL DOTT. A', GETDATE(), @c)", a)
+        Gruppo.Esegui(Ambiente.Server, "datibase", "INSERT INTO GruppiPermessi (CodiceMedicoTitolare, CodiceMedicoPermesso) VALUES (@c, '" & b & "')", a)
+        Gruppo.KloudIeri(Ambiente.Server, a)
+        Kloud()
+
+        ColleagaRiceve(a, b)
+        Assert.Equal("FARMACO DEL DOTT. A", Gruppo.Esegui(Gruppo.Server2, "DB" & a, "SELECT Descrizione FROM Prescrizioni WHERE UID = @c", uid))
+    End Sub
+
     <Fact>
     Public Sub Kloud_UnaRigaCancellataDalMedicoSparisceAncheDalCollega()
         Dim b As String = Nothing
