@@ -74,8 +74,15 @@ Public Class FattureTests
         f.Show()
         Ambiente.PortaleFidato()
         Ambiente.Campo(Of ListView)(f, "lstFatture").Items(0).Selected = True
+        ' saved over the larger file an earlier invoice left
+        Dim fattura = Path.Combine(Ambiente.Cartella, "docs", codice & ".jpg")
+        Directory.CreateDirectory(Path.GetDirectoryName(fattura))
+        File.WriteAllBytes(fattura, New Byte(999999) {})
         Ambiente.Invoca(f, "lstFatture_DoubleClick", f, EventArgs.Empty)
         Assert.NotNull(ImmagineMostrata())
+        Using w As New Net.WebClient() With {.Proxy = Nothing}
+            Assert.Equal(w.DownloadData(Ambiente.Servizi & Ambiente.Campo(Of ListView)(f, "lstFatture").Items(0).Tag.ToString()), File.ReadAllBytes(fattura))
+        End Using
         f.Dispose()
     End Sub
 
