@@ -222,7 +222,7 @@ Partial Public Class frmUpgrade
             PBScarico.Maximum = 1
         End If
         Application.DoEvents()
-        Dim aa As Boolean
+        Dim SchedaInviata As Boolean
         For i As Integer = 0 To dt.Rows.Count - 1
 
             ' The loop runs on the UI thread, so DoEvents keeps the form and progress bar
@@ -235,7 +235,7 @@ Partial Public Class frmUpgrade
             ' early.
             lblStat.Text = "Invio dati del paziente: " & indir.PrendiCampo("[ANAGRAFICA PAZIENTI]", "COGNOME + ' ' + NOME", "CODICE='" & Replace(CdFiscPaziente, "'", "''") & "'", conn) & " Codice Fiscale: " & CdFiscPaziente
             Application.DoEvents()
-            aa = Arsan.SchedeGIRevisione(IdPazienteAir, CdFiscPaziente, conn)
+            SchedaInviata = Arsan.SchedeGIRevisione(IdPazienteAir, CdFiscPaziente, conn)
 
 
         Next ' ciclo pazienti
