@@ -33,19 +33,19 @@ Partial Public Class frmUpgrade
                     Cmd.Parameters.AddWithValue("@CodMed", CodiceMedicoGruppo(i) & "")
                     Cmd.Parameters.AddWithValue("@CodMedOwn", CodiceMedico & "")
 
-                    Dim CFReader As SqlDataReader = Cmd.ExecuteReader()
+                    Dim DataAggReader As SqlDataReader = Cmd.ExecuteReader()
 
                     ' A doctor with no Gruppi row gets the 1980 date and skips the server request,
                     ' so no entry is added to ListaCount for that doctor.
-                    If CFReader.HasRows = False Then
+                    If DataAggReader.HasRows = False Then
                         DataAgg = "01/01/1980"
                         GoTo leggi
                     End If
 
-                    While CFReader.Read
+                    While DataAggReader.Read
 
-                        If Not IsDBNull(CFReader("DataAgg")) Then
-                            DataAgg = CFReader("DataAgg")
+                        If Not IsDBNull(DataAggReader("DataAgg")) Then
+                            DataAgg = DataAggReader("DataAgg")
                         Else
                             DataAgg = "01/01/1980"
                         End If
