@@ -133,8 +133,8 @@ Partial Public Class frmUpgrade
                                             cmdDbName.CommandTimeout = 0
                                             cmdDbName.Parameters.AddWithValue("@CodMed", dr3(0).ToString)
                                             cmdDbName.Parameters.AddWithValue("@CodMedOwn", indir.CodiceMedico)
-                                            Dim gg As String = Convert.ToString(cmdDbName.ExecuteScalar())
-                                            If Trim(gg) = "" Or gg = "(local)" Or gg = "local" Or gg = "null" Or gg = "Null" Then
+                                            Dim DbName As String = Convert.ToString(cmdDbName.ExecuteScalar())
+                                            If Trim(DbName) = "" Or DbName = "(local)" Or DbName = "local" Or DbName = "null" Or DbName = "Null" Then
                                                 sqlcom.CommandTimeout = 0
                                                 sqlcom.Connection = sqlconn9
                                                 sqlcom.CommandText = "INSERT INTO DATIBASE.DBO.[Gruppi] (CODMED,MEDICO,DBNAME,CODMEDOWN,DATAAGG,SCARICA) VALUES (@CodMed,@Medico,'',@CodMedOwn,Null,0)"
