@@ -301,6 +301,8 @@ Public Class frmAnagrafica
                             If Trim(Mid(rsAssistiti("DataFine").ToString, 1, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 3, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 5, 4)) <> "//" Then
                                 If Trim(Mid(rsAssistiti("DataFine").ToString, 1, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 3, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 5, 4)) > Today Then
                                     objItem.SubItems.Add(Trim(Mid(rsAssistiti("DataFine").ToString, 1, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 3, 2) & "/" & Mid(rsAssistiti("DataFine").ToString, 5, 4)))
+                                Else
+                                    objItem.SubItems.Add("")
                                 End If
                             Else
                                 objItem.SubItems.Add("")
