@@ -26,6 +26,8 @@ Public Class clsEsenzioniPatologia
 		Dim OK_DA_SCRIVERE As Boolean
 		Dim PAG_NUM_PATO As String = ""
 		Dim COD_ESE_PATO As String = ""
+		Dim righe As New Dictionary(Of String, Integer)
+		Dim riga As Integer
 		Dim address As New RemoteCertificateValidationCallback(Function(sender, certificate, chain, errori) errori = SslPolicyErrors.None)
 
 		Try
@@ -112,7 +114,13 @@ Public Class clsEsenzioniPatologia
 								End If
 
 								If OK_DA_SCRIVERE Then
-									cont += 1
+									If righe.ContainsKey(PAG_NUM_PATO) Then
+										riga = righe(PAG_NUM_PATO)
+									Else
+										cont += 1
+										riga = cont + 1
+										righe.Add(PAG_NUM_PATO, riga)
+									End If
 									If Len(Trim(risultatoDTO.assistitiEsenti(i).codiceEsenzione)) = 6 And (Mid(Trim(risultatoDTO.assistitiEsenti(i).codiceEsenzione), 1, 1) = "R" Or Mid(Trim(risultatoDTO.assistitiEsenti(i).codiceEsenzione), 1, 1) = "O" Or IsNumeric(Mid(Trim(risultatoDTO.assistitiEsenti(i).codiceEsenzione), 1, 1))) Then
 										IstanzaESENZIONIPATOLOGIA = New clsEsenzionePatologia
 										IstanzaESENZIONIPATOLOGIA.NomePatologia = Trim(risultatoDTO.assistitiEsenti(i).nome)
@@ -131,17 +139,17 @@ Public Class clsEsenzioniPatologia
 
 										ListaPatologia.Add(IstanzaESENZIONIPATOLOGIA, PAG_NUM_PATO)
 
-										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X1;K""" & Trim(risultatoDTO.assistitiEsenti(i).nome) & """")
-										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X2;K""" & Trim(risultatoDTO.assistitiEsenti(i).cognome) & """")
-										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X3;K""" & Trim(risultatoDTO.assistitiEsenti(i).codiceFiscaleAss) & """")
-										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X4;K""" & COD_ESE_PATO & """")
-										sw.WriteLine("C;Y" & (cont + 1) & ";" & "X5;K""" & CDate(Trim(risultatoDTO.assistitiEsenti(i).dataDa.ToString.Substring(0, 10))) & """")
+										sw.WriteLine("C;Y" & riga & ";" & "X1;K""" & Trim(risultatoDTO.assistitiEsenti(i).nome) & """")
+										sw.WriteLine("C;Y" & riga & ";" & "X2;K""" & Trim(risultatoDTO.assistitiEsenti(i).cognome) & """")
+										sw.WriteLine("C;Y" & riga & ";" & "X3;K""" & Trim(risultatoDTO.assistitiEsenti(i).codiceFiscaleAss) & """")
+										sw.WriteLine("C;Y" & riga & ";" & "X4;K""" & COD_ESE_PATO & """")
+										sw.WriteLine("C;Y" & riga & ";" & "X5;K""" & CDate(Trim(risultatoDTO.assistitiEsenti(i).dataDa.ToString.Substring(0, 10))) & """")
 										If Trim(risultatoDTO.assistitiEsenti(i).dataA.ToString.Substring(6, 4)) = "9999" Then
 
-											sw.WriteLine("C;Y" & (cont + 1) & ";" & "X6;K""" & CDate(Trim(risultatoDTO.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
+											sw.WriteLine("C;Y" & riga & ";" & "X6;K""" & CDate(Trim(risultatoDTO.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
 										Else
 
-											sw.WriteLine("C;Y" & (cont + 1) & ";" & "X6;K""" & CDate(Trim(risultatoDTO.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
+											sw.WriteLine("C;Y" & riga & ";" & "X6;K""" & CDate(Trim(risultatoDTO.assistitiEsenti(i).dataA.ToString.Substring(0, 10))) & """")
 										End If
 									End If
 								End If
