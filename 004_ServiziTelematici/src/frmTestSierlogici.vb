@@ -1189,7 +1189,7 @@ Public Class frmTestSierlogici
 
         If lstViewTestSierologici.Tag = "ElencoPersonaleIstruzione" Or lstViewTestSierologici.Tag = "ElencoTestRifiuti" Then
             sw.WriteLine("ID;PWXL;N;E")
-            sw.WriteLine("C;Y1;X1;K" & Chr(34) & "Nominativo")
+            sw.WriteLine("C;Y1;X1;K" & Chr(34) & "Nominativo" & Chr(34) & "")
             sw.WriteLine("C;Y1;X2;K" & Chr(34) & "Codice Fiscale" & Chr(34) & "")
             sw.WriteLine("C;Y1;X3;K" & Chr(34) & "Data ultimo aggiornamento" & Chr(34) & "")
 
@@ -1203,8 +1203,8 @@ Public Class frmTestSierlogici
 
         If lstViewTestSierologici.Tag = "ElencoTestSierologici" Then
             sw.WriteLine("ID;PWXL;N;E")
-            sw.WriteLine("C;Y1;X1;K" & Chr(34) & "Cognome")
-            sw.WriteLine("C;Y1;X2;K" & Chr(34) & "Nome")
+            sw.WriteLine("C;Y1;X1;K" & Chr(34) & "Cognome" & Chr(34) & "")
+            sw.WriteLine("C;Y1;X2;K" & Chr(34) & "Nome" & Chr(34) & "")
             sw.WriteLine("C;Y1;X3;K" & Chr(34) & "Codice Fiscale" & Chr(34) & "")
             sw.WriteLine("C;Y1;X4;K" & Chr(34) & "Data Test" & Chr(34) & "")
             sw.WriteLine("C;Y1;X5;K" & Chr(34) & "Protocollo" & Chr(34) & "")
