@@ -71,6 +71,16 @@ Public Class clsAnagrafiche
                 Dim objAnagrafica As clsAnagrafica
                 Dim PathFile As New StreamWriter(My.Application.Info.DirectoryPath + "\Lista_Anagrafica_MEF.slk", True)
 
+                ' SYLK text: "ID" starts the file, and each "C;Y<row>;X<col>;K" record
+                ' places a quoted value in one cell.
+                PathFile.WriteLine("ID;PWXL;N;E")
+                PathFile.WriteLine("C;Y1;X1;K" + Chr(34) + "Nome" + Chr(34))
+                PathFile.WriteLine("C;Y1;X2;K" + Chr(34) + "Cognome" + Chr(34))
+                PathFile.WriteLine("C;Y1;X3;K" + Chr(34) + "Codice Fiscale" + Chr(34))
+                PathFile.WriteLine("C;Y1;X4;K" + Chr(34) + "Codice ASL" + Chr(34))
+                PathFile.WriteLine("C;Y1;X5;K" + Chr(34) + "Data Inizio Assistenza" + Chr(34))
+                PathFile.WriteLine("C;Y1;X6;K" + Chr(34) + "Data FineAssistenza" + Chr(34))
+
                 ' Rows follow the array position (Y = Index + 2, under the header in Y1), not the count of patients kept.
                 For Index = 0 To ElencoAssistitiOut.arrayRecordAssistitiOut.Length - 1
                     ' inizializzo la varibile della classe dove andrò a memorizzare i dati che poi inserirò nella collection
@@ -94,16 +104,6 @@ Public Class clsAnagrafiche
                         ' aggiungo gli elementi
                         ListaAnagrafica.Add(objEspenzione, Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codFiscAss))
 
-                        ' SYLK text: "ID" starts the file, and each "C;Y<row>;X<col>;K" record
-                        ' places a quoted value in one cell.
-                        PathFile.WriteLine("ID;PWXL;N;E")
-                        PathFile.WriteLine("C;Y1;X1;K" + Chr(34) + "Nome")
-                        PathFile.WriteLine("C;Y1;X2;K" + Chr(34) + "Cognome" + Chr(34))
-                        PathFile.WriteLine("C;Y1;X3;K" + Chr(34) + "Codice Fiscale" + Chr(34))
-                        PathFile.WriteLine("C;Y1;X4;K" + Chr(34) + "Codice ASL" + Chr(34))
-                        PathFile.WriteLine("C;Y1;X5;K" + Chr(34) + "Data Inizio Assistenza" + Chr(34))
-                        PathFile.WriteLine("C;Y1;X6;K" + Chr(34) + "Data FineAssistenza" + Chr(34))
-
                         PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X1;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).nome) + Chr(34))
                         PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X2;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).cognome) + Chr(34))
                         PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X3;K" + Chr(34) + Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).codFiscAss) + Chr(34))
@@ -114,6 +114,7 @@ Public Class clsAnagrafiche
                         PathFile.WriteLine("C;Y" + (Index + 2).ToString + ";X6;K" + Chr(34) + CDate(Trim(ElencoAssistitiOut.arrayRecordAssistitiOut(Index).dataFineAssistenza.ToString.Substring(0, 10))) + Chr(34))
                     End If
                 Next
+                PathFile.WriteLine("E")
                 PathFile.Close()
                 objEspenzione = Nothing
                 ' The .slk is only an intermediate file; it is converted to .xls and then deleted.
