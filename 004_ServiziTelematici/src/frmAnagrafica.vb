@@ -486,6 +486,8 @@ Public Class frmAnagrafica
         cnsAssistiti = Nothing
         ' Closing the writers flushes the buffered rows and releases the files before the
         ' conversion below reads them.
+        eliminare.WriteLine("E")
+        anagrafica.WriteLine("E")
         eliminare.Close()
         anagrafica.Close()
 

@@ -543,6 +543,7 @@ Public Class frmProve
             Sw.WriteLine("C;Y" & X + 1 & ";X2;K" & Chr(34) & Trim(lstViewProve.Items(Y).SubItems(1).Text) & Chr(34))
             Sw.WriteLine("C;Y" & X + 1 & ";X3;K" & Chr(34) & Trim(lstViewProve.Items(Y).SubItems(2).Text) & Chr(34))
         Next Y
+        Sw.WriteLine("E")
         ' Closing flushes the file before the converter reads it.
         Sw.Close()
 

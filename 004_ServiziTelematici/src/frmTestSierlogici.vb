@@ -1222,6 +1222,7 @@ Public Class frmTestSierlogici
             Next
 
         End If
+        sw.WriteLine("E")
         sw.Close()
 
         If Dir(My.Application.Info.DirectoryPath & "\" & Elenco & ".slk") <> "" Then

@@ -662,6 +662,7 @@ Public Class frmesenzioni
                     DestinationFile.WriteLine("C;Y" & cont & ";X4;K" & Chr(34) & Trim(lstEsenzioni.Items.Item(i).SubItems(4).Text) & Chr(34))
                 End If
             Next
+            DestinationFile.WriteLine("E")
             DestinationFile.Close()
             If Dir(My.Application.Info.DirectoryPath & "\" & "Lista_rinnovo_esenzione.slk") <> "" Then
 
