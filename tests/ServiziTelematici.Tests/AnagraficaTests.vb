@@ -51,6 +51,22 @@ Public Class AnagraficaTests
     End Sub
 
     <Fact>
+    Public Sub Tutti_DopoLEsecuzioneRicaricaLElenco()
+        Dim frm = Apri()
+        Try
+            RegistriMef.SoloSpuntati(frm.lstAnagrafica, SoloMef)
+
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
+
+            ' The patient just added is in both lists now: nothing left to add, nothing left ticked.
+            Assert.Equal("", Riga(frm, SoloMef).SubItems(4).Text)
+            Assert.Empty(frm.lstAnagrafica.CheckedItems)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DaEliminare_ChiudeIlRapportoDeiPazientiAssentiDalMef()
         Dim frm = Apri()
         Try
