@@ -61,6 +61,24 @@ Public Class TestSierologiciTests
     End Sub
 
     <Fact>
+    Public Sub TestRifiutatoDalServizio_IlRifiutoDelPazienteResta()
+        RegistriMef.Sql(RegistriMef.CatalogoMedico, "INSERT INTO Vaccinazioni (Codice, Pr, Vaccinazione, Dataultima, Motivo, tipo) VALUES (@p0, 9001, 'Test Sierologico come da D.L.', GETDATE(), '', 13)", Docente)
+        Dim frm = Apri()
+        Dim pin = ServiziTelematici.Globali.gPincode
+        Try
+            RegistriMef.DoppioClic(frm.lstViewTestSierologici, Voce(frm, 1, Docente))
+            ServiziTelematici.Globali.gPincode = "0000000000"
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnInsert))
+
+            ' No test was stored, so the refusal recorded before stays.
+            Assert.Equal(1, CInt(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT COUNT(*) FROM Vaccinazioni WHERE Codice = @p0 AND tipo = 13", Docente)))
+        Finally
+            ServiziTelematici.Globali.gPincode = pin
+            frm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PinErrato_IlServizioRifiutaLaRichiesta()
         Dim frm = Apri()
         Dim pin = ServiziTelematici.Globali.gPincode
