@@ -132,7 +132,7 @@ Partial Public Class frmPedCurveCrescita
             ' by TipoGraficoStandard.
             Call VediValori(Standard)
             Call TipoGraficoDaCostruire(Standard)
-            Call GeneraGrafico(1, Standard, TipoGrafico)
+            Call GeneraGrafico(Intervallo, Standard, TipoGrafico)
         Catch ex As Exception
             ' After the message only this handler is left; the application keeps running.
             MsgBox(ex.Message)
