@@ -122,6 +122,23 @@ Public Class EsitiTests
     End Sub
 
     <Fact>
+    Public Sub Medico_SenzaRegione_PrendeCampaniaSenzaToccareGliAltriMediciDelloStudio()
+        amb.Esegui("datibase", "INSERT INTO [Anagrafica Studio] (CodiceM, Nominativo, Indirizzo, Cap, Città, CF, Regione, ASL, Distretto) VALUES ('T00001', 'VERDI LUCA', 'VIA ROMA 3', '00100', 'ROMA', 'VRDLCU60A01H501X', '160', '101', '1')")
+        amb.Esegui("datibase", "UPDATE [Anagrafica Studio] SET Regione=NULL WHERE CodiceM=@p0", amb.CodiceMedico)
+        Try
+            indir.CaricaMedico()
+            Assert.Equal("160", amb.Valore("datibase", "SELECT Regione FROM [Anagrafica Studio] WHERE CodiceM='T00001'"))
+            Assert.Equal("150", amb.Valore("datibase", "SELECT Regione FROM [Anagrafica Studio] WHERE CodiceM=@p0", amb.CodiceMedico))
+            Assert.Equal("REGIONE CAMPANIA", indir.gMedico.RegioneTXT)
+        Finally
+            ' The other tests' doctor as the start loaded it.
+            amb.Esegui("datibase", "DELETE FROM [Anagrafica Studio] WHERE CodiceM='T00001'")
+            amb.Esegui("datibase", "UPDATE [Anagrafica Studio] SET Regione='150' WHERE CodiceM=@p0", amb.CodiceMedico)
+            indir.CaricaMedico()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Avvio_SenzaLaRigaDiComandoDelProgrammaOIlFileDiControllo_Termina()
         ' The program folder as built, without erroreriparadb.txt: even the host's command line ends it.
         Dim cartella = AppDomain.CurrentDomain.BaseDirectory
