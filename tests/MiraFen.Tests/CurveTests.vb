@@ -38,6 +38,8 @@ Public Class CurveTests
         Assert.Equal(1, curve.lstDatiCurve.Items.Count)
         Assert.Equal(Date.Today.ToString("dd/MM/yyyy"), curve.lstDatiCurve.Items(0).Text)
         Assert.Equal("", curve.txtPeso.Text)
+        ' The chart keeps the period chosen for the child (custom, in months).
+        Assert.Equal(CDbl(curve.cmbDA.SelectedIndex), curve.ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Minimum)
 
         ' Double click on the row, answered Yes: the row goes, MSDelete keeps its key.
         curve.lstDatiCurve.Items(0).Selected = True
@@ -45,6 +47,7 @@ Public Class CurveTests
         Assert.Equal(0, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM PedCurveGrafici WHERE Codice=@p0", codice)))
         Assert.Equal(1, CInt(amb.Valore(amb.DbMedico, "SELECT COUNT(*) FROM MSDelete WHERE Tabella='PedCurveGrafici' AND Chiave LIKE '%' + @p0 + '%'", codice)))
         Assert.Equal(0, curve.lstDatiCurve.Items.Count)
+        Assert.Equal(CDbl(curve.cmbDA.SelectedIndex), curve.ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Minimum)
         curve.Dispose()
     End Sub
 
@@ -84,6 +87,17 @@ Public Class CurveTests
         Assert.Equal("31,68 kg", curve.txtIBW.Text)
         Assert.Equal("80", curve.txtFCMin.Text)
         Assert.Equal("120", curve.txtFCMax.Text)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PesoForma_FrequenzaCardiaca_DaiCompleanniCompiuti()
+        ' Six years old tomorrow: still 5, in the 2-5 years band.
+        Dim codice = amb.NuovoPaziente("INDACO", Date.Today.AddYears(-6).AddDays(1), "M")
+        Dim curve = ApriCurve(codice)
+        Ambiente.Chiama(curve, "cmdPesoForma_Click", curve.cmdPesoForma, EventArgs.Empty)
+        Assert.Equal("95", curve.txtFCMin.Text)
+        Assert.Equal("140", curve.txtFCMax.Text)
         curve.Dispose()
     End Sub
 
