@@ -56,14 +56,11 @@ Public Class frmEsiti
     End Sub
     Private Sub CaricaListaGruppi(ByVal Filtro As Integer, ByVal i As Integer)
         Dim strSql As String = ""
-        Dim strSql1 As String = ""
-        Dim sqlConn As SqlConnection
         Dim sqlCmd As SqlCommand
         Dim sqlDs As SqlDataReader
         Dim specifica As String = ""
         Dim strCodice As String = ""
         Dim Sorgente As String = ""
-        Dim Sorgente1 As String = ""
         Dim lstItm As ListViewItem
         Dim tabella As String
         Dim tabellaP As String
@@ -150,7 +147,6 @@ Public Class frmEsiti
     End Sub
     Private Sub CaricaDatiEsiti(ByVal Filtro As Integer, ByVal i As Integer)
         Dim strSql As String = ""
-        Dim strSql1 As String = ""
         Dim sqlConn As SqlConnection
         Dim sqlConnDB As SqlConnection
         Dim sqlCmd As SqlCommand
@@ -159,7 +155,6 @@ Public Class frmEsiti
         Dim strCodice As String = ""
         Dim strCodice1 As String = ""
         Dim Sorgente As String = ""
-        Dim Sorgente1 As String = ""
         Dim lstItm As ListViewItem
         Dim tabella As String
         Dim tabellaP As String
@@ -461,23 +456,15 @@ Public Class frmEsiti
     End Sub
 
     Private Sub CaricaEsitodallaLista(ByVal CodicePrestazione As String, ByVal CodicePrestazioneOLD As String, ByVal TipoEsito As Integer, ByVal DataPresc As String)
-        Dim iExist As Integer
-        Dim TabellaErrore As String
         Dim bs As New BindingSource
         Dim dr As SqlDataReader
         Dim ds As New DataSet
         Dim da As New SqlDataAdapter
         Dim drs As SqlDataReader
-        Dim sqlConn As SqlConnection
         Dim dt As DataTable
         Dim cmd As SqlCommand
         Dim cmd1 As SqlCommand
-        Dim BeforeState As Boolean
-        Dim AfterState As Boolean
-        Dim ReadOnlyState As Boolean
         Dim sql, tabella As String
-        Dim theSelectQuery As String
-        Dim dataTable As DataTable
         Dim dataTableS As DataTable
         Dim aKey() As DataColumn
         Dim rw As DataRow
@@ -749,9 +736,7 @@ Public Class frmEsiti
     Private Sub InsertEsito(ByVal CodicePrestazione As String, ByVal CodicePrestazioneOLD As String, ByVal TipoEsito As Integer, ByVal DataPresc As String, ByVal i As Integer)
         Dim sql As String = ""
         Dim dr As SqlDataReader
-        Dim DescrizioneEsame As String
         Dim PRNew As Integer = 0
-        Dim DataReg As String = ""
         Dim sqlConn As SqlConnection
         Dim cmd As SqlCommand
         Dim sqlQry As String
@@ -829,8 +814,6 @@ Public Class frmEsiti
 
 
         While dr.Read()
-
-            DescrizioneEsame = ""
 
             sqlConnData.Open()
 
