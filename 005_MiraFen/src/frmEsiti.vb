@@ -670,7 +670,6 @@ Public Class frmEsiti
             DataAdapter.UpdateCommand = sqlCmdBldr.GetUpdateCommand()
             DataAdapter.AcceptChangesDuringUpdate = True
 
-            sqlCmdBldr.GetUpdateCommand()
             DataAdapter.InsertCommand = sqlCmdBldr.GetInsertCommand()
 
             DataAdapter.Update(DataSet, tabella)
