@@ -51,7 +51,6 @@ Partial Public Class frmPedCurveCrescita
             sqlcomm.Parameters.AddWithValue("@codice", Replace(MyID, "'", ""))
             sqlcomm.Parameters.AddWithValue("@data", CStr(Me.DTData.Value.Date))
             Dim dtr As SqlDataReader = sqlcomm.ExecuteReader
-            Dim connMe As New SqlConnection(ConnStrDBMEdico)
             Dim AggiornaMisurazione As Boolean = False
             Dim InserisciMisurazione As Boolean = False
 
