@@ -73,11 +73,12 @@ Public Class ArsanTests
         End Using
     End Sub
 
-    ''' <summary>Without the ARSAN credentials the services refuse: their errors are shown, and the form that could not be
+    ''' <summary>Without the ARSAN user name the services refuse: their errors are shown, and the form that could not be
     ''' sent is written to ErroreArsan.ini beside the program.</summary>
     <Fact>
-    Public Sub Arsan_SenzaCredenziali_GliErroriDelServizioSonoMostratiERegistrati()
+    Public Sub Arsan_SenzaUtente_GliErroriDelServizioSonoMostratiERegistrati()
         Dim cod = MedicoConScheda()
+        Ambiente.Esegui("datibase", "INSERT INTO Impostazioni (Chiave, Valore, CodMed) VALUES ('PassArsan', 'segreta', @c)", cod)
         Dim f = Gruppo.Finestra()
 
         Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() f.AvvioArsan())
