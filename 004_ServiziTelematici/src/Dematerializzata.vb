@@ -1000,6 +1000,8 @@ Module Dematerializzata
                                         Case Else
                                             Richiesta.codiceAss = Convert.ToBase64String(EncryptData(Replace(CodicePaziente, "'", "")))
                                     End Select
+                                Else
+                                    Richiesta.codiceAss = Convert.ToBase64String(EncryptData(Replace(CodicePaziente, "'", "")))
                                 End If
                                 If IsDBNull(MyReaderTipologia.Item("Cognome")) = False And IsDBNull(MyReaderTipologia.Item("Nome")) = False Then
                                     Cognome = MyReaderTipologia.Item("Cognome") & " " & MyReaderTipologia.Item("Nome")
