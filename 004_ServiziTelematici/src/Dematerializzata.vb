@@ -834,12 +834,12 @@ Module Dematerializzata
     End Sub
 
     Public Sub InvioRicettaDematerializzataPrestazioni(ListaRicette As String, CodicePaziente As String, OscuraDati As String, CodiceConnessione As String)
+        Dim ConnRicettaN As New SqlClient.SqlConnection
+        Dim ConnPresc As New SqlClient.SqlConnection
+        Dim ConnPrescN As New SqlClient.SqlConnection
+        Dim ConnUltInt As New SqlClient.SqlConnection
+        Dim ConnPrescritta As New SqlClient.SqlConnection
         Try
-            Dim ConnRicettaN As New SqlClient.SqlConnection
-            Dim ConnPresc As New SqlClient.SqlConnection
-            Dim ConnPrescN As New SqlClient.SqlConnection
-            Dim ConnUltInt As New SqlClient.SqlConnection
-            Dim ConnPrescritta As New SqlClient.SqlConnection
             ConnRicettaN.ConnectionString = "Persist Security Info=True; User ID=sa;Password=<password>; Data Source= " & gPercorso & "; Initial Catalog=datibase"
             Dim StringaDB As String
             Dim Tipo As String
@@ -1291,6 +1291,11 @@ Module Dematerializzata
             ConnUltInt = Nothing
             ConnRicettaN = Nothing
         Catch ex As Exception
+            If ConnPresc IsNot Nothing Then ConnPresc.Close()
+            If ConnPrescN IsNot Nothing Then ConnPrescN.Close()
+            If ConnPrescritta IsNot Nothing Then ConnPrescritta.Close()
+            If ConnUltInt IsNot Nothing Then ConnUltInt.Close()
+            If ConnRicettaN IsNot Nothing Then ConnRicettaN.Close()
             MsgBox("Errore invio:" & ex.ToString, MsgBoxStyle.Critical, messaggioSistemaTS)
         End Try
 
