@@ -145,6 +145,7 @@ Partial Public Class Form1
                 GroupBox3.Enabled = True
                 GroupBox4.Enabled = True
                 MsgBox(ex.Message, MsgBoxStyle.Critical)
+                chiama.Abort()
                 Return
             End Try
             lstView.Items.Clear()
@@ -164,6 +165,7 @@ Partial Public Class Form1
 
             End If
         End Using
+        chiama.Close()
 
         Me.Cursor = Cursors.Default
 
