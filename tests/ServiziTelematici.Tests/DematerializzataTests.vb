@@ -7,7 +7,7 @@ Imports Xunit
 <Collection("ServiziTelematici")>
 Public Class DematerializzataTests
     Private Const Paziente As String = "VRDGNN60C15H501Y"
-    ''' <summary>A patient whose record says nothing of the kind of patient: the program sends no tax code for him.</summary>
+    ''' <summary>A patient whose record says nothing of the kind of patient: the program sends his tax code as for any other.</summary>
     Private Const PazienteSenzaTipo As String = "NREPLA55E20H501Z"
 
     Public Sub New(ambiente As Ambiente)
@@ -69,13 +69,35 @@ Public Class DematerializzataTests
 
     <Fact>
     Public Sub RicetteSingole_RicettaRifiutataMostraLErroreERestaDaInviare()
-        Ricetta(811, PazienteSenzaTipo, "F", "012745093|TACHIPIRINA 500MG 20 CPR")
+        Ricetta(811, Paziente, "F", "012745093|TACHIPIRINA 500MG 20 CPR")
+        Esegui("DB" & Ambiente.CodMed, "UPDATE Prescrizioni SET Data = @p1 WHERE Ricetta = @p0", 811, Date.Today.AddDays(1))
 
-        ' The SAC answers that the patient's tax code is missing: the program shows it and ends.
-        Assert.Equal(1, Invia("811", PazienteSenzaTipo))
+        ' The SAC answers that the prescription is dated after its sending: the program shows it and ends.
+        Assert.Equal(1, Invia("811", Paziente))
 
         Assert.Equal("", Nre(811))
         Assert.False(CBool(Valore("SELECT FlagStampa FROM Ricette WHERE Prog = 811")))
+    End Sub
+
+    <Fact>
+    Public Sub RicetteSingole_PazienteSenzaTipoRiceveIlNre()
+        Ricetta(812, PazienteSenzaTipo, "F", "012745093|TACHIPIRINA 500MG 20 CPR")
+        Ricetta(813, PazienteSenzaTipo, "P", "90.27.1|GLUCOSIO")
+
+        Assert.Equal(0, Invia("812,813", PazienteSenzaTipo))
+
+        Assert.Matches("^1200A\d{10}$", Nre(812))
+        Assert.Matches("^1200A\d{10}$", Nre(813))
+    End Sub
+
+    <Fact>
+    Public Sub RicetteSingole_CodiceExtraVuotoNonFermaLInvio()
+        Ricetta(814, Paziente, "F", "012745093|TACHIPIRINA 500MG 20 CPR")
+        Esegui("DB" & Ambiente.CodMed, "UPDATE Prescrizioni SET CodiceExtra = '' WHERE Ricetta = @p0", 814)
+
+        Assert.Equal(0, Invia("814", Paziente))
+
+        Assert.Matches("^1200A\d{10}$", Nre(814))
     End Sub
 
     <Fact>
