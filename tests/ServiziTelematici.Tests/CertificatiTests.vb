@@ -31,6 +31,20 @@ Public Class CertificatiTests
     End Sub
 
     <Fact>
+    Public Sub Invia_ProtocolloVuotoVieneInviato()
+        Const paziente = "NRILSS84A41H501U"
+        ' A protocol left empty rather than NULL: still to send, as one never sent.
+        Archivio.Certificato(paziente, Today, Today.AddDays(3), "")
+        Dim principale = Ambiente.Accedi()
+
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
+        Assert.Equal(Color.Blue, principale.lstView.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(5).Text = paziente).ForeColor)
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
+
+        Assert.Matches("^\d{9}$", CStr(Archivio.Valore("SELECT protocolloSAC FROM CertINPS WHERE Codice = @p0", paziente)))
+    End Sub
+
+    <Fact>
     Public Sub Rettifica_SostituisceIlProtocolloConQuelloDellaRettifica()
         Const paziente = "GLLPLA82D10H501R"
         Archivio.Certificato(paziente, Today, Today.AddDays(2))
