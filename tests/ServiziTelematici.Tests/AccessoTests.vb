@@ -20,6 +20,23 @@ Public Class AccessoTests
     End Sub
 
     <Fact>
+    Public Sub NominativoDiUnaSolaParolaBreve_IlLavoroSiSvolge()
+        ' A studio registered with the surname only; the job run here is an RTF turned into PDF.
+        Dim documento = Path.Combine(Ambiente.Cartella, "backup", "nominativo.pdf")
+        File.WriteAllText(Path.ChangeExtension(documento, ".rtf"), "{\rtf1\ansi Referto\par}")
+        If File.Exists(documento) Then File.Delete(documento)
+        RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Nominativo = 'ROSSI' WHERE CodiceM = @p0", Ambiente.CodMed)
+        Try
+            Dim principale As Boolean
+            Ambiente.Avvia("-EsciM|RTFtoPDF|nominativo.rtf", principale)
+        Finally
+            RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Nominativo = 'ROSSI MARIO' WHERE CodiceM = @p0", Ambiente.CodMed)
+        End Try
+
+        Assert.True(File.Exists(documento))
+    End Sub
+
+    <Fact>
     Public Sub PasswordErrata_RifiutaLAccesso()
         Dim principale As Boolean
         ' The host passes user, password, PIN and substitute after the tag.
