@@ -71,7 +71,6 @@ Partial Public Class Form1
         GroupBox3.Enabled = False
         GroupBox4.Enabled = False
 
-        Dim chiama As New wsStatoInviiSintetico.ElencoSinteticoStatoInviiClient
         Dim Record As wsStatoInviiSintetico.ElencoStatoInviiRecord
         Dim dto As wsStatoInviiSintetico.ElencoSinteticoStatoInviiDTO
 
