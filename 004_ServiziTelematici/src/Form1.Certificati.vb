@@ -8,7 +8,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public Sub Certificati(ByVal TipoInvio As String)
-        Dim rsCOMUNI As SqlDataReader
+        Dim rsCertificati As SqlDataReader
         Dim itmX As ListViewItem
         Dim sel, sServer As String
         Dim IstanzaSQLName As String = ""
@@ -16,13 +16,10 @@ Partial Public Class Form1
         Dim conn As New SqlConnection
         Dim conn1 As New SqlConnection
         Dim conn2 As New SqlConnection
-        Dim ConnessioneDB As String
+        Dim QueryMedici As String
         Dim myReader As SqlDataReader
         Dim esito As Boolean
-        Dim NomeIstanza As String
         Dim GruppoMedico As String
-
-        NomeIstanza = ""
 
         GroupBox3.Enabled = False
         GroupBox4.Enabled = False
@@ -153,29 +150,29 @@ Partial Public Class Form1
         conn1.Open()
 
         sServer = gConnessioneDB
-        ConnessioneDB = ""
+        QueryMedici = ""
         If gEvento = 0 Then
             If PrendiCampo("GRUPPI", "COUNT(CODMED)", "CODMEDOWN = '" & gCodMed & "'", conn2) > 1 Then
                 If MsgBox("Vuoi controllare i certificati anche sui medici del gruppo?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    ConnessioneDB = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "'"
+                    QueryMedici = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "'"
                 Else
-                    ConnessioneDB = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "' AND CODMED = '" & gCodMed & "'"
+                    QueryMedici = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "' AND CODMED = '" & gCodMed & "'"
                 End If
             Else
-                ConnessioneDB = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "' AND CODMED = '" & gCodMed & "'"
+                QueryMedici = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "' AND CODMED = '" & gCodMed & "'"
             End If
         Else
             If Microsoft.VisualBasic.Left(IstanzaSQLName, 5) = "local" Or Microsoft.VisualBasic.Left(IstanzaSQLName, 7) = "(local)" Or IstanzaSQLName.IndexOf(My.Computer.Name) > -1 Then
-                ConnessioneDB = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "' AND CODMED = @GruppoMedico"
+                QueryMedici = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = '" & gCodMed & "' AND CODMED = @GruppoMedico"
             Else
-                ConnessioneDB = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = @GruppoMedico AND CODMED = @GruppoMedico"
+                QueryMedici = "SELECT CODMED,DBNAME,MEDICO FROM GRUPPI WHERE CODMEDOWN = @GruppoMedico AND CODMED = @GruppoMedico"
             End If
         End If
 
-        Dim cmdNomeIstanza As New SqlClient.SqlCommand(ConnessioneDB, conn2)
-        cmdNomeIstanza.Parameters.AddWithValue("@GruppoMedico", If(GruppoMedico, ""))
+        Dim cmdMedici As New SqlClient.SqlCommand(QueryMedici, conn2)
+        cmdMedici.Parameters.AddWithValue("@GruppoMedico", If(GruppoMedico, ""))
 
-        myReader = cmdNomeIstanza.ExecuteReader()
+        myReader = cmdMedici.ExecuteReader()
 
         Do While myReader.Read()
 
@@ -195,13 +192,13 @@ Partial Public Class Form1
                     Dim cmdCertificati As New SqlClient.SqlCommand("SELECT * FROM CERTINPS AS C, [ANAGRAFICA PAZIENTI] AS A left outer join DomicilioPazienti as D " & _
                                             "on A.CODICE = D.DOMICILIOCODICE WHERE (C.PROTOCOLLOSAC = '' OR C.PROTOCOLLOSAC IS NULL OR C.PROTOCOLLOSAC <> '' AND (C.DATAACCOGLIENZA = '' OR C.DATAACCOGLIENZA IS NULL)) AND TELEMATICO = 1 " & _
                                             "and A.tipologia <> 'CAN' AND C.CODICE=A.CODICE ORDER BY A.COGNOME,A.NOME", conn)
-                    rsCOMUNI = cmdCertificati.ExecuteReader()
+                    rsCertificati = cmdCertificati.ExecuteReader()
                 ElseIf TipoInvio = "InvioDiretto" Then
                     Dim cmdCertificati As New SqlClient.SqlCommand("SELECT * FROM CERTINPS AS C, [ANAGRAFICA PAZIENTI] AS A left outer join DomicilioPazienti as D " & _
                                         "on A.CODICE = D.DOMICILIOCODICE WHERE (C.PROTOCOLLOSAC = '' OR C.PROTOCOLLOSAC IS NULL) AND TELEMATICO = 1  " & _
                                         "and A.tipologia <> 'CAN' AND C.CODICE=A.CODICE AND C.CODICE = @Codice ORDER BY C.DATARILASCIO DESC", conn)
                     cmdCertificati.Parameters.AddWithValue("@Codice", If(sel, ""))
-                    rsCOMUNI = cmdCertificati.ExecuteReader()
+                    rsCertificati = cmdCertificati.ExecuteReader()
                 End If
 
                 esito = True
@@ -215,70 +212,70 @@ Partial Public Class Form1
 
 
             If esito Then
-                While rsCOMUNI.Read()
+                While rsCertificati.Read()
 
-                    itmX = lstView.Items.Add(Trim(rsCOMUNI("Cognome") & " - " & rsCOMUNI("Nome")))
-                    itmX.SubItems.Add(Format(rsCOMUNI("DataRilascio"), "yyyy-MM-dd"))
-                    itmX.SubItems.Add(Format(rsCOMUNI("DataInizio"), "yyyy-MM-dd") & " - " & Format(rsCOMUNI("DataPrognosi"), "yyyy-MM-dd"))
+                    itmX = lstView.Items.Add(Trim(rsCertificati("Cognome") & " - " & rsCertificati("Nome")))
+                    itmX.SubItems.Add(Format(rsCertificati("DataRilascio"), "yyyy-MM-dd"))
+                    itmX.SubItems.Add(Format(rsCertificati("DataInizio"), "yyyy-MM-dd") & " - " & Format(rsCertificati("DataPrognosi"), "yyyy-MM-dd"))
 
-                    If IsDBNull(PrendiCampo("DATIBASE.DBO.DIAGNOSI", "DIAGNOSI", "CODICE='" & rsCOMUNI("ICD9CM") & "'", conn1)) Then
+                    If IsDBNull(PrendiCampo("DATIBASE.DBO.DIAGNOSI", "DIAGNOSI", "CODICE='" & rsCertificati("ICD9CM") & "'", conn1)) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(PrendiCampo("DATIBASE.DBO.DIAGNOSI", "DIAGNOSI", "CODICE='" & rsCOMUNI("ICD9CM") & "'", conn1))
+                        itmX.SubItems.Add(PrendiCampo("DATIBASE.DBO.DIAGNOSI", "DIAGNOSI", "CODICE='" & rsCertificati("ICD9CM") & "'", conn1))
                     End If
 
-                    If IsDBNull(rsCOMUNI("Diagnosi")) Then
+                    If IsDBNull(rsCertificati("Diagnosi")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(Trim(rsCOMUNI("Diagnosi")))
+                        itmX.SubItems.Add(Trim(rsCertificati("Diagnosi")))
                     End If
 
-                    If IsDBNull(rsCOMUNI("Codice")) Then
+                    If IsDBNull(rsCertificati("Codice")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(rsCOMUNI("Codice"))
+                        itmX.SubItems.Add(rsCertificati("Codice"))
                     End If
 
-                    itmX.SubItems.Add(rsCOMUNI("CF"))
+                    itmX.SubItems.Add(rsCertificati("CF"))
 
-                    If IsDBNull(rsCOMUNI("Indirizzo")) Then
+                    If IsDBNull(rsCertificati("Indirizzo")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(Trim(rsCOMUNI("Indirizzo")))
+                        itmX.SubItems.Add(Trim(rsCertificati("Indirizzo")))
                     End If
 
-                    If IsDBNull(rsCOMUNI("CAP")) Then
+                    If IsDBNull(rsCertificati("CAP")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(rsCOMUNI("CAP"))
+                        itmX.SubItems.Add(rsCertificati("CAP"))
                     End If
 
-                    If IsDBNull(rsCOMUNI("Residenza")) Then
+                    If IsDBNull(rsCertificati("Residenza")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(PrendiCampo("DATIBASE.DBO.[Codice Fiscale]", "Codicec", "codiceIstat='" & rsCOMUNI("Residenza") & "'", conn1))
+                        itmX.SubItems.Add(PrendiCampo("DATIBASE.DBO.[Codice Fiscale]", "Codicec", "codiceIstat='" & rsCertificati("Residenza") & "'", conn1))
                     End If
 
                     itmX.SubItems.Add("")
 
-                    If IsDBNull(rsCOMUNI("DataInizio")) Then
+                    If IsDBNull(rsCertificati("DataInizio")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(Format(rsCOMUNI("DataInizio"), "yyyy-MM-dd"))
+                        itmX.SubItems.Add(Format(rsCertificati("DataInizio"), "yyyy-MM-dd"))
                     End If
 
-                    If IsDBNull(rsCOMUNI("DataPrognosi")) Then
+                    If IsDBNull(rsCertificati("DataPrognosi")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(Format(rsCOMUNI("DataPrognosi"), "yyyy-MM-dd"))
+                        itmX.SubItems.Add(Format(rsCertificati("DataPrognosi"), "yyyy-MM-dd"))
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("TipoVisita")) Then
-                        If rsCOMUNI("TipoVisita") = 1 Then
+                    If Not IsDBNull(rsCertificati("TipoVisita")) Then
+                        If rsCertificati("TipoVisita") = 1 Then
                             itmX.SubItems.Add("A")
-                        ElseIf rsCOMUNI("TipoVisita") = 0 Then
+                        ElseIf rsCertificati("TipoVisita") = 0 Then
                             itmX.SubItems.Add("D")
-                        ElseIf rsCOMUNI("TipoVisita") = 2 Then
+                        ElseIf rsCertificati("TipoVisita") = 2 Then
                             itmX.SubItems.Add("P")
                         Else
                             itmX.SubItems.Add("A")
@@ -287,33 +284,33 @@ Partial Public Class Form1
                         itmX.SubItems.Add("A")
                     End If
 
-                    If rsCOMUNI("Inizio") = True Then
+                    If rsCertificati("Inizio") = True Then
                         itmX.SubItems.Add("I")
-                    ElseIf rsCOMUNI("Continuazione") = True Then
+                    ElseIf rsCertificati("Continuazione") = True Then
                         itmX.SubItems.Add("C")
-                    ElseIf rsCOMUNI("Ricaduta") = True Then
+                    ElseIf rsCertificati("Ricaduta") = True Then
                         itmX.SubItems.Add("R")
                     Else
                         itmX.SubItems.Add("")
                     End If
 
-                    If IsDBNull(rsCOMUNI("ICD9CM")) Then
+                    If IsDBNull(rsCertificati("ICD9CM")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(rsCOMUNI("ICD9CM"))
+                        itmX.SubItems.Add(rsCertificati("ICD9CM"))
                     End If
 
-                    If IsDBNull(rsCOMUNI("PROGR")) Then
+                    If IsDBNull(rsCertificati("PROGR")) Then
                         itmX.SubItems.Add("")
                     Else
-                        itmX.SubItems.Add(rsCOMUNI("PROGR"))
+                        itmX.SubItems.Add(rsCertificati("PROGR"))
                     End If
 
                     itmX.SubItems.Add(IstanzaSQLName)
                     itmX.SubItems.Add(myReader("CODMED"))
 
-                    If Not IsDBNull(rsCOMUNI("RuoloMedico")) Then
-                        If rsCOMUNI("RuoloMedico") <= 0 Then
+                    If Not IsDBNull(rsCertificati("RuoloMedico")) Then
+                        If rsCertificati("RuoloMedico") <= 0 Then
                             itmX.SubItems.Add("S")
                         Else
                             itmX.SubItems.Add("P")
@@ -323,8 +320,8 @@ Partial Public Class Form1
                         itmX.SubItems.Add("S")
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("GiornataLavorata")) Then
-                        If rsCOMUNI("GiornataLavorata") = 1 Then
+                    If Not IsDBNull(rsCertificati("GiornataLavorata")) Then
+                        If rsCertificati("GiornataLavorata") = 1 Then
                             itmX.SubItems.Add("1")
                         Else
                             itmX.SubItems.Add("")
@@ -333,8 +330,8 @@ Partial Public Class Form1
                         itmX.SubItems.Add("")
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("Trauma")) Then
-                        If rsCOMUNI("Trauma") = 1 Then
+                    If Not IsDBNull(rsCertificati("Trauma")) Then
+                        If rsCertificati("Trauma") = 1 Then
                             itmX.SubItems.Add("1")
                         Else
                             itmX.SubItems.Add("")
@@ -343,14 +340,14 @@ Partial Public Class Form1
                         itmX.SubItems.Add("")
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("Agevolazione")) Then
-                        If rsCOMUNI("Agevolazione") = 0 Then
+                    If Not IsDBNull(rsCertificati("Agevolazione")) Then
+                        If rsCertificati("Agevolazione") = 0 Then
                             itmX.SubItems.Add("")
-                        ElseIf rsCOMUNI("Agevolazione") = 1 Then
+                        ElseIf rsCertificati("Agevolazione") = 1 Then
                             itmX.SubItems.Add("T")
-                        ElseIf rsCOMUNI("Agevolazione") = 2 Then
+                        ElseIf rsCertificati("Agevolazione") = 2 Then
                             itmX.SubItems.Add("C")
-                        ElseIf rsCOMUNI("Agevolazione") = 3 Then
+                        ElseIf rsCertificati("Agevolazione") = 3 Then
                             itmX.SubItems.Add("I")
                         Else
                             itmX.SubItems.Add("")
@@ -359,29 +356,29 @@ Partial Public Class Form1
                         itmX.SubItems.Add("")
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("DomicilioCodice")) Then
-                        If IsDBNull(rsCOMUNI("DomicilioIndirizzo")) Then
+                    If Not IsDBNull(rsCertificati("DomicilioCodice")) Then
+                        If IsDBNull(rsCertificati("DomicilioIndirizzo")) Then
                             itmX.SubItems.Add("")
                         Else
-                            itmX.SubItems.Add(Trim(rsCOMUNI("DomicilioIndirizzo")))
+                            itmX.SubItems.Add(Trim(rsCertificati("DomicilioIndirizzo")))
                         End If
 
-                        If IsDBNull(rsCOMUNI("DomicilioCAP")) Then
+                        If IsDBNull(rsCertificati("DomicilioCAP")) Then
                             itmX.SubItems.Add("")
                         Else
-                            itmX.SubItems.Add(rsCOMUNI("DomicilioCAP"))
+                            itmX.SubItems.Add(rsCertificati("DomicilioCAP"))
                         End If
 
-                        If IsDBNull(rsCOMUNI("DomicilioComune")) Then
+                        If IsDBNull(rsCertificati("DomicilioComune")) Then
                             itmX.SubItems.Add("")
                         Else
-                            itmX.SubItems.Add(PrendiCampo("DATIBASE.DBO.[Codice Fiscale]", "Codicec", "codiceIstat='" & rsCOMUNI("DomicilioComune") & "'", conn1))
+                            itmX.SubItems.Add(PrendiCampo("DATIBASE.DBO.[Codice Fiscale]", "Codicec", "codiceIstat='" & rsCertificati("DomicilioComune") & "'", conn1))
                         End If
 
-                        If IsDBNull(rsCOMUNI("DomicilioCognome")) Or IsDBNull(rsCOMUNI("DomicilioNome")) Then
+                        If IsDBNull(rsCertificati("DomicilioCognome")) Or IsDBNull(rsCertificati("DomicilioNome")) Then
                             itmX.SubItems.Add("")
                         Else
-                            itmX.SubItems.Add(Trim(rsCOMUNI("DomicilioCognome") & " " & rsCOMUNI("DomicilioNome")))
+                            itmX.SubItems.Add(Trim(rsCertificati("DomicilioCognome") & " " & rsCertificati("DomicilioNome")))
                         End If
                     Else
                         itmX.SubItems.Add("")
@@ -390,7 +387,7 @@ Partial Public Class Form1
                         itmX.SubItems.Add("")
                     End If
 
-                    If IsDBNull(rsCOMUNI("ProtocolloSAC")) OrElse Trim(rsCOMUNI("ProtocolloSAC")) = "" Then
+                    If IsDBNull(rsCertificati("ProtocolloSAC")) OrElse Trim(rsCertificati("ProtocolloSAC")) = "" Then
                         itmX.ForeColor = Color.Blue
                         itmX.SubItems.Item(1).ForeColor = Color.Blue
                         itmX.SubItems.Item(2).ForeColor = Color.Blue
@@ -401,7 +398,7 @@ Partial Public Class Form1
 
                     End If
 
-                    If Not IsDBNull(rsCOMUNI("ProtocolloSAC")) AndAlso Trim(rsCOMUNI("ProtocolloSAC")) <> "" AndAlso IsDBNull(rsCOMUNI("DataAccoglienza")) Then
+                    If Not IsDBNull(rsCertificati("ProtocolloSAC")) AndAlso Trim(rsCertificati("ProtocolloSAC")) <> "" AndAlso IsDBNull(rsCertificati("DataAccoglienza")) Then
                         itmX.ForeColor = Color.ForestGreen
                         itmX.SubItems.Item(1).ForeColor = Color.ForestGreen
                         itmX.SubItems.Item(2).ForeColor = Color.ForestGreen
@@ -412,7 +409,7 @@ Partial Public Class Form1
                     itmX.Checked = True
                 End While
 
-                rsCOMUNI.Close()
+                rsCertificati.Close()
                 conn.Close()
             End If
 
