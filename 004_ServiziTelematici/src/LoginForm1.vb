@@ -13,7 +13,7 @@ Public Class LoginForm1
         Return Replace(valore, "'", "''")
     End Function
     Private Sub ConnessioneSistemaTS()
-        Dim ConnectionString As New SqlClient.SqlConnection
+        Dim Connessione As New SqlClient.SqlConnection
         Dim pasw As String
         Dim i, j As Integer
 
@@ -24,18 +24,18 @@ Public Class LoginForm1
         Application.DoEvents()
 
         gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=YOUR_DB_PASSWORD; Data Source= " & gPercorso & ";Initial Catalog=datibase;Connection Timeout=300"
-        ConnectionString.ConnectionString = gConnessioneDB
-        ConnectionString.Open()
+        Connessione.ConnectionString = gConnessioneDB
+        Connessione.Open()
         Try
         gCodIdentificativo = UsernameTextBox.Text
         gPassword = PasswordTextBox.Text
         gNickName = txtNickname.Text
         gPincode = Trim(txtPincode.Text)
-        gAslNum = PrendiCampo("[Anagrafica Studio]", "ASL", "CodiceM = '" & TestoSql(gCodMed) & "'", ConnectionString)
-        gDsNum = PrendiCampo("[Anagrafica Studio]", "DISTRETTO", "CodiceM = '" & TestoSql(gCodMed) & "'", ConnectionString)
-        gCodReg = PrendiCampo("[Anagrafica Studio]", "REGIONE", "CodiceM = '" & TestoSql(gCodMed) & "'", ConnectionString)
+        gAslNum = PrendiCampo("[Anagrafica Studio]", "ASL", "CodiceM = '" & TestoSql(gCodMed) & "'", Connessione)
+        gDsNum = PrendiCampo("[Anagrafica Studio]", "DISTRETTO", "CodiceM = '" & TestoSql(gCodMed) & "'", Connessione)
+        gCodReg = PrendiCampo("[Anagrafica Studio]", "REGIONE", "CodiceM = '" & TestoSql(gCodMed) & "'", Connessione)
         Dim appoggio1
-        appoggio1 = Split(PrendiCampo("[Anagrafica Studio]", "Nominativo", "CodiceM = '" & TestoSql(gCodMed) & "'", ConnectionString), " ")
+        appoggio1 = Split(PrendiCampo("[Anagrafica Studio]", "Nominativo", "CodiceM = '" & TestoSql(gCodMed) & "'", Connessione), " ")
         gNomeMedico = ""
         If UBound(appoggio1) = 1 Then
             gCognomeMedico = appoggio1(0)
@@ -69,7 +69,7 @@ Public Class LoginForm1
                 gEvento = 1
                 If CollaudoTelbelia = False Then
                     pasw = Form1.elencoSintetico(Format(DateAdd(DateInterval.Day, 1, Now), "dd/MM/yyyy"), Nothing)
-                    If pasw <> "OK" And PrendiCampo("pwd", "Passwd", "livello='medico' AND CodMed = '" & TestoSql(gCodMed) & "'", ConnectionString) <> "" Then
+                    If pasw <> "OK" And PrendiCampo("pwd", "Passwd", "livello='medico' AND CodMed = '" & TestoSql(gCodMed) & "'", Connessione) <> "" Then
                         pasw = Form1.elencoSintetico(Format(DateAdd(DateInterval.Day, 1, Now), "dd/MM/yyyy"), Nothing)
                     End If
                 Else
@@ -211,7 +211,7 @@ Public Class LoginForm1
             End If
 
             pasw = Form1.elencoSintetico(Format(DateAdd(DateInterval.Day, 1, Now), "dd/MM/yyyy"), Nothing)
-            If pasw <> "OK" And PrendiCampo("pwd", "Passwd", "livello='medico' AND CodMed = '" & TestoSql(gCodMed) & "'", ConnectionString) <> "" Then
+            If pasw <> "OK" And PrendiCampo("pwd", "Passwd", "livello='medico' AND CodMed = '" & TestoSql(gCodMed) & "'", Connessione) <> "" Then
                 pasw = Form1.elencoSintetico(Format(DateAdd(DateInterval.Day, 1, Now), "dd/MM/yyyy"), Nothing)
             End If
 
@@ -352,7 +352,7 @@ Public Class LoginForm1
             Me.Visible = False
         End If
         Finally
-            ConnectionString.Close()
+            Connessione.Close()
         End Try
     End Sub
 
@@ -390,7 +390,7 @@ Public Class LoginForm1
         Dim gIDPCStudio As String = ""
         Dim gPercorsoDatiBase As String = ""
         Dim buffertemp As String = ""
-        Dim ConnectionString As New SqlClient.SqlConnection
+        Dim Connessione As New SqlClient.SqlConnection
         Dim Table
         Dim TotRecord As Integer
         Dim appoggio
@@ -423,13 +423,13 @@ Public Class LoginForm1
 
         gPercorso = Trim(gPercorso)
         gConnessioneDB = "Persist Security Info=True; User ID=sa;Password=YOUR_DB_PASSWORD; Data Source= " & gPercorso & "; Initial Catalog=datibase;Connection Timeout=300"
-        ConnectionString.ConnectionString = gConnessioneDB
-        ConnectionString.Open()
+        Connessione.ConnectionString = gConnessioneDB
+        Connessione.Open()
 
         '===================VERSION SPECIALE==============================
-        TotRecord = PrendiCampo("[Anagrafica studio]", "count(*)", "1=1", ConnectionString)
+        TotRecord = PrendiCampo("[Anagrafica studio]", "count(*)", "1=1", Connessione)
         If TotRecord = 1 Then
-            gCodMed = PrendiCampo("[Anagrafica studio]", "CodiceM", "1=1", ConnectionString)
+            gCodMed = PrendiCampo("[Anagrafica studio]", "CodiceM", "1=1", Connessione)
         Else
             If FileSystem.Dir(My.Application.Info.DirectoryPath & "\medico.ini", vbNormal) <> "" Then
                 Dim reader As StreamReader = File.OpenText(My.Application.Info.DirectoryPath & "\medico.ini")
@@ -464,8 +464,8 @@ Public Class LoginForm1
 
         If gCodMed <> "" Then
             If Mid(My.Application.CommandLineArgs(0), 1, 6) = "-EsciS" Then
-                If PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTSSostituto' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString) = "0" _
-                    Or PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTSSostituto' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString) = "" Then
+                If PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTSSostituto' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione) = "0" _
+                    Or PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTSSostituto' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione) = "" Then
 
                     If Mid(My.Application.CommandLineArgs(0), 8, 9) <> "Esenzioni" And Mid(My.Application.CommandLineArgs(0), 8, 10) <> "Anagrafica" Then
                         UsernameTextBox.Text = ""
@@ -541,10 +541,10 @@ Public Class LoginForm1
                             gEvento = 1
                         End If
                     Else
-                        UsernameTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'CodIdentificativo' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                        txtPincode.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Pincode' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                        PasswordTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTS' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                        txtNickname.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Nickname' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
+                        UsernameTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'CodIdentificativo' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                        txtPincode.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Pincode' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                        PasswordTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTS' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                        txtNickname.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Nickname' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
                     End If
                 Else
                     UsernameTextBox.Text = ""
@@ -553,11 +553,11 @@ Public Class LoginForm1
                     txtNickname.Text = ""
                 End If
             ElseIf Mid(My.Application.CommandLineArgs(0), 1, 6) = "-EsciA" Then
-                If PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTSSegretaria' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString) = "1" Then
-                    UsernameTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'CodIdentificativo' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                    txtPincode.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Pincode' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                    PasswordTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTS' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                    txtNickname.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Nickname' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
+                If PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTSSegretaria' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione) = "1" Then
+                    UsernameTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'CodIdentificativo' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                    txtPincode.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Pincode' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                    PasswordTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTS' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                    txtNickname.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Nickname' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
                     '================================================================
                 Else
                     UsernameTextBox.Text = ""
@@ -567,11 +567,11 @@ Public Class LoginForm1
 
                 End If
             Else
-                UsernameTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'CodIdentificativo' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                txtPincode.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Pincode' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                txtNickname.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Nickname' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
-                If PrendiCampo("pwd", "Passwd", "livello='medico' AND CodMed = '" & TestoSql(gCodMed) & "'", ConnectionString) <> "" Then
-                    PasswordTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTS' AND CODMED = '" & TestoSql(gCodMed) & "'", ConnectionString)
+                UsernameTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'CodIdentificativo' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                txtPincode.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Pincode' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                txtNickname.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'Nickname' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
+                If PrendiCampo("pwd", "Passwd", "livello='medico' AND CodMed = '" & TestoSql(gCodMed) & "'", Connessione) <> "" Then
+                    PasswordTextBox.Text = PrendiCampo("impostazioni", "Valore", "CHIAVE = 'PasswordSistemaTS' AND CODMED = '" & TestoSql(gCodMed) & "'", Connessione)
                 End If
             End If
             '==================================================================================
@@ -599,7 +599,7 @@ Public Class LoginForm1
             End If
             '===================================================================================
         End If
-        ConnectionString.Close()
+        Connessione.Close()
 
     End Sub
     Private Sub PasswordTextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles PasswordTextBox.TextChanged
