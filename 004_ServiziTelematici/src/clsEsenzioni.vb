@@ -21,8 +21,8 @@ Public Class clsEsenzioni
         Dim aggiungiLista As Boolean
         Dim contaElementi As Integer
         Dim assisteLista As clsEsenzione
-        Dim assistenomefile As String
-        Dim assistecodiceFiscale As String
+        Dim assisteChiave As String
+        Dim assisteCodiceEsenzione As String
         Dim righe As New Dictionary(Of String, Integer)
         Dim riga As Integer
 
@@ -91,8 +91,8 @@ Public Class clsEsenzioni
                     SW.WriteLine("C;Y1;X6;K""Data Fine""")
 
                     For i = 0 To contaElementi - 1
-                        assistenomefile = ""
-                        assistecodiceFiscale = ""
+                        assisteChiave = ""
+                        assisteCodiceEsenzione = ""
                         aggiungiLista = False
 
                         ' The first ten characters of the start date are compared as a date with
@@ -102,22 +102,22 @@ Public Class clsEsenzioni
 
 
                             If Len(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione)) = 3 Then
-                                assistenomefile = Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) + "-" + Trim(Lista_1.assistitiEsenti(i).codiceEsenzione)
-                                assistecodiceFiscale = Trim(Lista_1.assistitiEsenti(i).codiceEsenzione)
+                                assisteChiave = Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) + "-" + Trim(Lista_1.assistitiEsenti(i).codiceEsenzione)
+                                assisteCodiceEsenzione = Trim(Lista_1.assistitiEsenti(i).codiceEsenzione)
 
-                                If assistenomefile <> "" And assistecodiceFiscale <> "" Then
+                                If assisteChiave <> "" And assisteCodiceEsenzione <> "" Then
                                     ' The key is tax code plus "-" plus code, so each patient
                                     ' keeps at most one entry per exemption code: the one with the
                                     ' latest end date.
-                                    If Lista.Contains(assistenomefile) = False Then
+                                    If Lista.Contains(assisteChiave) = False Then
                                         aggiungiLista = True
                                     Else
-                                        assisteLista = Lista.Item(assistenomefile)
+                                        assisteLista = Lista.Item(assisteChiave)
                                         ' Ties go to the newer row: an equal end date also
                                         ' replaces the stored entry, so the last such row in the
                                         ' response wins.
                                         If CDate(assisteLista.DataFine) <= CDate(Lista_1.assistitiEsenti(i).dataA) Then
-                                            Lista.Remove(assistenomefile)
+                                            Lista.Remove(assisteChiave)
                                             aggiungiLista = True
                                         Else
                                             aggiungiLista = False
@@ -125,15 +125,15 @@ Public Class clsEsenzioni
                                     End If
                                 End If
                             ElseIf Len(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione)) = 6 And Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 1) <> "E" And Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 1) <> "R" And Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 1) <> "O" And Not IsNumeric(Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 1)) Then
-                                assistenomefile = Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) + "-" + Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 3)
-                                assistecodiceFiscale = Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 3)
-                                If assistenomefile <> "" And assistecodiceFiscale <> "" Then
-                                    If Lista.Contains(assistenomefile) = False Then
+                                assisteChiave = Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) + "-" + Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 3)
+                                assisteCodiceEsenzione = Mid(Trim(Lista_1.assistitiEsenti(i).codiceEsenzione), 1, 3)
+                                If assisteChiave <> "" And assisteCodiceEsenzione <> "" Then
+                                    If Lista.Contains(assisteChiave) = False Then
                                         aggiungiLista = True
                                     Else
-                                        assisteLista = Lista.Item(assistenomefile)
+                                        assisteLista = Lista.Item(assisteChiave)
                                         If CDate(assisteLista.DataFine) <= CDate(Lista_1.assistitiEsenti(i).dataA) Then
-                                            Lista.Remove(assistenomefile)
+                                            Lista.Remove(assisteChiave)
                                             aggiungiLista = True
                                         Else
                                             aggiungiLista = False
@@ -144,12 +144,12 @@ Public Class clsEsenzioni
 
 
                             If aggiungiLista Then
-                                If righe.ContainsKey(assistenomefile) Then
-                                    riga = righe(assistenomefile)
+                                If righe.ContainsKey(assisteChiave) Then
+                                    riga = righe(assisteChiave)
                                 Else
                                     contadata = contadata + 1
                                     riga = contadata + 1
-                                    righe.Add(assistenomefile, riga)
+                                    righe.Add(assisteChiave, riga)
                                 End If
 
                                 assisteSingleEsenzione = New clsEsenzione
@@ -157,7 +157,7 @@ Public Class clsEsenzioni
                                 assisteSingleEsenzione.Nome = Trim(Lista_1.assistitiEsenti(i).nome)
                                 assisteSingleEsenzione.Cognome = Trim(Lista_1.assistitiEsenti(i).cognome)
                                 assisteSingleEsenzione.CodiceFiscale = Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss)
-                                assisteSingleEsenzione.codiceEsenzione = assistecodiceFiscale
+                                assisteSingleEsenzione.codiceEsenzione = assisteCodiceEsenzione
                                 assisteSingleEsenzione.DataInizio = DateAdd(DateInterval.Day, 1, CDate(Trim(Lista_1.assistitiEsenti(i).dataDa.ToString.Substring(0, 10))))
                                 assisteSingleEsenzione.DataInizio = CDate(Trim(Lista_1.assistitiEsenti(i).dataDa.ToString.Substring(0, 10)))
 
@@ -167,7 +167,7 @@ Public Class clsEsenzioni
                                     assisteSingleEsenzione.DataFine = CDate(Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(0, 10)))
                                 End If
 
-                                Lista.Add(assisteSingleEsenzione, assistenomefile)
+                                Lista.Add(assisteSingleEsenzione, assisteChiave)
 
                                 ' The data row is riga: a new key gets contadata + 1, so the first
                                 ' kept exemption lands on row 2 under the header in row 1, and a
@@ -175,7 +175,7 @@ Public Class clsEsenzioni
                                 SW.WriteLine("C;Y" & riga & ";X1;K""" & Trim(Lista_1.assistitiEsenti(i).nome) & """")
                                 SW.WriteLine("C;Y" & riga & ";X2;K""" & Trim(Lista_1.assistitiEsenti(i).cognome) & """")
                                 SW.WriteLine("C;Y" & riga & ";X3;K""" & Trim(Lista_1.assistitiEsenti(i).codiceFiscaleAss) & """")
-                                SW.WriteLine("C;Y" & riga & ";X4;K""" & assistecodiceFiscale & """")
+                                SW.WriteLine("C;Y" & riga & ";X4;K""" & assisteCodiceEsenzione & """")
                                 SW.WriteLine("C;Y" & riga & ";X5;K""" & CDate(Trim(Lista_1.assistitiEsenti(i).dataDa.ToString.Substring(0, 10))) & """")
 
                                 If Trim(Lista_1.assistitiEsenti(i).dataA.ToString.Substring(6, 4)) = "9999" Then
