@@ -934,19 +934,19 @@ Module Dematerializzata
                     Dim CodiceDiagnosi2 As String
                     If IsDBNull(MyReader.Item("DIAGNOSI")) = False Then
                         ConnRicettaN.Open()
-                        Dim Diagonsi As String = PrendiCampo("datibase.dbo.DiagnosiICD9CM2007", "Codice", "Diagnosi='" & CheckApice(MyReader.Item("DIAGNOSI")) & "'", ConnRicettaN)
+                        Dim CodiceICD9 As String = PrendiCampo("datibase.dbo.DiagnosiICD9CM2007", "Codice", "Diagnosi='" & CheckApice(MyReader.Item("DIAGNOSI")) & "'", ConnRicettaN)
                         ConnRicettaN.Close()
-                        If Len(Diagonsi) > 2 Then
+                        If Len(CodiceICD9) > 2 Then
 
-                            For NumDiagnosi = 2 To Len(Diagonsi)
-                                If IsNumeric(Mid(Diagonsi, NumDiagnosi, 1)) Or Mid(Diagonsi, NumDiagnosi, 1) = "." Then
-                                    CodiceDiagnosi2 = Mid(Diagonsi, 1, NumDiagnosi)
+                            For NumDiagnosi = 2 To Len(CodiceICD9)
+                                If IsNumeric(Mid(CodiceICD9, NumDiagnosi, 1)) Or Mid(CodiceICD9, NumDiagnosi, 1) = "." Then
+                                    CodiceDiagnosi2 = Mid(CodiceICD9, 1, NumDiagnosi)
                                 Else
                                     Exit For
                                 End If
                             Next
                         End If
-                        If Diagonsi <> "" Then
+                        If CodiceICD9 <> "" Then
                             Richiesta.codDiagnosi = CodiceDiagnosi2
                         End If
 
