@@ -883,20 +883,20 @@ Public Class frmAnagrafica
         objAssistito = Nothing
         objAssistiti = Nothing
 
-        ' Switching back to Tutti rebuilds the list through btnTutti_CheckedChanged when another
-        ' mode was selected. If Tutti was already checked, the list is rebuilt directly.
-        If btnTutti.Checked Then
-            CaricaDati("Tutti")
-        Else
-            btnTutti.Checked = True
-        End If
-        lblAttendere.Text = ""
-        lblAttendere.Refresh()
+        RicaricaTutti()
         MsgBox("Operazione completata!", MsgBoxStyle.Information)
         Exit Sub
 
 ErroreEsegui:
         MsgBox("Errore durante l'esecuzione delle operazioni: " & Err.Description, MsgBoxStyle.Critical)
+        RicaricaTutti()
+
+    End Sub
+    ''' <summary>
+    ''' Switching back to Tutti rebuilds the list through btnTutti_CheckedChanged when another
+    ''' mode was selected. If Tutti was already checked, the list is rebuilt directly.
+    ''' </summary>
+    Private Sub RicaricaTutti()
         If btnTutti.Checked Then
             CaricaDati("Tutti")
         Else
@@ -904,7 +904,6 @@ ErroreEsegui:
         End If
         lblAttendere.Text = ""
         lblAttendere.Refresh()
-
     End Sub
     ''' <summary>
     ''' This returns the age in whole years as of today. The year difference is reduced by one when
