@@ -6,12 +6,15 @@ Imports Xunit
 <Collection("ServiziTelematici")>
 Public Class EsenzioniTests
     Const Esente As String = "VLTPLA70A41H501E"
+    ' The practice's code of this patient, which is not the tax code.
+    Const Codice As String = "VLT001"
 
     Public Sub New(ambiente As Ambiente)
         RegistriMef.Registro("sistemats-esenti.txt",
                              Esente & ";VIOLA;PAOLA;E01;01/01/2025;31/12/2099",
                              Esente & ";VIOLA;PAOLA;RFG050;01/03/2025;")
         RegistriMef.Paziente(Esente, "VIOLA", "PAOLA", "01012015")
+        RegistriMef.Sql(RegistriMef.CatalogoMedico, "DELETE FROM Ticket WHERE Codice = @p1; DELETE FROM [Anagrafica Pazienti] WHERE Codice = @p1; UPDATE [Anagrafica Pazienti] SET Codice = @p1 WHERE Codice = @p0", Esente, Codice)
         RegistriMef.Sql("datibase", "DELETE FROM TicketTab WHERE ID IN (9001, 9002) OR NuovoCod IN ('E01', 'RFG050'); " &
                         "INSERT INTO TicketTab (ID, NuovoCod, Ticket) VALUES (9001, 'E01', 'E01'), (9002, 'RFG050', 'SCLEROSI SISTEMICA')")
     End Sub
@@ -30,36 +33,16 @@ Public Class EsenzioniTests
             RegistriMef.SoloSpuntati(frm.lstEsenzioni, Esente)
             Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
 
-            Assert.Equal(#12/31/2099#, CDate(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Scadenza FROM Ticket WHERE Codice = @p0 AND CodEse = 'E01'", Esente)))
-        Finally
-            frm.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub EsenzioniReddito_Aggiornamento_LegaLEsenzioneAlCodiceDelPaziente()
-        ' The practice's code of this patient is not the tax code.
-        Const Codice As String = "VLT001"
-        RegistriMef.Sql(RegistriMef.CatalogoMedico, "DELETE FROM Ticket WHERE Codice = @p1; UPDATE [Anagrafica Pazienti] SET Codice = @p1 WHERE Codice = @p0", Esente, Codice)
-        Dim principale = Ambiente.Accedi()
-        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnEsenzioni))
-        Dim frm = Application.OpenForms.OfType(Of ServiziTelematici.frmesenzioni)().Single()
-        Try
-            Ambiente.ChiudendoMessaggi(Sub() frm.btnAggiornamento.Checked = True)
-            RegistriMef.SoloSpuntati(frm.lstEsenzioni, Esente)
-            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
-
             Assert.Equal(#12/31/2099#, CDate(RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Scadenza FROM Ticket WHERE Codice = @p0 AND CodEse = 'E01'", Codice)))
         Finally
             frm.Close()
-            RegistriMef.Sql(RegistriMef.CatalogoMedico, "DELETE FROM Ticket WHERE Codice IN (@p0, @p1); DELETE FROM [Anagrafica Pazienti] WHERE Codice = @p1", Esente, Codice)
         End Try
     End Sub
 
     <Fact>
     Public Sub EsenzioniPatologia_Aggiornamento_RegistraLEsenzioneNelTicket()
         ' The condition exemption is offered only to a patient who holds an income exemption.
-        RegistriMef.Sql(RegistriMef.CatalogoMedico, "INSERT INTO Ticket (Codice, Pr, Patologia, Scadenza, Numero, CodEse, Tipo, DataInizio) VALUES (@p0, 1, 'E01', '2099-12-31', 'E01', 'E01', 'A', '2025-01-01')", Esente)
+        RegistriMef.Sql(RegistriMef.CatalogoMedico, "INSERT INTO Ticket (Codice, Pr, Patologia, Scadenza, Numero, CodEse, Tipo, DataInizio) VALUES (@p0, 1, 'E01', '2099-12-31', 'E01', 'E01', 'A', '2025-01-01')", Codice)
         Dim principale = Ambiente.Accedi()
         Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnEsenzioniPatologia))
         Dim frm = Application.OpenForms.OfType(Of ServiziTelematici.frmEsenzioniPatologia)().Single()
@@ -71,29 +54,10 @@ Public Class EsenzioniTests
 
             Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
 
-            Assert.Equal("P", RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Tipo FROM Ticket WHERE Codice = @p0 AND CodEse = 'RFG050'", Esente))
-        Finally
-            frm.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub EsenzioniPatologia_Aggiornamento_LegaLEsenzioneAlCodiceDelPaziente()
-        Const Codice As String = "VLT001"
-        RegistriMef.Sql(RegistriMef.CatalogoMedico, "DELETE FROM Ticket WHERE Codice = @p1; UPDATE [Anagrafica Pazienti] SET Codice = @p1 WHERE Codice = @p0; " &
-                        "INSERT INTO Ticket (Codice, Pr, Patologia, Scadenza, Numero, CodEse, Tipo, DataInizio) VALUES (@p1, 1, 'E01', '2099-12-31', 'E01', 'E01', 'A', '2025-01-01')", Esente, Codice)
-        Dim principale = Ambiente.Accedi()
-        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnEsenzioniPatologia))
-        Dim frm = Application.OpenForms.OfType(Of ServiziTelematici.frmEsenzioniPatologia)().Single()
-        Try
-            RegistriMef.SoloSpuntati(frm.lstEsenzioniPatologia, Esente)
-            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(frm.btnEsegui))
-
             ' The income exemption of the patient is found, so the new one is marked R.
             Assert.Equal("P|R", RegistriMef.Sql(RegistriMef.CatalogoMedico, "SELECT Tipo + '|' + Reddito FROM Ticket WHERE Codice = @p0 AND CodEse = 'RFG050'", Codice))
         Finally
             frm.Close()
-            RegistriMef.Sql(RegistriMef.CatalogoMedico, "DELETE FROM Ticket WHERE Codice IN (@p0, @p1); DELETE FROM [Anagrafica Pazienti] WHERE Codice = @p1", Esente, Codice)
         End Try
     End Sub
 
