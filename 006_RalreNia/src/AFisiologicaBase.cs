@@ -49,7 +49,7 @@ public abstract class AFisiologicaBase
     }
 
     /// <summary>
-    /// Lists the rows whose Codice contains the argument. A null argument, empty text or "-1"
+    /// Lists the rows whose Codice equals the argument. A null argument, empty text or "-1"
     /// applies no filter and returns the whole table.
     /// </summary>
     protected List<dati_AFisiologica> base_getList(string codice)
@@ -61,9 +61,9 @@ public abstract class AFisiologicaBase
 
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            // The term is bound as a parameter but joined to the % signs inside SQL, so % and _ in
-            // the argument still act as LIKE wildcards. Example: "12" matches "A123" and "120".
-            c.CommandText += " AND [AFisiologica].Codice LIKE '%' + @codice + '%'";
+            // The term is bound as a parameter and Codice must equal it. Example: "12" matches neither
+            // "A123" nor "120".
+            c.CommandText += " AND [AFisiologica].Codice = @codice";
             c.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);
             c.Parameters["codice"].Value = codice;
         }

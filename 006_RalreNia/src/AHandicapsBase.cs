@@ -52,9 +52,8 @@ public abstract class AHandicapsBase
         // Null, empty or "-1" applies no filter and returns every row.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-			// Matches any Codice containing the value, so the list can hold rows of more than one
-			// patient.
-			cmd.CommandText += @" AND [AHandicaps].Codice LIKE '%' + @codice + '%'";
+			// Matches only the Codice equal to the value, so the list holds the rows of one patient.
+			cmd.CommandText += @" AND [AHandicaps].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
         }

@@ -53,7 +53,7 @@ public abstract class AVitaBase {
 	}
 	
 	/// <summary>
-	/// Lists rows whose Codice contains the given text. Null, empty or "-1" skips the filter and
+	/// Lists rows whose Codice equals the given text. Null, empty or "-1" skips the filter and
 	/// returns every row.
 	/// </summary>
 	protected List<dati_AVita> base_getList(string codice)
@@ -65,9 +65,9 @@ public abstract class AVitaBase {
         // "-1" counts as no selection, so it is never searched for as text.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-        	// The wildcards are joined inside SQL so the value stays a parameter. Any % or _ in it
-        	// still acts as a LIKE wildcard. For example, "12" matches both "0012A" and "120".
-        	cmd.CommandText += @" AND [AVita].Codice LIKE '%' + @codice + '%'";
+        	// The value stays a parameter and Codice must equal it. For example, "12" matches neither
+        	// "0012A" nor "120".
+        	cmd.CommandText += @" AND [AVita].Codice = @codice";
             cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);
         	cmd.Parameters["codice"].Value = codice;
         }

@@ -58,9 +58,8 @@ public abstract class AllergieFarmBase
         // Null, empty or "-1" lists every allergy of every patient.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-			// Substring match: a partial code returns rows of every patient whose Codice contains
-			// it.
-			cmd.CommandText += @" AND [AllergieFarm].Codice LIKE '%' + @codice + '%'";
+			// Exact match: only the rows of the patient with this Codice come back.
+			cmd.CommandText += @" AND [AllergieFarm].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
         }

@@ -53,9 +53,8 @@ public abstract class AnagraficaDiabeticiBase
         // Null, empty or "-1" returns every row of the table.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-			// Substring match on Codice, so rows of several patients can come back for a partial
-			// code.
-			cmd.CommandText += @" AND [AnagraficaDiabetici].Codice LIKE '%' + @codice + '%'";
+			// Exact match on Codice, so only the rows of this patient come back.
+			cmd.CommandText += @" AND [AnagraficaDiabetici].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
         }

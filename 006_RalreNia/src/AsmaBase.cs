@@ -40,11 +40,11 @@ public abstract class AsmaBase
     {
         SqlCommand cmd = new SqlCommand(@"select * from [Asma] 
 				WHERE 1=1 ");
-        // Null, empty or "-1" returns all readings. Otherwise Codice is a substring match, with
-        // the term cut to 16 characters.
+        // Null, empty or "-1" returns all readings. Otherwise Codice must equal the term, which is
+        // cut to 16 characters.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            cmd.CommandText += " AND [Asma].Codice LIKE '%' + @codice + '%'";
+            cmd.CommandText += " AND [Asma].Codice = @codice";
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
             cmd.Parameters["codice"].Value = codice;
         }

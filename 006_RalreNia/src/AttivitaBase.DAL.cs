@@ -58,9 +58,9 @@ public abstract class AttivitaBaseBase
 				WHERE 1=1 ");
 		if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// This is a substring match, not equality: a filter of "AB1" also returns rows for
-			// "XAB12". The value stays a parameter, and only the wildcards are joined in the SQL.
-			command.CommandText += " AND [AttivitaBase].Codice LIKE '%' + @codice + '%'";
+			// This is equality, not a substring match: a filter of "AB1" does not return rows for
+			// "XAB12". The value stays a parameter.
+			command.CommandText += " AND [AttivitaBase].Codice = @codice";
 			command.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			command.Parameters["codice"].Value = codice;
 		}

@@ -59,9 +59,8 @@ public abstract class AttivitaStrBase
 				WHERE 1=1 ");
 		if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// Wildcards on both sides match any code that contains the filter, so a partial code
-			// can return rows for several patients.
-			command.CommandText += " AND [AttivitaStr].Codice LIKE '%' + @codice + '%'";
+			// Only the code equal to the filter matches, so the rows of one patient come back.
+			command.CommandText += " AND [AttivitaStr].Codice = @codice";
 			command.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			command.Parameters["codice"].Value = codice;
 		}

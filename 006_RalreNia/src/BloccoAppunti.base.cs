@@ -65,9 +65,8 @@ public abstract class BloccoAppuntiBase
 			// A null, empty or "-1" codice means no filter, so every row in the table is returned.
 			if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 			{
-				// This is a substring match: codice "123" finds any Codice containing 123. A % or
-				// _ typed into codice also acts as a LIKE wildcard.
-				cmd.CommandText += " AND [BloccoAppunti].Codice LIKE '%' + @codice + '%'";
+				// This is an exact match: codice "123" finds only the Codice 123.
+				cmd.CommandText += " AND [BloccoAppunti].Codice = @codice";
 				// The value is sent as varchar(16), so longer input is cut to 16 characters before
 				// matching.
 				cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar,16);

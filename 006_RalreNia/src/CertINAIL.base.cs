@@ -73,9 +73,8 @@ public abstract class CertINAILBase
 			// are returned.
 			if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 			{
-				// Codice is matched as a substring, so "RSS" finds "XRSSY". A % or _ in the input
-				// acts as a LIKE wildcard.
-				cmd.CommandText += " AND [CertINAIL].Codice LIKE '%' + @codice + '%'";
+				// Codice must equal the input, so "RSS" does not find "XRSSY".
+				cmd.CommandText += " AND [CertINAIL].Codice = @codice";
 				cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar,16);
 				cmd.Parameters["codice"].Value = codice;
 			}

@@ -35,9 +35,9 @@ public abstract class CertINPSBase
         // A null, empty or "-1" code means no filter, so every certificate is returned.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            // This is a substring match, so "123" finds any code containing 123. The code stays a
-            // parameter, but % or _ inside it still act as LIKE wildcards.
-            cmd.CommandText += " AND [CertINPS].Codice LIKE '%' + @codice + '%'";
+            // This is an exact match, so "123" finds only the code 123. The code stays a
+            // parameter.
+            cmd.CommandText += " AND [CertINPS].Codice = @codice";
             // Size 16 is the same as the Codice parameter used on insert and update.
             cmd.Parameters.Add("codice", SqlDbType.VarChar,16); 
             cmd.Parameters["codice"].Value = codice;

@@ -66,10 +66,9 @@ public abstract class CertINPSCancellatiBase
 		// back.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// This is a substring match, so "12" also finds "A123". Any % or _ inside codice acts
-			// as a LIKE wildcard. The value travels as a parameter and is not spliced into the SQL
-			// text.
-			cmd.CommandText += " AND [CertINPSCancellati].Codice LIKE '%' + @codice + '%'";
+			// This is an exact match, so "12" does not find "A123". The value travels as a parameter
+			// and is not spliced into the SQL text.
+			cmd.CommandText += " AND [CertINPSCancellati].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -47,22 +47,21 @@ public abstract class CertINPSModCBase
 
 	/// <summary>
 	/// A null, "" or "-1" codice means no filter, so every row in the table is returned. Any other
-	/// value matches rows whose Codice contains it anywhere, so "12" also matches "3120". A % or _
-	/// inside codice acts as a LIKE wildcard.
+	/// value matches only rows whose Codice equals it, so "12" does not match "3120".
 	/// </summary>
 	protected List<dati_CertINPSModC> base_getList(string codice)
 	{
 		string sSQL = @"select * from [CertINPSModC] 
 				WHERE 1=1 ";
 		if (codice != null && !codice.ToString().Equals("") && !codice.ToString().Equals("-1")) {
-			sSQL += " AND [CertINPSModC].Codice LIKE '%' + @codice + '%'";
+			sSQL += " AND [CertINPSModC].Codice = @codice";
 		}
 		var cmm = new SqlCommand(sSQL);
 		// This test must stay the same as the one above. @codice appears in the SQL only under
 		// that test, and a command that uses @codice without the parameter fails.
 		if (codice != null && !codice.ToString().Equals("") && !codice.ToString().Equals("-1")) {
 			// A codice longer than 16 characters is cut to 16 by the parameter size before it
-			// reaches LIKE.
+			// reaches the comparison.
 			cmm.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmm.Parameters["codice"].Value = codice;
 		}

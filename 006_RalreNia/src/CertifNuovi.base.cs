@@ -64,9 +64,9 @@ public abstract class CertifNuoviBase
 			// including those with Cancellato set.
 			if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 			{
-				// Codice is matched as a substring, so "AB" matches "XABY". A % or _ in codice
-				// acts as a LIKE wildcard, and input beyond 16 characters is cut.
-				cmd.CommandText += " AND [CertifNuovi].Codice LIKE '%' + @codice + '%'";
+				// Codice must equal codice, so "AB" does not match "XABY", and input beyond 16
+				// characters is cut.
+				cmd.CommandText += " AND [CertifNuovi].Codice = @codice";
 				cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar,16);
 				cmd.Parameters["codice"].Value = codice;
 			}

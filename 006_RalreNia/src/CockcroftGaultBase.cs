@@ -40,11 +40,11 @@ public abstract class CockcroftGaultBase
 	{
 		string sSQL = @"select * from [CockcroftGault] 
 				WHERE 1=1 ";
-		// A null, "" or "-1" codice returns all rows; any other value does a Codice substring
+		// A null, "" or "-1" codice returns all rows; any other value does an exact Codice
 		// match. The test below must stay the same as this one, because @codice is in the SQL only
 		// under it.
 		if (codice != null && !codice.ToString().Equals("") && !codice.ToString().Equals("-1")) {
-			sSQL += " AND [CockcroftGault].Codice LIKE '%' + @codice + '%'";
+			sSQL += " AND [CockcroftGault].Codice = @codice";
 		}
 		var cmm = new SqlCommand(sSQL);
 		if (codice != null && !codice.ToString().Equals("") && !codice.ToString().Equals("-1")) {

@@ -42,8 +42,8 @@ public abstract class DepressioneBase
 	}
 
 	/// <summary>
-	/// A null, empty or "-1" codice lists every row. Otherwise codice is matched anywhere inside
-	/// the stored code, so "12" also returns "A12B".
+	/// A null, empty or "-1" codice lists every row. Otherwise codice must equal the stored code,
+	/// so "12" does not return "A12B".
 	/// </summary>
 	protected List<dati_Depressione> base_getList(string codice)
 	{
@@ -53,9 +53,8 @@ public abstract class DepressioneBase
 		
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            // The wildcards are added in SQL around the parameter, so the value never enters the
-            // command text. A % or _ inside codice still acts as a wildcard.
-            cmd.CommandText += " AND [Depressione].Codice LIKE '%' + @codice + '%'";
+            // The value is a parameter, so it never enters the command text.
+            cmd.CommandText += " AND [Depressione].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16).Value = codice;
         }
 

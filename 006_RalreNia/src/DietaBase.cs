@@ -42,7 +42,7 @@ public abstract class DietaBase
 
 	/// <summary>
 	/// Uses the same filter as the questionnaire list: null, empty or "-1" returns every diet, and
-	/// any other value matches part of the code.
+	/// any other value matches the whole code.
 	/// </summary>
 	protected List<dati_Dieta> base_getList(string codice)
 	{
@@ -51,7 +51,7 @@ public abstract class DietaBase
 		
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            cmd.CommandText += " AND [Dieta].Codice LIKE '%' + @codice + '%'";
+            cmd.CommandText += " AND [Dieta].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16).Value = codice;
         }
 

@@ -40,15 +40,15 @@ public abstract class FriedwaldBase
         return ret;
     }
     /// <summary>
-    /// A null, empty or "-1" codice means no filter and returns every row. Any other value matches
-    /// as a substring, so "12" also finds "A123". A % or _ inside it still acts as a LIKE wildcard.
+    /// A null, empty or "-1" codice means no filter and returns every row. Any other value must
+    /// equal Codice, so "12" does not find "A123".
     /// </summary>
     protected List<dati_Friedwald> base_getList(string codice)
     {
         // WHERE 1=1 lets the optional filter be appended with a plain AND.
         SqlCommand cmd = new SqlCommand(@"select * from [Friedwald] 
 				WHERE 1=1 ");
-		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") { cmd.CommandText += " AND [Friedwald].Codice LIKE '%' + " + "@codice" + " + '%'"; cmd.Parameters.Add("codice", SqlDbType.VarChar, 16); cmd.Parameters["codice"].Value = codice; }
+		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") { cmd.CommandText += " AND [Friedwald].Codice = " + "@codice"; cmd.Parameters.Add("codice", SqlDbType.VarChar, 16); cmd.Parameters["codice"].Value = codice; }
         DataTable dt = database.getDataTableFromCmd(ref cmd);
         List<dati_Friedwald> list = new List<dati_Friedwald>();
         foreach (DataRow dr in dt.Rows)

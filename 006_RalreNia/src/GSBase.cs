@@ -42,11 +42,11 @@ public abstract class GSBase
 	{
 		SqlCommand sqlCommand = new SqlCommand(@"select * from [GS] 
 				WHERE 1=1 ");
-		// Null, "" and "-1" all mean no filter and return every row. Any other value is matched as
-		// a substring, so "12" also finds "A123".
+		// Null, "" and "-1" all mean no filter and return every row. Any other value must equal
+		// Codice, so "12" does not find "A123".
 		if((codice != null) && (codice.ToString() != "") && (codice.ToString() != "-1"))
 		{
-			sqlCommand.CommandText += " AND [GS].Codice LIKE '%' + @codice + '%'";
+			sqlCommand.CommandText += " AND [GS].Codice = @codice";
 			sqlCommand.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			sqlCommand.Parameters["codice"].Value = codice;
 		}

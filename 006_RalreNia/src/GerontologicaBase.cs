@@ -46,14 +46,14 @@ public abstract class GerontologicaBase
     }
     /// <summary>
     /// Same filter rule as the Friedwald list. A null, empty or "-1" codice returns all forms.
-    /// Anything else is a substring match on Codice across all years.
+    /// Anything else is an exact match on Codice across all years.
     /// </summary>
     protected List<dati_Gerontologica> base_getList(string codice)
     {
         // WHERE 1=1 lets the optional filter be appended with a plain AND.
         SqlCommand cmd = new SqlCommand(@"select * from [Gerontologica] 
 				WHERE 1=1 ");
-		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") { cmd.CommandText += " AND [Gerontologica].Codice LIKE '%' + " + "@codice" + " + '%'"; cmd.Parameters.Add("codice", SqlDbType.VarChar, 16); cmd.Parameters["codice"].Value = codice; }
+		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") { cmd.CommandText += " AND [Gerontologica].Codice = " + "@codice"; cmd.Parameters.Add("codice", SqlDbType.VarChar, 16); cmd.Parameters["codice"].Value = codice; }
         DataTable dt = database.getDataTableFromCmd(ref cmd);
         List<dati_Gerontologica> list = new List<dati_Gerontologica>();
         foreach (DataRow dr in dt.Rows)

@@ -39,11 +39,11 @@ public abstract class ImmaginiScannerizzateBase
 	{
 		SqlCommand sqlCommand = new SqlCommand(@"select * from [ImmaginiScannerizzate] 
 				WHERE 1=1 ");
-		// Null, "" and "-1" skip the filter and list every document. Any other value matches
-		// Codice as a substring.
+		// Null, "" and "-1" skip the filter and list every document. Any other value must equal
+		// Codice.
 		if((codice != null) && (codice.ToString() != "") && (codice.ToString() != "-1"))
 		{
-			sqlCommand.CommandText += " AND [ImmaginiScannerizzate].Codice LIKE '%' + @codice + '%'";
+			sqlCommand.CommandText += " AND [ImmaginiScannerizzate].Codice = @codice";
 			sqlCommand.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			sqlCommand.Parameters["codice"].Value = codice;
 		}

@@ -59,9 +59,9 @@ public abstract class MSDeletePrivacyBase {
 		SqlCommand q = new SqlCommand(@"select * from [MSDeletePrivacy] 
 				WHERE 1=1 ");
 
-		// Null, "" and "-1" mean no filter. Otherwise Codice is matched as a substring.
+		// Null, "" and "-1" mean no filter. Otherwise Codice must equal codice.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") {
-			q.CommandText += " AND [MSDeletePrivacy].Codice LIKE '%' + @codice + '%'";
+			q.CommandText += " AND [MSDeletePrivacy].Codice = @codice";
 			q.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			q.Parameters["codice"].Value = codice;
 		}

@@ -58,10 +58,10 @@ public abstract class MammografiaBase {
 		SqlCommand q = new SqlCommand(@"select * from [Mammografia] 
 				WHERE 1=1 ");
 
-		// Null, "" and "-1" all mean no filter and return every row. The match is a substring, so
-		// "12" finds any code containing 12.
+		// Null, "" and "-1" all mean no filter and return every row. The match is exact, so
+		// "12" finds only the code 12.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") {
-			q.CommandText += " AND [Mammografia].Codice LIKE '%' + @codice + '%'";
+			q.CommandText += " AND [Mammografia].Codice = @codice";
 			q.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			q.Parameters["codice"].Value = codice;
 		}

@@ -52,9 +52,9 @@ public abstract class NonAmbulabiliBase {
 		SqlCommand q = new SqlCommand(@"select * from [NonAmbulabili] 
 				WHERE 1=1 ");
 
-		// Null, "" and "-1" mean no filter. Otherwise Codice is matched as a substring.
+		// Null, "" and "-1" mean no filter. Otherwise Codice must equal codice.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") {
-			q.CommandText += " AND [NonAmbulabili].Codice LIKE '%' + @codice + '%'";
+			q.CommandText += " AND [NonAmbulabili].Codice = @codice";
 			q.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			q.Parameters["codice"].Value = codice;
 		}

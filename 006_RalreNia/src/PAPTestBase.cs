@@ -60,8 +60,8 @@ public abstract class PAPTestBase
 			codice.ToString() != "" &&
 			codice.ToString() != "-1")
 		{
-			// Matches any codice containing the value, not only an exact match.
-			cmd.CommandText += " AND [PAPTest].Codice LIKE '%' + @codice + '%'";
+			// Matches only the codice equal to the value.
+			cmd.CommandText += " AND [PAPTest].Codice = @codice";
 
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;

@@ -54,9 +54,9 @@ public abstract class PedBilancioAnnualeBase
 		// A null, empty or "-1" codice applies no filter, so every row in the table is returned.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// This is a substring match: "123" also returns a row whose Codice is "A1234". The
-			// value stays a parameter, and only the wildcards are joined in SQL.
-			cmd.CommandText += " AND [PedBilancioAnnuale].Codice LIKE '%' + @codice + '%'";
+			// This is an exact match: "123" does not return a row whose Codice is "A1234". The
+			// value stays a parameter.
+			cmd.CommandText += " AND [PedBilancioAnnuale].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -49,10 +49,9 @@ using System.Data.SqlClient;
 			// returned.
 			if(codice != null && codice.ToString()!="" && codice.ToString()!="-1")
 			{
-				// The code is bound as a parameter, and the '%' on both sides makes it a substring
-				// match: "12" finds "A123" and "0012". Any % or _ in the code still acts as a
-				// wildcard.
-				cmd.CommandText+=" AND [PedBilancioAnnualeSpeciale].Codice LIKE '%' + @codice + '%'";
+				// The code is bound as a parameter and must equal Codice: "12" finds neither "A123"
+				// nor "0012".
+				cmd.CommandText+=" AND [PedBilancioAnnualeSpeciale].Codice = @codice";
 				// Size 16 matches Codice in the insert and update, and a longer search text is cut
 				// to 16 characters before it reaches the server.
 				cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);

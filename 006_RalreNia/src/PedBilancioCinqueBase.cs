@@ -46,10 +46,9 @@ public abstract class PedBilancioCinqueBase
         // A null, empty or "-1" code drops the filter and returns every record in the table.
         if (codice != null && (codice.ToString() != "" && codice.ToString() != "-1"))
         {           
-            // This is a substring match, so "12" also returns records coded "A123" and "1200". Any
-            // % or _ in the code acts as a LIKE wildcard, because the value is passed as a
-            // parameter but not escaped.
-            cmd.CommandText = cmd.CommandText + " AND [PedBilancioCinque].Codice LIKE '%' + @codice + '%'";
+            // This is an exact match, so "12" does not return records coded "A123" or "1200". The
+            // value is passed as a parameter.
+            cmd.CommandText = cmd.CommandText + " AND [PedBilancioCinque].Codice = @codice";
             // For VarChar the provider sends at most Size characters, so a search code longer than
             // 16 is cut before matching. This is the same size the Codice parameter has in
             // inserisci and modifica.

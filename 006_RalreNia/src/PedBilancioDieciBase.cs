@@ -44,7 +44,7 @@ public abstract class PedBilancioDieciBase
 		return item;
 	}
 	/// <summary>
-	/// Returns every record whose Codice contains the given text. A null, empty or "-1" codice
+	/// Returns every record whose Codice equals the given text. A null, empty or "-1" codice
 	/// returns the whole table, and no match returns an empty list rather than null.
 	/// </summary>
 	protected List<dati_PedBilancioDieci> base_getList(string codice) {
@@ -53,9 +53,9 @@ public abstract class PedBilancioDieciBase
 				WHERE 1=1 ");
 		if(!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
 		{
-			// The code is passed as a parameter, not spliced into the text. Any % or _ it contains
-			// still acts as a LIKE wildcard, so "12" also matches "A123".
-			cmdQuery.CommandText += " AND [PedBilancioDieci].Codice LIKE '%' + @codice + '%'";
+			// The code is passed as a parameter, not spliced into the text. It must equal Codice,
+			// so "12" does not match "A123".
+			cmdQuery.CommandText += " AND [PedBilancioDieci].Codice = @codice";
 			cmdQuery.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmdQuery.Parameters["codice"].Value = codice;
 		}

@@ -65,9 +65,8 @@ public abstract class PedBilancioDueBase
         // Null, empty or "-1" means no filter, so the whole table comes back rather than an empty
         // list.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") {
-            // This is a substring match, so "12" also finds "A123". The value sits inside the LIKE
-            // pattern, so any % or _ in codice acts as a wildcard.
-            cmd.CommandText += " AND [PedBilancioDue].Codice LIKE '%' + @codice + '%'";
+            // This is an exact match, so "12" does not find "A123".
+            cmd.CommandText += " AND [PedBilancioDue].Codice = @codice";
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
             cmd.Parameters["codice"].Value = codice;
         }

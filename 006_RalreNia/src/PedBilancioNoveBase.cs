@@ -52,7 +52,7 @@ public abstract class PedBilancioNoveBase
 
     /// <summary>
     /// Returns every row when codice is null, empty or "-1". Otherwise it returns rows whose Codice
-    /// contains codice anywhere, so "123" also matches "A1234". It never returns null: no match
+    /// equals codice, so "123" does not match "A1234". It never returns null: no match
     /// gives an empty list.
     /// </summary>
     protected List<dati_PedBilancioNove> base_getList(string codice)
@@ -64,9 +64,8 @@ public abstract class PedBilancioNoveBase
         if ((codice != null)&&(codice.ToString() != "")&&(codice.ToString()!="-1"))
         {
             // "WHERE 1=1" in the base query lets this clause be appended with AND whether or not
-            // it is present. The value is bound as a parameter and not pasted into the SQL, and
-            // the '%' wildcards are concatenated on the server.
-            cmd.CommandText += @" AND [PedBilancioNove].Codice LIKE '%' + @codice + '%'";
+            // it is present. The value is bound as a parameter and not pasted into the SQL.
+            cmd.CommandText += @" AND [PedBilancioNove].Codice = @codice";
             // Size 16 matches the Codice parameter used on insert and update. SqlClient sends at
             // most 16 characters of a longer search string.
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);

@@ -53,10 +53,8 @@ public abstract class PedBilancioOttoBase
                 // A null, empty or "-1" code means no filter, so every row is returned.
                 if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
                 {
-                    // The code is matched as a substring, so "123" also finds "A1234" and "1230".
-                    // Because the parameter is joined into the LIKE pattern, % and _ inside the
-                    // code still act as wildcards.
-                    cmd.CommandText += " AND [PedBilancioOtto].Codice LIKE '%' + @codice + '%'";
+                    // The code must equal Codice, so "123" finds neither "A1234" nor "1230".
+                    cmd.CommandText += " AND [PedBilancioOtto].Codice = @codice";
                     cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
                     cmd.Parameters["codice"].Value = codice;
                 }

@@ -36,16 +36,16 @@ public abstract class PedBilancioQuattroBase {
 		return obj;
 	}
 	/// <summary>
-	/// Lists records whose Codice contains the given text. Null, empty or "-1" skips the filter and
+	/// Lists records whose Codice equals the given text. Null, empty or "-1" skips the filter and
 	/// returns every row in the table.
 	/// </summary>
 	protected List<dati_PedBilancioQuattro> base_getList(string codice) {
 		SqlCommand cmd = new SqlCommand(@"select * from [PedBilancioQuattro] 
 				WHERE 1=1 ");
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") {
-			// The value is bound as a parameter and wrapped in wildcards on the server, so it
-			// matches anywhere in Codice: "12" matches both "0123" and "1234".
-			cmd.CommandText+= " AND [PedBilancioQuattro].Codice LIKE '%' + @codice + '%'";
+			// The value is bound as a parameter and must equal Codice: "12" matches neither "0123"
+			// nor "1234".
+			cmd.CommandText+= " AND [PedBilancioQuattro].Codice = @codice";
 			// SqlClient cuts string values longer than the declared Size, so only the first 16
 			// characters of the search text are sent.
 			cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);

@@ -65,9 +65,9 @@ public abstract class PedBilancioSeiBase
 				// returned.
 				if(codice != null && (codice.ToString() != "" && codice.ToString() != "-1") )
 				{
-					// The wildcards on both sides make this a substring match, not an exact one.
-					// For example, "12" also matches "A123" and "9120".
-					c.CommandText += " AND [PedBilancioSei].Codice LIKE '%' + @codice + '%'";
+					// This is an exact match, not a substring one.
+					// For example, "12" matches neither "A123" nor "9120".
+					c.CommandText += " AND [PedBilancioSei].Codice = @codice";
 					c.Parameters.Add("codice",  SqlDbType.VarChar, 16);
 					c.Parameters["codice"].Value = codice;
 				}

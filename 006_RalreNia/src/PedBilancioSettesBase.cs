@@ -111,7 +111,7 @@ public abstract class PedBilancioSetteBase
     /// <summary>
     /// Ottiene una lista dalla tabella PedBilancioSette
     /// </summary>
-    /// <param name="codice">codice da cercare (ricerca parziale)</param>
+    /// <param name="codice">codice da cercare (ricerca esatta)</param>
     /// <returns>la lista dei dati che soddisfano la query</returns>
     protected List<dati_PedBilancioSette> base_getList(string codice)
     {
@@ -123,9 +123,9 @@ public abstract class PedBilancioSetteBase
 		// null, "" and "-1" all mean no filter, and the list then holds every row of the table.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// The code is bound as a parameter and wrapped in % on the server. For example "12"
-			// matches "A12B". A % or _ in the search text still acts as a LIKE wildcard.
-			cmd.CommandText += " AND [PedBilancioSette].Codice LIKE '%' + @codice + '%'";
+			// The code is bound as a parameter and must equal Codice. For example "12" does not
+			// match "A12B".
+			cmd.CommandText += " AND [PedBilancioSette].Codice = @codice";
 			// The size matches the Codice parameter used on insert, so longer search text is cut
 			// to 16 characters before matching.
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);

@@ -51,7 +51,7 @@ public abstract class PedBilancioTreBase
         return item;
     }
     /// <summary>
-    /// Lists records whose Codice contains the given text. Null, empty or "-1" means no filter, and
+    /// Lists records whose Codice equals the given text. Null, empty or "-1" means no filter, and
     /// every row in the table is returned. When nothing matches, the result is an empty list, never
     /// null.
     /// </summary>
@@ -62,10 +62,9 @@ public abstract class PedBilancioTreBase
 
 		if (codice != null && codice.ToString() !="" && codice.ToString() != "-1")
 		{
-			// The wildcards are added in SQL around the parameter, so the search text stays a
-			// parameter. This is a substring match: "12" also returns codes such as "312" or
-			// "1250".
-			sqlComm.CommandText += " AND [PedBilancioTre].Codice LIKE '%' + @codice + '%'"; 
+			// The search text stays a parameter. This is an exact match: "12" does not return codes
+			// such as "312" or "1250".
+			sqlComm.CommandText += " AND [PedBilancioTre].Codice = @codice"; 
 			// The parameter is VarChar 16, so a longer search text is cut to 16 characters before
 			// it is sent.
 			sqlComm.Parameters.Add("codice", SqlDbType.VarChar, 16); 

@@ -51,7 +51,7 @@ protected dati_PedBilancioUndici base_getItem(Guid uid)
 }
 
 /// <summary>
-/// Lists the rows whose Codice contains the given text, or all rows when no usable text is given.
+/// Lists the rows whose Codice equals the given text, or all rows when no usable text is given.
 /// The result is never null, and it is empty when nothing matches.
 /// </summary>
 protected List<dati_PedBilancioUndici> base_getList(string codice)
@@ -63,9 +63,9 @@ protected List<dati_PedBilancioUndici> base_getList(string codice)
 	// The filter is skipped for null, "" and "-1". Any of these three values returns every row in
 	// the table.
 	if((codice != null) && (codice.ToString() != "") && (codice.ToString() != "-1")) {
-		// This is a substring match: a codice of "12" also returns rows whose Codice is "A123" or
-		// "912". The value stays a parameter and is joined to the wildcards inside SQL.
-		cmd.CommandText += " AND [PedBilancioUndici].Codice LIKE '%' + @codice + '%'";
+		// This is an exact match: a codice of "12" does not return rows whose Codice is "A123" or
+		// "912". The value stays a parameter.
+		cmd.CommandText += " AND [PedBilancioUndici].Codice = @codice";
 		cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 		cmd.Parameters["codice"].Value = codice;
 	}

@@ -47,7 +47,7 @@ public abstract class PedBilancioUnoBase
 	
 	/// <summary>
 	/// A codice of null, "" or "-1" means no filter, and every row is returned. Otherwise the match
-	/// is on a substring, so "12" matches both "A12" and "1203".
+	/// is exact, so "12" matches neither "A12" nor "1203".
 	/// </summary>
 	protected List<dati_PedBilancioUno> base_getList(string codice)
 	{
@@ -56,8 +56,8 @@ public abstract class PedBilancioUnoBase
 
 		if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// codice is bound as a parameter, but _ and % inside it still act as LIKE wildcards.
-			cmd.CommandText += " AND [PedBilancioUno].Codice LIKE '%' + @codice + '%'";
+			// codice is bound as a parameter and must equal Codice.
+			cmd.CommandText += " AND [PedBilancioUno].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

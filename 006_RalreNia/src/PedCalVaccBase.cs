@@ -48,7 +48,7 @@ public abstract class PedCalVaccBase
     }
 
     /// <summary>
-    /// Lists records, optionally narrowed by a substring of Codice. The result is never null; when
+    /// Lists records, optionally narrowed to one Codice. The result is never null; when
     /// nothing matches, an empty list is returned.
     /// </summary>
     protected List<dati_PedCalVacc> base_getList(string codice)
@@ -61,10 +61,9 @@ public abstract class PedCalVaccBase
         // the table.
         if ((codice != null) && (codice.ToString() != "") && (codice.ToString() != "-1"))
         {
-            // The '%' wildcards are joined in SQL around the parameter, so the search text stays a
-            // bound value and can match anywhere inside Codice. For example, "123" matches both
-            // "A123" and "1234". Any % or _ in the search text is also read by LIKE as a wildcard.
-            cmd.CommandText += " AND [PedCalVacc].Codice LIKE '%' + @codice + '%'";
+            // The search text stays a bound value and must equal Codice. For example, "123" matches
+            // neither "A123" nor "1234".
+            cmd.CommandText += " AND [PedCalVacc].Codice = @codice";
             // With Size 16, a longer search text is cut to its first 16 characters before it
             // reaches the server.
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);

@@ -48,11 +48,10 @@ using System.Data.SqlClient;
                 @"select * from [PedCurveGrafici] 
 				WHERE 1=1 ");
             // A null, empty or "-1" codice adds no filter, so every row is returned. Any other
-            // value is matched as a substring, so "12" also finds "A123", and any % or _ it
-            // contains acts as a LIKE wildcard.
+            // value must equal Codice, so "12" does not find "A123".
             if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
             {
-                cmd.CommandText += " AND [PedCurveGrafici].Codice LIKE '%' + @codice + '%'";
+                cmd.CommandText += " AND [PedCurveGrafici].Codice = @codice";
                 // The parameter is VarChar 16, so a longer codice is cut to 16 characters before
                 // the match.
                 cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);

@@ -46,10 +46,10 @@ public abstract class PedDieteNuoviBase
 		// Null, "" and "-1" all mean no filter, so every row in the table is returned.
 		if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
 		{
-			// This is a substring match, so codice "12" also returns rows whose Codice is "312" or
+			// This is an exact match, so codice "12" does not return rows whose Codice is "312" or
 			// "1205". The parameter is sized 16, so a longer search value is cut to 16 characters
 			// when sent.
-			cmd.CommandText += " AND [PedDieteNuovi].Codice LIKE '%' + @codice + '%'";
+			cmd.CommandText += " AND [PedDieteNuovi].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

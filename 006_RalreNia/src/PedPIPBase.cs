@@ -42,11 +42,11 @@ public abstract class PedPIPBase
 	{
 		SqlCommand cmd = new SqlCommand(@"select * from [PedPIP] 
 				WHERE 1=1 ");
-		// Null, "" and "-1" mean no filter and return the whole table. Any other value is matched
-		// as a substring of Codice.
+		// Null, "" and "-1" mean no filter and return the whole table. Any other value must equal
+		// Codice.
 		if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
 		{
-			cmd.CommandText += " AND [PedPIP].Codice LIKE '%' + @codice + '%'";
+			cmd.CommandText += " AND [PedPIP].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -44,9 +44,9 @@ public abstract class PedPuberaleBase
 		// Null, "" and "-1" skip the filter and list the whole table.
 		if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
 		{
-			// This is a substring match on Codice, so a short code also lists rows whose longer
+			// This is an exact match on Codice, so a short code does not list rows whose longer
 			// codes contain it.
-			cmd.CommandText += " AND [PedPuberale].Codice LIKE '%' + @codice + '%'";
+			cmd.CommandText += " AND [PedPuberale].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -51,7 +51,7 @@ public abstract class PedSchedaNeonatologicaBase
 	}
 
 	/// <summary>
-	/// Lists records whose Codice contains the given text. A null, empty or "-1" argument applies
+	/// Lists records whose Codice equals the given text. A null, empty or "-1" argument applies
 	/// no filter and returns every row in the table.
 	/// </summary>
 	protected List<dati_PedSchedaNeonatologica> base_getList(string codice)
@@ -61,9 +61,9 @@ public abstract class PedSchedaNeonatologicaBase
 			+ "\t\t\t\tWHERE 1=1 ");
 				if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
 				{
-					// This is a substring match, not equality. For example, "123" matches both
-					// "A1234" and "1230".
-					cmd.CommandText += " AND [PedSchedaNeonatologica].Codice LIKE '%' + @codice + '%'";
+					// This is equality, not a substring match. For example, "123" matches neither
+					// "A1234" nor "1230".
+					cmd.CommandText += " AND [PedSchedaNeonatologica].Codice = @codice";
 					// VarChar input is cut to the parameter size, so only the first 16 characters
 					// of the search text take part in the match.
 					cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);

@@ -55,9 +55,9 @@ public abstract class PedVaccinazioniBase
 	    // Null, empty and "-1" all mean no filter, so the whole table is returned.
 	    if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 	    {
-	        // This is a substring match, so a codice of "12" also returns rows whose Codice is
+	        // This is an exact match, so a codice of "12" does not return rows whose Codice is
 	        // "312" or "1200".
-	        cmd.CommandText += " AND [PedVaccinazioni].Codice LIKE '%' + @codice + '%'";
+	        cmd.CommandText += " AND [PedVaccinazioni].Codice = @codice";
 	        cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 	        cmd.Parameters["codice"].Value = codice;
 	    }

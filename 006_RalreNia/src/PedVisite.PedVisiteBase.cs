@@ -50,9 +50,9 @@ public abstract class PedVisiteBase
 	    // Null, empty or "-1" returns every visit in the table.
 	    if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 	    {
-	        // This is a substring match on Codice, so "12" also picks up visits for "312". With no
+	        // This is an exact match on Codice, so "12" does not pick up visits for "312". With no
 	        // ORDER BY, rows come back in whatever order the server returns them.
-	        cmd.CommandText += " AND [PedVisite].Codice LIKE '%' + @codice + '%'";
+	        cmd.CommandText += " AND [PedVisite].Codice = @codice";
 	        cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 	        cmd.Parameters["codice"].Value = codice;
 	    }

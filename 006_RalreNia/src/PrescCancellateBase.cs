@@ -67,9 +67,8 @@ public abstract class PrescCancellateBase
         // ToString calls return the same string, since codice is already a string.
         if (codice != null && codice.ToString() != ""  && codice.ToString() != "-1")
         {
-            // Substring match on Codice: "12" matches "A123" and "1200". Any % or _ inside codice
-            // is read by LIKE as a wildcard, not as a literal character.
-            x.CommandText += " AND [PrescCancellate].Codice LIKE '%' + @codice + '%'";
+            // Exact match on Codice: "12" matches neither "A123" nor "1200".
+            x.CommandText += " AND [PrescCancellate].Codice = @codice";
             // The parameter is declared with size 16, matching the size used for Codice on insert
             // and update.
             x.Parameters.Add("codice",System.Data.SqlDbType.VarChar, 16);

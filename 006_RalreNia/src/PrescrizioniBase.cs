@@ -51,7 +51,7 @@ public abstract class PrescrizioniBase
 	}
 
 	/// <summary>
-	/// Lists prescriptions whose Codice contains codice. A null, empty or "-1" value means no
+	/// Lists prescriptions whose Codice equals codice. A null, empty or "-1" value means no
 	/// filter, so every row comes back. The method never returns null; when nothing matches, the
 	/// list is empty.
 	/// </summary>
@@ -65,9 +65,8 @@ public abstract class PrescrizioniBase
 
 
 		if ((codice != null) && (codice.ToString() != "") && (codice.ToString() != "-1")) {
-			// This is a substring match, so searching "12" also finds a code such as "A123". Any %
-			// or _ inside codice still acts as a LIKE wildcard.
-			cmd.CommandText += " AND [Prescrizioni].Codice LIKE '%' + @codice + '%'";
+			// This is an exact match, so searching "12" does not find a code such as "A123".
+			cmd.CommandText += " AND [Prescrizioni].Codice = @codice";
 			// Size 16 matches the Codice parameter used on save. Because this is VarChar, a longer
 			// search text is cut to 16 characters before it is sent.
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);

@@ -63,9 +63,9 @@ namespace RalreNia
 				WHERE 1=1 ");
 			if (!(codice == null || codice.ToString() == "" || codice.ToString()=="-1"))
 			{
-                // This is a substring match, not equality: codice "12" also returns rows whose
+                // This is equality, not a substring match: codice "12" does not return rows whose
                 // code is "A123" or "9120".
-                cmd.CommandText = cmd.CommandText + " AND [Pressione].Codice LIKE '%' + @codice + '%'";
+                cmd.CommandText = cmd.CommandText + " AND [Pressione].Codice = @codice";
 				cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);
 				cmd.Parameters["codice"].Value = codice;
 			}

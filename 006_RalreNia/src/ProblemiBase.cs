@@ -54,8 +54,8 @@ namespace RalreNia
 		}
 
 		/// <summary>
-		/// Null, empty or "-1" returns every row. Any other text is matched as a substring of the
-		/// ID column, not of IDPat, so "7" returns every row whose ID contains a 7.
+		/// Null, empty or "-1" returns every row. Any other text must equal the ID column, not
+		/// IDPat, so "7" returns only the rows whose ID is 7.
 		/// </summary>
 		protected List<dati_Problemi> base_getList(string codice)
 		{
@@ -63,7 +63,7 @@ namespace RalreNia
 				WHERE 1=1 ");
 			if (!(codice == null || codice.ToString() == "" || codice.ToString()=="-1"))
 			{
-                cmd.CommandText = cmd.CommandText + " AND ID LIKE '%' + @codice + '%'";
+                cmd.CommandText = cmd.CommandText + " AND ID = @codice";
 				cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);
 				cmd.Parameters["codice"].Value = codice;
 			}

@@ -81,9 +81,8 @@ public abstract class RegistroASLBase
         // null, "" and "-1" all skip the filter and return the whole register.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1") 
         {
-            // This matches Codice as a substring: "12" also finds "A12B". Any % or _ inside codice
-            // acts as a LIKE pattern, not as a literal.
-            comando.CommandText += " AND [RegistroASL].Codice LIKE '%' + @codice + '%'";
+            // This matches Codice exactly: "12" does not find "A12B".
+            comando.CommandText += " AND [RegistroASL].Codice = @codice";
             comando.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);
             comando.Parameters["codice"].Value = codice; 
         }

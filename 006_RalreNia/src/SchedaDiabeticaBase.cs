@@ -53,7 +53,7 @@ public abstract class SchedaDiabeticaBase
 
 
 	/// <summary>
-	/// Lists records whose Codice contains the given text. A null, empty or "-1" argument applies
+	/// Lists records whose Codice equals the given text. A null, empty or "-1" argument applies
 	/// no filter and returns every record in the table.
 	/// </summary>
 	protected List<dati_SchedaDiabetica> base_getList(string codice)
@@ -66,10 +66,8 @@ public abstract class SchedaDiabeticaBase
 
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// The value stays a parameter and the wildcards are joined in SQL, giving a substring
-			// match: "12" finds both "12" and "A120". Any % or _ inside codice also acts as a LIKE
-			// wildcard.
-			cmd.CommandText += " AND [SchedaDiabetica].Codice LIKE '%' + @codice + '%'";
+			// The value stays a parameter and must equal Codice: "12" finds "12" but not "A120".
+			cmd.CommandText += " AND [SchedaDiabetica].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -17,8 +17,8 @@ public abstract class SchedaDiabeticaNA5Base
     /// <returns>True o False in base all'esito dell'operazione</returns>
     protected bool base_elimina(String revanno, String codice)
     {
-        // Both key values must match exactly. Unlike base_getList, there is no partial match here,
-        // so at most the one form for that year and code is removed.
+        // Both key values must match exactly, so at most the one form for that year and code is
+        // removed.
         var cmd = new System.Data.SqlClient.SqlCommand(@"delete from [SchedaDiabeticaNA5] 
 				WHERE [RevAnno] = @RevAnno AND [Codice] = @Codice");
 		
@@ -79,12 +79,11 @@ public abstract class SchedaDiabeticaNA5Base
 				WHERE 1=1 ");
 		
 		// Null, an empty string and "-1" all mean no filter, so the list returns every form in the
-		// table. Any other value is a substring match: "12" finds codes "A12B" and "120".
+		// table. Any other value is an exact match: "12" finds neither "A12B" nor "120".
 		if( (codice != null) && (codice.ToString()!="") && (codice.ToString()!="-1")){
 
-			// The search text is placed inside a LIKE pattern, so a % or _ typed by the user acts
-			// as a wildcard rather than a literal character.
-			cmd.CommandText += @" AND [SchedaDiabeticaNA5].Codice LIKE '%' + @codice + '%'";
+			// The search text is a parameter compared with Codice as it is.
+			cmd.CommandText += @" AND [SchedaDiabeticaNA5].Codice = @codice";
 		
 			// Size 16 matches the Codice parameter of the keyed queries. A longer search text is
 			// cut to 16 characters before it reaches the server.

@@ -47,9 +47,8 @@ public abstract class SchedaDiabeticaOLDBase
 		// optional condition start with AND either way.
 		if (codice != null && codice != "" && codice != "-1")
 		{
-			// This is a substring match, so "12" also returns codes such as "A12B". The value goes
-			// through LIKE, so any % or _ it contains acts as a wildcard.
-			cmd.CommandText += " AND [SchedaDiabeticaOLD].Codice LIKE '%' + @codice + '%'";
+			// This is an exact match, so "12" does not return codes such as "A12B".
+			cmd.CommandText += " AND [SchedaDiabeticaOLD].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -62,9 +62,8 @@ public abstract class SchedaTumoriBase
 		// A null, empty or "-1" code means no filter, so the whole table is returned.
 		if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// This is a substring match: "12" matches both "A123" and "0912". Any % or _ inside
-			// codice also acts as a LIKE wildcard.
-			cmd.CommandText += " AND [SchedaTumori].Codice LIKE '%' + @codice + '%'";
+			// This is an exact match: "12" matches neither "A123" nor "0912".
+			cmd.CommandText += " AND [SchedaTumori].Codice = @codice";
 			cmd.Parameters.Add("codice", System.Data.SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -62,10 +62,9 @@ public abstract class TabDRGBase
 		
 		if((codice != null) && !(codice.ToString() == "") && !(codice.ToString() == "-1"))
 		 {			
-			// Wildcards on both sides make this a substring match, so "12" also finds "A12B". Only
-			// the wildcards are concatenated into the SQL; the value itself goes in as a
+			// This is an exact match, so "12" does not find "A12B". The value goes in as a
 			// parameter.
-			cmd.CommandText += " AND [TabDRG].Codice LIKE '%' + @codice + '%'";			
+			cmd.CommandText += " AND [TabDRG].Codice = @codice";			
 			cmd.Parameters.Add("codice",SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;			
 		}		

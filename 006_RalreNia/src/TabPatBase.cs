@@ -57,9 +57,9 @@ public abstract class TabPatBase
 		
 		if((codice != null) && !(codice.ToString() == "") && !(codice.ToString() == "-1"))
 		 {			
-			// This is a substring match, not equality, so a short code can pull in other patients'
+			// This is equality, not a substring match, so a short code cannot pull in other patients'
 			// rows.
-			cmd.CommandText += " AND [TabPat].Codice LIKE '%' + @codice + '%'";			
+			cmd.CommandText += " AND [TabPat].Codice = @codice";			
 			cmd.Parameters.Add("codice",SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;			
 		}		

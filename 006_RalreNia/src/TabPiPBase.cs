@@ -58,9 +58,9 @@ public abstract class TabPiPBase
 		
 		if((codice != null) && !(codice.ToString() == "") && !(codice.ToString() == "-1"))
 		 {			
-			// The wildcards are concatenated in SQL while the value stays a parameter, so "12"
-			// matches any code containing "12".
-			cmd.CommandText += " AND [TabPiP].Codice LIKE '%' + @codice + '%'";			
+			// The value stays a parameter and must equal Codice, so "12" matches only the code
+			// "12".
+			cmd.CommandText += " AND [TabPiP].Codice = @codice";			
 			cmd.Parameters.Add("codice",SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;			
 		}		

@@ -65,10 +65,10 @@ public abstract class TicketBase
 				WHERE 1=1 ");
         
         // A null, empty or "-1" code applies no filter and returns every row. Any other value
-        // matches codes that contain it anywhere, so "12" also finds "A123".
+        // matches only the code equal to it, so "12" does not find "A123".
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            cmd.CommandText += " AND [Ticket].Codice LIKE '%' + @codice + '%'";
+            cmd.CommandText += " AND [Ticket].Codice = @codice";
 
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 

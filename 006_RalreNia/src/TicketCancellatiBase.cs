@@ -53,10 +53,10 @@ public abstract class TicketCancellatiBase
 				WHERE 1=1 ");
         
         // Follows the same filter rules as Ticket: null, empty or "-1" lists every row, and any
-        // other value is matched as a substring of Codice.
+        // other value must equal Codice.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            cmd.CommandText += " AND [TicketCancellati].Codice LIKE '%' + @codice + '%'";
+            cmd.CommandText += " AND [TicketCancellati].Codice = @codice";
 
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 

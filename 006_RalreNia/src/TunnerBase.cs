@@ -48,10 +48,10 @@ public abstract class TunnerBase
 				WHERE 1=1 ");
         
         // Follows the same filter rules as the other tables: null, empty or "-1" returns every
-        // row, and any other value is matched as a substring of Codice.
+        // row, and any other value must equal Codice.
         if (codice != null && codice.ToString() != "" && codice.ToString() != "-1")
         {
-            cmd.CommandText += " AND [Tunner].Codice LIKE '%' + @codice + '%'";
+            cmd.CommandText += " AND [Tunner].Codice = @codice";
 
             cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 

@@ -58,7 +58,7 @@ public abstract class VGeneraleBase
         // Null, "" or "-1" lists every note in the table.
         if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
         {
-            comm.CommandText += " AND [VGenerale].Codice LIKE '%' + @codice + '%'";
+            comm.CommandText += " AND [VGenerale].Codice = @codice";
             comm.Parameters.Add("codice", SqlDbType.VarChar, 16);
             comm.Parameters["codice"].Value = codice;
         }

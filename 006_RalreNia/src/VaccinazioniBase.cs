@@ -62,9 +62,9 @@ public abstract class VaccinazioniBase
 				WHERE 1=1 ");
         if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
         {
-            // This is a substring match, so "12" also returns rows whose Codice is "A123". The
+            // This is an exact match, so "12" does not return rows whose Codice is "A123". The
             // value goes in as a parameter and is never spliced into the SQL text.
-            comm.CommandText += " AND [Vaccinazioni].Codice LIKE '%' + @codice + '%'";
+            comm.CommandText += " AND [Vaccinazioni].Codice = @codice";
             comm.Parameters.Add("codice", SqlDbType.VarChar, 16);
             comm.Parameters["codice"].Value = codice;
         }

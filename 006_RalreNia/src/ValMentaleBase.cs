@@ -62,8 +62,8 @@ public abstract class ValMentaleBase
 				WHERE 1=1 ");
         if (!(codice == null || codice.ToString() == "" || codice.ToString() == "-1"))
         {
-            // Partial match on Codice through LIKE, with the value passed as a parameter.
-            comm.CommandText += " AND [ValMentale].Codice LIKE '%' + @codice + '%'";
+            // Exact match on Codice, with the value passed as a parameter.
+            comm.CommandText += " AND [ValMentale].Codice = @codice";
             comm.Parameters.Add("codice", SqlDbType.VarChar, 16);
             comm.Parameters["codice"].Value = codice;
         }

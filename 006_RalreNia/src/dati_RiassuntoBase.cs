@@ -66,9 +66,8 @@ public abstract class RiassuntoBase
 		// stem lets this optional condition be appended with a plain AND.
 		if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			// The wildcards on both sides make this a substring match: "12" also finds codes such
-			// as "A12B".
-			cmd.CommandText += " AND [Riassunto].Codice LIKE '%' + @codice + '%'";
+			// This is an exact match: "12" does not find codes such as "A12B".
+			cmd.CommandText += " AND [Riassunto].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

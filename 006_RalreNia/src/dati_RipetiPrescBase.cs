@@ -58,10 +58,10 @@ public abstract class RipetiPrescBase
 				WHERE 1=1 ");
 
 		// Uses the same filter rule as the other lists: null, "" or "-1" returns all rows, and
-		// anything else is a substring match on Codice.
+		// anything else is an exact match on Codice.
 		if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			cmd.CommandText += " AND [RipetiPresc].Codice LIKE '%' + @codice + '%'";
+			cmd.CommandText += " AND [RipetiPresc].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

@@ -57,11 +57,11 @@ public abstract class RischioCardioBase
 		SqlCommand cmd = new SqlCommand(@"select * from [RischioCardio] 
 				WHERE 1=1 ");
 
-		// A null, "" or "-1" code returns every row. Any other value is a substring match on
+		// A null, "" or "-1" code returns every row. Any other value is an exact match on
 		// Codice.
 		if(codice != null && codice.ToString() != "" && codice.ToString() != "-1")
 		{
-			cmd.CommandText += " AND [RischioCardio].Codice LIKE '%' + @codice + '%'";
+			cmd.CommandText += " AND [RischioCardio].Codice = @codice";
 			cmd.Parameters.Add("codice", SqlDbType.VarChar, 16);
 			cmd.Parameters["codice"].Value = codice;
 		}

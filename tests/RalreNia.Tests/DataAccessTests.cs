@@ -88,6 +88,21 @@ namespace RalreNia.Tests
             }
         }
 
+        [Fact]
+        public void PatientRecords_ListOnlyThatPatient()
+        {
+            // Two patients whose practice codes are 1234 and 12345: each list holds one patient's rows.
+            Guid bilancio = Guid.NewGuid();
+            db.Exec("DB" + db.CodiceMedico, "INSERT INTO PedBilancioSei (UID, Codice) VALUES (@p0, '1234')", bilancio);
+            db.Exec("DB" + db.CodiceMedico, "INSERT INTO PedBilancioSei (UID, Codice) VALUES (@p0, '12345')", Guid.NewGuid());
+            Assert.Equal(new[] { bilancio }, new PedBilancioSei().getList("1234").Select(b => b.uid).ToArray());
+
+            AllergieFarm allergie = new AllergieFarm();
+            Assert.True(allergie.Salva(new dati_AllergieFarm { codice = "1234", codicefarmaco = "012345678", avvertenze = "ORTICARIA" }));
+            Assert.True(allergie.Salva(new dati_AllergieFarm { codice = "12345", codicefarmaco = "087654321", avvertenze = "ASMA" }));
+            Assert.Equal(new[] { "012345678" }, allergie.getList("1234").Select(a => a.codicefarmaco).ToArray());
+        }
+
         static dati_Prescrizioni NewPrescrizione(string cf, int pr, string tipo, string codice, DateTime data)
         {
             return new dati_Prescrizioni
