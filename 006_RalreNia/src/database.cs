@@ -253,6 +253,7 @@ using System.Data;
             cmd.Parameters.Add("Chiave", SqlDbType.VarChar, 255);
             cmd.Parameters["Chiave"].Value = chiave;
             cmd.Parameters.Add("user_update", SqlDbType.VarChar, 6);
+            cmd.Parameters["user_update"].Value = Global.CodiceMedicoLogin;
             Execute(ref cmd);
 
         }
