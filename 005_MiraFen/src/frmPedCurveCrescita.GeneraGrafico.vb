@@ -999,9 +999,9 @@ Partial Public Class frmPedCurveCrescita
                 ' datediff(month, …) counts month boundaries crossed, not completed months: born
                 ' 31 January, a visit on 1 February is age 1. Rows are ordered by date so the
                 ' spline joins visits in chronological order.
-                StadStringa = "SELECT Peso," &
+                StadStringa = "SELECT bmi," &
                     "datediff(month,@DataNascita,Data) as eta," &
-                    "Lunghezza,bmi,data " &
+                    "Lunghezza,Peso,data " &
                      "FROM PedCurveGrafici where Codice = @Codice and datediff(month,@DataNascita,Data) >= " & XminPer & " and datediff(month,@DataNascita,Data) <= " & XmaxPer & " order by data"
             ElseIf TipoGrafico = 15 Or TipoGrafico = 16 Or TipoGrafico = 18 Then
                 'grafici rapporto peso altezza

@@ -172,6 +172,23 @@ Public Class CurveTests
     End Sub
 
     <Fact>
+    Public Sub Grafico_Bmi_PuntoDelBmiDelBambino()
+        amb.RighePercentiliWho()
+        Dim codice = amb.NuovoPaziente("NERO", Date.Today.AddYears(-4).AddDays(-10), "M")
+        Dim curve = ApriCurve(codice)
+        curve.DTData.Value = Date.Today
+        curve.txtLung.Text = "105"
+        curve.txtPeso.Text = "18"
+        Ambiente.Chiama(curve, "cmdAggiungi_Click", curve.cmdAggiungi, EventArgs.Empty)
+        curve.cmbCurve.SelectedIndex = 12   ' WHO - BMI for age
+
+        ' The child's point is his BMI, 18 / 1,05² = 16,33, not his weight.
+        Dim punto = curve.ChartSerie.Series("SeriesValori").Points.Single()
+        Assert.Equal(16.33, punto.YValues(0), 2)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub AltezzaPresunta_DalleAltezzeDeiGenitori()
         Dim codice = amb.NuovoPaziente("ROSSO", Date.Today.AddYears(-6), "M")
         Dim curve = ApriCurve(codice)
