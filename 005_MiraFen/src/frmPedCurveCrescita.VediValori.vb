@@ -231,6 +231,9 @@ Partial Public Class frmPedCurveCrescita
                 ' Set property values appropriate for the control to take up
                 ' the entire form.
                 .Dock = DockStyle.Fill
+                ' Its rows are sample rows, none of the child's data: the grid stays hidden, so
+                ' the free part of the form does not show them.
+                .Visible = False
 
             End With
 
@@ -253,6 +256,7 @@ Partial Public Class frmPedCurveCrescita
                 "P J Harvey", "Dry"}
 
             With songsDataGridView.Rows
+                .Clear()
                 .Add(row0)
                 .Add(row1)
                 .Add(row2)

@@ -189,6 +189,20 @@ Public Class CurveTests
     End Sub
 
     <Fact>
+    Public Sub Finestra_SenzaRigheDiEsempio()
+        Dim codice = amb.NuovoPaziente("ROSA", Date.Today.AddYears(-4), "F")
+        Dim curve = ApriCurve(codice)
+        ' Below the patient's header, where the parents' height and ideal-weight panels open,
+        ' the form shows nothing.
+        Assert.Null(curve.GetChildAtPoint(New Point(400, 120), GetChildAtPointSkip.Invisible))
+        ' Showing the values again adds no rows to the sample grid.
+        Dim righe = curve.songsDataGridView.Rows.Count
+        curve.cmbCurve.SelectedIndex = 5    ' CDC - height for age
+        Assert.Equal(righe, curve.songsDataGridView.Rows.Count)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub AltezzaPresunta_DalleAltezzeDeiGenitori()
         Dim codice = amb.NuovoPaziente("ROSSO", Date.Today.AddYears(-6), "M")
         Dim curve = ApriCurve(codice)
