@@ -295,7 +295,7 @@ Partial Public Class frmUpgrade
 
 
                     Appresponse = New pazientiSmall
-                    Appresponse = servizioNetMedica.search_pazienti_small(token, keycartella, "", "", "", "RSSMRA80A01Z", "", "AND", utenteNetMedica.utentisel)
+                    Appresponse = servizioNetMedica.search_pazienti_small(token, keycartella, "", "", "", paziente, "", "AND", utenteNetMedica.utentisel)
 
                     ' Only the first match is used. No match throws, and the Catch then stops the
                     ' run for all remaining patients.

@@ -4,8 +4,8 @@ Imports Xunit
 ''' <summary>NetMedica: the program logs in to the doctor's FIMMG portal and reads there the records of his patients.</summary>
 Public Class NetMedicaTests
 
-    ' the program looks the patient up on the portal by this tax code (its search names it)
-    Private Const Paziente = "RSSMRA80A01Z404X"
+    ' the patient, looked up on the portal by his own tax code
+    Private Const Paziente = "RSSMRA80A01F839X"
     ' the portal's user the program logs in with
     Private Const Utente = "YOUR_NETMEDICA_USER"
 
