@@ -354,6 +354,12 @@ Partial Public Class frmUpgrade
             Me.PBScarico.Value = 0
             Application.DoEvents()
             RinominaDordalix("NEW")
+            If Not e.Error Is Nothing Then
+                Me.Cursor = Cursors.Default
+                MsgBox(InserisciLog(e.Error.Message), MsgBoxStyle.Critical)
+                Me.Close()
+                Exit Sub
+            End If
 
             ScompattaZip(My.Application.Info.DirectoryPath & "\" & fileDownload, My.Application.Info.DirectoryPath & "\")
             GetAggVersions()

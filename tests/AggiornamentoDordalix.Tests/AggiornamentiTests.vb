@@ -105,4 +105,29 @@ Public Class AggiornamentiTests
         Assert.Equal("5.1.0", IO.File.ReadAllText(versione).Trim())
         f.Dispose()
     End Sub
+
+    ''' <summary>"Programma" while the vendor's host does not answer: the failed download is reported, not shown as a
+    ''' completed update.</summary>
+    <Fact>
+    Public Sub AggiornamentoProgramma_ScaricoNonRiuscito_NonRisultaCompletato()
+        Dim codice = Ambiente.NuovoMedico()
+        Ambiente.InviaDatiFatturazione(codice, "luca.verdi@example.org", "12345678903")
+        Dim messaggi As List(Of String) = Nothing
+        Dim f = Ambiente.AvviaConFatture(messaggi)
+        Dim stato = Ambiente.Campo(Of Label)(f, "lblStat")
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        ' nothing answers at the address the downloads go through
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9/", True)
+        Try
+            messaggi = Ambiente.ChiudendoMessaggi(Sub()
+                                                      Ambiente.Invoca(f, "cmdProg_Click", f, EventArgs.Empty)
+                                                      Ambiente.Attendi(Function() f.IsDisposed OrElse stato.Text = "Aggiornamento completato!", 20)
+                                                  End Sub)
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+        Assert.NotEqual("Aggiornamento completato!", stato.Text)
+        Assert.Single(messaggi)
+        f.Dispose()
+    End Sub
 End Class
