@@ -83,10 +83,10 @@ Partial Public Class Form1
             End Try
 
             If CercaMedici Then
-                ' The loop ends only when NumRicetteDelete returns zero. The batch query picks
-                ' only rows with a 23-character ProtocolloSAC. A "000" reply nulls that protocol,
-                ' so those rows drop out of the next pass. With any other reply they stay, and the
-                ' same batch is sent again.
+                ' The loop ends when NumRicetteDelete returns zero. The batch query picks only
+                ' rows with a 23-character ProtocolloSAC. A "000" reply nulls that protocol, so
+                ' those rows drop out of the next pass. Any other reply is shown and ends the
+                ' loop, with the rows left as they are.
                 Do While NumRicetteDelete() > 0
                     'Invio delle ricette cancellate.
                     'in questa sezione invio le ricette cancellate. 
@@ -215,8 +215,8 @@ Partial Public Class Form1
                         resps = pRicette.inviaFileSanita(pars, siris)
 
                         ' Only a "000" reply clears the protocols and deletes the files. Otherwise
-                        ' rows and backup files stay as they are, and the loop sends the batch
-                        ' again.
+                        ' rows and backup files stay as they are, the reply's description is shown
+                        ' and the loop ends.
                         If resps.codiceEsito = "000" Then
                             ConnessioneLeggiFamiglia.Open()
 
@@ -233,12 +233,15 @@ Partial Public Class Form1
 
                             System.IO.File.Delete(My.Application.Info.DirectoryPath & "\backup\invio.xml")
                             System.IO.File.Delete(My.Application.Info.DirectoryPath & "\backup\invio_dordalix.zip")
+                        Else
+                            MsgBox(resps.descrizioneEsito, MsgBoxStyle.Critical, messaggioSistemaTS)
+                            Exit Do
                         End If
                     End Using
 
                 Loop
                 ' Rows leave the batch query only when a "000" reply stores a protocol on them.
-                ' With any other reply the same rows are selected again on the next pass.
+                ' Any other reply is shown and ends the loop, with the rows left unsent.
                 Do While NumRicette() > 0
                     Dim pRicette As New wsInvioTelematico.invioTelematicoSanitaClient
                     Dim pars As New wsInvioTelematico.ParametriInvio
@@ -560,6 +563,9 @@ Partial Public Class Form1
                             System.IO.File.Delete(My.Application.Info.DirectoryPath & "\backup\invio.xml")
                             System.IO.File.Delete(My.Application.Info.DirectoryPath & "\backup\invio_dordalix.zip")
                             lblNumRicette.Text = "Ci sono " & NumRicette() & " Ricette da inviare"
+                        Else
+                            MsgBox(resp.descrizioneEsito, MsgBoxStyle.Critical, messaggioSistemaTS)
+                            Exit Do
                         End If
 
                     End Using

@@ -58,4 +58,29 @@ Public Class RicetteTests
         Assert.True(IsDBNull(annullata(0)) AndAlso IsDBNull(annullata(1)))
         Assert.Matches("^\d{23}$", CStr(Archivio.Valore("SELECT protocolloSAC FROM Prescrizioni WHERE Ricetta = 7022")))
     End Sub
+
+    <Fact>
+    Public Sub InviaRicette_FornituraRifiutataVieneMostrataENonRinviata()
+        Ricetta(7031, Sano, "F", "TACHIPIRINA")
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+        Archivio.Esegui("INSERT INTO PrescCancellate SELECT * FROM Prescrizioni WHERE Ricetta = 7031; DELETE FROM Prescrizioni WHERE Ricetta = 7031")
+        Ricetta(7032, Sano, "F", "AUGMENTIN")
+        Dim protocollo = CStr(Archivio.Valore("SELECT protocolloSAC FROM PrescCancellate WHERE Ricetta = 7031"))
+        ' The doctor's PIN at the Sistema TS has changed since the program read it: every batch is refused.
+        RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = '0987654321' WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed)
+        ' Should the refused batch be sent again and again, the PIN comes back after a while so that the sending ends.
+        Using ripristino As New Threading.Timer(Sub(x) RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = @p1 WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed, Ambiente.Pin), Nothing, 30000, Threading.Timeout.Infinite)
+            Try
+                Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+
+                ' The cancellation and the new prescription are each refused once, with the SAC's reason, and stay to send.
+                Assert.Equal({"Pincode errato", "Pincode errato"}, messaggi)
+                Assert.Equal(protocollo, CStr(Archivio.Valore("SELECT protocolloSAC FROM PrescCancellate WHERE Ricetta = 7031")))
+                Assert.Equal("", CStr(Archivio.Valore("SELECT ISNULL(protocolloSAC, '') FROM Prescrizioni WHERE Ricetta = 7032")))
+            Finally
+                RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = @p1 WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed, Ambiente.Pin)
+            End Try
+        End Using
+    End Sub
 End Class
