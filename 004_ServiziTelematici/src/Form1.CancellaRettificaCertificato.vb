@@ -331,7 +331,6 @@ Partial Public Class Form1
                             End If
 
                             remote.callAnnullaCertificatoFSE(CStr(oReaderII.Item("Codice")), CInt(oReaderII.Item("Progr")), gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & CStr(gAslNum), Medico, sorgenteDB, False)
-                            End
                         End If
 
                     End If
