@@ -507,7 +507,6 @@ Partial Public Class Form1
                             If gParamatriRicetta(5).ToString = "NO" Then oscuraDati = False Else oscuraDati = True
                             If gParamatriRicetta(6).ToString = "NO" Then maggiorTutelaPrivacy = False Else maggiorTutelaPrivacy = True
                             remote.callRegistraCertificatoNelFSE(CStr(oReaderII.Item("Codice")), CInt(oReaderII.Item("Progr")), gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & CStr(gAslNum), Medico, sorgenteDB, oscuraDati, maggiorTutelaPrivacy, True, False)
-                            End
                         End If
                     End If
 
