@@ -228,14 +228,10 @@ Partial Public Class Form1
                                     pMaggiorTutelaPrivacy = True
                                 End If
 
-                                ' End stops the whole process right after this call. Later checked
-                                ' rows are not sent, and the caller's refresh and message never
-                                ' run.
                                 remote.callRegistraCertificatoNelFSE(vCF, vProgr, gCodMed, gCodIdentificativo, gNomeMedico, gCognomeMedico, gCodReg & gAslNum, Medico,
                                                                     sorgenteDB, pOscuraDati, pMaggiorTutelaPrivacy,
                                                                     True,
                                                                     False)
-                                End
                             End If
                         Else
                             ' Errore

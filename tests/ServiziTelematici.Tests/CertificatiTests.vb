@@ -115,6 +115,51 @@ Public Class CertificatiTests
     End Sub
 
     <Fact>
+    Public Sub InvioDiretto_Regione160_TrattaTuttiICertificatiDelPaziente()
+        Const paziente = "BNCMRC75H10H501K"
+        Dim nuovo = Sub(progr As Integer) Archivio.Esegui("INSERT INTO CertINPS (Codice, Progr, DataRilascio, DataInizio, DataPrognosi, Inizio, Continuazione, Ricaduta, Diagnosi, ICD9CM, Telematico, TipoVisita, UID, RuoloMedico, GiornataLavorata, Trauma, Agevolazione) " &
+                                                          "VALUES (@p0, @p1, @p2, @p2, @p3, 1, 0, 0, 'febbre alta', '487.1', 1, '1', NEWID(), 0, 0, 0, 0)", paziente, progr, Today, Today.AddDays(3))
+        Archivio.Certificato(paziente, Today, Today.AddDays(3))
+        nuovo(2)
+        nuovo(3)
+        nuovo(4)
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
+        ' Of the four certificates accepted, two are deleted in the practice and two get a longer prognosis; two new ones follow.
+        Archivio.Esegui("INSERT INTO CertINPSCancellati SELECT *,Null,Null FROM CertINPS WHERE Codice = @p0 AND Progr <= 2; DELETE FROM CertINPS WHERE Codice = @p0 AND Progr <= 2; " &
+                        "UPDATE CertINPS SET DataPrognosi = @p1, dataAccoglienza = NULL WHERE Codice = @p0", paziente, Today.AddDays(6))
+        nuovo(5)
+        nuovo(6)
+        ' Region 160 also records each result in the regional health record through the DorvoNor connector.
+        File.WriteAllText(Path.Combine(Ambiente.Cartella, "sistserver.ini"), "localhost")
+        RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '160' WHERE CodiceM = @p0", Ambiente.CodMed)
+        Dim connettore = Process.Start(New ProcessStartInfo("mono", "dorvonor.exe") With {.UseShellExecute = False, .WorkingDirectory = Ambiente.Cartella})
+        Try
+            For i = 1 To 300
+                Try
+                    Using c As New Net.Sockets.TcpClient("127.0.0.1", 8283)
+                    End Using
+                    Exit For
+                Catch ex As Net.Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            Dim finestra As Boolean
+
+            Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server & "|NO|NO", finestra)
+        Finally
+            RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '120' WHERE CodiceM = @p0", Ambiente.CodMed)
+            connettore.Kill()
+            connettore.WaitForExit()
+        End Try
+
+        ' Both new certificates sent, both rectifications accepted, both deleted certificates cancelled.
+        Assert.Equal(0, CInt(Archivio.Valore("SELECT COUNT(*) FROM CertINPS WHERE Codice = @p0 AND (protocolloSAC IS NULL OR dataAccoglienza IS NULL)", paziente)))
+        Assert.Equal(2, CInt(Archivio.Valore("SELECT COUNT(*) FROM CertINPSCancellati WHERE Codice = @p0 AND LEN(idAnnullamentoSAC) = 9", paziente)))
+    End Sub
+
+    <Fact>
     Public Sub InvioDiretto_CertificatoRifiutatoRestaDaInviareEIlProgrammaTermina()
         Const paziente = "RSSGNN88B12H501W"
         ' The prognosis ends before the illness starts: the INPS answers with the list of errors, which is shown, and the
