@@ -346,9 +346,9 @@ Module Globali
         AnnoNascita = dataNascita.Year()
         MeseNascita = dataNascita.Month()
         GiornoNascita = dataNascita.Day()
-        AnnoConfr = Now.Year
-        MeseConfr = Now.Month
-        GiornoConfr = Now.Day
+        AnnoConfr = Data.Year
+        MeseConfr = Data.Month
+        GiornoConfr = Data.Day
 
         anni = AnnoConfr - AnnoNascita
         mesi = MeseConfr - MeseNascita

@@ -38,4 +38,11 @@ Public Class RegoleTests
         rsa.Init(False, chiave)
         Assert.Equal(Ambiente.Pin, Encoding.UTF8.GetString(rsa.ProcessBlock(cifrato, 0, cifrato.Length)))
     End Sub
+
+    <Fact>
+    Public Sub GestioneEtaPediatri_ContaFinoAllaDataDiConfronto()
+        Dim anni, mesi, giorni As Integer
+        ServiziTelematici.Globali.GestioneEtaPediatri(#3/10/2015#, #3/10/2020#, anni, mesi, giorni)
+        Assert.Equal(5, anni)
+    End Sub
 End Class
