@@ -310,7 +310,7 @@ Module Globali
 
         CalcolaCodiceMedicoUtilizzatore = CalcolaCodiceMedicoUtilizzatore.Replace("'", "&")
     End Function
-    Public Sub GestioneEtaPediatri(ByVal dataNascita As Date, ByVal Data As Date, ByRef AnnoBambino As Integer, ByVal MeseBambino As Integer, ByVal GiornoBambino As Integer)
+    Public Sub GestioneEtaPediatri(ByVal dataNascita As Date, ByVal Data As Date, ByRef AnnoBambino As Integer, ByRef MeseBambino As Integer, ByRef GiornoBambino As Integer)
 
         'DataNascita = data di nascita del paziente
         'Data = data di confronto (entrambe le date in formato (yyyy-mm-dd)

@@ -42,7 +42,10 @@ Public Class RegoleTests
     <Fact>
     Public Sub GestioneEtaPediatri_ContaFinoAllaDataDiConfronto()
         Dim anni, mesi, giorni As Integer
-        ServiziTelematici.Globali.GestioneEtaPediatri(#3/10/2015#, #3/10/2020#, anni, mesi, giorni)
+        ServiziTelematici.Globali.GestioneEtaPediatri(#3/10/2015#, #5/25/2020#, anni, mesi, giorni)
         Assert.Equal(5, anni)
+        ' The months and days come back too: the patient search shows the child's age as 5a,2m,15g.
+        Assert.Equal(2, mesi)
+        Assert.Equal(15, giorni)
     End Sub
 End Class
