@@ -181,6 +181,30 @@ Public Class Ambiente
         Return messaggi.Count
     End Function
 
+    ''' <summary>Runs azione in region 160, with the DorvoNor connector beside the program (its machine named in
+    ''' sistserver.ini) answering; the studio goes back to region 120 and the connector stops afterwards.</summary>
+    Public Shared Sub ConConnettore(azione As Action)
+        File.WriteAllText(Path.Combine(Cartella, "sistserver.ini"), "localhost")
+        RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '160' WHERE CodiceM = @p0", CodMed)
+        Dim connettore = Process.Start(New ProcessStartInfo("mono", "dorvonor.exe") With {.UseShellExecute = False, .WorkingDirectory = Cartella})
+        Try
+            For i = 1 To 300
+                Try
+                    Using c As New Sockets.TcpClient("127.0.0.1", 8283)
+                    End Using
+                    Exit For
+                Catch ex As Sockets.SocketException
+                    Threading.Thread.Sleep(100)
+                End Try
+            Next
+            azione()
+        Finally
+            RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '120' WHERE CodiceM = @p0", CodMed)
+            connettore.Kill()
+            connettore.WaitForExit()
+        End Try
+    End Sub
+
     Private Shared Function Xdotool(argomenti As String) As String
         Using x = Process.Start(New ProcessStartInfo("xdotool", argomenti) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
             Dim testo = x.StandardOutput.ReadToEnd()

@@ -132,27 +132,8 @@ Public Class CertificatiTests
         nuovo(5)
         nuovo(6)
         ' Region 160 also records each result in the regional health record through the DorvoNor connector.
-        File.WriteAllText(Path.Combine(Ambiente.Cartella, "sistserver.ini"), "localhost")
-        RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '160' WHERE CodiceM = @p0", Ambiente.CodMed)
-        Dim connettore = Process.Start(New ProcessStartInfo("mono", "dorvonor.exe") With {.UseShellExecute = False, .WorkingDirectory = Ambiente.Cartella})
-        Try
-            For i = 1 To 300
-                Try
-                    Using c As New Net.Sockets.TcpClient("127.0.0.1", 8283)
-                    End Using
-                    Exit For
-                Catch ex As Net.Sockets.SocketException
-                    Threading.Thread.Sleep(100)
-                End Try
-            Next
-            Dim finestra As Boolean
-
-            Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server & "|NO|NO", finestra)
-        Finally
-            RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '120' WHERE CodiceM = @p0", Ambiente.CodMed)
-            connettore.Kill()
-            connettore.WaitForExit()
-        End Try
+        Dim finestra As Boolean
+        Ambiente.ConConnettore(Sub() Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server & "|NO|NO", finestra))
 
         ' Both new certificates sent, both rectifications accepted, both deleted certificates cancelled.
         Assert.Equal(0, CInt(Archivio.Valore("SELECT COUNT(*) FROM CertINPS WHERE Codice = @p0 AND (protocolloSAC IS NULL OR dataAccoglienza IS NULL)", paziente)))

@@ -1,4 +1,3 @@
-Imports System.Net.Sockets
 Imports Xunit
 
 ''' <summary>Region 160: the practice's electronic prescriptions go through the DorvoNor connector (dorvonor.exe beside the
@@ -31,37 +30,22 @@ Public Class ConnettoreSistTests
                 Process.Start(New ProcessStartInfo("openssl", comando) With {.UseShellExecute = False, .RedirectStandardError = True}).WaitForExit()
             Next
         End If
-        File.WriteAllText(Path.Combine(Ambiente.Cartella, "sistserver.ini"), "localhost")
-        RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '160' WHERE CodiceM = @p0", Ambiente.CodMed)
-        Dim connettore = Process.Start(New ProcessStartInfo("mono", "dorvonor.exe") With {.UseShellExecute = False, .WorkingDirectory = Ambiente.Cartella})
-        Try
-            For i = 1 To 300
-                Try
-                    Using c As New TcpClient("127.0.0.1", 8283)
-                    End Using
-                    Exit For
-                Catch ex As SocketException
-                    Threading.Thread.Sleep(100)
-                End Try
-            Next
-            Dim principale As Boolean
+        Ambiente.ConConnettore(
+            Sub()
+                Dim principale As Boolean
 
-            Assert.Equal(0, Ambiente.Avvia("-EsciM|RicetteSingole|861|'" & Paziente & "'|NO|" & Ambiente.CodMed & "|NO|NO|SI", principale))
+                Assert.Equal(0, Ambiente.Avvia("-EsciM|RicetteSingole|861|'" & Paziente & "'|NO|" & Ambiente.CodMed & "|NO|NO|SI", principale))
 
-            ' The SIST's NRE (region, "A", 11 digits) and authentication code, today's date; prescription and Ricette sent.
-            Dim nre = CStr(RegistriMef.Sql(db, "SELECT CodBarreUno + CodBarreDue FROM Prescrizioni WHERE Ricetta = 861"))
-            Assert.Matches("^160A\d{11}$", nre)
-            Assert.Matches("^[0-9A-F]{10}$", CStr(RegistriMef.Sql(db, "SELECT protocolloSAC FROM Prescrizioni WHERE Ricetta = 861")))
-            Assert.Equal(Date.Today, CDate(RegistriMef.Sql(db, "SELECT dataAccoglienza FROM Prescrizioni WHERE Ricetta = 861")).Date)
-            Assert.True(CBool(RegistriMef.Sql(db, "SELECT FlagStampa FROM Prescrizioni WHERE Ricetta = 861")))
-            Assert.True(CBool(RegistriMef.Sql(db, "SELECT FlagStampa FROM Ricette WHERE Prog = 861")))
-            ' The CDA signed with the card waits in the connector's queue, or the connector has already sent it.
-            Dim cda = Ambiente.Utente & "-" & nre & "-N-S.xml.p7m"
-            Assert.True(File.Exists(Path.Combine(Ambiente.Cartella, "coda_invio", cda)) OrElse File.Exists(Path.Combine(Ambiente.Cartella, "cda_inviati", cda)))
-        Finally
-            RegistriMef.Sql("datibase", "UPDATE [Anagrafica Studio] SET Regione = '120' WHERE CodiceM = @p0", Ambiente.CodMed)
-            connettore.Kill()
-            connettore.WaitForExit()
-        End Try
+                ' The SIST's NRE (region, "A", 11 digits) and authentication code, today's date; prescription and Ricette sent.
+                Dim nre = CStr(RegistriMef.Sql(db, "SELECT CodBarreUno + CodBarreDue FROM Prescrizioni WHERE Ricetta = 861"))
+                Assert.Matches("^160A\d{11}$", nre)
+                Assert.Matches("^[0-9A-F]{10}$", CStr(RegistriMef.Sql(db, "SELECT protocolloSAC FROM Prescrizioni WHERE Ricetta = 861")))
+                Assert.Equal(Date.Today, CDate(RegistriMef.Sql(db, "SELECT dataAccoglienza FROM Prescrizioni WHERE Ricetta = 861")).Date)
+                Assert.True(CBool(RegistriMef.Sql(db, "SELECT FlagStampa FROM Prescrizioni WHERE Ricetta = 861")))
+                Assert.True(CBool(RegistriMef.Sql(db, "SELECT FlagStampa FROM Ricette WHERE Prog = 861")))
+                ' The CDA signed with the card waits in the connector's queue, or the connector has already sent it.
+                Dim cda = Ambiente.Utente & "-" & nre & "-N-S.xml.p7m"
+                Assert.True(File.Exists(Path.Combine(Ambiente.Cartella, "coda_invio", cda)) OrElse File.Exists(Path.Combine(Ambiente.Cartella, "cda_inviati", cda)))
+            End Sub)
     End Sub
 End Class
