@@ -1084,11 +1084,12 @@ Partial Public Class frmPedCurveCrescita
                     ConteggioRecord = Val(PrendiCampo("PedCurveGrafici", "count(*)", "Codice = " & MyID & " and datediff(month,'" & MDIMenuold.lblDataNascita.Text & "',Data) >= " & XminPer & " and datediff(month,'" & MDIMenuold.lblDataNascita.Text & "',Data) <= 36", sqlconn))
                     sqlconn.Close()
                     ' A single visit together with a birth value of 0 stops here with the message
-                    ' and nothing more is plotted. An empty birth value makes CInt throw, which
-                    ' ends in the Catch.
+                    ' and nothing more is plotted. An empty birth value is Nothing after Replace,
+                    ' which CInt reads as 0. Leaving the loop closes the reader below, so sqlconnDB
+                    ' takes the next commands.
                     If ConteggioRecord = 1 And CInt(ValoreRitornoDato) = 0 Then
                         MsgBox(MessaggioErrore, MsgBoxStyle.Critical)
-                        Exit Sub
+                        Exit While
                     Else
                         If TipoGrafico = 13 Or TipoGrafico = 14 Then
                             If k = 1 Then

@@ -23,6 +23,11 @@ Public Class CurveTests
         Return curve
     End Function
 
+    ''' <summary>A visit of the child as PedCurveGrafici keeps it; a head circumference of Nothing was not measured.</summary>
+    Private Sub Visita(codice As String, data As Date, lunghezza As Double, peso As Double, cranica As Object)
+        amb.Esegui(amb.DbMedico, "INSERT INTO PedCurveGrafici (UID, Codice, Data, Lunghezza, Peso, Cranica) VALUES (NEWID(), @p0, @p1, @p2, @p3, @p4)", codice, data, lunghezza, peso, cranica)
+    End Sub
+
     <Fact>
     Public Sub Misurazione_AggiuntaConBmiDopo36Mesi_EliminataConRigaMSDelete()
         Dim codice = amb.NuovoPaziente("BIANCA", Date.Today.AddYears(-4).AddDays(-10), "F")
@@ -185,6 +190,24 @@ Public Class CurveTests
         ' The child's point is his BMI, 18 / 1,05² = 16,33, not his weight.
         Dim punto = curve.ChartSerie.Series("SeriesValori").Points.Single()
         Assert.Equal(16.33, punto.YValues(0), 2)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Velocita_UnaVisitaSenzaValoreAllaNascita_MessaggioPoiLeAltreCurve()
+        Dim nascita = Date.Today.AddMonths(-8)
+        Dim codice = amb.NuovoPaziente("LILLA", nascita, "F")
+        Visita(codice, nascita.AddMonths(2), 56, 5, Nothing)
+        ' The neonatal record has no birth weight.
+        amb.Esegui(amb.DbMedico, "INSERT INTO PedSchedaNeonatologica (UID, Codice, Lunghezza) VALUES (NEWID(), @p0, '50')", codice)
+        Dim curve = ApriCurve(codice)
+        Dim testo = Ambiente.Rispondi(DialogResult.OK, Sub() curve.cmbCurve.SelectedIndex = 20)   ' weight velocity
+        Assert.Contains("valore del Peso alla nascita", testo)
+        ' The next curve chosen lists the visit and draws its point.
+        testo = Ambiente.Rispondi(DialogResult.OK, Sub() curve.cmbCurve.SelectedIndex = 10)   ' WHO height for age
+        Assert.Null(testo)
+        Assert.Equal(1, curve.lstDatiCurve.Items.Count)
+        Assert.Equal(56.0, curve.ChartSerie.Series("SeriesValori").Points.Single().YValues(0))
         curve.Dispose()
     End Sub
 
