@@ -527,10 +527,10 @@ Partial Public Class frmPedCurveCrescita
 
             dbRead = Nothing
         Catch ex As Exception
-            ' Any failure, including a database error, shows the message and then End stops the
-            ' whole application.
+            ' Any failure, including a database error, shows the message; the rows read so far
+            ' stay, and the reader is closed so that the callers' next commands on sqlconnDB run.
             MsgBox(ex.Message)
-            End
+            If dbRead IsNot Nothing Then dbRead.Close()
         End Try
 
     End Sub
