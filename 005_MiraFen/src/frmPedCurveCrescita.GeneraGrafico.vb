@@ -1090,7 +1090,9 @@ Partial Public Class frmPedCurveCrescita
                     If ConteggioRecord = 1 And CInt(ValoreRitornoDato) = 0 Then
                         MsgBox(MessaggioErrore, MsgBoxStyle.Critical)
                         Exit While
-                    Else
+                    ElseIf Not IsDBNull(myReader(0)) Then
+                        ' A visit without this measurement (head circumference is optional) keeps
+                        ' RidCirc at 0 and gets no label below.
                         If TipoGrafico = 13 Or TipoGrafico = 14 Then
                             If k = 1 Then
                                 RidCirc = CDbl(ValoreRitornoDato)

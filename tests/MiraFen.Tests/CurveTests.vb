@@ -212,6 +212,24 @@ Public Class CurveTests
     End Sub
 
     <Fact>
+    Public Sub Velocita_VisitaSenzaCirconferenzaCranica()
+        Dim nascita = Date.Today.AddMonths(-8)
+        Dim codice = amb.NuovoPaziente("CELESTE", nascita, "M")
+        Visita(codice, nascita.AddMonths(2), 57, 5.2, 38)
+        Visita(codice, nascita.AddMonths(4), 63, 6.8, 40.5)
+        Visita(codice, nascita.AddMonths(6), 67, 7.6, Nothing)
+        amb.Esegui(amb.DbMedico, "INSERT INTO PedSchedaNeonatologica (UID, Codice, PesoNasc, Lunghezza, CircCranica) VALUES (NEWID(), @p0, '3300', '50', '34.5')", codice)
+        Dim curve = ApriCurve(codice)
+        curve.cmbCurve.SelectedIndex = 22   ' head circumference velocity
+        ' The visit without a head circumference keeps its place, but no label and no place on the line.
+        Dim serie = curve.ChartSerie.Series
+        Assert.Equal(3, serie("SeriesValori").Points.Count)
+        Assert.Equal("", serie("SeriesValori").Points(2).Label)
+        Assert.Equal(New Double() {2, 4}, serie("SeriesValoriCurva").Points.Select(Function(p) p.XValue).ToArray())
+        curve.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Finestra_SenzaRigheDiEsempio()
         Dim codice = amb.NuovoPaziente("ROSA", Date.Today.AddYears(-4), "F")
         Dim curve = ApriCurve(codice)
