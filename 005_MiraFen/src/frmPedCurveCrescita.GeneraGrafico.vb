@@ -1044,6 +1044,8 @@ Partial Public Class frmPedCurveCrescita
             ' just read.
             Dim k As Int32 = -1
             Dim StringaPercentile As String = ""
+            ' The velocity charts' measurement of the last visit read; 0 until one has been read.
+            Dim ValorePrecedente As Double = 0
             While myReader.Read()
                 k = k + 1
                 ' Cleared for every row so a tooltip never carries text from an earlier row.
@@ -1091,23 +1093,26 @@ Partial Public Class frmPedCurveCrescita
                         MsgBox(MessaggioErrore, MsgBoxStyle.Critical)
                         Exit While
                     ElseIf Not IsDBNull(myReader(0)) Then
-                        ' A visit without this measurement (head circumference is optional) keeps
-                        ' RidCirc at 0 and gets no label below.
+                        ' Each visit's difference is taken from the visit before, the first
+                        ' measured one's from the birth value. A visit without this measurement
+                        ' (head circumference is optional) keeps RidCirc at 0 and gets no label
+                        ' below.
                         If TipoGrafico = 13 Or TipoGrafico = 14 Then
-                            If k = 1 Then
-                                RidCirc = CDbl(ValoreRitornoDato)
+                            If ValorePrecedente = 0 Then
+                                RidCirc = CDbl(myReader(0)) - CDbl(ValoreRitornoDato)
                             Else
-                                RidCirc = CDbl(myReader(0)) - RidCirc
+                                RidCirc = CDbl(myReader(0)) - ValorePrecedente
                             End If
                         Else
-                            If k = 1 Then
+                            If ValorePrecedente = 0 Then
                                 ' The weight birth value is divided by 1000 before use, so 3250
                                 ' becomes 3.25.
-                                RidCirc = CDbl(ValoreRitornoDato) / 1000
+                                RidCirc = CDbl(myReader(0)) - CDbl(ValoreRitornoDato) / 1000
                             Else
-                                RidCirc = CDbl(myReader(0)) - RidCirc
+                                RidCirc = CDbl(myReader(0)) - ValorePrecedente
                             End If
                         End If
+                        ValorePrecedente = CDbl(myReader(0))
                     End If
 
                     ' Added for every row, as in the other branches, so Points(k) stays aligned

@@ -226,6 +226,25 @@ Public Class CurveTests
         Assert.Equal(3, serie("SeriesValori").Points.Count)
         Assert.Equal("", serie("SeriesValori").Points(2).Label)
         Assert.Equal(New Double() {2, 4}, serie("SeriesValoriCurva").Points.Select(Function(p) p.XValue).ToArray())
+        ' 38 - 34,5 at birth, 40,5 - 38.
+        Assert.Equal(New Double() {3.5, 2.5, 0}, serie("SeriesValori").Points.Select(Function(p) p.YValues(0)).ToArray())
+        curve.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Velocita_DifferenzaDallaVisitaPrecedente()
+        Dim nascita = Date.Today.AddMonths(-8)
+        Dim codice = amb.NuovoPaziente("AMBRA", nascita, "F")
+        Visita(codice, nascita.AddMonths(2), 56, 5.25, Nothing)
+        Visita(codice, nascita.AddMonths(4), 62, 6.75, Nothing)
+        Visita(codice, nascita.AddMonths(6), 66, 7.5, Nothing)
+        amb.Esegui(amb.DbMedico, "INSERT INTO PedSchedaNeonatologica (UID, Codice, PesoNasc) VALUES (NEWID(), @p0, '3250')", codice)
+        Dim curve = ApriCurve(codice)
+        curve.cmbCurve.SelectedIndex = 20   ' weight velocity
+        ' 5,25 - 3250 g at birth, 6,75 - 5,25, 7,5 - 6,75.
+        Dim serie = curve.ChartSerie.Series
+        Assert.Equal(New Double() {2, 1.5, 0.75}, serie("SeriesValori").Points.Select(Function(p) p.YValues(0)).ToArray())
+        Assert.Equal(New Double() {2, 1.5, 0.75}, serie("SeriesValoriCurva").Points.Select(Function(p) p.YValues(0)).ToArray())
         curve.Dispose()
     End Sub
 
