@@ -279,8 +279,9 @@ uscita:
                 Call GestioneEtaPediatri(PrendiCampo("[Anagrafica Pazienti]", "Datanascita", "Codice=" & CodicePaziente, sqlconn2), Data, AnnoBambino, MeseBambino, GiornoBambino)
                 sqlconn2.Close()
             Else
+                ' Without a code, the age is the open patient's, as the neonatal record below.
                 sqlconn2.Open()
-                Call GestioneEtaPediatri(PrendiCampo("[Anagrafica Pazienti]", "Datanascita", "Codice=" & CodicePaziente, sqlconn2), Data, AnnoBambino, MeseBambino, GiornoBambino)
+                Call GestioneEtaPediatri(PrendiCampo("[Anagrafica Pazienti]", "Datanascita", "Codice=" & MyID, sqlconn2), Data, AnnoBambino, MeseBambino, GiornoBambino)
                 sqlconn2.Close()
                 sqlconn2.Open()
                 EtaGestaz = Val(PrendiCampo("PedSchedaNeonatologica", "EtaGestaz", "codice=" & MyID, sqlconnDB))

@@ -326,6 +326,13 @@ Public Class PercentiliTests
     End Sub
 
     <Fact>
+    Public Sub CalcoloPercentileEta_SenzaCodice_EtaDelPazienteAperto()
+        Dim codice = amb.NuovoPaziente("OCRA", Date.Today.AddMonths(-20).AddDays(-3), "M")
+        indir.MyID = "'" & codice & "'"
+        Assert.Equal(20, CalcoloPercentileEta(Date.Today))
+    End Sub
+
+    <Fact>
     Public Sub Calcola50Perc_EtaDellaCurvaPiuVicina()
         Dim giorno As Integer = 3
         ' 86,5 cm: the nearest 50th-percentile value at or above it is 87 at 27 months.
