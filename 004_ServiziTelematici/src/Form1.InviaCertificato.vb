@@ -320,12 +320,14 @@ Partial Public Class Form1
                         "WHERE CODICE = @Codice AND Progr = @Progr", connection)
                 newCommand.Parameters.AddWithValue("@Codice", lItem.SubItems(5).Text)
                 newCommand.Parameters.AddWithValue("@Progr", lItem.SubItems(16).Text)
-                ' Each statement has its own Catch and there is no transaction, so the DELETE
-                ' still runs after a failed INSERT.
+                ' Each statement has its own Catch and there is no transaction. A failed INSERT
+                ' skips the DELETE, so the row stays in CertINPS.
                 Try
                     newCommand.ExecuteNonQuery()
                 Catch ex As SqlClient.SqlException
                     MessageBox.Show(ex.Message)
+                    connection.Close()
+                    Continue For
                 End Try
 
                 command = New SqlClient.SqlCommand("DELETE FROM CertINPS " &

@@ -84,6 +84,26 @@ Public Class CertificatiTests
     End Sub
 
     <Fact>
+    Public Sub Elimina_CopiaNonRiuscitaLasciaIlCertificato()
+        Const paziente = "PLLMRC77L12H501Z"
+        Archivio.Certificato(paziente, Today, Today.AddDays(1))
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
+        For Each i As ListViewItem In principale.lstView.Items
+            i.Checked = i.SubItems(5).Text = paziente
+        Next
+        ' CertINPS has a column that CertINPSCancellati lacks, so the copy fails: the error is shown and the certificate stays.
+        Archivio.Esegui("ALTER TABLE CertINPS ADD Nota varchar(10) NULL")
+        Try
+            Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnDeleteCert))
+        Finally
+            Archivio.Esegui("ALTER TABLE CertINPS DROP COLUMN Nota")
+        End Try
+
+        Assert.Equal(1, CInt(Archivio.Valore("SELECT COUNT(*) FROM CertINPS WHERE Codice = @p0", paziente)))
+    End Sub
+
+    <Fact>
     Public Sub InvioDiretto_AnnullaAllINPSIlCertificatoCancellato()
         Const paziente = "FRRLCU81M20H501T"
         ' Sent and accepted, then deleted in the practice, which moves it to the cancel queue as "Elimina" does.
