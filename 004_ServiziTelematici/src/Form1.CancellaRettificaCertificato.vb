@@ -463,8 +463,12 @@ Partial Public Class Form1
 
                         ' After the loop, errore still holds the last element of ricevutaNonOk, so
                         ' only the last reported error is compared. Either of these two texts is
-                        ' handled like a receipt instead of stopping the run.
+                        ' handled like a receipt instead of stopping the run: no receipt comes with
+                        ' them, so the row keeps its protocol and is marked received today.
                         If errore.descrizione = "Certificato gia' annullato" Or errore.descrizione = "Certificato non annullabile" Then
+                            wmsRMResponse.ricevutaOkRettificaMalattia = New wsCertificatiINPS.ricevutaOkRettificaMalattia
+                            wmsRMResponse.ricevutaOkRettificaMalattia.idCertificato = CStr(oReaderII.Item("ProtocolloSAC"))
+                            wmsRMResponse.ricevutaOkRettificaMalattia.dataRicezione = Today
                             ok = True
                         Else
                             oConAge.Open()

@@ -66,6 +66,25 @@ Public Class CertificatiTests
     End Sub
 
     <Fact>
+    Public Sub InvioDiretto_RettificaDiUnCertificatoGiaAnnullatoNonSiRipete()
+        Const paziente = "MNCLGU83S04H501P"
+        Archivio.Certificato(paziente, Today, Today.AddDays(2))
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button6))
+        ' The certificate is cancelled at the INPS (here through the cancel queue) but stays in CertINPS; then the doctor
+        ' extends its prognosis. The INPS answers the rectification with "Certificato gia' annullato".
+        Archivio.Esegui("INSERT INTO CertINPSCancellati SELECT *,Null,Null FROM CertINPS WHERE Codice = @p0", paziente)
+        Dim finestra As Boolean
+        Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
+        Archivio.Esegui("UPDATE CertINPS SET DataPrognosi = @p1, dataAccoglienza = NULL WHERE Codice = @p0", paziente, Today.AddDays(6))
+
+        Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
+
+        Assert.Equal(Today, CDate(Archivio.Valore("SELECT dataAccoglienza FROM CertINPS WHERE Codice = @p0", paziente)))
+    End Sub
+
+    <Fact>
     Public Sub Elimina_SpostaIlCertificatoInCertINPSCancellati()
         Const paziente = "MRTGNN79E15H501S"
         Archivio.Certificato(paziente, Today, Today.AddDays(1))
