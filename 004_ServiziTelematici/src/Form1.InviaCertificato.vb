@@ -247,12 +247,11 @@ Partial Public Class Form1
                                 End If
                             Next
 
-                            ' The cursor is reset here because End follows and the caller's reset
-                            ' will not run.
+                            ' The cursor is reset for the message; the certificate stays unsent and
+                            ' the loop goes on to the next checked row.
                             Cursor = Cursors.Default
 
                             MsgBox(vErrore)
-                            End
                         End If
                     End Using
 

@@ -180,26 +180,26 @@ Public Class CertificatiTests
     End Sub
 
     <Fact>
-    Public Sub InvioDiretto_CertificatoRifiutatoRestaDaInviareEIlProgrammaTermina()
+    Public Sub InvioDiretto_CertificatoRifiutatoRestaDaInviareEGliAltriPartono()
         Const paziente = "RSSGNN88B12H501W"
         ' The prognosis ends before the illness starts: the INPS answers with the list of errors, which is shown, and the
-        ' program ends there, before the cancellations waiting for the same patient.
+        ' send goes on to the patient's earlier certificate.
         Archivio.Certificato(paziente, Today, Today.AddDays(-2))
-        Archivio.Esegui("INSERT INTO CertINPSCancellati (Codice, Progr, DataRilascio, DataInizio, DataPrognosi, Inizio, Diagnosi, protocolloSAC, dataAccoglienza, Telematico, UID) " &
-                        "VALUES (@p0, 2, @p1, @p1, @p1, 1, 'tosse', '999999998', @p1, 1, NEWID())", paziente, Today.AddDays(-20))
+        Archivio.Esegui("INSERT INTO CertINPS (Codice, Progr, DataRilascio, DataInizio, DataPrognosi, Inizio, Continuazione, Ricaduta, Diagnosi, ICD9CM, Telematico, TipoVisita, UID, RuoloMedico, GiornataLavorata, Trauma, Agevolazione) " &
+                        "VALUES (@p0, 2, @p1, @p1, @p2, 1, 0, 0, 'tosse', '487.1', 1, '1', NEWID(), 0, 0, 0, 0)", paziente, Today.AddDays(-1), Today.AddDays(2))
 
         Dim finestra As Boolean
         Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
 
-        Assert.True(IsDBNull(Archivio.Valore("SELECT protocolloSAC FROM CertINPS WHERE Codice = @p0", paziente)))
-        Assert.True(IsDBNull(Archivio.Valore("SELECT idAnnullamentoSAC FROM CertINPSCancellati WHERE Codice = @p0", paziente)))
+        Assert.True(IsDBNull(Archivio.Valore("SELECT protocolloSAC FROM CertINPS WHERE Codice = @p0 AND Progr = 1", paziente)))
+        Assert.Matches("^\d{9}$", CStr(Archivio.Valore("SELECT protocolloSAC FROM CertINPS WHERE Codice = @p0 AND Progr = 2", paziente)))
     End Sub
 End Class
 
 ''' <summary>Rows the practice keeps for the sending jobs, written straight into the catalogs on the SQL Server stand-in.</summary>
 Friend Class Archivio
     ''' <summary>The doctor's own row in the group (the jobs loop over it), the commune of residence and a diagnosis; no
-    ''' certificate left by another test (a refused one would end the program, and the test run with it).</summary>
+    ''' certificate left by another test (the list's send would send it again).</summary>
     Public Shared Sub Studio()
         Esegui("DELETE FROM CertINPS; DELETE FROM CertINPSCancellati")
         EseguiIn("datibase", "DELETE FROM Gruppi WHERE CodMedOwn = @p0; INSERT INTO Gruppi (CodMed, Medico, DBName, CodMedOwn) VALUES (@p0, 'ROSSI MARIO', '', @p0); " &
