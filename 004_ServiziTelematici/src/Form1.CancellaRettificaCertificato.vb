@@ -285,6 +285,7 @@ Partial Public Class Form1
                             If Not errore.descrizione Is Nothing Then strMess = strMess & vbCrLf & errore.descrizione
                         Next
                         Me.Cursor = Cursors.Default
+                        MsgBox(strMess)
 
                         Dim con As New SqlClient.SqlConnection
                         con.ConnectionString = gConnessioneDB

@@ -148,7 +148,8 @@ Public Class CertificatiTests
         Archivio.Certificato(paziente, Today.AddDays(-10), Today.AddDays(-8), "999999999", Today.AddDays(-10), "CertINPSCancellati")
 
         Dim finestra As Boolean
-        Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra)
+        ' The INPS's reasons are shown, then "Operazione completata".
+        Assert.Equal(2, Ambiente.Avvia("-EsciM|InvioDiretto|" & paziente & "||" & Ambiente.Server, finestra))
 
         Assert.Equal("-1", Archivio.Valore("SELECT idAnnullamentoSAC FROM CertINPSCancellati WHERE Codice = @p0", paziente))
     End Sub
