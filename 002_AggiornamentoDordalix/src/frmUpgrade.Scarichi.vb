@@ -62,6 +62,12 @@ Partial Public Class frmUpgrade
             Me.Cursor = Cursors.Default
             MsgBox(InserisciLog(ex.Message), MsgBoxStyle.Critical)
             lblStat.Text = ""
+            Me.GroupBox4.Enabled = True
+            Me.GroupBox11.Enabled = True
+            Me.cmdFarmComp.Enabled = True
+            Me.cmdEsci.Enabled = True
+            Me.btnKloud.Enabled = True
+            sqlconn.Close()
             Exit Sub
 
         End Try

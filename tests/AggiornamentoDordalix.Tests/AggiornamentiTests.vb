@@ -66,6 +66,29 @@ Public Class AggiornamentiTests
         f.Dispose()
     End Sub
 
+    ''' <summary>"Tabelle" while the vendor's service does not answer: the error is shown and the window's buttons work
+    ''' again, "Esci" among them (the window has no close box).</summary>
+    <Fact>
+    Public Sub Tabelle_ServizioNonRaggiungibile_RiabilitaIPulsanti()
+        Ambiente.NuovoMedico()
+        Dim messaggi As List(Of String) = Nothing
+        Dim f = Ambiente.AvviaConFatture(messaggi)
+        Dim impostazioni = CType(Ambiente.Programma.GetType("AggiornamentoDordalix.My.MySettings").GetProperty("Default", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Const servizio = "AggiornamentoDordalix_it_dordalix_gestionale_WebServiceAggiornamento"
+        Dim indirizzo = impostazioni(servizio)
+        impostazioni(servizio) = "http://127.0.0.1:9/gestionale/WebServiceAggiornamento.asmx"
+        Try
+            messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Invoca(f, "AggiornamentoTabelle", 480, "TabelleNormali", "0000"))
+        Finally
+            impostazioni(servizio) = indirizzo
+        End Try
+        Assert.Single(messaggi)
+        Assert.True(Ambiente.Campo(Of Button)(f, "cmdEsci").Enabled)
+        Assert.True(Ambiente.Campo(Of GroupBox)(f, "GroupBox4").Enabled)
+        Assert.Equal(ConnectionState.Closed, CType(Ambiente.Indir("sqlconn"), SqlClient.SqlConnection).State)
+        f.Dispose()
+    End Sub
+
     ''' <summary>"Programma" downloads the update and its components into the program's folder; F3 and the password
     ''' recover the previous version (F3 brings their group to the front), a wrong password recovers nothing.</summary>
     <Fact>
