@@ -256,6 +256,10 @@ Partial Public Class frmUpgrade
 
     Private Sub DownloadFileCallbackFST(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         On Error Resume Next
+        If Not e.Error Is Nothing Then
+            MsgBox(InserisciLog(e.Error.Message), MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
         ScompattaZipFST(PathDownloadFST & fileDownload, PathDownloadFST) 'nella cartella backup
 
@@ -349,6 +353,10 @@ Partial Public Class frmUpgrade
         On Error Resume Next
 
         If Me.fileDownload = "contratto.zip" Then
+            If Not e.Error Is Nothing Then
+                MsgBox(InserisciLog(e.Error.Message), MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             ScompattaZip(My.Application.Info.DirectoryPath & "\" & fileDownload, My.Application.Info.DirectoryPath & "\" & "docs\")
             frmFatture.cmdFattura.Visible = False
             frmFatture.cmdContratto.Visible = True

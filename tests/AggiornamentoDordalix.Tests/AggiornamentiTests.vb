@@ -153,4 +153,31 @@ Public Class AggiornamentiTests
         Assert.Single(messaggi)
         f.Dispose()
     End Sub
+
+    ''' <summary>The new doctor's contract and the FarmaStampati archive while the hosts do not answer: each failed
+    ''' download is reported, not unzipped and read.</summary>
+    <Fact>
+    Public Sub ContrattoEArchivioFarmaStampati_ScaricoNonRiuscito_MostraLErrore()
+        Ambiente.NuovoMedico()
+        Dim messaggi As List(Of String) = Nothing
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9/", True)
+        Try
+            Dim f = Ambiente.AvviaConFatture(messaggi)
+            messaggi.AddRange(Ambiente.ChiudendoMessaggi(Sub() Ambiente.Attendi(Function() False, 3)))
+            Assert.Equal(1, messaggi.Where(Function(m) Not m.Contains("Contratto Firmato")).Count())
+            ' as the FST command line sets them
+            Dim campo = Function(nome As String) f.GetType().GetField(nome, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            campo("PathDownloadFST").SetValue(f, Directory.CreateDirectory(Path.Combine(Ambiente.Cartella, "backup")).FullName & "/")
+            campo("TipoFileFST").SetValue(f, "XML")
+            messaggi = Ambiente.ChiudendoMessaggi(Sub()
+                                                      Ambiente.Invoca(f, "RiceviFST", "FS_Archivio.zip", "FS_Archivio.xml", "http://ws1.servizi.farmastampati.it/Servizi/FS_GetDataSet.aspx?Username=YOUR_USERNAME&Password=YOUR_PASSWORD")
+                                                      Ambiente.Attendi(Function() False, 3)
+                                                  End Sub)
+            Assert.Single(messaggi)
+            f.Dispose()
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
 End Class
