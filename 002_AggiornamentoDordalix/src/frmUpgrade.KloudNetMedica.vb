@@ -276,7 +276,7 @@ Partial Public Class frmUpgrade
                         End If
 
                     Case "ARRUOLATI"
-                        If PrendiCampo("SchedaDiabeticaArruolati", "Arruolato", "CF='" & pazienteSql & "'", objConn) Then
+                        If PrendiCampo("SchedaDiabeticaArruolati", "Arruolato", "CF='" & pazienteSql & "'", objConn) = "True" Then
                             j = True
                         Else
                             j = False

@@ -54,4 +54,27 @@ Public Class NetMedicaTests
         Assert.StartsWith("Invio dati del paziente: ROSSI MARIO", stato.Text)
         f.Dispose()
     End Sub
+
+    ''' <summary>NetMedica for the enrolled patients: an enrolment row that leaves "Arruolato" empty is not an enrolment,
+    ''' and the patients after it are still read.</summary>
+    <Fact>
+    Public Sub NetMedicaArruolati_ArruolamentoNonIndicato_ProsegueConGliAltri()
+        Gruppo.Servizi()
+        Dim cod = Ambiente.NuovoMedico()
+        For Each cf In {"BNCLRA80A41F839X", Paziente}
+            Ambiente.Esegui("DB" & cod, "INSERT INTO [Anagrafica Pazienti] (Codice, Tipologia, CF, Cognome, Nome, Sesso, Datainizio, Cessato, Deceduto, Trasferito, TIME_UPDATE, USER_UPDATE) " &
+                            "VALUES ('" & cf & "', 'ASS', '" & cf & "', 'ROSSI', 'MARIO', 'M', '01022003', 0, 0, 0, GETDATE(), @c); " &
+                            "INSERT INTO SchedaDiabeticaArruolati (CF, Arruolato, MeseArruolamento, AnnoArruolamento, TIME_UPDATE, USER_UPDATE) VALUES ('" & cf & "', " & If(cf = Paziente, "1", "NULL") & ", 1, 2024, GETDATE(), @c)", cod)
+        Next
+        Portale("POST", "<paziente cf='" & Paziente & "' cognome='ROSSI' nome='MARIO' sesso='M' datanascita='01/01/1980'/>")
+        Dim f As New AggiornamentoDordalix.frmUpgrade()
+        Try
+            Assert.Empty(Ambiente.ChiudendoMessaggi(Sub() f.AvvioNetMedica("ARRUOLATI")))
+            Assert.Equal("Operazione Completata!", Ambiente.Campo(Of Label)(f, "lblNetMedica").Text)
+            Assert.Equal("01/02/2003", Ambiente.Indir("datains"))
+        Finally
+            Portale("DELETE")
+            f.Dispose()
+        End Try
+    End Sub
 End Class
