@@ -8,12 +8,14 @@ Public Class frmFatture
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        VSB.Maximum = PicBox.Height - Me.Height
-        ' Maximum is the picture height minus the form height, and VB converts the Double quotient
-        ' to Integer by rounding. For example, Maximum 570 gives a LargeChange and SmallChange of
-        ' 57.
+        VSB.Maximum = PicBox.Height - Me.ClientSize.Height
+        ' Maximum is the picture height minus the form's client height, and VB converts the Double
+        ' quotient to Integer by rounding. For example, Maximum 570 gives a LargeChange and
+        ' SmallChange of 57. The bar's value stops at Maximum - LargeChange + 1, so Maximum then
+        ' grows by LargeChange - 1 for the last position to show the bottom of the picture.
         VSB.LargeChange = VSB.Maximum / 10
         VSB.SmallChange = VSB.LargeChange
+        VSB.Maximum += VSB.LargeChange - 1
 
         If Not indir.ContrattoFirmato Then              'Mostra Contratto firmato alla prima pagina
             PicBox.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/docs/contratto-1.jpg")

@@ -56,7 +56,8 @@ Public Class FattureTests
         f.Dispose()
     End Sub
 
-    ''' <summary>The billing data form sends the data; the next answer carries them back and the contract counts as signed.</summary>
+    ''' <summary>The billing data form sends the data; the next answer carries them back and the contract counts as signed.
+    ''' The invoice double-clicked in the list is shown, down to its bottom.</summary>
     <Fact>
     Public Sub DatiFatturazione_InviatiTornanoConLeFatture()
         Dim codice = Ambiente.NuovoMedico()
@@ -79,6 +80,12 @@ Public Class FattureTests
         Directory.CreateDirectory(Path.GetDirectoryName(fattura))
         File.WriteAllBytes(fattura, New Byte(999999) {})
         Ambiente.Invoca(f, "lstFatture_DoubleClick", f, EventArgs.Empty)
+        ' paged down to its end, the window shows the invoice down to its bottom
+        Dim finestra = Application.OpenForms.OfType(Of AggiornamentoDordalix.frmFatture)().Single()
+        For i = 1 To 20
+            Ambiente.Invoca(Ambiente.Campo(Of VScrollBar)(finestra, "VSB"), "OnKeyDown", New KeyEventArgs(Keys.PageDown))
+        Next
+        Assert.InRange(Ambiente.Campo(Of PictureBox)(finestra, "PicBox").Bottom, 0, finestra.ClientSize.Height)
         Assert.NotNull(ImmagineMostrata())
         Using w As New Net.WebClient() With {.Proxy = Nothing}
             Assert.Equal(w.DownloadData(Ambiente.Servizi & Ambiente.Campo(Of ListView)(f, "lstFatture").Items(0).Tag.ToString()), File.ReadAllBytes(fattura))
