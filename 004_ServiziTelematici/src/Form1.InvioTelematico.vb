@@ -143,21 +143,10 @@ Partial Public Class Form1
                         For ind = 1 To Len(rdcntast.Item("CodBarreDue"))
                             CodBar = CodBar + (Mid(rdcntast.Item("CodBarreDue"), ind, 1))
                         Next
-                        ' The check digit appended to CodBarreDue comes from its digit sum divided
-                        ' by 9, read through the string form of the Double. For digits 1234 the
-                        ' sum is 10, 10/9 prints as 1,111..., the first digit after the comma is 1
-                        ' and Bar2 becomes 12341; for any sum not a multiple of 9 that digit
-                        ' equals the sum modulo 9.
-                        CodBar = CodBar / 9
-                        ' The scan depends on the current culture writing the decimal separator as
-                        ' a comma. When the sum is a multiple of 9, say 18, the quotient 2 has no
-                        ' comma, so CodBar keeps the whole quotient and that number is appended.
-                        For ind = 1 To Len(CodBar)
-                            If Mid(CodBar, ind, 1) = "," Then
-                                CodBar = Mid(CodBar, ind + 1, 1)
-                                Exit For
-                            End If
-                        Next
+                        ' The check digit appended to CodBarreDue is its digit sum modulo 9. For
+                        ' digits 1234 the sum is 10 and Bar2 becomes 12341; for 1233 the sum is 9
+                        ' and Bar2 becomes 12330.
+                        CodBar = CodBar Mod 9
                         listaricette(NumCicli).Bar2 = rdcntast.Item("CodBarreDue") & CInt(CodBar)
                         listaricette(NumCicli).ProtocolloSAC = rdcntast.Item("ProtocolloSAC")
 
@@ -292,15 +281,8 @@ Partial Public Class Form1
                             CodBar = CodBar + (Mid(rdt.Item("CodBarreDue"), ind, 1))
                         Next
                         ' Same check digit rule as for cancellations: digit sum of CodBarreDue
-                        ' divided by 9, first digit after the decimal comma, so 1234 gets 1
-                        ' appended.
-                        CodBar = CodBar / 9
-                        For ind = 1 To Len(CodBar)
-                            If Mid(CodBar, ind, 1) = "," Then
-                                CodBar = Mid(CodBar, ind + 1, 1)
-                                Exit For
-                            End If
-                        Next
+                        ' modulo 9, so 1234 gets 1 appended.
+                        CodBar = CodBar Mod 9
                         listaricette(NumCicli).Bar2 = rdt.Item("CodBarreDue") & CInt(CodBar)
                         If rdt.Item("TipoPresc") = "F" Then
                             listaricette(NumCicli).TipoPrescrizione = TipoPrescrizioneType.F

@@ -83,4 +83,20 @@ Public Class RicetteTests
             End Try
         End Using
     End Sub
+
+    <Fact>
+    Public Sub InviaRicette_CifraDiControlloDelSecondoCodiceABarre()
+        ' The digits of 000007011 add up to 9: the check digit, their sum modulo 9, is 0.
+        Ricetta(7011, Sano, "F", "TACHIPIRINA")
+        Dim principale = Ambiente.Accedi()
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+        Archivio.Esegui("INSERT INTO PrescCancellate SELECT * FROM Prescrizioni WHERE Ricetta = 7011; DELETE FROM Prescrizioni WHERE Ricetta = 7011")
+
+        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+
+        ' The SAC received the prescription and its cancellation, both with that code.
+        Dim inviati = File.ReadAllText(Path.Combine(RegistriMef.CartellaServizi, "sistemats-invii.json"))
+        Dim codici = Text.RegularExpressions.Regex.Matches(inviati, """(12026000007011\d*)""").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value)
+        Assert.Equal({"120260000070110", "120260000070110"}, codici)
+    End Sub
 End Class
