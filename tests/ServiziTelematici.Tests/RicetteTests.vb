@@ -99,4 +99,25 @@ Public Class RicetteTests
         Dim codici = Text.RegularExpressions.Regex.Matches(inviati, """(12026000007011\d*)""").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value)
         Assert.Equal({"120260000070110", "120260000070110"}, codici)
     End Sub
+
+    <Fact>
+    Public Sub InviaRicette_ErroreVieneMostratoERimetteLaFinestraComEra()
+        Ricetta(7041, Sano, "F", "TACHIPIRINA")
+        Dim principale = Ambiente.Accedi()
+        Dim connessione = ServiziTelematici.Globali.gConnessioneDB
+        ' The backup folder, where the batch is written before the upload, has gone.
+        Dim cartelle = {Ambiente.Cartella, Path.GetDirectoryName(Ambiente.Programma.Location)}.Distinct().Select(Function(c) Path.Combine(c, "backup")).ToList()
+        cartelle.ForEach(Sub(c) Directory.Delete(c, True))
+        Try
+            Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
+
+            ' The error is shown, the button and the cursor are back and the program works on the studio's database again.
+            Assert.Single(messaggi)
+            Assert.True(principale.Button4.Enabled)
+            Assert.Equal(Cursors.Default, principale.Cursor)
+            Assert.Equal(connessione, ServiziTelematici.Globali.gConnessioneDB)
+        Finally
+            cartelle.ForEach(Sub(c) Directory.CreateDirectory(c))
+        End Try
+    End Sub
 End Class
