@@ -133,16 +133,15 @@ Public Class frmNRE
                 ' Array lista NRE
                 myTester = New wsdemInterrogaNRE.InterrogaNreUtilRicevuta
                 myTester.ElencoNreUtilRecord = response.ElencoNreUtilRecord
-                ' Upper bound Length - 1 gives exactly Length slots, and an empty list gives empty
-                ' arrays. If the response has no record array, Length throws and the catch reports
-                ' it.
-                Dim count = myTester.ElencoNreUtilRecord.Length
-                Dim z2() As Object = New [Object](myTester.ElencoNreUtilRecord.Length - 1) {}  ' nre
-                Dim z3() As Object = New [Object](myTester.ElencoNreUtilRecord.Length - 1) {}  ' Data compilazione ricetta
-                Dim z7() As Object = New [Object](myTester.ElencoNreUtilRecord.Length - 1) {}  ' ricetta UTILIZZATA DA COD AUTENTICAZIONE
-                Dim z6() As Object = New [Object](myTester.ElencoNreUtilRecord.Length - 1) {}  ' ricetta UTILIZZATA DA CF ASSISTITO
-                Dim z8() As Object = New [Object](myTester.ElencoNreUtilRecord.Length - 1) {}  ' ricetta UTILIZZATA DA TIPO PRESCRIZIONE
-                Dim z9() As Object = New [Object](myTester.ElencoNreUtilRecord.Length - 1) {}  ' ricetta UTILIZZATA DA CF MEDICO CHE HA FATTO LA PRESCRIZIONE
+                ' Upper bound count - 1 gives exactly count slots, and an empty or missing list
+                ' (a refused request) gives empty arrays.
+                Dim count = If(myTester.ElencoNreUtilRecord Is Nothing, 0, myTester.ElencoNreUtilRecord.Length)
+                Dim z2() As Object = New [Object](count - 1) {}  ' nre
+                Dim z3() As Object = New [Object](count - 1) {}  ' Data compilazione ricetta
+                Dim z7() As Object = New [Object](count - 1) {}  ' ricetta UTILIZZATA DA COD AUTENTICAZIONE
+                Dim z6() As Object = New [Object](count - 1) {}  ' ricetta UTILIZZATA DA CF ASSISTITO
+                Dim z8() As Object = New [Object](count - 1) {}  ' ricetta UTILIZZATA DA TIPO PRESCRIZIONE
+                Dim z9() As Object = New [Object](count - 1) {}  ' ricetta UTILIZZATA DA CF MEDICO CHE HA FATTO LA PRESCRIZIONE
 
                 For i = 0 To count - 1
                     z2(i) = myTester.ElencoNreUtilRecord(i).nre
@@ -185,6 +184,7 @@ Public Class frmNRE
                     z11(i) = myTester.ElencoErroriRicette(i).esito
                     z12(i) = myTester.ElencoErroriRicette(i).progPresc
                     z13(i) = myTester.ElencoErroriRicette(i).tipoErrore
+                    MsgBox(z11(i), MsgBoxStyle.Critical, messaggioSistemaTS)
                 Next
 
             End Using

@@ -163,6 +163,23 @@ Public Class DematerializzataTests
         Ambiente.Clic(finestra.btnEsci)
     End Sub
 
+    <Fact>
+    Public Sub ListaNRE_RichiestaRifiutataMostraIlMotivo()
+        Dim principale = Ambiente.Accedi()
+        Ambiente.Clic(principale.btnListaNRE)
+        Dim finestra = Application.OpenForms.OfType(Of ServiziTelematici.frmNRE)().Single()
+        ' The doctor's PIN at the Sistema TS has changed since the program read it: the SAC refuses the request.
+        RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = '0987654321' WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed)
+        Try
+            Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(finestra.btnCerca))
+
+            Assert.Equal({"Pincode non valido"}, messaggi)
+        Finally
+            RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = @p1 WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed, Ambiente.Pin)
+            Ambiente.Clic(finestra.btnEsci)
+        End Try
+    End Sub
+
     Private Shared Function Apri(catalogo As String) As SqlConnection
         Dim db As New SqlConnection("Data Source=" & Ambiente.Server & ";User ID=sa;Password=sa;Pooling=false;Initial Catalog=" & catalogo)
         db.Open()
