@@ -84,15 +84,21 @@ Public Class CertificatiTests
         Assert.Equal(Today, CDate(Archivio.Valore("SELECT dataAccoglienza FROM CertINPS WHERE Codice = @p0", paziente)))
     End Sub
 
-    <Fact>
-    Public Sub Elimina_SpostaIlCertificatoInCertINPSCancellati()
-        Const paziente = "MRTGNN79E15H501S"
+    ''' <summary>The patient's certificate in the list, the only row checked, as the doctor leaves it before deleting.</summary>
+    Private Shared Function Spuntato(paziente As String) As ServiziTelematici.Form1
         Archivio.Certificato(paziente, Today, Today.AddDays(1))
         Dim principale = Ambiente.Accedi()
         Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
         For Each i As ListViewItem In principale.lstView.Items
             i.Checked = i.SubItems(5).Text = paziente
         Next
+        Return principale
+    End Function
+
+    <Fact>
+    Public Sub Elimina_SpostaIlCertificatoInCertINPSCancellati()
+        Const paziente = "MRTGNN79E15H501S"
+        Dim principale = Spuntato(paziente)
 
         Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.btnDeleteCert))
 
@@ -105,12 +111,7 @@ Public Class CertificatiTests
     <Fact>
     Public Sub Elimina_CopiaNonRiuscitaLasciaIlCertificato()
         Const paziente = "PLLMRC77L12H501Z"
-        Archivio.Certificato(paziente, Today, Today.AddDays(1))
-        Dim principale = Ambiente.Accedi()
-        Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button5))
-        For Each i As ListViewItem In principale.lstView.Items
-            i.Checked = i.SubItems(5).Text = paziente
-        Next
+        Dim principale = Spuntato(paziente)
         ' CertINPS has a column that CertINPSCancellati lacks, so the copy fails: the error is shown and the certificate stays.
         Archivio.Esegui("ALTER TABLE CertINPS ADD Nota varchar(10) NULL")
         Try
