@@ -105,9 +105,9 @@ Public Class RicetteTests
         Ricetta(7041, Sano, "F", "TACHIPIRINA")
         Dim principale = Ambiente.Accedi()
         Dim connessione = ServiziTelematici.Globali.gConnessioneDB
-        ' The backup folder, where the batch is written before the upload, has gone.
+        ' The backup folder, where the batch is written before the upload, has gone (moved aside with the templates it holds).
         Dim cartelle = {Ambiente.Cartella, Path.GetDirectoryName(Ambiente.Programma.Location)}.Distinct().Select(Function(c) Path.Combine(c, "backup")).ToList()
-        cartelle.ForEach(Sub(c) Directory.Delete(c, True))
+        cartelle.ForEach(Sub(c) Directory.Move(c, c & ".altrove"))
         Try
             Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button4))
 
@@ -117,7 +117,7 @@ Public Class RicetteTests
             Assert.Equal(Cursors.Default, principale.Cursor)
             Assert.Equal(connessione, ServiziTelematici.Globali.gConnessioneDB)
         Finally
-            cartelle.ForEach(Sub(c) Directory.CreateDirectory(c))
+            cartelle.ForEach(Sub(c) Directory.Move(c & ".altrove", c))
         End Try
     End Sub
 End Class
