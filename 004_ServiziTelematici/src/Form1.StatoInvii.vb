@@ -120,7 +120,7 @@ Partial Public Class Form1
 
         mydto.pinCodeIn = Convert.ToBase64String(EncryptData(PIN))
         mydto.dataIniRange = Format(CDate("01" & "/" & Month(dtaStato.Value) & "/" & Year(dtaStato.Value)), "dd/MM/yyyy")
-        mydto.dataFineRange = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Day, 1, CDate(mydto.dataIniRange)))
+        mydto.dataFineRange = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Month, 1, CDate(mydto.dataIniRange)))
         Dim cb As New Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate2)
 
         ServicePointManager.ServerCertificateValidationCallback = cb

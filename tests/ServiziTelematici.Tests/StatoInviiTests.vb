@@ -22,6 +22,9 @@ Public Class StatoInviiTests
 
     <Fact>
     Public Sub ElencoErrori_MostraLEsitoDiOgniRicetta()
+        ' A second sending, on 20 March, of a prescription for the known patient.
+        RegistriMef.Sql(RegistriMef.CatalogoMedico, "DELETE FROM Prescrizioni WHERE protocolloSAC = @p0; " &
+                        "INSERT INTO Prescrizioni (UID, Pr, Codice, Data, Ricetta, CodBarreUno, CodBarreDue, protocolloSAC, dataAccoglienza, TipoPresc) VALUES (NEWID(), 1, 'T1', '2025-03-20', 3, '12025', '000000458', @p0, '2025-03-20 09:30:00', 'F')", "40010000000000000000002")
         Dim principale = Ambiente.Accedi()
         principale.dtaStato.Value = New Date(2025, 3, 20)
 
@@ -31,5 +34,7 @@ Public Class StatoInviiTests
         Assert.Equal(2, righe.Count)
         Assert.Equal("", righe.Single(Function(i) i.SubItems(3).Text = "12025000000456").SubItems(2).Text)
         Assert.Equal("-Codice fiscale assistito non valido", righe.Single(Function(i) i.SubItems(3).Text = "12025000000457").SubItems(2).Text)
+        ' The list covers the whole month, not only its first day.
+        Assert.Equal("20/03/2025 09:30:00", principale.lstView.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "12025000000458").SubItems(0).Text)
     End Sub
 End Class
