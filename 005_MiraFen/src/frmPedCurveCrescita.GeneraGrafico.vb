@@ -542,7 +542,7 @@ Partial Public Class frmPedCurveCrescita
                     'LUNGHEZZA,PESO,BMI, CIRCONFERENZA CRANICA (DA 0 A 216) 
                     Select Case TipoGrafico
                         ' Seven curves, Perc1 to Perc7.
-                        Case 6, 8, 10, 12, 13, 17, 19, 20, 21
+                        Case 6, 8, 10, 12, 13, 17, 19, 20, 21, 22
                             '
                             '               RIFERIMENTI DEI GRAFICI PERCENTILE DI CRESCITA,LO STESSO PER PESO ALTEZZA,BMI,CIRCONFERENZA CRANICA  
                             Perc1 = "Percentile 5"

@@ -194,6 +194,21 @@ Public Class CurveTests
     End Sub
 
     <Fact>
+    Public Sub Grafico_TannerBmi_LegendaEColoriDelleSetteCurve()
+        Dim codice = amb.NuovoPaziente("GRIGIO", Date.Today.AddYears(-4), "M")
+        Dim curve = ApriCurve(codice)
+        curve.cmbCurve.SelectedIndex = 2   ' TANNER - BMI for age
+
+        ' Seven curves, as the other Tanner charts: 5th to 95th percentile, each in its colour.
+        Dim serie = curve.ChartSerie.Series
+        Assert.Equal("Percentile 5", serie("Series1").LegendText)
+        Assert.Equal("Percentile 95", serie("Series7").LegendText)
+        Assert.Equal(Color.FromArgb(174, 0, 255), serie("Series7").Color)
+        Assert.Equal("Valori delle Misure", serie("SeriesValori").LegendText)
+        curve.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Velocita_UnaVisitaSenzaValoreAllaNascita_MessaggioPoiLeAltreCurve()
         Dim nascita = Date.Today.AddMonths(-8)
         Dim codice = amb.NuovoPaziente("LILLA", nascita, "F")
