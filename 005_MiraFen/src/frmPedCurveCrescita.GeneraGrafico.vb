@@ -147,8 +147,9 @@ Partial Public Class frmPedCurveCrescita
                     ' A failed field check leaves the chart as it was.
                     If Not ControlloCampi(True) Then Exit Sub
                     ' The combo indexes are used directly as the bound values, so item n of each
-                    ' list must stand for n. With cmbPeriodo on index 1 only the axis bounds are
-                    ' multiplied by 12: indexes 2 and 5 give an axis of 24 to 60.
+                    ' list must stand for n. With cmbPeriodo on index 1 (years) the bounds are
+                    ' multiplied by 12 into months: indexes 2 and 5 give 24 to 60, for the axis
+                    ' and for the queries alike.
                     XminPer = cmbDA.SelectedIndex
                     XmaxPer = cmbA.SelectedIndex
                     Select Case cmbPeriodo.SelectedIndex
@@ -165,6 +166,8 @@ Partial Public Class frmPedCurveCrescita
                             IntervalloAsseY = 2
                             XMINValori = XminPer * 12
                             XMAXValori = XmaxPer * 12
+                            XminPer = XMINValori
+                            XmaxPer = XMAXValori
                             TitoloAsseX = "Età [mesi]"
                     End Select
             End Select

@@ -209,6 +209,24 @@ Public Class CurveTests
     End Sub
 
     <Fact>
+    Public Sub Grafico_PeriodoInAnni_MisuraDelBambinoInMesi()
+        ' Ten years old: the window opens on the custom period in years, 8 to 12.
+        Dim codice = amb.NuovoPaziente("CORALLO", Date.Today.AddYears(-10), "F")
+        Visita(codice, Date.Today, 138, 32, Nothing)
+        Dim curve = ApriCurve(codice)
+        Assert.Equal(1, curve.cmbPeriodo.SelectedIndex)
+        curve.cmbCurve.SelectedIndex = 5    ' CDC - height for age
+
+        ' The axis runs from 96 to 144 months, and the visit at 120 months is on it.
+        Assert.Equal(96.0, curve.ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Minimum)
+        Assert.Equal(144.0, curve.ChartSerie.ChartAreas("ChartAreaSerie").AxisX.Maximum)
+        Dim punto = curve.ChartSerie.Series("SeriesValori").Points.Single()
+        Assert.Equal(120.0, punto.XValue)
+        Assert.Equal(138.0, punto.YValues(0))
+        curve.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Velocita_UnaVisitaSenzaValoreAllaNascita_MessaggioPoiLeAltreCurve()
         Dim nascita = Date.Today.AddMonths(-8)
         Dim codice = amb.NuovoPaziente("LILLA", nascita, "F")
