@@ -37,4 +37,20 @@ Public Class StatoInviiTests
         ' The list covers the whole month, not only its first day.
         Assert.Equal("20/03/2025 09:30:00", principale.lstView.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems(3).Text = "12025000000458").SubItems(0).Text)
     End Sub
+
+    <Fact>
+    Public Sub ElencoErrori_RichiestaRifiutataMostraIlMotivo()
+        Dim principale = Ambiente.Accedi()
+        ' The doctor's PIN at the Sistema TS has changed since the program read it: the SAC refuses the request.
+        RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = '0987654321' WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed)
+        Try
+            Dim messaggi = Ambiente.ChiudendoMessaggi(Sub() Ambiente.Clic(principale.Button3))
+
+            Assert.Equal("Pincode errato", messaggi.Last())
+            Assert.True(principale.GroupBox3.Enabled AndAlso principale.GroupBox4.Enabled)
+            Assert.Equal(Cursors.Default, principale.Cursor)
+        Finally
+            RegistriMef.Sql("datibase", "UPDATE Impostazioni SET Valore = @p1 WHERE Chiave = 'Pincode' AND CodMed = @p0", Ambiente.CodMed, Ambiente.Pin)
+        End Try
+    End Sub
 End Class
