@@ -120,7 +120,7 @@ Partial Public Class frmPedCurveCrescita
         Dim exc As Exception
 
         Try
-            Dim hWnd As Long = indir.GetDesktopWindow()
+            Dim hWnd As IntPtr = indir.GetDesktopWindow()
             ' Opens the file with the default program for its type, using C:\ as the working
             ' directory.
             rc = indir.ShellExecute(hWnd, "Open", DocName, "", "C:\", indir.SW_SHOWNORMAL)
@@ -144,7 +144,7 @@ Partial Public Class frmPedCurveCrescita
         Try
 
             ' Print the document
-            Dim hWnd As Long = GetDesktopWindow()
+            Dim hWnd As IntPtr = GetDesktopWindow()
             ' The Print verb runs with the window hidden.
             rc = indir.ShellExecute(hWnd, "Print", DocName,
               "" & Chr(0), "C:\", indir.SW_HIDE)

@@ -7,15 +7,15 @@ Module indir
 
 #Region "Dichiarazioni"
     Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" ( _
-       ByVal hwnd As Long, _
+       ByVal hwnd As IntPtr, _
        ByVal lpszOp As String, _
        ByVal lpszFile As String, _
        ByVal lpszParams As String, _
        ByVal lpszDir As String, _
-       ByVal FsShowCmd As Long _
-    ) As Long
+       ByVal FsShowCmd As Integer _
+    ) As IntPtr
 
-    Declare Function GetDesktopWindow Lib "user32" () As Long
+    Declare Function GetDesktopWindow Lib "user32" () As IntPtr
 
     Public Const SW_ERASE = 4
     Public Const SW_HIDE = 0
